@@ -1,0 +1,7 @@
+''' <summary>
+''' Empty placeholder with no members.
+''' </summary>
+Public Class DBMaintenance
+
+
+End Class

@@ -1,0 +1,58 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ItemTurnOnOff
+    Inherits TorreTo.Shell.Wizard.WizardPage
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+		Me.cmdTurnOnOff = New TorreTo.Shell.CommandButton()
+		Me.SuspendLayout()
+		'
+		'cmdTurnOnOff
+		'
+		Me.cmdTurnOnOff.BackColor = System.Drawing.Color.White
+		Me.cmdTurnOnOff.ClickImage = Nothing
+		Me.cmdTurnOnOff.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+		Me.cmdTurnOnOff.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+		Me.cmdTurnOnOff.Image = Nothing
+		Me.cmdTurnOnOff.Location = New System.Drawing.Point(3, 3)
+		Me.cmdTurnOnOff.Name = "cmdTurnOnOff"
+		Me.cmdTurnOnOff.Size = New System.Drawing.Size(281, 64)
+		Me.cmdTurnOnOff.StretchToFit = True
+		Me.cmdTurnOnOff.TabIndex = 0
+		Me.cmdTurnOnOff.Text = "On/Off"
+		'
+		'ItemTurnOnOff
+		'
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.BackColor = System.Drawing.Color.Transparent
+		Me.Controls.Add(Me.cmdTurnOnOff)
+		Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+		Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+		Me.Margin = New System.Windows.Forms.Padding(0)
+		Me.Name = "ItemTurnOnOff"
+		Me.Size = New System.Drawing.Size(287, 72)
+		Me.ResumeLayout(False)
+
+	End Sub
+	Friend WithEvents cmdTurnOnOff As TorreTo.Shell.CommandButton
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class POSiScreenDesigner
+    Inherits System.Windows.Forms.TableLayoutPanel
+
+End Class

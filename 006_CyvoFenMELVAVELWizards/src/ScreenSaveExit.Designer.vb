@@ -1,0 +1,93 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.System.ComponentModel.ToolboxItem(False)> _
+Partial Class ScreenSaveExit
+    Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.cmdCancel = New TorreTo.Shell.CommandButton
+        Me.cmdSave = New TorreTo.Shell.CommandButton
+        Me.cmdSaveAndDesign = New TorreTo.Shell.CommandButton
+        Me.SuspendLayout()
+        '
+        'cmdCancel
+        '
+        Me.cmdCancel.BackColor = System.Drawing.Color.White
+        Me.cmdCancel.ClickImage = Nothing
+        Me.cmdCancel.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdCancel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdCancel.Image = Nothing
+        Me.cmdCancel.Location = New System.Drawing.Point(3, 143)
+        Me.cmdCancel.Name = "cmdCancel"
+        Me.cmdCancel.Size = New System.Drawing.Size(461, 64)
+        Me.cmdCancel.StretchToFit = True
+        Me.cmdCancel.TabIndex = 5
+        Me.cmdCancel.Text = "No, I do not want to save my changes"
+        '
+        'cmdSave
+        '
+        Me.cmdSave.BackColor = System.Drawing.Color.White
+        Me.cmdSave.ClickImage = Nothing
+        Me.cmdSave.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdSave.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdSave.Image = Nothing
+        Me.cmdSave.Location = New System.Drawing.Point(3, 73)
+        Me.cmdSave.Name = "cmdSave"
+        Me.cmdSave.Size = New System.Drawing.Size(461, 64)
+        Me.cmdSave.StretchToFit = True
+        Me.cmdSave.TabIndex = 4
+        Me.cmdSave.Text = "Yes, I want to save the changes I've made"
+        '
+        'cmdSaveAndDesign
+        '
+        Me.cmdSaveAndDesign.BackColor = System.Drawing.Color.White
+        Me.cmdSaveAndDesign.ClickImage = Nothing
+        Me.cmdSaveAndDesign.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdSaveAndDesign.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdSaveAndDesign.Image = Nothing
+        Me.cmdSaveAndDesign.Location = New System.Drawing.Point(3, 3)
+        Me.cmdSaveAndDesign.Name = "cmdSaveAndDesign"
+        Me.cmdSaveAndDesign.Size = New System.Drawing.Size(461, 64)
+        Me.cmdSaveAndDesign.StretchToFit = True
+        Me.cmdSaveAndDesign.TabIndex = 6
+        Me.cmdSaveAndDesign.Text = "Yes, I want to save the changes I've made and design the screen"
+        '
+        'ScreenSaveExit
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.cmdSaveAndDesign)
+        Me.Controls.Add(Me.cmdCancel)
+        Me.Controls.Add(Me.cmdSave)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.Name = "ScreenSaveExit"
+        Me.Size = New System.Drawing.Size(467, 218)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents cmdCancel As TorreTo.Shell.CommandButton
+    Friend WithEvents cmdSave As TorreTo.Shell.CommandButton
+    Friend WithEvents cmdSaveAndDesign As TorreTo.Shell.CommandButton
+
+End Class

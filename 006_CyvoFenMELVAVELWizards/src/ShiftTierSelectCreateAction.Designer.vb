@@ -1,0 +1,95 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ShiftTierSelectCreateAction
+    Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
+
+    'WizardPage overrides Dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Wizard Page Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Wizard Page Designer
+    'It can be modified using the Wizard Page Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.linkWhatShouldIDo = New System.Windows.Forms.LinkLabel()
+        Me.cmdCopyFromExisting = New TorreTo.Shell.CommandButton()
+        Me.cmdCreateBlankShiftTier = New TorreTo.Shell.CommandButton()
+        Me.SuspendLayout()
+        '
+        'linkWhatShouldIDo
+        '
+        Me.linkWhatShouldIDo.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.linkWhatShouldIDo.Location = New System.Drawing.Point(0, 146)
+        Me.linkWhatShouldIDo.Name = "linkWhatShouldIDo"
+        Me.linkWhatShouldIDo.Size = New System.Drawing.Size(393, 15)
+        Me.linkWhatShouldIDo.TabIndex = 2
+        Me.linkWhatShouldIDo.TabStop = True
+        Me.linkWhatShouldIDo.Text = "What should I do?"
+        Me.linkWhatShouldIDo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cmdCopyFromExisting
+        '
+        Me.cmdCopyFromExisting.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdCopyFromExisting.BackColor = System.Drawing.Color.White
+        Me.cmdCopyFromExisting.ClickImage = Nothing
+        Me.cmdCopyFromExisting.Description = "Select an existing shift tier and create a copy. Make necessary<br>changes to the" & _
+            " new shift tier and save it."
+        Me.cmdCopyFromExisting.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdCopyFromExisting.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdCopyFromExisting.Image = Nothing
+        Me.cmdCopyFromExisting.Location = New System.Drawing.Point(3, 73)
+        Me.cmdCopyFromExisting.Name = "cmdCopyFromExisting"
+        Me.cmdCopyFromExisting.Size = New System.Drawing.Size(387, 64)
+        Me.cmdCopyFromExisting.TabIndex = 1
+        Me.cmdCopyFromExisting.Text = "Copy from an existing shift tier and let me modify it"
+        '
+        'cmdCreateBlankShiftTier
+        '
+        Me.cmdCreateBlankShiftTier.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdCreateBlankShiftTier.BackColor = System.Drawing.Color.White
+        Me.cmdCreateBlankShiftTier.ClickImage = Nothing
+        Me.cmdCreateBlankShiftTier.Description = "Name and describe the shift tier. Set up all shift tier settings."
+        Me.cmdCreateBlankShiftTier.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdCreateBlankShiftTier.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdCreateBlankShiftTier.Image = Nothing
+        Me.cmdCreateBlankShiftTier.Location = New System.Drawing.Point(3, 3)
+        Me.cmdCreateBlankShiftTier.Name = "cmdCreateBlankShiftTier"
+        Me.cmdCreateBlankShiftTier.Size = New System.Drawing.Size(387, 64)
+        Me.cmdCreateBlankShiftTier.StretchToFit = True
+        Me.cmdCreateBlankShiftTier.TabIndex = 0
+        Me.cmdCreateBlankShiftTier.Text = "Create a blank shift tier, I want to build it from scratch"
+        '
+        'ShiftTierSelectCreateAction
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.linkWhatShouldIDo)
+        Me.Controls.Add(Me.cmdCopyFromExisting)
+        Me.Controls.Add(Me.cmdCreateBlankShiftTier)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.Name = "ShiftTierSelectCreateAction"
+        Me.Size = New System.Drawing.Size(393, 161)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents linkWhatShouldIDo As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmdCopyFromExisting As TorreTo.Shell.CommandButton
+    Friend WithEvents cmdCreateBlankShiftTier As TorreTo.Shell.CommandButton
+
+End Class

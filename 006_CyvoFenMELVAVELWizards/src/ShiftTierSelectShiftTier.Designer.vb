@@ -1,0 +1,57 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ShiftTierSelectShiftTier
+    Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.flpShiftTier = New System.Windows.Forms.FlowLayoutPanel
+        Me.SuspendLayout()
+        '
+        'flpShiftTier
+        '
+        Me.flpShiftTier.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.flpShiftTier.AutoScroll = True
+        Me.flpShiftTier.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.flpShiftTier.Location = New System.Drawing.Point(0, 0)
+        Me.flpShiftTier.Name = "flpShiftTier"
+        Me.flpShiftTier.Size = New System.Drawing.Size(321, 275)
+        Me.flpShiftTier.TabIndex = 0
+        Me.flpShiftTier.WrapContents = False
+        '
+        'ShiftTierSelectShiftTier
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.flpShiftTier)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.Name = "ShiftTierSelectShiftTier"
+        Me.Size = New System.Drawing.Size(324, 275)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents flpShiftTier As System.Windows.Forms.FlowLayoutPanel
+
+End Class

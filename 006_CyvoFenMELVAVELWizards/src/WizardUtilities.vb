@@ -1,0 +1,118 @@
+Imports System.Windows.Forms
+Imports Cyvofen.MELVAVEL.DataObjects
+Imports System.Drawing
+
+Public Class WizardUtilities
+    Enum WizardMode
+        WizardAdd = 1
+        WizardCopy = 2
+        WizardModify = 3
+        WizardDesign = 4
+        WizardMultiRecordChange = 5
+        WizardChangeLinkage = 6
+    End Enum
+
+    Enum SalesMultipleRecordChangeType
+        Color = 1
+        TaxabilityAndPrep = 2
+        Modifiers = 3
+        AdvancedOptions = 4
+        Project = 5
+        ButtonModifiers = 6
+    End Enum
+
+    Enum ItemsMultipleRecordChangeType
+        NameDescriptionAndColor = 1
+        TaxabilityAndPrep = 2
+        PricingModel = 3
+        AdvancedOptions = 4
+        Project = 5
+    End Enum
+
+    ''' <summary>
+    ''' Adds the button to Parent, lays Parent out and wires ClickHandler. The handler finds
+    ''' DataObject in Tag.
+    ''' </summary>
+    Public Shared Function CreateCommandButton( _
+     ByVal Text As String, _
+     ByVal Description As String, _
+     ByVal DataObject As Object, _
+     ByVal Image As Image, _
+     ByVal ClickHandler As EventHandler, _
+     ByVal Parent As Control) As TorreTo.Shell.CommandButton
+
+        Dim btn As New TorreTo.Shell.CommandButton
+        With btn
+            .Text = Text
+            .Description = Description
+            .Height = 64
+            .Width = 1000
+            .Image = Image
+            .Tag = DataObject
+            Parent.Controls.Add(btn)
+            .StretchToFit = True
+            Parent.PerformLayout()
+            AddHandler .Click, ClickHandler
+        End With
+        Return btn
+    End Function
+
+
+    ''' <summary>
+    ''' Unlike the other overload, this adds the button to no parent and attaches no click handler;
+    ''' the caller does both.
+    ''' </summary>
+    Public Shared Function CreateCommandButton( _
+     ByVal Name As String, _
+     ByVal Text As String, _
+     ByVal Description As String, _
+     ByVal DataObject As Object, _
+     ByVal Image As Image) As TorreTo.Shell.CommandButton
+        Dim btn As New TorreTo.Shell.CommandButton
+        With btn
+            .Name = Name
+            .Text = Text
+            .Description = Description
+            .Height = 64
+            .Width = 410
+            .Image = Image
+            .Tag = DataObject
+            .StretchToFit = True
+        End With
+        Return btn
+    End Function
+
+    ''' <summary>
+    ''' Checks only the wizards that own ParentForm, not ParentForm itself. Returns True once an
+    ''' owner's session entry has MatchObject's exact type and a matching name, ignoring case.
+    ''' </summary>
+    Public Shared Function OwnerWizardHasDupes(ByVal ParentForm As TorreTo.Shell.Wizard.AeroWizard, _
+    ByVal WizardSession As String, _
+    ByVal MatchObject As Object, _
+    ByVal MatchName As String) As Boolean
+
+        Dim returnValue As Boolean = False
+        Dim formList As New Generic.List(Of TorreTo.Shell.Wizard.AeroWizard)
+        Dim frm As TorreTo.Shell.Wizard.AeroWizard = ParentForm
+
+        Do Until frm Is Nothing
+            ' The search stops at the first owner that is not a wizard.
+            If TypeOf frm.Owner Is TorreTo.Shell.Wizard.AeroWizard Then
+                Dim wiz As TorreTo.Shell.Wizard.AeroWizard = frm.Owner
+                If Not wiz.Frame.WizardSession.Item(WizardSession) Is Nothing Then
+                    ' A subclass of MatchObject's type does not count, and MatchObject must not be
+                    ' Nothing.
+                    If wiz.Frame.WizardSession.Item(WizardSession).GetType Is MatchObject.GetType Then
+                        ' Only MatchName is trimmed; the stored name is compared untrimmed, so
+                        ' surrounding spaces in it stop a match.
+                        If wiz.Frame.WizardSession.Item(WizardSession).Name.ToLower = MatchName.Trim.ToLower Then returnValue = True : Exit Do
+                    End If
+                End If
+                frm = frm.Owner
+            Else
+                Exit Do
+            End If
+        Loop
+        Return returnValue
+    End Function
+End Class
