@@ -35,6 +35,8 @@ Namespace Data
             MSSQL2005 = 5
             XML = 6
             CSV = 7
+            Odbc = MSAccess
+            SqlServer = MSSQL2005
         End Enum
 
 #Region " Local Variables, etc"

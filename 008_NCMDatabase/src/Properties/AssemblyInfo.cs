@@ -1,0 +1,2 @@
+[assembly: System.Reflection.AssemblyTitle("NCM.Database")]
+[assembly: log4net.Config.XmlConfigurator(Watch = false)]
