@@ -1,1 +1,7 @@
-SELECT 1
+IF OBJECT_ID('[DIFS.Tasks.Commands]') IS NULL
+CREATE TABLE [dbo].[DIFS.Tasks.Commands] (
+	[TaskId] uniqueidentifier NOT NULL,
+	[CommandId] uniqueidentifier NOT NULL,
+	[SequenceNumber] int NULL,
+	PRIMARY KEY ([TaskId], [CommandId])
+)

@@ -1,1 +1,31 @@
-SELECT 1
+IF OBJECT_ID('[MELVAVEL.Coupons]') IS NULL
+CREATE TABLE [dbo].[MELVAVEL.Coupons] (
+	[CouponId] uniqueidentifier NOT NULL DEFAULT (NEWID()),
+	[CouponName] nvarchar(255) NULL,
+	[CouponDescription] nvarchar(255) NULL,
+	[ButtonId] uniqueidentifier NULL,
+	[ScreenId] uniqueidentifier NULL,
+	[CouponType] int NULL,
+	[CouponCompOption] int NULL,
+	[CouponOnePerCheck] bit NULL,
+	[CouponExcludeFromCheck] bit NULL,
+	[CouponPrice] money NULL,
+	[CouponMinimumCheckAmount] bit NULL,
+	[CouponReduceByCouponPrice] bit NULL,
+	[CouponIsOpenDollar] bit NULL,
+	[CouponMustDecreasePrice] bit NULL,
+	[CouponCompQuantity] int NULL,
+	[CouponStartDate] datetime NULL,
+	[CouponEndDate] datetime NULL,
+	[DiscountLevelNumber] int NULL,
+	[ReportAsDiscount] bit NULL,
+	[ShowMemo] bit NULL,
+	[ReportingDiscount] int NULL,
+	[ConceptId] uniqueidentifier NULL,
+	[Disabled] bit NULL DEFAULT (0),
+	[CreatedDate] datetime NULL DEFAULT (GETDATE()),
+	[CreatedBy] uniqueidentifier NULL,
+	[ModifiedDate] datetime NULL DEFAULT (GETDATE()),
+	[ModifiedBy] uniqueidentifier NULL,
+	PRIMARY KEY ([CouponId])
+)

@@ -1,1 +1,6 @@
-SELECT 1
+IF OBJECT_ID('[MELVAVEL.GlobalItemNumberConcepts]') IS NULL
+CREATE TABLE [dbo].[MELVAVEL.GlobalItemNumberConcepts] (
+	[GlobalItemNumber] int NOT NULL,
+	[ConceptNames] nvarchar(max) NULL,
+	PRIMARY KEY ([GlobalItemNumber])
+)

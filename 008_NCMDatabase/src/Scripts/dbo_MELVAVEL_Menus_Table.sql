@@ -1,1 +1,28 @@
-SELECT 1
+IF OBJECT_ID('[MELVAVEL.Menus]') IS NULL
+CREATE TABLE [dbo].[MELVAVEL.Menus] (
+	[MenuId] uniqueidentifier NOT NULL DEFAULT (NEWID()),
+	[MenuName] nvarchar(255) NULL,
+	[MenuNumber] int NULL,
+	[MenuDescription] nvarchar(255) NULL,
+	[MenuCheckPrinter] int NULL,
+	[MenuFastOrderCostCenterId] uniqueidentifier NULL,
+	[MenuMiscTableCostCenterId] uniqueidentifier NULL,
+	[MenuAlternateMenuId] uniqueidentifier NULL,
+	[MenuContinuedMenuId] uniqueidentifier NULL,
+	[MenuStationNumber] int NULL,
+	[MenuAutoReprintCopies] int NULL,
+	[MenuCheckCopies] int NULL,
+	[MenuJumpFirstOrderScreen] bit NULL,
+	[MenuModifyFunction] bit NULL,
+	[MenuUseTaxOverrides] bit NULL,
+	[MenuUseShiftOverrides] bit NULL,
+	[MenuSetRegularTableCostCenterFromMenu] bit NULL,
+	[MenuOverrideTableCostCenterID] uniqueidentifier NULL,
+	[ConceptId] uniqueidentifier NULL,
+	[Disabled] bit NULL DEFAULT (0),
+	[CreatedDate] datetime NULL DEFAULT (GETDATE()),
+	[CreatedBy] uniqueidentifier NULL,
+	[ModifiedDate] datetime NULL DEFAULT (GETDATE()),
+	[ModifiedBy] uniqueidentifier NULL,
+	PRIMARY KEY ([MenuId])
+)

@@ -1,1 +1,6 @@
-SELECT 1
+IF OBJECT_ID('[MELVAVEL.Sites.Users.Accounts]') IS NULL
+CREATE TABLE [dbo].[MELVAVEL.Sites.Users.Accounts] (
+	[SiteId] uniqueidentifier NOT NULL,
+	[UserId] uniqueidentifier NOT NULL,
+	PRIMARY KEY ([SiteId], [UserId])
+)
