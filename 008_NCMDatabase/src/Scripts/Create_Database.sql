@@ -1,1 +1,2 @@
-SELECT 1
+IF DB_ID('<DatabaseName>') IS NULL
+CREATE DATABASE [<DatabaseName>]

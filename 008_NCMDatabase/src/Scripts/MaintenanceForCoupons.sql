@@ -1,1 +1,2 @@
-SELECT 1
+IF OBJECT_ID('[MELVAVEL.Coupons]') IS NOT NULL
+UPDATE [MELVAVEL.Coupons] SET ReportingDiscount = 0 WHERE ReportingDiscount IS NULL
