@@ -17,8 +17,8 @@ fi
 
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 passed=0; failed=0
-for dll in tests/*/bin/Debug/*.Tests.dll; do
-  name=$(basename "$dll" .dll)
+for proj in $(grep -oE 'tests[\\/][^"]+\.vbproj' CyvoFen.sln | tr '\\' /); do
+  name=$(basename "$proj" .vbproj); dll="$(dirname "$proj")/bin/Debug/$name.dll"
   out=$(cd "$(dirname "$dll")" && xvfb-run -a mono "$runner" "$name.dll" -parallel none -noshadow 2>&1)
   echo "$out" | grep -vE "^\s*$" | tail -n 40
   line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -n 1)

@@ -28,18 +28,44 @@ Public Class ButtonProperties
         DoubleHighSingleWide
         SingleHighDoubleWide
         DoubleHighDoubleWide
+        FourByFour
+        FourByTwo
+        Full
+        High
+        Large
+        Quad
+        Quarter
+        [Single]
+        SingleTall
+        SingleWide
+        Small
+        Tall
+        TwoByFour
+        TwoByTwo
+        Wide
     End Enum
 
     Public Enum ItemTypes
         Taxed
         NonTaxed
         TaxInclusive
+        Regular
+        NotOn10Key
+        [Public]
+        NotTaxed
+        TaxInc
+        TaxIncluded
+        TaxedIncluded
     End Enum
 
     Public Enum RoutingOptions
         WithMainItem
         ToOwnPrepCategory
         ToBoth
+        MainItem
+        MainItemAdditionalPrep
+        None
+        OwnPrepItem
     End Enum
 
     ''' <summary>
@@ -50,6 +76,9 @@ Public Class ButtonProperties
         Normal
         MainItem
         MainItemInCheckFileOnly
+        Modifier
+        ComboItem
+        CheckItem
     End Enum
 
     Public Enum ModifierPopupTypes
@@ -66,6 +95,42 @@ Public Class ButtonProperties
         Memo
         MemoInCheckfile
         PrepSequenceOverride
+        MaySelect
+        GeneralModifier
+        Routing
+        SelectOne
+        Prompt
+        AutoCondition
+        AutoAdd
+        Add
+        Amount
+        Banquet
+        ConvertDefiniteRuleToPlain
+        CustomerCount
+        Excludemod
+        Forcemod
+        General
+        InfoPrinter
+        KitchenPrinter1
+        KitchenPrinter2
+        LinkMemos
+        MemoInCheck
+        Memos
+        MerchandiseMemo
+        None
+        Ordering
+        PrepSelection
+        PrepSequence
+        PriceFromItem
+        PriceFromItemSoldPricing
+        Remove
+        Replace
+        SetPrintOrder
+        Size
+        ToggleNoTabAllowed
+        ToggleRequired
+        UserMessage
+        WeightScale
     End Enum
 
     Public Enum DiscountTypes
@@ -91,6 +156,93 @@ Public Class ButtonProperties
         TimedPrice
         CompModifier
         ReopenHighlight
+        RoundsOrder
+        CopyEndorsement
+        FindScreenPerformFunction
+        GeneralMultiplier
+        SameAsSpecialInstruction
+        LowerPriceLevel
+        ShowItemCodeNumber
+        CashOut
+        KeyboardEntry
+        NavigationModifier
+        LeadThrough
+        Clear
+        BackSpace
+        ServerPerformanceGuideClass4Scripts
+        PinPadKeyPlus
+        ActivateGiftCard
+        AddOrChangeSecurityPass
+        AdjustmentSetIDAdd
+        AdjustmentSetIDRemove
+        BtnFun_AlternateMenu
+        BtnFun_AlternateScreen
+        BtnFun_ChangeNbrInParty
+        BtnFun_PLUEntry
+        BtnFun_PaidOut
+        BtnFun_PreviousOrder
+        BtnFun_TimePricing
+        CashierClockIn
+        CashierClockOut
+        ChangeSeat
+        ComboModifier
+        CompAlt
+        CreditCard
+        CreditCheck
+        CustomSpanning
+        DeactivateGiftCard
+        Delay_Order
+        DsrProjectFilter
+        DynamicPriceSwitch
+        EmployeeProjectFilter
+        EndOfMealPeriod
+        ExcludeSelectiveCouponsModifier
+        FloorPlan
+        FunctionAdjustment
+        FunctionTimedPrice
+        GiftCardActivate
+        GiftCardBalanceInquiry
+        GiftCardRedemption
+        GotoMenu
+        GotoScreen
+        GroupItemSold
+        GroupItemSoldPricing
+        GuestCheckPrintModifier
+        Import
+        LockStation
+        MassAction
+        Menu
+        MerchandisePriceLookup
+        Modifier
+        ModifierDefaults
+        OrderHoldOff
+        OrderHoldOn
+        PizzaOnly
+        PriceAdjustment
+        PriceLevel
+        [Print]
+        PrintOptions
+        PrintRemove
+        PrintSelectively
+        ProjectReporting
+        Receipt
+        RunEventChecklist
+        RunReport
+        ScanCouponMember
+        Screen
+        SearchItem
+        SelectFromList
+        SetProjectButton
+        Spanning
+        SwitchToStaffBreakOut
+        SwitchToStaffToSelf
+        TaxExemptNumber
+        TimedPricing
+        Timer
+        VDU_Expedite
+        Void
+        ZeroTax
+        [Finalize]
     End Enum
 #End Region
 

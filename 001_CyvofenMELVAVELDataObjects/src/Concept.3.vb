@@ -95,7 +95,7 @@ Partial Public Class Concept
 
             q.Schema.Rows.Add(New Object() {"PriceLevelNumber"})
             q.Schema.Rows.Add(New Object() {"ItemPrice"})
-            q.Schema.Rows.Add(New Object() {"[MELVAVEL.Items].[ItemId"})
+            q.Schema.Rows.Add(New Object() {"[MELVAVEL.Items].[ItemId]"})
 
             q.AppendJoin("INNER JOIN [MELVAVEL.Items.Prices] ON [MELVAVEL.Items].ItemId = [MELVAVEL.Items.Prices].ItemId")
 
@@ -580,7 +580,7 @@ Partial Public Class Concept
     End Function
 
     ''' <summary>
-    ''' Requires m_dsModifierGroups to be set before it is called. With RefreshData, the groups
+    ''' Rebuilds the table of m_dsModifierGroups. With RefreshData, the groups
     ''' are reloaded from the database before the table is built.
     ''' </summary>
     Private Sub LoadMoifierGroupsTable(Optional ByVal RefreshData As Boolean = False, Optional ByVal LoadSearchStrings As Boolean = False)

@@ -908,6 +908,6 @@ Partial Public Class Concept
   Private m_DeleteItemTagItems As DataObjectList(Of ItemTagItem)
 
   Private m_dsButtons As DataSet
-  Private m_dsModifierGroups As DataSet
+  Private m_dsModifierGroups As New DataSet
 
 End Class

@@ -285,7 +285,7 @@ Public Class DeployableObject
 
     Public Overrides Function Delete(Optional ByVal DeleteAll As Boolean = True) As Boolean
         'new objects cannot be deleted
-        If mIsNew Then
+        If IsNew Then
             Return (False)
         End If
         ' Project links and language strings are removed before the base delete, and only when

@@ -484,6 +484,13 @@ Public Class GlobalItemList(Of T As GlobalItem)
     End Get
   End Property
 
+  ''' <summary>   Returns the object with this ID, or Nothing (the by-number default hides the base's by-ID one). </summary>
+  Default Public ReadOnly Property GlobalItemByNumber(ByVal ID As Guid) As T
+    Get
+      Return MyBase.Item(ID)
+    End Get
+  End Property
+
   ''' <summary>   Returns the object based on simultaneous number and name match. If the name does not match an object will NOT BE RETURNED. </summary>
   Public ReadOnly Property GlobalItemByNameNumber(ByVal Number As Integer, ByVal Name As String) As T
     Get

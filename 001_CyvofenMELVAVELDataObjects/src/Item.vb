@@ -240,6 +240,37 @@ Public Class Item : Inherits DeployableObject
         LeveledSingleTier
         SinglePrice
         LocallyManaged
+        BYFLAG
+        CONCEPT_PRICE_TIER_GROUP
+        GLOBAL_PRICE
+        SITE_LEVEL_PRICE
+        PRICE_TIER
+        Alternate_Menu
+        AsSelected
+        Dollar
+        LeveledPrices
+        Manage
+        ManagedLocally
+        Memo
+        MultiDiscountPrice
+        NotApplicable
+        Percent
+        Price
+        PriceLeveledSingleTier
+        PriceLevelsOnly
+        PriceSingleNoTiersNoLevels
+        PriceSingleTier
+        PriceTier
+        PriceTierOnly
+        PriceTierOnlyGrid
+        PriceTiered
+        PromptPriceTierGroup
+        ReductionAmount
+        ReductionPercentageUpTo
+        TierLevelPrices
+        TieredPrices
+        Timed
+        tieredPricing
     End Enum
 
 #Region " Class Variables "
@@ -594,7 +625,7 @@ Public Class Item : Inherits DeployableObject
     End Property
 
     <System.Runtime.CompilerServices.IndexerName("Prices")> _
-    Default Public ReadOnly Property Prices(ByVal site As Site) As IList(Of Price)
+    Default Public ReadOnly Property SitePrices(ByVal site As Site) As IList(Of Price)
         Get
             Dim filteredPrices As New List(Of Price)()
 
@@ -646,7 +677,7 @@ Public Class Item : Inherits DeployableObject
 
         Dim returnValue As Decimal = 0
 
-        If Me.Prices(site).Count >= priceLevel Then returnValue = Prices(site)(priceLevel - 1).PriceLevelValue
+        If Me(site).Count >= priceLevel Then returnValue = Me(site)(priceLevel - 1).Price
 
         Return returnValue
 
@@ -673,6 +704,11 @@ Public Class Item : Inherits DeployableObject
         EndDate
         StartAndEndDate
         LocallyManaged
+        ActiveOnDeploy
+        AlwaysAvailable
+        Blank
+        EndDateAndStartDate
+        EndDateOnly
     End Enum
 
 #Region " Class Variables "
@@ -1204,14 +1240,14 @@ Public Class Item : Inherits DeployableObject
 
                 If Me.Prices.Count > 0 Then
                     'Default to the first setting
-                    backupPrices.Add(New Price(CType(1, Byte), Me.Prices(0).PriceLevelValue, oldPriceTier.ID))
+                    backupPrices.Add(New Price(CType(1, Byte), Me.Prices(0).Price, oldPriceTier.ID))
                 Else
                     ' With no price to copy from, defaults come from the tier itself for this
                     ' single item using the concept's price levels. Nothing is added to
                     ' backupPrices on this path.
                     Dim singleItemList As New ItemList(Of Item)
                     singleItemList.Add(Me)
-                    oldPriceTier.CreateDefaultsForItems(singleItemList, Me.Concept.PriceLevels)
+                    oldPriceTier.CreateDefaultsForItems(singleItemList, Me.Concept.PriceLevels, 0)
                 End If
 
             Else
@@ -1225,7 +1261,7 @@ Public Class Item : Inherits DeployableObject
 
                             ' The copy keeps the level number and value but takes the key
                             ' tier's ID.
-                            backupPrices.Add(New Price(priceLevel.Number, priceLevel.PriceLevelValue, oldPriceTier.ID))
+                            backupPrices.Add(New Price(priceLevel.Number, priceLevel.Price, oldPriceTier.ID))
 
                         End If
 
@@ -1270,7 +1306,7 @@ Public Class Item : Inherits DeployableObject
                         If Pricelevel.Number = Priceindex Then
                             ' The kept prices are new Price objects built from number, value
                             ' and tier only. The old objects are not kept.
-                            pricesNew.Add(New Price(Pricelevel.Number, Pricelevel.PriceLevelValue, Pricelevel.PriceTierID))
+                            pricesNew.Add(New Price(Pricelevel.Number, Pricelevel.Price, Pricelevel.PriceTierID))
                         Else
                             'Skip
                         End If
@@ -1284,10 +1320,10 @@ Public Class Item : Inherits DeployableObject
                     For Each Priceleve As Price In m_Prices
                         If firstPriceTierID = Guid.Empty Then
                             firstPriceTierID = Priceleve.PriceTierID
-                            pricesNew.Add(New Price(Priceleve.Number, Priceleve.PriceLevelValue, Priceleve.PriceTierID))
+                            pricesNew.Add(New Price(Priceleve.Number, Priceleve.Price, Priceleve.PriceTierID))
                         Else
                             If Priceleve.PriceTierID = firstPriceTierID Then
-                                pricesNew.Add(New Price(Priceleve.Number, Priceleve.PriceLevelValue, Priceleve.PriceTierID))
+                                pricesNew.Add(New Price(Priceleve.Number, Priceleve.Price, Priceleve.PriceTierID))
                             Else
                                 'Skip
                             End If
@@ -1303,7 +1339,7 @@ Public Class Item : Inherits DeployableObject
                     For Each Pricelevel As Price In m_Prices
                         If firstPriceTierID = Guid.Empty Then
                             firstPriceTierID = Pricelevel.PriceTierID
-                            pricesNew.Add(New Price(Pricelevel.Number, Pricelevel.PriceLevelValue, Pricelevel.PriceTierID))
+                            pricesNew.Add(New Price(Pricelevel.Number, Pricelevel.Price, Pricelevel.PriceTierID))
                             m_Prices = pricesNew
                             Exit For
                         End If

@@ -55,7 +55,7 @@ Public Class Price
     <Category("Default")> _
     <Description("Price associated with price number")> _
     <DataFieldBinding("ItemPrice")> _
-    Property e() As Decimal
+    Property Price() As Decimal
         Get
             Return m_Price
         End Get
@@ -76,6 +76,13 @@ Public Class Price
     Public Sub New(ByVal MyPriceNumber As Integer, ByVal MyPrice As Decimal)
         MyBase.New(MyPriceNumber)
         m_Price = MyPrice
+    End Sub
+
+    ''' <summary>
+    ''' The price of level 1 in the given tier; the alternate-menu price holds the menu's number.
+    ''' </summary>
+    Public Sub New(ByVal MyPrice As Decimal, ByVal MyPriceTierID As Guid)
+        Me.New(1, MyPrice, MyPriceTierID)
     End Sub
 
     Public Sub New(ByVal MyPriceNumber As Integer, ByVal MyPrice As Decimal, _
@@ -111,7 +118,7 @@ Public Class Price
         If SourcePrice IsNot Nothing Then
             ' When SourcePrice is Nothing, these fields keep their current values.
             With SourcePrice
-                e = .e
+                Price = .Price
                 PriceTierID = .PriceTierID
                 ItemID = .ItemID
             End With

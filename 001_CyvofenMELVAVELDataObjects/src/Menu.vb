@@ -33,6 +33,14 @@ Public Class Menu
         OpenSend = 1
         OpenSendPrint = 3
         OpenSendPayPrintCash = 7
+        IsItemCourse
+        IsNotAction
+        NotPlayWhenSent
+        Ask
+        SendMessage
+        SendPaySessionEnd
+        SendPrintSessionEnd
+        SendSessionEnd
     End Enum
 
 #Region "Member Variables"

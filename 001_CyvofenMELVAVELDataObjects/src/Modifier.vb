@@ -22,6 +22,18 @@ Public Class Modifier
         MaySelectOnlyOne
         MaySelectOne
         Combo
+        Modifier
+        Condition
+        AddCondition
+        Prompt
+        ComboQuantity
+        ComboIndicator
+        OnlyAllowOneToBeSelected
+        QuantitySelect
+        SelectAsManyAsTheyWant
+        SelectAsManyAsTheyWantButOnlyOnce
+        SelectOneOrMore
+        ToggleButton
     End Enum
 
     Public Sub New()

@@ -39,6 +39,15 @@ Public Class NumberedObjectList(Of T As NumberedObject)
     ''' <summary>
     ''' Wraps the base result in a new numbered list so callers keep the Number lookups on it.
     ''' </summary>
+    ''' <summary>
+    ''' The item with this ID, or Nothing (the by-number default hides the base's by-ID one).
+    ''' </summary>
+    Public Default Overloads ReadOnly Property ItemByNumber(ByVal ID As Guid) As T
+        Get
+            ItemByNumber = MyBase.Item(ID)
+        End Get
+    End Property
+
     Public Overloads Function GetActive() As NumberedObjectList(Of T)
         Dim tos As New NumberedObjectList(Of T)
         tos.AddRange(MyBase.GetActive())

@@ -50,6 +50,15 @@ Public Class Screen
       ''' </summary>
       ''' <remarks></remarks>
       Local = 3
+      Balance
+      Basic
+      CentralOrderDeviceScreen
+      FoPNumericConfigScreen
+      [Function]
+      Master
+      Menu
+      Normal
+      Transaction
    End Enum
 
 #Region "Property Storage"

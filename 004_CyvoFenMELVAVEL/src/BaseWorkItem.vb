@@ -532,6 +532,27 @@ Public Class BaseWorkItem : Inherits WorkItem
     End Sub
 #End Region
 
+#Region " Show Item List For Price Tier "
+
+    <CommandHandler("SmartPart.ShowItemListForPriceTier")> _
+    Public Sub ShowItemListForPriceTier(ByVal sender As Object, ByVal e As EventArgs)
+        If e.GetType Is GetType(CommandEventArgs) Then
+            Dim c As CommandEventArgs = CType(e, CommandEventArgs)
+
+            If c.Arguments.Length = 2 Then
+                m_ItemListViewForPriceTier.CurrentPriceTierId = New Guid(c.Arguments(0).ToString)
+                m_ItemListViewForPriceTier.CurrentPriceTierName = m_CurrentConcept.CurrentConcept.PriceTierGroups(New Guid(c.Arguments(1).ToString)).PriceTiers(m_ItemListViewForPriceTier.CurrentPriceTierId).Name
+                m_ItemListViewForPriceTier.SetData(m_CurrentConcept.CurrentConcept.GetItemTableForPriceTier(c.Arguments(0)))
+                m_ItemListViewForPriceTier.Text = String.Format("Item List - Price Tier '{0}'", m_ItemListViewForPriceTier.CurrentPriceTierName)
+                Workspaces("ExplorerWorkSpace").Show(m_ItemListViewForPriceTier, New SmartPartInfo("Item List for Price Tier", "Item List for Price Tier"))
+            Else
+                Throw New InvalidOperationException("This method requires 2 parameters, Price Tier Id and Price Tier Group Id")
+            End If
+            c = Nothing
+        End If
+    End Sub
+#End Region
+
 #Region " Show Item List for Item Tag "
 
     <CommandHandler("SmartPart.ShowItemListForItemTag")> _

@@ -18,8 +18,8 @@ Public Class MELVAVELOptions
     ''' <summary>
     ''' This must be set before Load or Save, because m_WorkItem is used without a null check.
     ''' </summary>
-    Public WriteOnly Property RootWorkItem() As BaseWorkItem Implements IOptionsFormExpanded.RootWorkItem
-        Set(ByVal value As BaseWorkItem)
+    Public WriteOnly Property RootWorkItem() As TorreTo.CompositeUI.WorkItem Implements IOptionsFormExpanded.RootWorkItem
+        Set(ByVal value As TorreTo.CompositeUI.WorkItem)
             m_WorkItem = value
         End Set
     End Property

@@ -15,7 +15,7 @@ Public Class VistaListView
 	End Sub
 
 	Private Function IsVistaOrLater() As Boolean
-        Return Environment.OSVersion.Version.Major >= 6
+        Return Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major >= 6
 	End Function
 
 	Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)

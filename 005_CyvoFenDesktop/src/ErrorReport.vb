@@ -118,6 +118,8 @@ Public Class ErrorReport
                             Exit For
                         End If
                     Next
+                    ' Off Windows there is no system folder: the program's drive is taken.
+                    If DefaultDrive Is Nothing Then DefaultDrive = New System.IO.DriveInfo(System.IO.Path.GetPathRoot(Application.ExecutablePath))
 
                     .Rows.Add(New Object() {Me.GetCPUSpeed, _
                                             My.Computer.Info.TotalPhysicalMemory, _
@@ -192,6 +194,8 @@ Public Class ErrorReport
         Dim value As String = String.Empty
         appreg = Microsoft.Win32.Registry.LocalMachine
         reg = appreg.OpenSubKey("HARDWARE\DESCRIPTION\SYSTEM\CentralProcessor\0")
+        ' The key exists only on Windows; elsewhere the speed stays empty.
+        If reg Is Nothing Then Return value
         value = CType(reg.GetValue("~Mhz"), String)
         reg.Close()
 

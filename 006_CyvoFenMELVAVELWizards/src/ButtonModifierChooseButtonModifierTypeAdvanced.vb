@@ -102,7 +102,7 @@ Partial Public Class ButtonModifierChooseButtonModifierTypeAdvanced
 
     Private Sub SetPropertiesFromResource()
 
-        With Resources.Buttons.Text
+        With New Resources.Buttons.Text
             ' Set the Title
             Me.Title = .ModifierChooseButtonModifierTypeAdvanced_Title
 

@@ -5,7 +5,6 @@ Imports TorreTo.Data
 ''' <summary>
 '''  Allows user to select or create modifier groups to add or modify on a button
 ''' </summary>
-<System.ComponentModel.ToolboxItem(False)>
 Partial Public Class ButtonModifierSelectAction
     Inherits ModifierWizardPage
 

@@ -88,7 +88,7 @@ Public Class ConceptEnterPrepCategories
         End With
     End Sub
 
-    Private Sub ConceptEnterPrepCategories_WizardPageEnter(ByVal sender As Object, ByVal e As WizardUtilities.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ConceptEnterPrepCategories_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Me.SetPropertiesFromResources()
 
         Me.lblErrorMessage.Visible = False

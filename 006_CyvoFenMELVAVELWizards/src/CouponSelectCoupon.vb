@@ -49,11 +49,11 @@ Imports Cyvofen.MELVAVEL.DataObjects
         End Set
     End Property
 
-    Private Property Button() As Button
+    Private Property Button() As DataObjects.Button
         Get
-            Return Frame.GetSession(Of Button)("ButtonRef")
+            Return Frame.GetSession(Of DataObjects.Button)("ButtonRef")
         End Get
-        Set(ByVal value As Button)
+        Set(ByVal value As DataObjects.Button)
             Frame.WizardSession("ButtonRef") = value
         End Set
     End Property
@@ -221,7 +221,7 @@ Imports Cyvofen.MELVAVEL.DataObjects
                         ' description page named in "SelectCouponItemNextPage".
                         Frame.WizardSession("ButtonRef") = Me.Coupon.Button
                         Frame.WizardSession("ButtonPropertiesRef") = Me.Coupon.Button.Properties
-                        Frame.GetSession(Of Button)("ButtonRef").ButtonType = DataObjects.Button.ButtonTypes.Coupon
+                        Frame.GetSession(Of DataObjects.Button)("ButtonRef").ButtonType = DataObjects.Button.ButtonTypes.Coupon
                         Frame.WizardSession("SelectCouponItemNextPage") = GetType(ButtonItemButtonEnterDescription)
                         Frame.WizardSession("SelectCouponItemMode") = True
 

@@ -48,13 +48,13 @@ Partial Public Class CouponSelectCreateAction
         ' before moving on.
         Me.Frame.WizardSession("CouponRef") = Me.Frame. _
             GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").CreateCoupon
-        Me.Go(GetType(CouponSelectCouponType))
+        Me.Frame.Go(GetType(CouponSelectCouponType))
     End Sub
 
     Private Sub cmdCopyCoupon_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCopyCoupon.Click
         ' Copy mode stores no CouponRef here.
         Me.Frame.WizardSession("WizardMode") = WizardUtilities.WizardMode.WizardCopy
-        Me.Go(GetType(CouponSelectCoupon))
+        Me.Frame.Go(GetType(CouponSelectCoupon))
     End Sub
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked

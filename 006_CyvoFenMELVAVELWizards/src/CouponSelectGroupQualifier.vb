@@ -101,8 +101,8 @@ Public Class CouponSelectGroupQualifier
 
         lblDescription.Text = String.Format(Global.CyvoFen.MELVAVEL.Wizards.Resources.Coupon.Text.SelectGroupQualifier_lblDescription, Coupon.Qualifiers.Count)
 
-        cmdAddQualifierFromMinorCategory.Image = Images.Coupon_Blue_Right_48x48
-        cmdAddQualifierFromModifierGroup.Image = Images.Coupon_Blue_Right_48x48
-        cmdNextGroup.Image = Images.Coupon_Green_Right_48x48
+        cmdAddQualifierFromMinorCategory.Image = Resources.Coupon.Images.Coupon_Blue_Right_48x48
+        cmdAddQualifierFromModifierGroup.Image = Resources.Coupon.Images.Coupon_Blue_Right_48x48
+        cmdNextGroup.Image = Resources.Coupon.Images.Coupon_Green_Right_48x48
     End Sub
 End Class

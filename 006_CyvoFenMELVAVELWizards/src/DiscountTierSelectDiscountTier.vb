@@ -4,7 +4,6 @@ Imports TorreTo.Data
 Imports TorreTo.Shell
 Imports TorreTo.Shell.Wizard
 
-<System.ComponentModel.ToolboxItem(False)> _
 Public Class DiscountTierSelectDiscountTier
     Inherits SegoeUIWizardPage
 

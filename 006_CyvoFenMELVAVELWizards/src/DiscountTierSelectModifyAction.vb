@@ -2,7 +2,6 @@ Imports Cyvofen.MELVAVEL.DataObjects
 Imports TorreTo.Shell.Wizard
 
 
-<System.ComponentModel.ToolboxItem(False)> _
 Public Class DiscountTierSelectModifyAction
     Inherits SegoeUIWizardPage
 

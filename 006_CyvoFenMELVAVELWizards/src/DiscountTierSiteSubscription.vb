@@ -97,7 +97,7 @@ Public Class DiscountTierSiteSubscription
 
         With cboDiscountTier
             .Items.Clear()
-            .Items.AddRange(CType(Concept.DiscountTiers.GetActive, Generic.List(Of DiscountTier)).ToArray)
+            .Items.AddRange(CType(Concept.DiscountTiers.GetActive, System.Collections.Generic.List(Of DiscountTier)).ToArray)
             .DisplayMember = "Name"
             .ValueMember = "Id"
         End With

@@ -510,7 +510,7 @@ Public Class GlobalItemEnterMultiple
                         End If
                     Next
                     If ItemHasRelationships Then
-                        Dim message As New Text.StringBuilder
+                        Dim message As New System.Text.StringBuilder
                         message.AppendLine("This item is linked to the following buttons:")
                         message.AppendLine("")
                         For Each relItem As Item In thisGlobalItem.Items

@@ -122,7 +122,7 @@ Public Class ItemSelectAction
     End Sub
 
     Private Sub SetPropertiesFromResources()
-        With CyvoFen.MELVAVEL.Wizards.Resources.Items.Images
+        With New CyvoFen.MELVAVEL.Wizards.Resources.Items.Images
             Me.Title = "What do you want to do?"
             cmdAddItem.Image = .items_add_48x48
             cmdEditItem.Image = .items_settings_48x48

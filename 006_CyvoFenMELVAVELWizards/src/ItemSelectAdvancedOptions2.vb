@@ -218,7 +218,7 @@ Public Class ItemSelectAdvancedOptions2
 
         dgvPrepTimeOverride.Rows.Clear()
 
-        For Each Site In Concept.Sites
+        For Each Site As Site In Concept.Sites
             Dim prepMinutesOverride As ItemPrepTimeOverride = Item.PrepMinutesOverrides.Where(Function(x) (x.SiteId.Equals(Site.ID))).FirstOrDefault
             Dim prepMinuteCounter As String
 
@@ -295,6 +295,20 @@ Public Class ItemSelectAdvancedOptions2
 
     Private Sub SetNextPage()
         NextPage = GetType(ItemSelectAdvancedAdditionalOptions)
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the item's per-site prep time overrides from the grid: one override per site whose
+    ''' Prep Time cell holds minutes; a blank cell means no override.
+    ''' </summary>
+    Private Sub SaveData()
+        Item.PrepMinutesOverrides.Clear(False)
+        For Each row As DataGridViewRow In dgvPrepTimeOverride.Rows
+            Dim prepMinutes As String = CStr(row.Cells("PrepTime").Value & String.Empty)
+            If prepMinutes.Length > 0 Then
+                Item.PrepMinutesOverrides.Add(AddToItemPrepMinutesOverride(CType(row.Cells("SiteID").Value, Guid), Item.ID, prepMinutes))
+            End If
+        Next
     End Sub
 
 #End Region

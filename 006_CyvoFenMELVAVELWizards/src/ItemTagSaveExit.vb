@@ -43,7 +43,7 @@ Public Class ItemTagSaveExit
             Concept.SaveItemTagTypes()
         End If
         ' Lets pending window messages run before Finish closes the wizard.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         Me.Frame.Finish()
     End Sub
 

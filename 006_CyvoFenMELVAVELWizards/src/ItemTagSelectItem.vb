@@ -81,7 +81,7 @@ Public Class ItemTagSelectItem
         SetPropertiesFromResource()
 
         ' Lets the hidden grid and wait cursor paint before loading starts.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         ' RunWorkerAsync throws while the worker is still busy. The previous load must finish
         ' before the page is entered again.
         bw.RunWorkerAsync()
@@ -140,7 +140,7 @@ Public Class ItemTagSelectItem
         Cursor = Cursors.Default
         dgvSearchResults.Visible = True
 
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
 #End Region
@@ -206,7 +206,7 @@ Public Class ItemTagSelectItem
         End If
 
         Cursor = Cursors.Default
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
     Private Sub cmbItemTag_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cmbItemTag.SelectedIndexChanged
@@ -230,7 +230,7 @@ Public Class ItemTagSelectItem
         ApplyFilter()
 
         Cursor = Cursors.Default
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
     Private Sub dgvSearchResults_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResults.CellValueChanged
@@ -305,7 +305,7 @@ Public Class ItemTagSelectItem
         End If
 
         dgvSearchResults.ResumeLayout()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
 #End Region
@@ -388,7 +388,7 @@ Public Class ItemTagSelectItem
             Catch ex As Exception
             End Try
         End If
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
     Private Sub ApplyFilter()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-<Global.System.Windows.Forms.ToolboxItem(False)> _
+<Global.System.ComponentModel.ToolboxItem(False)> _
 Partial Class MenuEnterAdvancedProperties3
     Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
 

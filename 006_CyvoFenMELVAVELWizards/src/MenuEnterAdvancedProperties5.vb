@@ -6,9 +6,9 @@ Imports System.Windows.Forms
 
 Public Class MenuEnterAdvancedProperties5
 
-    Private ReadOnly Property Menu() As Menu
+    Private ReadOnly Property Menu() As DataObjects.Menu
         Get
-            Return Frame.GetSession(Of Menu)("MenuRef")
+            Return Frame.GetSession(Of DataObjects.Menu)("MenuRef")
         End Get
     End Property
 

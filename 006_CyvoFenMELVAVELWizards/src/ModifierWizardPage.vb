@@ -9,15 +9,15 @@ Public Class ModifierWizardPage
     Public Function ModifierTypeToString(ByVal modifierType As Modifier.ModifierTypes) As String
         Dim returnString As String = String.Empty
         Select Case modifierType
-            Case Modifier.ModifierTypes.Combo
+            Case DataObjects.Modifier.ModifierTypes.Combo
                 returnString = "Combo"
-            Case Modifier.ModifierTypes.MaySelectMultiple
+            Case DataObjects.Modifier.ModifierTypes.MaySelectMultiple
                 returnString = "May Select Multiple"
-            Case Modifier.ModifierTypes.MaySelectOne
+            Case DataObjects.Modifier.ModifierTypes.MaySelectOne
                 returnString = "May Select One"
-            Case Modifier.ModifierTypes.MaySelectOnlyOne
+            Case DataObjects.Modifier.ModifierTypes.MaySelectOnlyOne
                 returnString = "May Select Only One"
-            Case Modifier.ModifierTypes.MustSelect
+            Case DataObjects.Modifier.ModifierTypes.MustSelect
                 returnString = "Must Select"
         End Select
         Return returnString

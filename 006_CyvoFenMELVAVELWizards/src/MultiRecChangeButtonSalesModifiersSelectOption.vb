@@ -50,7 +50,7 @@ Public Class MultiRecChangeButtonSalesModifiersSelectOption
     End Sub
     Private Sub SetPropertiesFromResources()
         Title = "What do you want to change?"
-        cmdRebuildModifiers.Image = ModifierGroup.Images.Modifier_Blue_Right_48x48
+        cmdRebuildModifiers.Image = Resources.ModifierGroup.Images.Modifier_Blue_Right_48x48
         cmdUpdateModifierAdvancedOptions.Image = Resources.Buttons.Images.Button_Settings_48x48
     End Sub
 #End Region

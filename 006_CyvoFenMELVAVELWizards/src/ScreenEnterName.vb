@@ -47,11 +47,11 @@ Public Class ScreenEnterName
     ' Screen
     ' Gets or sets the Screen object stored in a wizard session
     ' -------------------------------------------------------------------------
-    Private Property Screen() As Screen
+    Private Property Screen() As DataObjects.Screen
         Get
-            Return Me.Frame.GetSession(Of Screen)("ScreenRef")
+            Return Me.Frame.GetSession(Of DataObjects.Screen)("ScreenRef")
         End Get
-        Set(ByVal value As Screen)
+        Set(ByVal value As DataObjects.Screen)
             ' Replaces the session entry, so every later page reading ScreenRef sees this screen.
             Me.Frame.WizardSession("ScreenRef") = value
         End Set
@@ -183,7 +183,7 @@ Public Class ScreenEnterName
     '
     ' Returns true if the strings are equal, false if they aren't
     ' -------------------------------------------------------------------------
-    Public Function ScreenHasSameName(ByVal thisScreen As Screen) As Boolean
+    Public Function ScreenHasSameName(ByVal thisScreen As DataObjects.Screen) As Boolean
         ' FindAll calls this once per screen in Concept.Screens. Any match counts the entered name
         ' as a duplicate.
         Return thisScreen.Compare(Me.Screen.ID, txtScreenName.Text)

@@ -22,11 +22,11 @@ Partial Public Class ScreenSelectScreen
         End Set
     End Property
 
-    Private Property Screen() As Screen
+    Private Property Screen() As DataObjects.Screen
         Get
-            Return Frame.GetSession(Of Screen)("ScreenRef")
+            Return Frame.GetSession(Of DataObjects.Screen)("ScreenRef")
         End Get
-        Set(ByVal value As Screen)
+        Set(ByVal value As DataObjects.Screen)
             Frame.WizardSession("ScreenRef") = value
         End Set
     End Property
@@ -40,11 +40,11 @@ Partial Public Class ScreenSelectScreen
         End Set
     End Property
 
-    Private Property ScreenType() As Screen.ScreenTypes
+    Private Property ScreenType() As DataObjects.Screen.ScreenTypes
         Get
-            Return Frame.GetSession(Of Screen.ScreenTypes)("ScreenType")
+            Return Frame.GetSession(Of DataObjects.Screen.ScreenTypes)("ScreenType")
         End Get
-        Set(ByVal value As Screen.ScreenTypes)
+        Set(ByVal value As DataObjects.Screen.ScreenTypes)
             Frame.WizardSession("ScreenType") = value
         End Set
     End Property
@@ -129,7 +129,7 @@ Partial Public Class ScreenSelectScreen
                     If .Frame.WizardSession("LaunchDesigner") = True Then
                         Using designer As New Designers.ScreenDesigner
                             designer.Concept = Me.Concept
-                            designer.Screen = .Frame.GetSession(Of Screen)("ScreenRef")
+                            designer.Screen = .Frame.GetSession(Of DataObjects.Screen)("ScreenRef")
                             designer.ShowDialog(Me)
                         End Using
                     End If
@@ -137,7 +137,7 @@ Partial Public Class ScreenSelectScreen
                     ' The name is read after the designer has closed. LoadData runs before the
                     ' name goes into the search box, so the new screen is already in the grid that
                     ' the box then filters.
-                    l_ScreenName = .Frame.GetSession(Of Screen)("ScreenRef").Name
+                    l_ScreenName = .Frame.GetSession(Of DataObjects.Screen)("ScreenRef").Name
 
                     With Concept
                         .LoadScreens(False)
@@ -237,7 +237,7 @@ Partial Public Class ScreenSelectScreen
             .LoadProjects(False)
 
 
-            For Each Screen As Screen In .Screens
+            For Each Screen As DataObjects.Screen In .Screens
 
                 IncludeScreen = True
                 ' Site screens are left out in design mode only.

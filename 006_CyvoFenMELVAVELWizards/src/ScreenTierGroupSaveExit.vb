@@ -51,7 +51,7 @@ Public Class ScreenTierGroupSaveExit
         ' saved. Other sites are left untouched.
         Controller.ScreenTierGroup.Save(True)
 
-        For Each site In Controller.Concept.Sites
+        For Each site As DataObjects.Site In Controller.Concept.Sites
 
             If site.ScreenTiers.ContainsKey(Controller.ScreenTierGroup) Then
                 site.SaveScreenTiers()

@@ -138,6 +138,19 @@ Public Class SiteEnterRelatedObjects
 
     End Function
 
+    ''' <summary>
+    ''' Sets again the route that Load set up: price tiers, screen tiers, then the project and site
+    ''' group pages in association mode, then SiteSaveExit. The nested wizards launched from this
+    ''' page, and the association pages themselves, may have changed these keys since Load.
+    ''' </summary>
+    Private Sub WireNavigation()
+        Me.Frame.WizardSession("AssociateProjectMode") = True
+        Me.Frame.WizardSession("AssociateProjectNextPage") = GetType(SiteGroupSelectSiteGroup)
+        Me.Frame.WizardSession("AssociateSiteGroupMode") = True
+        Me.Frame.WizardSession("AssociateSiteGroupNextPage") = GetType(SiteSaveExit)
+        Me.NextPage = GetType(SiteSelectPriceTiers)
+    End Sub
+
     Private Sub UpdateObjects()
         'Load the object dropdowns
         With Concept

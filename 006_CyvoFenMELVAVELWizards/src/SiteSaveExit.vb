@@ -3,7 +3,6 @@ Imports TorreTo.Shell
 Imports TorreTo.Shell.Wizard
 Imports WizardUtilities
 
-<System.ComponentModel.ToolboxItem(False)>
 Public Class SiteSaveExit
     Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
 

@@ -3,7 +3,6 @@ Imports TorreTo.Shell.Wizard
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports WizardUtilities
 
-<System.ComponentModel.ToolboxItem(False)>
 Public Class SiteSelectAction
     Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
 

@@ -10,6 +10,16 @@ Public Class WizardUtilities
         WizardDesign = 4
         WizardMultiRecordChange = 5
         WizardChangeLinkage = 6
+        ' Set by the module's commands; Add, Modify and Design are the modes the pages read as
+        ' WizardAdd, WizardModify and WizardDesign.
+        None = 0
+        Add = WizardAdd
+        Modify = WizardModify
+        Design = WizardDesign
+        Manage = 7
+        Redirect = 8
+        EditExisting = 9
+        Selection = 10
     End Enum
 
     Enum SalesMultipleRecordChangeType

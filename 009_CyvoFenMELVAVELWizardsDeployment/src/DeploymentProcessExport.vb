@@ -72,7 +72,7 @@ Public Class DeploymentProcessExport
     Private ReadOnly Property BuildPath() As String
         Get
             If m_BuildPath = String.Empty Then
-                Dim WorkFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+                Dim WorkFolder As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData)
                 m_BuildPath = String.Format("{0}\temp\{1}", WorkFolder, Guid.NewGuid)
             End If
             Return m_BuildPath
@@ -539,7 +539,7 @@ Public Class DeploymentProcessExport
     Private Sub ExportToIway(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
         If (ItemExporter.Errors.Count = 0 And ScreenExporter.Errors.Count = 0 And TaxRateExporter.Errors.Count = 0) Then
-            Dim sourceFileFolder = String.Format("{0}\temp\{1}", Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Guid.NewGuid)
+            Dim sourceFileFolder = String.Format("{0}\temp\{1}", System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData), Guid.NewGuid)
             Select Case Frame.WizardSession("DeploymentType").ToString.ToLower
                 Case "deployall"
                     SetStatusMessage("Saving Item Exports...")
@@ -711,7 +711,7 @@ Public Class DeploymentProcessExport
         Dim sites As List(Of Site) = CType(Frame.WizardSession("DIFSSites"), List(Of Site))
         'foreach site create a package document
 
-        For Each site In sites
+        For Each site As Site In sites
 
             'Create the Package Array
             Dim sendFileTask As TaskDTO = GenerateSendFileTask(site)

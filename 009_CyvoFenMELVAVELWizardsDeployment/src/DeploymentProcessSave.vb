@@ -63,7 +63,7 @@ Public Class DeploymentProcessSave
                 dgvMessages.Rows.Add(m_secure_yellow_16x16, warning)
             Next warning
 
-            For Each err In CType(Frame.WizardSession("ItemExporter"), ItemExport).Errors
+            For Each err As String In CType(Frame.WizardSession("ItemExporter"), ItemExport).Errors
                 dgvMessages.Rows.Add(m_secure_red_16x16, err)
             Next err
 
@@ -80,7 +80,7 @@ Public Class DeploymentProcessSave
                 dgvMessages.Rows.Add(m_secure_yellow_16x16, warning)
             Next warning
 
-            For Each err In CType(Frame.WizardSession("ScreenExporter"), ScreenExport).Errors
+            For Each err As String In CType(Frame.WizardSession("ScreenExporter"), ScreenExport).Errors
                 dgvMessages.Rows.Add(m_secure_red_16x16, err)
             Next err
 
@@ -93,7 +93,7 @@ Public Class DeploymentProcessSave
                 dgvMessages.Rows.Add(CyvoFen.MELVAVEL.Wizards.Resources.Shields.secure_green_16x16, message)
             Next message
 
-            For Each err In CType(Frame.WizardSession("TaxRateExporter"), TaxRateExport).Errors
+            For Each err As String In CType(Frame.WizardSession("TaxRateExporter"), TaxRateExport).Errors
                 dgvMessages.Rows.Add(CyvoFen.MELVAVEL.Wizards.Resources.Shields.secure_red_16x16, err)
             Next err
 

@@ -46,8 +46,8 @@ Public Class DeploymentSelectPrerequisite
 
     Private Sub ClickHandler(ByVal sender As Object, ByVal e As EventArgs)
         Using wiz As New AeroWizard
-            wiz.Title = ConceptWizardTitle
-            wiz.HeaderImage = TaskImage
+            wiz.Title = CyvoFen.MELVAVEL.Wizards.Resources.Concept.Text.ConceptWizardTitle
+            wiz.HeaderImage = CyvoFen.MELVAVEL.Wizards.Resources.Concept.Images.TaskImage
             ' While the concept itself is still to be added, no ConceptRef is passed to the child
             ' wizard.
             If CType(flpPrereqs.Controls(0), CommandButton).Name <> "concept.add" Then
@@ -92,7 +92,7 @@ Public Class DeploymentSelectPrerequisite
             Case "concept.add"
                 selectedConcept.Save(True)
             Case "site.add"
-                selectedConcept.Sites.Save(True)
+                selectedConcept.Sites.Save(selectedConcept.ID, True)
         End Select
 
         selectedConcept = Nothing

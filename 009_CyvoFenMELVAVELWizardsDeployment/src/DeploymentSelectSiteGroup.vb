@@ -22,7 +22,7 @@ Public Class DeploymentSelectSiteGroup
             'Create new buttons for each group record
             flpSiteGroups.Controls.Clear()
             For Each gGroup In Frame.GetSession(Of Concept)("ConceptRef").Groups
-                CreateCommandButton(gGroup.Name, _
+                ModuleExtender.CreateCommandButton(gGroup.Name, _
                                             gGroup.Description, _
                                             gGroup, _
                                             CyvoFen.MELVAVEL.Wizards.Resources.SiteGroup.Images.group_blue_right_48x48, _

@@ -354,16 +354,16 @@ Public Class PosiMenuItem
                     ' Slot i takes the site's i-th price, and a missing price becomes 0. With
                     ' three site prices, slots 4-10 are 0.
                     Case Item.PriceTypes.CONCEPT_PRICE_TIER_GROUP
-                        If Item.Prices(Site).Count >= i Then
-                            Prices.Add(Item.Prices(Site)(i - 1).Price)
+                        If Item.SitePrices(Site).Count >= i Then
+                            Prices.Add(Item.SitePrices(Site)(i - 1).Price)
                         Else
                             Prices.Add(0)
                         End If
                     ' The first site price is copied into all ten slots, or 0 when the site
                     ' has none.
                     Case Item.PriceTypes.GLOBAL_PRICE
-                        If Item.Prices(Site).Count >= 1 Then
-                            Prices.Add(Item.Prices(Site)(0).Price)
+                        If Item.SitePrices(Site).Count >= 1 Then
+                            Prices.Add(Item.SitePrices(Site)(0).Price)
                         Else
                             Prices.Add(0)
                         End If
@@ -394,11 +394,11 @@ Public Class PosiMenuItem
         ' Any date that the usage type does not name keeps its field default.
         Select Case Item.DateUsageType
             Case Item.DateUsageTypes.NONE
-            Case Item.DateUsageTypes.START_DATE
+            Case Item.DateUsageTypes.StartDate
                 StartDate = Item.StartDate
-            Case Item.DateUsageTypes.END_DATE
+            Case Item.DateUsageTypes.EndDate
                 EndDate = Item.EndDate
-            Case Item.DateUsageTypes.START_DATE_END_DATE
+            Case Item.DateUsageTypes.StartAndEndDate
                 StartDate = Item.StartDate
                 EndDate = Item.EndDate
         End Select

@@ -106,9 +106,9 @@ Public Class ScreenExport
   ''' </summary>
   Public Overrides Sub LoadResultSet()
     If SiteId = Guid.Empty Then
-      ResultSet = Concept.GetExportDataSource(, GroupId, Concept.ID, True, ExportAllModifiers, Concept.OptimizeModifierScreens)
+      ResultSet = Concept.GetExportDataSource(Guid.Empty, GroupId, Concept.ID, True, ExportAllModifiers, Concept.OptimizeModifierScreens)
     Else
-      ResultSet = Concept.GetExportDataSource(SiteId, , Concept.ID, False, ExportAllModifiers, Concept.OptimizeModifierScreens)
+      ResultSet = Concept.GetExportDataSource(SiteId, Guid.Empty, Concept.ID, False, ExportAllModifiers, Concept.OptimizeModifierScreens)
     End If
   End Sub
 
@@ -189,7 +189,7 @@ Public Class ScreenExport
                 Throw New NotSupportedException(String.Format("Button Type {0} Is not Supported", b_sb.Button.ButtonType.ToString))
             End Select
           Next
-          If sc.ScreenType <> Screen.ScreenTypes.Modifers Then
+          If sc.ScreenType <> Screen.ScreenTypes.Modifier Then
             Dim tier As ScreenTier = sc.ScreenTierGroup.GetSiteTier(site)
             If tier IsNot Nothing Then
               ' Only the buttons of the tier this site belongs to are added, after the master
@@ -548,7 +548,7 @@ Public Class ScreenExport
           Me.Messages.Add(String.Format("Modifier Group {0} is using static screen number {1}", Modifier.Name, Modifier.Number))
           modset = Concept.CreateScreen(Modifier.Name, Modifier.Number)
           modset.NumberOfColumns = 5
-          modset.ScreenType = Screen.ScreenTypes.Modifers
+          modset.ScreenType = Screen.ScreenTypes.Modifier
           finalScreenList.Add(modset)
           ' Numbered group screens also go into screensToAdd, so an unnumbered group can be
           ' packed onto one of them if it has room.
@@ -577,7 +577,7 @@ Public Class ScreenExport
           If modset Is Nothing Then
             modset = Concept.CreateScreen("Modifiers", 0)
             modset.NumberOfColumns = 5
-            modset.ScreenType = Screen.ScreenTypes.Modifers
+            modset.ScreenType = Screen.ScreenTypes.Modifier
             finalScreenList.Add(modset)
             screensToAdd.Add(modset)
           End If
@@ -601,7 +601,7 @@ Public Class ScreenExport
     ' The spare "Modifiers" screen is only added while the list is below the screen limit.
     If finalScreenList.Count < iMaxScreens Then
       Dim coreModifierScreen As Screen = Concept.CreateScreen("Modifiers", 0)
-      coreModifierScreen.ScreenType = Screen.ScreenTypes.Modifers
+      coreModifierScreen.ScreenType = Screen.ScreenTypes.Modifier
       coreModifierScreen.NumberOfColumns = 5
       finalScreenList.Add(coreModifierScreen)
     End If
@@ -708,7 +708,7 @@ Public Class ScreenExport
     Dim number As Integer = 0
 
     For Each screen As Screen In Screens
-      If screen.ScreenType = Screen.ScreenTypes.Modifers Then
+      If screen.ScreenType = Screen.ScreenTypes.Modifier Then
         For Each button As ScreenButton In screen.MasterScreenButtons
           If Modifier.ModifierGroupButtons.Contains(button.ID) AndAlso button.ScreenTierID = Modifier.ModifierGroupId Then
             number = screen.Number
@@ -732,7 +732,7 @@ Public Class ScreenExport
     Dim number As Integer = 0
 
     For Each screen As Screen In Screens
-      If screen.ScreenType = Screen.ScreenTypes.Modifers Then
+      If screen.ScreenType = Screen.ScreenTypes.Modifier Then
         For Each button_scr As ScreenButton In screen.MasterScreenButtons
           If Button.ID = button_scr.ID AndAlso button_scr.ScreenTierID = Button.ModifierGroupId Then
             number = screen.Number
@@ -752,7 +752,7 @@ Public Class ScreenExport
     Dim cells As New Generic.List(Of Integer)
     For Each button As ModifierGroupButton In Modifier.ModifierGroupButtons
       For Each screen As Screen In Screens
-        If screen.ScreenType = Screen.ScreenTypes.Modifers Then
+        If screen.ScreenType = Screen.ScreenTypes.Modifier Then
           For Each button_scr As ScreenButton In screen.MasterScreenButtons
             If Modifier.ModifierGroupButtons.Contains(button_scr.ID) AndAlso button_scr.ScreenTierID = Modifier.ModifierGroupId Then
               If Not cells.Contains(button_scr.Button.Number) Then
@@ -771,7 +771,7 @@ Public Class ScreenExport
     Dim number As Integer = 0
 
     For Each screen As Screen In Screens
-      If screen.ScreenType = Screen.ScreenTypes.Modifers Then
+      If screen.ScreenType = Screen.ScreenTypes.Modifier Then
         For Each button_scr As ScreenButton In screen.MasterScreenButtons
           If Button.ID = button_scr.ID AndAlso button_scr.ScreenTierID = Button.ModifierGroupId Then
             number = button_scr.Button.Number
@@ -1296,7 +1296,7 @@ Public Class ScreenExport
         Me.m_ItemExports(Site.ID).Add(New PosiMenuItem(Button.Button.Item, Site, True))
 
         For Each scr As Screen In Screens
-          If scr.ScreenType = Screen.ScreenTypes.Modifers Then
+          If scr.ScreenType = Screen.ScreenTypes.Modifier Then
             ' The general multiplier goes onto the first modifier screen with fewer than 55
             ' buttons and takes the next number on it. If no screen has room, an error is logged
             ' instead.
@@ -1370,7 +1370,7 @@ Public Class ScreenExport
       End Select
       .FastFoodOrderType = Menu.FastFoodOrderType
       If Menu.FastOrderCostCenterID <> Guid.Empty Then
-        .FastOrderCostCenter = CType(Menu.FastOrderCostCenter, FastOrderCostCenter).Number
+        .FastOrderCostCenter = CType(Menu.FastOrderCostCenter, CostCenter).Number
       End If
       .HandHeldMenu = Menu.IsHandHeldMenu
       .JumpToScreen1 = Menu.JumpFirstOrderScreen

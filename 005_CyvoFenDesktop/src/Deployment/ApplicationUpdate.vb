@@ -29,7 +29,9 @@ Namespace Deployment
                 ' application is treated as not deployed.
                 Dim UpdateAvailable As Boolean
                 Try
-                    UpdateAvailable = Application.ApplicationDeployment.IsNetworkDeployed
+                    UpdateAvailable = IsNetworkDeployed()
+                Catch ex As TypeLoadException
+                    ' A runtime without ClickOnce (Mono) has no ApplicationDeployment: not deployed.
                 Catch ex As Exception
                     MsgBox(ex.Message.ToString)
                 Finally
@@ -37,6 +39,12 @@ Namespace Deployment
                 Return UpdateAvailable
             End Get
         End Property
+
+        ''' <summary>Kept apart so that a runtime without ClickOnce fails here, inside CanUpdate's Try.</summary>
+        <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+        Private Shared Function IsNetworkDeployed() As Boolean
+            Return Application.ApplicationDeployment.IsNetworkDeployed
+        End Function
 
         Public Shared ReadOnly Property UpdateNotesUri() As Uri
             Get

@@ -117,6 +117,12 @@ Namespace ErrorReporting
         End Function
     End Class
     
+    ''' <summary>
+    ''' This is the handler signature for the ReportError call's completion event.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.18408")>  _
+    Public Delegate Sub ReportErrorCompletedEventHandler(ByVal sender As Object, ByVal e As ReportErrorCompletedEventArgs)
+    
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.18408"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _

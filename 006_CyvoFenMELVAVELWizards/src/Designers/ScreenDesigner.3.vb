@@ -1,7 +1,7 @@
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports TorreTo.Data
 Imports TorreTo.Shell.Common
-Imports CyvoFen.MELVAVEL.Wizards.Designers.POSiScreenDesigner
+Imports CyvoFen.MELVAVEL.Wizards.POSiScreenDesigner
 Imports TorreTo.Shell
 
 Namespace Designers

@@ -174,7 +174,7 @@ Partial Public Class ScreenDesigner
         ' by that work do not mark the layout as changed. It is cleared at the end.
         LoadingControls = True
         If button IsNot Nothing Then
-            If button.Button.Button.ButtonType = Button.ButtonTypes.Coupon Then
+            If button.Button.Button.ButtonType = DataObjects.Button.ButtonTypes.Coupon Then
                 rtiCouponProperties.Enabled = True
                 Select Case button.Button.Button.Coupon.CouponType
                     Case Coupon.CouponTypes.ISN

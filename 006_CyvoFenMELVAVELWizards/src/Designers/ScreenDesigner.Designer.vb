@@ -141,7 +141,7 @@ Partial Class ScreenDesigner
         Me.barSpacer = New DevComponents.DotNetBar.Bar()
         Me.lblScreenStatus = New DevComponents.DotNetBar.LabelItem()
         Me.sdToolTip = New DevComponents.DotNetBar.SuperTooltip()
-        Me.screenLayout = New CyvoFen.MELVAVEL.Wizards.Designers.POSiScreenDesigner()
+        Me.screenLayout = New CyvoFen.MELVAVEL.Wizards.POSiScreenDesigner()
         Me.ribbonMain.SuspendLayout()
         Me.pnlButtonPropertiesTab.SuspendLayout()
         Me.rbItem.SuspendLayout()

@@ -1,1 +1,6 @@
-SELECT 1
+IF OBJECT_ID('[MELVAVEL.Export.Button.OptionGroup]') IS NULL
+CREATE TABLE [dbo].[MELVAVEL.Export.Button.OptionGroup] (
+	[ExportButtonId] uniqueidentifier NOT NULL,
+	[ButtonModifierId] uniqueidentifier NOT NULL,
+	PRIMARY KEY ([ExportButtonId], [ButtonModifierId])
+)

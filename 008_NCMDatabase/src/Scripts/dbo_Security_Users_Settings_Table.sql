@@ -1,1 +1,7 @@
-SELECT 1
+IF OBJECT_ID('[Security.Users.Settings]') IS NULL
+CREATE TABLE [dbo].[Security.Users.Settings] (
+	[UserId] uniqueidentifier NOT NULL,
+	[SettingName] nvarchar(255) NOT NULL,
+	[SettingValue] nvarchar(max) NULL,
+	PRIMARY KEY ([UserId], [SettingName])
+)

@@ -17,5 +17,34 @@ Namespace POSitouch
 
         Return b
     End Function
+
+    ''' <summary>
+    ''' Writes the simple public properties as child elements of a new element under parent.
+    ''' Guids, lists and unset dates are left out; Y/N flags are written as Y or N, and an N flag
+    ''' only with includeNTags.
+    ''' </summary>
+    Friend Function AppendTo(ByVal parent As Xml.XmlNode, ByVal name As String, ByVal includeNTags As Boolean) As Xml.XmlNode
+        Dim node As Xml.XmlNode = parent.AppendChild(parent.OwnerDocument.CreateElement(name))
+        For Each p As Reflection.PropertyInfo In Me.GetType.GetProperties
+            Dim value As Object = p.GetValue(Me, Nothing)
+            If value Is Nothing OrElse TypeOf value Is Guid OrElse TypeOf value Is ICollection OrElse (TypeOf value Is Date AndAlso CDate(value) = Date.MinValue) Then Continue For
+            Dim text As String = value.ToString
+            If TypeOf value Is Date Then text = CDate(value).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+            If p.IsDefined(GetType(YNAttribute), True) Then
+                text = If(GetBooleanValue(text, p.Name), "Y", "N")
+                If text = "N" AndAlso Not includeNTags Then Continue For
+            End If
+            Dim child As Xml.XmlNode = node.AppendChild(parent.OwnerDocument.CreateElement(p.Name))
+            If text.Length > 0 Then child.InnerText = text
+        Next
+        Return node
+    End Function
+End Class
+
+''' <summary>
+''' Marks a String property that holds a Y/N flag; it also takes True/False.
+''' </summary>
+<AttributeUsage(AttributeTargets.Property)> Public Class YNAttribute
+    Inherits Attribute
 End Class
 End Namespace

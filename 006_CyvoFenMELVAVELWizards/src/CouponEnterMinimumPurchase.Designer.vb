@@ -1,0 +1,105 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.System.ComponentModel.ToolboxItem(False)> _
+Partial Class CouponEnterMinimumPurchase
+    Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblMinimumPurchase = New System.Windows.Forms.Label()
+        Me.txtMinimumPurchase = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.lblDescription = New System.Windows.Forms.Label()
+        Me.lblErrorMessage = New System.Windows.Forms.Label()
+        Me.lnkHelp = New System.Windows.Forms.LinkLabel()
+        Me.SuspendLayout()
+        '
+        'lblMinimumPurchase
+        '
+        Me.lblMinimumPurchase.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblMinimumPurchase.Location = New System.Drawing.Point(3, 0)
+        Me.lblMinimumPurchase.Name = "lblMinimumPurchase"
+        Me.lblMinimumPurchase.Size = New System.Drawing.Size(380, 15)
+        Me.lblMinimumPurchase.TabIndex = 0
+        Me.lblMinimumPurchase.Text = "Number of items to buy"
+        '
+        'txtMinimumPurchase
+        '
+        Me.txtMinimumPurchase.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtMinimumPurchase.Border.Class = "TextBoxBorder"
+        Me.txtMinimumPurchase.MaxLength = 2
+        Me.txtMinimumPurchase.Location = New System.Drawing.Point(3, 18)
+        Me.txtMinimumPurchase.Name = "txtMinimumPurchase"
+        Me.txtMinimumPurchase.Size = New System.Drawing.Size(380, 23)
+        Me.txtMinimumPurchase.TabIndex = 1
+        '
+        'lblDescription
+        '
+        Me.lblDescription.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblDescription.Location = New System.Drawing.Point(3, 50)
+        Me.lblDescription.Name = "lblDescription"
+        Me.lblDescription.Size = New System.Drawing.Size(380, 50)
+        Me.lblDescription.TabIndex = 2
+        Me.lblDescription.Text = ""
+        '
+        'lblErrorMessage
+        '
+        Me.lblErrorMessage.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblErrorMessage.ForeColor = System.Drawing.Color.Red
+        Me.lblErrorMessage.Visible = False
+        Me.lblErrorMessage.Location = New System.Drawing.Point(3, 110)
+        Me.lblErrorMessage.Name = "lblErrorMessage"
+        Me.lblErrorMessage.Size = New System.Drawing.Size(380, 50)
+        Me.lblErrorMessage.TabIndex = 3
+        Me.lblErrorMessage.Text = "[Error Message]"
+        '
+        'lnkHelp
+        '
+        Me.lnkHelp.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.lnkHelp.TabStop = True
+        Me.lnkHelp.Name = "lnkHelp"
+        Me.lnkHelp.Size = New System.Drawing.Size(380, 15)
+        Me.lnkHelp.TabIndex = 4
+        Me.lnkHelp.Text = "What should I do?"
+        '
+        'CouponEnterMinimumPurchase
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.lnkHelp)
+        Me.Controls.Add(Me.lblErrorMessage)
+        Me.Controls.Add(Me.lblDescription)
+        Me.Controls.Add(Me.txtMinimumPurchase)
+        Me.Controls.Add(Me.lblMinimumPurchase)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.Size = New System.Drawing.Size(386, 200)
+        Me.Name = "CouponEnterMinimumPurchase"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents lblMinimumPurchase As System.Windows.Forms.Label
+    Friend WithEvents txtMinimumPurchase As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents lblErrorMessage As System.Windows.Forms.Label
+    Friend WithEvents lnkHelp As System.Windows.Forms.LinkLabel
+
+End Class

@@ -1,0 +1,103 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.System.ComponentModel.ToolboxItem(False)> _
+Partial Class ItemEnterPriceTierPrices
+    Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblHeaderText = New System.Windows.Forms.Label()
+        Me.dgvPrices = New System.Windows.Forms.DataGridView()
+        Me.lblNote = New System.Windows.Forms.Label()
+        Me.cmdManagePrices = New TorreTo.Shell.CommandButton()
+        CType(Me.dgvPrices, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'lblHeaderText
+        '
+        Me.lblHeaderText.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblHeaderText.Location = New System.Drawing.Point(3, 0)
+        Me.lblHeaderText.Name = "lblHeaderText"
+        Me.lblHeaderText.Size = New System.Drawing.Size(494, 15)
+        Me.lblHeaderText.TabIndex = 0
+        Me.lblHeaderText.Text = "Enter the item's price for each price tier and price level"
+        '
+        'dgvPrices
+        '
+        Me.dgvPrices.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvPrices.AllowUserToAddRows = False
+        Me.dgvPrices.AllowUserToDeleteRows = False
+        Me.dgvPrices.BackgroundColor = System.Drawing.Color.White
+        Me.dgvPrices.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvPrices.RowHeadersVisible = False
+        Me.dgvPrices.Location = New System.Drawing.Point(3, 18)
+        Me.dgvPrices.Name = "dgvPrices"
+        Me.dgvPrices.Size = New System.Drawing.Size(494, 150)
+        Me.dgvPrices.TabIndex = 1
+        '
+        'lblNote
+        '
+        Me.lblNote.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblNote.Location = New System.Drawing.Point(3, 175)
+        Me.lblNote.Name = "lblNote"
+        Me.lblNote.Size = New System.Drawing.Size(494, 50)
+        Me.lblNote.TabIndex = 2
+        Me.lblNote.Text = "The concept has no price tier groups."
+        '
+        'cmdManagePrices
+        '
+        Me.cmdManagePrices.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdManagePrices.BackColor = System.Drawing.Color.White
+        Me.cmdManagePrices.ClickImage = Nothing
+        Me.cmdManagePrices.Description = "Pick another way to price this item."
+        Me.cmdManagePrices.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdManagePrices.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdManagePrices.Image = Nothing
+        Me.cmdManagePrices.Location = New System.Drawing.Point(3, 233)
+        Me.cmdManagePrices.Name = "cmdManagePrices"
+        Me.cmdManagePrices.Size = New System.Drawing.Size(494, 64)
+        Me.cmdManagePrices.StretchToFit = True
+        Me.cmdManagePrices.TabIndex = 3
+        Me.cmdManagePrices.Text = "Change the pricing model"
+        '
+        'ItemEnterPriceTierPrices
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.cmdManagePrices)
+        Me.Controls.Add(Me.lblNote)
+        Me.Controls.Add(Me.dgvPrices)
+        Me.Controls.Add(Me.lblHeaderText)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.Size = New System.Drawing.Size(500, 300)
+        Me.Name = "ItemEnterPriceTierPrices"
+        CType(Me.dgvPrices, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents lblHeaderText As System.Windows.Forms.Label
+    Friend WithEvents dgvPrices As System.Windows.Forms.DataGridView
+    Friend WithEvents lblNote As System.Windows.Forms.Label
+    Friend WithEvents cmdManagePrices As TorreTo.Shell.CommandButton
+
+End Class

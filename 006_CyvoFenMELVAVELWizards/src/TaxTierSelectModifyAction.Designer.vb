@@ -1,0 +1,99 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.System.ComponentModel.ToolboxItem(False)> _
+Partial Class TaxTierSelectModifyAction
+    Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.cmdChangeSettings = New TorreTo.Shell.CommandButton()
+        Me.cmdChangeSubscriptions = New TorreTo.Shell.CommandButton()
+        Me.cmdTurnOnOff = New TorreTo.Shell.CommandButton()
+        Me.SuspendLayout()
+        '
+        'cmdChangeSettings
+        '
+        Me.cmdChangeSettings.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdChangeSettings.BackColor = System.Drawing.Color.White
+        Me.cmdChangeSettings.ClickImage = Nothing
+        Me.cmdChangeSettings.Description = "Settings include tax levels, category taxes, item overrides, menu taxes, tier subscriptions, etc."
+        Me.cmdChangeSettings.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdChangeSettings.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdChangeSettings.Image = Nothing
+        Me.cmdChangeSettings.Location = New System.Drawing.Point(3, 3)
+        Me.cmdChangeSettings.Name = "cmdChangeSettings"
+        Me.cmdChangeSettings.Size = New System.Drawing.Size(380, 64)
+        Me.cmdChangeSettings.StretchToFit = True
+        Me.cmdChangeSettings.TabIndex = 0
+        Me.cmdChangeSettings.Text = "Manage all tax tier settings"
+        '
+        'cmdChangeSubscriptions
+        '
+        Me.cmdChangeSubscriptions.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdChangeSubscriptions.BackColor = System.Drawing.Color.White
+        Me.cmdChangeSubscriptions.ClickImage = Nothing
+        Me.cmdChangeSubscriptions.Description = "Subscribe sites to a different tax tier."
+        Me.cmdChangeSubscriptions.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdChangeSubscriptions.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdChangeSubscriptions.Image = Nothing
+        Me.cmdChangeSubscriptions.Location = New System.Drawing.Point(3, 73)
+        Me.cmdChangeSubscriptions.Name = "cmdChangeSubscriptions"
+        Me.cmdChangeSubscriptions.Size = New System.Drawing.Size(380, 64)
+        Me.cmdChangeSubscriptions.StretchToFit = True
+        Me.cmdChangeSubscriptions.TabIndex = 1
+        Me.cmdChangeSubscriptions.Text = "Change site subscriptions"
+        '
+        'cmdTurnOnOff
+        '
+        Me.cmdTurnOnOff.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdTurnOnOff.BackColor = System.Drawing.Color.White
+        Me.cmdTurnOnOff.ClickImage = Nothing
+        Me.cmdTurnOnOff.Description = "Set at runtime"
+        Me.cmdTurnOnOff.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.cmdTurnOnOff.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(2, Byte), Integer), CType(CType(98, Byte), Integer))
+        Me.cmdTurnOnOff.Image = Nothing
+        Me.cmdTurnOnOff.Location = New System.Drawing.Point(3, 143)
+        Me.cmdTurnOnOff.Name = "cmdTurnOnOff"
+        Me.cmdTurnOnOff.Size = New System.Drawing.Size(380, 64)
+        Me.cmdTurnOnOff.StretchToFit = True
+        Me.cmdTurnOnOff.TabIndex = 2
+        Me.cmdTurnOnOff.Text = "Set at runtime"
+        '
+        'TaxTierSelectModifyAction
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.cmdTurnOnOff)
+        Me.Controls.Add(Me.cmdChangeSubscriptions)
+        Me.Controls.Add(Me.cmdChangeSettings)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.Size = New System.Drawing.Size(386, 215)
+        Me.Name = "TaxTierSelectModifyAction"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents cmdChangeSettings As TorreTo.Shell.CommandButton
+    Friend WithEvents cmdChangeSubscriptions As TorreTo.Shell.CommandButton
+    Friend WithEvents cmdTurnOnOff As TorreTo.Shell.CommandButton
+
+End Class

@@ -1,0 +1,164 @@
+Imports Cyvofen.MELVAVEL.DataObjects
+Imports System.IO
+
+''' <summary>
+''' Base of the exporters and importers: the concept, the sites worked on, the build folder and
+''' the message lists the wizard shows. Save() copies each site's build folder to its landing pad
+''' folder (tblRocketClients.MasterDataPath).
+''' </summary>
+Public MustInherit Class ImportExportObject
+    Implements IDisposable
+
+    Public Event Status(ByVal value As String)
+
+    Private m_ResultSet As DataSet = Nothing
+    Private m_SiteList As New List(Of Site)
+    Private m_Errors As New List(Of String)
+    Private m_Warnings As New List(Of String)
+    Private m_Messages As New List(Of String)
+
+    Public Property Concept As Concept
+    Public Property GroupId As Guid = Guid.Empty
+    Public Property SiteId As Guid = Guid.Empty
+    Public Property BuildPath As String = String.Empty
+    Public Property FileName As String = String.Empty
+
+    ''' <summary>
+    ''' Loaded by LoadResultSet on the first read.
+    ''' </summary>
+    Public Property ResultSet As DataSet
+        Get
+            If m_ResultSet Is Nothing Then LoadResultSet()
+            Return m_ResultSet
+        End Get
+        Set(ByVal value As DataSet)
+            m_ResultSet = value
+        End Set
+    End Property
+
+    Protected ReadOnly Property SiteList As List(Of Site)
+        Get
+            Return m_SiteList
+        End Get
+    End Property
+
+    Friend ReadOnly Property ExportedSites As List(Of Site)
+        Get
+            Return m_SiteList
+        End Get
+    End Property
+
+    Public ReadOnly Property Errors As List(Of String)
+        Get
+            Return m_Errors
+        End Get
+    End Property
+
+    Public ReadOnly Property Warnings As List(Of String)
+        Get
+            Return m_Warnings
+        End Get
+    End Property
+
+    Public ReadOnly Property Messages As List(Of String)
+        Get
+            Return m_Messages
+        End Get
+    End Property
+
+    Public Overridable Sub LoadResultSet()
+    End Sub
+
+    ''' <summary>
+    ''' Records the site as one of those Save works on.
+    ''' </summary>
+    Public Overridable Function Export(ByVal site As Site) As Boolean
+        If Not SiteList.Contains(site) Then SiteList.Add(site)
+        Return True
+    End Function
+
+    Public Overridable Function Export(ByVal site As Site, ByVal ds As DataSet, ByVal isGroup As Boolean) As Boolean
+        Return Export(site)
+    End Function
+
+    Public Function Export(ByVal group As SiteGroup, ByVal ds As DataSet, ByVal isGroup As Boolean) As Boolean
+        Dim success As Boolean = True
+        SiteList.Clear()
+        For Each site As Site In group.Sites
+            RaiseEvent Status(String.Format("Working on {0}", site.Description))
+            success = Export(site, ds, isGroup) AndAlso success
+        Next
+        Return success
+    End Function
+
+    Public Overridable Function ToXML(ByVal siteId As Guid) As String
+        Return String.Empty
+    End Function
+
+    Public Overridable Function Save(ByVal path As String) As Boolean
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Copies every file of BuildPath\SiteNumber to the site's landing pad folder.
+    ''' </summary>
+    Public Overridable Function Save() As Boolean
+        Dim success As Boolean = True
+        For Each site As Site In SiteList
+            Dim lpadPath As String = GetLPadSitePathByNumber(site.SiteNumber)
+            If lpadPath = Nothing Then
+                Errors.Add("Site " & site.SiteNumber & "; An error occurred.")
+                Errors.Add(String.Format("Unit Number '{0}' does not exist in lpad.mdb", site.SiteNumber))
+                Errors.Add("Verify the SITE NUMBER in change management and UNIT NUMBER in mission control match and try again.")
+                success = False
+            Else
+                Dim dest As String = String.Format("{0}\", lpadPath)
+                If Concept.LPadUseLegacyExportPath Then dest = String.Format("{0}\MELVAVEL\", lpadPath)
+                Directory.CreateDirectory(dest)
+                For Each file As String In Directory.GetFiles(String.Format("{0}\{1}", BuildPath, site.SiteNumber))
+                    System.IO.File.Copy(file, dest & Path.GetFileName(file), True)
+                Next
+                If Errors.Count = 0 Then Messages.Add(String.Format("Moved files for site {0} to deployment folder {1}", site.SiteNumber, lpadPath))
+            End If
+        Next
+        Return success
+    End Function
+
+    ''' <summary>
+    ''' The site's folder from the landing pad table: the concept's SQL Server database when
+    ''' LPadSQLEnabled, else the Access file named by FileName. Empty when not found.
+    ''' </summary>
+    Protected Function GetLPadSitePathByNumber(ByVal siteNumber As String) As String
+        GetLPadSitePathByNumber = String.Empty
+        Try
+            Dim Handler As New TorreTo.TorreTo.Data.Datahandler(TorreTo.TorreTo.Data.Datahandler.Databases.Odbc)
+            Handler.ConnectionString = String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0};User ID=Admin;", FileName)
+            If Concept.LPadSQLEnabled Then
+                Handler = New TorreTo.TorreTo.Data.Datahandler(TorreTo.TorreTo.Data.Datahandler.Databases.SqlServer)
+                If Concept.LPadSQLUserName.Length > 0 Then
+                    Handler.ConnectionString = String.Format("Server={0};Database={1};User ID={2};Password={3};", Concept.LPadSQLServerName, Concept.LPadSQLDatabaseName, Concept.LPadSQLUserName, Concept.LPadSQLPassword)
+                Else
+                    Handler.ConnectionString = String.Format("Server={0};Database={1};trusted_connection=true;", Concept.LPadSQLServerName, Concept.LPadSQLDatabaseName)
+                End If
+            End If
+            Using Handler
+                GetLPadSitePathByNumber = CStr(TorreTo.Shell.Common.Functions.IsNull(Handler.GetDataValue(String.Format("SELECT MasterDataPath FROM tblRocketClients WHERE UnitNum='{0}'", Replace(siteNumber, "'", "''"))), ""))
+            End Using
+        Catch ex As Exception
+            Errors.Add("An Error has occurred trying to retreive the Rocket Working Folder.")
+            Errors.Add(String.Format("Message: '{0}'", ex.Message))
+        End Try
+    End Function
+
+    Protected Overridable Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            SiteList.Clear()
+            m_ResultSet = Nothing
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dispose(True)
+        GC.SuppressFinalize(Me)
+    End Sub
+End Class

@@ -1,0 +1,104 @@
+Imports System.ComponentModel
+
+Namespace Shell.Wizard
+
+    ''' <summary>
+    ''' Arguments of WizardPageEnter and WizardPageLeave.
+    ''' </summary>
+    Public Class PageEventArgs
+        Inherits EventArgs
+    End Class
+
+    ''' <summary>
+    ''' One step of a wizard. The WizardFrame creates one instance per page type, sets Frame before
+    ''' the page's Load, raises WizardPageEnter each time the page is shown and WizardPageLeave each
+    ''' time the user leaves it (forward or back).
+    ''' </summary>
+    <ToolboxItem(False)>
+    Public Class WizardPage
+        Inherits UserControl
+
+        Private m_Title As String = String.Empty
+        Private m_HeaderTitle As String = String.Empty
+
+        Public Event WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs)
+        Public Event WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs)
+
+        ''' <summary>The frame hosting this page; Nothing until the page is hosted.</summary>
+        <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Property Frame As WizardFrame
+
+        ''' <summary>The page to go to on Next; Nothing on the last page.</summary>
+        <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+        Public Property NextPage As Type
+
+        ''' <summary>When True, Next calls ValidateForm first and stays on the page if it fails.</summary>
+        Public Property MustValidateForm As Boolean
+
+        ''' <summary>True once the page's Load has run.</summary>
+        Friend Property IsLoaded As Boolean
+
+        Public Property Title As String
+            Get
+                Return m_Title
+            End Get
+            Set(ByVal value As String)
+                m_Title = value
+                If Frame IsNot Nothing Then Frame.OnHeaderChanged()
+            End Set
+        End Property
+
+        Public Property HeaderTitle As String
+            Get
+                Return m_HeaderTitle
+            End Get
+            Set(ByVal value As String)
+                m_HeaderTitle = value
+                If Frame IsNot Nothing Then Frame.OnHeaderChanged()
+            End Set
+        End Property
+
+        Public Overridable Function ValidateForm() As Boolean
+            Return True
+        End Function
+
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            MyBase.OnLoad(e)
+            IsLoaded = True
+            If Frame IsNot Nothing Then Frame.OnPageLoaded(Me)
+        End Sub
+
+        Friend Sub RaiseEnter()
+            RaiseEvent WizardPageEnter(Me, New PageEventArgs())
+        End Sub
+
+        Friend Sub RaiseLeave()
+            RaiseEvent WizardPageLeave(Me, New PageEventArgs())
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' A wizard page in the Segoe UI look (font, grey text, transparent background).
+    ''' </summary>
+    <ToolboxItem(False)>
+    Public Class SegoeUIWizardPage
+        Inherits WizardPage
+
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+            Font = New Font("Segoe UI", 9.0!)
+            ForeColor = Color.FromArgb(87, 87, 87)
+            BackColor = Color.Transparent
+            Margin = New Padding(0)
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' Message box of the wizards (only imported by the pages).
+    ''' </summary>
+    Public Class WizardMessageBox
+    End Class
+
+End Namespace

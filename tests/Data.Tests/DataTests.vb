@@ -1,0 +1,116 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' One database for the class, signed in as the first account the database scripts create.
+''' </summary>
+Public Class DataFixture
+    Public Sub New()
+        Security.Connection = New Connection(TestDatabase.Create("DataTests"))
+        Security.Login("admin", "admin")
+    End Sub
+End Class
+
+Public Class DataTests
+    Implements IClassFixture(Of DataFixture)
+
+    Private Shared Function Count(table As String, column As String, id As Guid) As Integer
+        Return CInt(Security.Connection.ExecuteScalar("SELECT COUNT(*) FROM [" & table & "] WHERE " & column & " = @Id", New SqlParameter("@Id", id)))
+    End Function
+
+    ''' <summary>
+    ''' A concept with categories, a price tier, an item with a price and a site is saved, read
+    ''' back through a new Concept, and deleted with all its children.
+    ''' </summary>
+    <Fact>
+    Public Sub ConceptRoundTrip()
+        Dim c As New Concept("Round trip")
+        c.Description = "Downtown menu"
+        Dim major As MajorCategory = c.MajorCategories.Add(c.CreateMajorCategory("Food", 1, 0, 0))
+        Dim minor As MinorCategory = major.MinorCategories.Add(major.CreateMinorCategory("Burgers", 3, 0, 0))
+        Dim group As PriceTierGroup = c.PriceTierGroups.Add(c.CreatePriceTierGroup("Prices"))
+        Dim tier As PriceTier = group.AppendPriceTier("Regular")
+        c.AppendSite("Main Street", "7")
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+
+        Dim item As Item = c.CreateItem("Cheeseburger")
+        item.Name = "Cheeseburger"
+        item.Number = 101
+        item.MajorCategoryID = major.ID
+        item.MinorCategoryID = minor.ID
+        item.PriceTierGroupId = group.ID
+        item.Prices.Add(New Price(1, 4.75D, tier.ID))
+        c.Items.Add(item)
+        Assert.True(c.Save(True))
+
+        Dim back As New Concept(c.ID)
+        Assert.True(back.Load(True))
+        Assert.Equal("Round trip", back.Name)
+        Assert.Equal("Downtown menu", back.Description)
+        Assert.Equal("admin", back.CreatedBy)
+        Assert.Equal("Burgers", back.MajorCategories("Food").MinorCategories(0).Name)
+        Assert.Equal(3, back.MajorCategories("Food").MinorCategories(0).Number)
+        Dim itemBack As Item = back.Items(101)
+        Assert.Equal("Cheeseburger", itemBack.Name)
+        Assert.Equal("Burgers", itemBack.MinorCategoryName)
+        Assert.Equal(4.75D, itemBack.Prices(0).Price)
+        Assert.Equal(tier.ID, itemBack.Prices(0).PriceTierID)
+        Assert.Equal("7", back.Sites("Main Street").SiteNumber)
+        Assert.Equal("Regular", back.PriceTierGroups("Prices").PriceTiers(0).Name)
+
+        Assert.True(back.Delete(True))
+        Assert.Equal(0, Count("MELVAVEL.Concepts", "ConceptId", c.ID))
+        Assert.Equal(0, Count("MELVAVEL.Items", "ConceptId", c.ID))
+        Assert.Equal(0, Count("MELVAVEL.Items.Prices", "ItemId", item.ID))
+        Assert.Equal(0, Count("MELVAVEL.MinorCategories", "MajorCategoryId", major.ID))
+        Assert.Equal(0, Count("MELVAVEL.PriceTiers", "PriceTierGroupId", group.ID))
+        Assert.Equal(0, Count("MELVAVEL.Sites", "ConceptId", c.ID))
+    End Sub
+
+    ''' <summary>
+    ''' VerifyAndSave refuses a number another item of the concept holds and saves nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub VerifyAndSaveRefusesTakenNumber()
+        Dim c As New Concept("Numbers")
+        Dim major As MajorCategory = c.MajorCategories.Add(c.CreateMajorCategory("Drinks", 2, 0, 0))
+        Dim minor As MinorCategory = major.MinorCategories.Add(major.CreateMinorCategory("Soda", 1, 0, 0))
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+        Dim first As Item = c.CreateItem("Cola")
+        first.Name = "Cola"
+        first.MajorCategoryID = major.ID
+        first.MinorCategoryID = minor.ID
+        first.Number = 5
+        Assert.Equal(0, first.VerifyAndSave(5))
+
+        Dim second As Item = c.CreateItem("Lemonade")
+        second.Name = "Lemonade"
+        second.MajorCategoryID = major.ID
+        second.MinorCategoryID = minor.ID
+        second.Number = 6
+        Assert.Equal(1, second.VerifyAndSave(5))
+        Assert.Equal(Guid.Empty, second.ID)
+        Assert.Equal(0, second.VerifyAndSave(6))
+        Assert.Equal(2, Count("MELVAVEL.Items", "ConceptId", c.ID))
+        c.Delete(True)
+    End Sub
+
+    ''' <summary>
+    ''' Signing in is refused for a wrong password and for a disabled account.
+    ''' </summary>
+    <Fact>
+    Public Sub SignInRefused()
+        Dim blocked As New User("blocked")
+        blocked.Password = "secret"
+        blocked.Disabled = True
+        Assert.True(blocked.Save())
+
+        Assert.False(Security.Login("admin", "wrong"))
+        Assert.False(Security.CurrentUser.ValidUser)
+        Assert.False(Security.Login("blocked", "secret"))
+        Assert.True(Security.CurrentUser.Disabled)
+        Assert.True(Security.Login("admin", "admin"))
+        Assert.True(Security.CurrentUser.HasRight("ViewUsers"))
+    End Sub
+End Class

@@ -1,0 +1,123 @@
+''' <summary>The module's jobs, behind the licence check (see Behind).</summary>
+Public Class JobTests
+
+    ''' <summary>Concept "Alpha" from the list the concept service holds now.</summary>
+    Private Shared Function Alpha() As Concept
+        Return Concept.Concepts.Single(Function(c) c.Name = "Alpha")
+    End Function
+
+    <Fact>
+    Public Sub SetActiveConceptStoresTheChoiceAndShowsIt()
+        Dim menu As ToolStripMenuItem = Behind.Menu("Set Active Concept")
+        menu.ShowDropDown()
+        menu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Beta").PerformClick()
+        menu.HideDropDown()
+        Assert.Equal("Beta", Behind.Concepts.CurrentConcept.Name)
+        Assert.Equal("1", TorreTo.Shell.Common.Settings.Load("CurrentConcept").Rows(0)(0).ToString)
+        Assert.Contains("Active Concept: Beta", Behind.Find(Of StatusStrip)(Behind.Shell).Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+
+        Behind.Concepts.CurrentConcept = Alpha()
+        Assert.Equal("0", TorreTo.Shell.Common.Settings.Load("CurrentConcept").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub NavTreeMinorCategoryShowsItsItems()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim pane As ConceptNavPane = Behind.Find(Of ConceptNavPane)(Behind.Shell)
+        Dim tree As TreeView = CType(pane.Controls.Find("tvConcept", True)(0), TreeView)
+        Dim burgers As TreeNode = tree.Nodes("Projects").Nodes(0).Nodes("Items").Nodes("Food").Nodes("Burgers")
+        Dim onClick = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        onClick.Invoke(tree, {New TreeNodeMouseClickEventArgs(burgers, MouseButtons.Left, 1, 0, 0)})
+        Assert.Equal("Burger", Behind.View("MELVAVEL.ItemListView").Items.Cast(Of ListViewItem).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub ListViewsShowTheirRows()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim project As String = Seed.Project.ID.ToString
+        Behind.Execute("SmartPart.ShowButtonList", project, DataObjects.Button.ButtonTypes.MenuItem)
+        Assert.Equal(1, Behind.View("MELVAVEL.ButtonListView").Items.Count)
+        Behind.Execute("SmartPart.ShowCouponList", project)
+        Assert.Equal(1, Behind.View("MELVAVEL.CouponListView").Items.Count)
+        Behind.Execute("SmartPart.ShowItemListForPriceTierGroup", Seed.Item.PriceTierGroupId.ToString)
+        Assert.Equal(1, Behind.View("MELVAVEL.ItemListViewForPriceTierGroup").Items.Count)
+        Behind.Execute("SmartPart.ShowItemListForPriceTier", Seed.Tier.ID.ToString, Seed.Item.PriceTierGroupId.ToString)
+        Assert.Equal("6", Behind.View("MELVAVEL.ItemListViewForPriceTier").Items(0).SubItems(2).Text.TrimEnd("0"c, "."c))
+        Behind.Execute("SmartPart.ShowItemListForItemTag", Seed.TagType.ID.ToString, Seed.Tag.ID.ToString)
+        Assert.Equal(1, Behind.View("MELVAVEL.ItemListViewForItemTags").Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsPageSavesTheActiveConcept()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim options = GetType(TorreTo.Shell.Office2007Shell).GetField("m_Options", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim page As MELVAVELOptions = CType(options.GetValue(Behind.Shell), IEnumerable).OfType(Of MELVAVELOptions).Single()
+        Using host As New Form
+            host.Controls.Add(page)
+            host.Show()
+            page.Controls.Find("txtDeploymentHistoryUrl", True)(0).Text = "http://127.0.0.1/history"
+            page.Save()
+            host.Controls.Remove(page)
+        End Using
+        Concept.LoadConcepts()
+        Assert.Equal("http://127.0.0.1/history", Alpha().DeploymentHistoryUrl)
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseMaintenanceRunsEachTaskOnceAndRecordsIt()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Using answers As New Dialogs("Yes", "Yes", "OK")
+            Behind.Menu("Perform Database Maintenance").PerformClick()
+            Assert.Contains("Success", answers.Seen)
+        End Using
+        Dim concept As Concept = Behind.Concepts.CurrentConcept
+        concept.LoadConceptMaintenanceRecords()
+        Assert.Equal({"107", "134", "183", "227", "4465", "481"}, concept.ConceptMaintenanceRecords.Select(Function(r) r.TestTrackNumber.ToString).OrderBy(Function(n) n))
+        Using answers As New Dialogs("OK")
+            Behind.Menu("Perform Database Maintenance").PerformClick()
+            Assert.Contains("No new maintenance tasks", answers.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ItemMaintenanceSavesTheEditedNumber()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim edit As Func(Of Form, Boolean) =
+            Function(f)
+                CType(f.Controls.Find("dgvItems", True)(0), DataGridView).Rows(0).Cells("Number").Value = 202
+                Dialogs.FindButton(f, "OK").PerformClick()
+                Return True
+            End Function
+        Using answers As New Dialogs(edit)
+            Behind.Menu("Item Maintenance").PerformClick()
+            Assert.Contains("Item Maintenance", answers.Seen)
+        End Using
+        Dim concept As Concept = Behind.Concepts.CurrentConcept
+        concept.LoadItems(False)
+        Assert.Equal(202, concept.Items.Single().Number)
+    End Sub
+
+    <Fact>
+    Public Sub ItemPriceImportSavesTheCsvPricesAndLogsEachChange()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "h6prices" & Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllText(csv, "PriceTierId,PriceTierName,POSiItemNum,ItemName,Price1,Price2,Price3,Price4,Price5,Price6,Price7,Price8,Price9,Price10" & vbCrLf &
+                               Seed.Tier.ID.ToString & ",North," & Seed.Item.Number & ",""Burger, grilled"",7.25,0,0,0,0,0,0,0,0,0" & vbCrLf)
+        Dim reason As Func(Of Form, Boolean) =
+            Function(f)
+                CType(f.Controls.Find("cmbReason", True)(0), ComboBox).SelectedIndex = 0
+                Dialogs.FindButton(f, "OK").PerformClick()
+                Return True
+            End Function
+        Using answers As New Dialogs("OK", reason, "OK"), import As New Wizards.ImportItemPrices With {.CurrentConcept = Behind.Concepts.CurrentConcept, .CsvFileFolderPath = csv}
+            import.ShowDialog()
+            Assert.Equal(DialogResult.OK, import.DialogResult)
+        End Using
+        Dim tracked As DataTable = TorreTo.Data.Authentication.Security.Connection.ExecuteDataTable("SELECT ItemPrice FROM [MELVAVEL.Items.Prices] WHERE PriceTierId = @Tier AND PriceLevelNumber = 1",
+                                                                                                New SqlClient.SqlParameter("@Tier", Seed.Tier.ID))
+        Assert.Equal(7.25D, CDec(tracked.Rows(0)(0)))
+        Dim log As DataTable = TorreTo.Data.Authentication.Security.Connection.ExecuteDataTable("SELECT Reason, OriginalPrice, NewPrice FROM [MELVAVEL.Items.Prices.ChangeTracking]")
+        Assert.Equal({"Cost change", "6", "7.25"}, log.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
+    End Sub
+
+End Class

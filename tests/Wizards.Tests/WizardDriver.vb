@@ -1,0 +1,138 @@
+Imports System.Reflection
+Imports Cyvofen.MELVAVEL.DataObjects
+Imports TorreTo.CompositeUI
+Imports TorreTo.Data.Authentication
+Imports TorreTo.Shell.Wizard
+
+''' <summary>
+''' Runs a wizard family as a user would, behind the licence check: a root work item that holds
+''' the ConceptService the way ModuleSetup adds it once the check passes, the family's command,
+''' and the AeroWizard it opens, driven page by page from a timer inside the dialog's loop.
+''' </summary>
+Public Class WizardDriver
+
+    Public ReadOnly Wizard As AeroWizard
+
+    Private Sub New(ByVal wizard As AeroWizard)
+        Me.Wizard = wizard
+    End Sub
+
+    ''' <summary>A fresh database on the stand-in, signed in as admin; returns the module's root work item.</summary>
+    Public Shared Function Start(ByVal database As String) As WorkItem
+        Security.Connection = New TorreTo.Data.Connectivity.Connection(TestDatabase.Create(database))
+        Assert.True(Security.Login("admin", "admin"))
+        Dim root As New WorkItem()
+        root.Services.AddNew(Of CyvoFen.MELVAVEL.ConceptService)()
+        Return root
+    End Function
+
+    ''' <summary>Saves a concept with one price level and one major and minor category, and makes it current.</summary>
+    Public Shared Function NewConcept(ByVal root As WorkItem, ByVal name As String) As Concept
+        Dim c As New Concept With {.Name = name, .Description = name}
+        c.PriceLevels.Add(c.CreatePriceLevel("Regular", 1))
+        Dim major As MajorCategory = c.CreateMajorCategory("Food", 1, 0, 0)
+        c.MajorCategories.Add(major)
+        major.MinorCategories.Add(major.CreateMinorCategory("Entrees", 1, 0, 0))
+        c.Save(True)
+        Dim service As CyvoFen.MELVAVEL.ConceptService = root.Services.Get(Of CyvoFen.MELVAVEL.ConceptService)()
+        service.CurrentConcept = service.Concepts(name)
+        Return service.CurrentConcept
+    End Function
+
+    ''' <summary>Opens an AeroWizard at a start page with the session given, as the commands do, and runs the steps on it.</summary>
+    Public Shared Sub Run(ByVal startPage As Type, ByVal session As Hashtable, ByVal steps As Action(Of WizardDriver))
+        Run(Sub()
+                Using wizard As New AeroWizard()
+                    For Each key As String In session.Keys
+                        wizard.Frame.WizardSession(key) = session(key)
+                    Next
+                    wizard.Frame.Go(startPage)
+                    wizard.ShowDialog()
+                End Using
+            End Sub, steps)
+    End Sub
+
+    Public Shared Sub Run(ByVal command As Commands.Command, ByVal steps As Action(Of WizardDriver))
+        Run(Sub() command.Execute(), steps)
+    End Sub
+
+    ''' <summary>Launches a wizard; once it shows, runs the steps, then cancels it if they left it open.</summary>
+    Public Shared Sub Run(ByVal launch As Action, ByVal steps As Action(Of WizardDriver))
+        Dim failure As Exception = Nothing
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick,
+                Sub()
+                    Dim shown As AeroWizard = System.Windows.Forms.Application.OpenForms.OfType(Of AeroWizard)().LastOrDefault()
+                    If shown Is Nothing OrElse Not shown.Visible Then Return
+                    timer.Stop()
+                    Try
+                        steps(New WizardDriver(shown))
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    If shown.DialogResult = DialogResult.None Then shown.Frame.Cancel()
+                End Sub
+            timer.Start()
+            launch()
+        End Using
+        If failure IsNot Nothing Then Throw New InvalidOperationException(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Counts the rows a query finds; values are passed as @p0, @p1, ...</summary>
+    Public Shared Function Count(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
+        Dim parameters = values.Select(Function(v, i) New SqlClient.SqlParameter("@p" & i, v)).ToArray()
+        Return CInt(Security.Connection.ExecuteScalar(sql, parameters))
+    End Function
+
+    Public ReadOnly Property Page As WizardPage
+        Get
+            Return Wizard.Frame.CurrentPage
+        End Get
+    End Property
+
+    Public Function Find(Of T As Control)(ByVal name As String) As T
+        Dim found As Control() = Page.Controls.Find(name, True)
+        Assert.True(found.Length = 1, name & " on " & Page.GetType().Name)
+        Return CType(found(0), T)
+    End Function
+
+    Public Sub Type(ByVal name As String, ByVal text As String)
+        Find(Of Control)(name).Text = text
+    End Sub
+
+    ''' <summary>Clicks a command button of the page, found by name or else by its Tag.</summary>
+    Public Sub Click(ByVal nameOrTag As Object)
+        Dim target As Control = If(TypeOf nameOrTag Is String, Find(Of Control)(CStr(nameOrTag)),
+            All(Page).First(Function(c) nameOrTag.Equals(c.Tag)))
+        Raise(target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Types a value into a grid cell as a user does: the cell changes, then its edit ends.</summary>
+    Public Sub Edit(ByVal grid As String, ByVal row As Integer, ByVal column As Integer, ByVal value As Object)
+        Dim target As DataGridView = Find(Of DataGridView)(grid)
+        target.Rows(row).Cells(column).Value = value
+        Raise(target, "OnCellEndEdit", New DataGridViewCellEventArgs(column, row))
+    End Sub
+
+    ''' <summary>Adds a grid row as a user does, typing into the new row: the row is added, then its cell is edited.</summary>
+    Public Sub AddRow(ByVal grid As String, ByVal column As Integer, ByVal value As Object)
+        Dim target As DataGridView = Find(Of DataGridView)(grid)
+        Dim index As Integer = target.Rows.Add()
+        Raise(target, "OnUserAddedRow", New DataGridViewRowEventArgs(target.Rows(index + 1)))
+        Edit(grid, index, column, value)
+    End Sub
+
+    Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {e})
+    End Sub
+
+    ''' <summary>Clicks the wizard's Next (or Finish) button.</summary>
+    Public Sub [Next]()
+        All(Wizard).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "Next" OrElse b.Text = "Finish").PerformClick()
+    End Sub
+
+    Private Shared Function All(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
+    End Function
+
+End Class
