@@ -836,7 +836,7 @@ Public Class Button
 
         ' No @ButtonId parameter is added in this method. The value for @ButtonId plus the
         ' suffix has to come from the query info appended below.
-        modifierQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifier.Buttons] WHERE ButtonId = @ButtonId" & ParameterSuffix)
+        modifierQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] WHERE ButtonId = @ButtonId" & ParameterSuffix)
         modifierQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers] WHERE ButtonId = @ButtonId" & ParameterSuffix)
 
         ' The order of the combined delete is: modifier link rows, then modifier rows, then

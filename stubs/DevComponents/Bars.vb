@@ -79,9 +79,18 @@ Namespace DotNetBar
     ''' <summary>A tool or status bar.</summary>
     Public Class Bar
         Inherits ItemBar
+        Implements ISupportInitialize
 
         Public Property BarType As eBarType
         Public Property Stretch As Boolean
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
     End Class
 
     ''' <summary>The panel of a ribbon tab.</summary>

@@ -1,17 +1,23 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' One database for the class, signed in as the first account the database scripts create.
+''' One database for the class.
 ''' </summary>
 Public Class DataFixture
     Public Sub New()
         Security.Connection = New Connection(TestDatabase.Create("DataTests"))
-        Security.Login("admin", "admin")
     End Sub
 End Class
 
 Public Class DataTests
     Implements IClassFixture(Of DataFixture)
+
+    ''' <summary>
+    ''' Each test starts signed in as the first account the database scripts create.
+    ''' </summary>
+    Public Sub New(fixture As DataFixture)
+        Assert.True(Security.Login("admin", "admin"))
+    End Sub
 
     Private Shared Function Count(table As String, column As String, id As Guid) As Integer
         Return CInt(Security.Connection.ExecuteScalar("SELECT COUNT(*) FROM [" & table & "] WHERE " & column & " = @Id", New SqlParameter("@Id", id)))
@@ -97,20 +103,36 @@ Public Class DataTests
     End Sub
 
     ''' <summary>
-    ''' Signing in is refused for a wrong password and for a disabled account.
+    ''' Signing in is refused for a wrong password and for a disabled account; rights come
+    ''' through the user's roles, and a global-admin role has them all; settings are kept.
     ''' </summary>
     <Fact>
-    Public Sub SignInRefused()
-        Dim blocked As New User("blocked")
+    Public Sub SignInAndRights()
+        Security.RegisterRight("ViewUsers", "User Accounts", "Lists the user accounts")
+        Dim clerks As New Role("Clerks")
+        clerks.Rights.Add("ViewUsers")
+        Assert.True(clerks.Save())
+        Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim clerk As New User("clerk" & tag)
+        clerk.Password = "pw"
+        clerk.Roles.Add(clerks.ID)
+        Assert.True(clerk.Save())
+        Dim blocked As New User("blocked" & tag)
         blocked.Password = "secret"
         blocked.Disabled = True
         Assert.True(blocked.Save())
 
         Assert.False(Security.Login("admin", "wrong"))
         Assert.False(Security.CurrentUser.ValidUser)
-        Assert.False(Security.Login("blocked", "secret"))
+        Assert.False(Security.Login("blocked" & tag, "secret"))
         Assert.True(Security.CurrentUser.Disabled)
-        Assert.True(Security.Login("admin", "admin"))
+        Assert.True(Security.Login("clerk" & tag, "pw"))
         Assert.True(Security.CurrentUser.HasRight("ViewUsers"))
+        Assert.False(Security.CurrentUser.HasRight("ViewRoles"))
+        Security.CurrentUser.Settings("ExportPath") = "/tmp/export"
+        Security.CurrentUser.SaveUserSettings()
+        Assert.Equal("/tmp/export", New User(clerk.ID).Settings("ExportPath"))
+        Assert.True(Security.Login("admin", "admin"))
+        Assert.True(Security.CurrentUser.HasRight("ViewRoles"))
     End Sub
 End Class

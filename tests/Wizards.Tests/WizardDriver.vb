@@ -56,27 +56,47 @@ Public Class WizardDriver
         Run(Sub() command.Execute(), steps)
     End Sub
 
-    ''' <summary>Launches a wizard; once it shows, runs the steps, then cancels it if they left it open.</summary>
     Public Shared Sub Run(ByVal launch As Action, ByVal steps As Action(Of WizardDriver))
+        Run(Of AeroWizard)(launch, Sub(w) steps(New WizardDriver(w)))
+    End Sub
+
+    ''' <summary>Launches a dialog; once a TForm shows, runs the steps on it, then cancels it if they left it open.</summary>
+    Public Shared Sub Run(Of TForm As Form)(ByVal launch As Action, ByVal steps As Action(Of TForm))
         Dim failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
-                    Dim shown As AeroWizard = System.Windows.Forms.Application.OpenForms.OfType(Of AeroWizard)().LastOrDefault()
+                    Dim shown As TForm = System.Windows.Forms.Application.OpenForms.OfType(Of TForm)().LastOrDefault()
                     If shown Is Nothing OrElse Not shown.Visible Then Return
                     timer.Stop()
                     Try
-                        steps(New WizardDriver(shown))
+                        steps(shown)
                     Catch ex As Exception
                         failure = ex
                     End Try
-                    If shown.DialogResult = DialogResult.None Then shown.Frame.Cancel()
+                    If shown.DialogResult = DialogResult.None Then shown.DialogResult = DialogResult.Cancel
                 End Sub
             timer.Start()
             launch()
         End Using
         If failure IsNot Nothing Then Throw New InvalidOperationException(failure.Message, failure)
     End Sub
+
+    ''' <summary>Lets the dialog's loop run until the condition holds (at most ten seconds).</summary>
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim limit As Date = Date.Now.AddSeconds(10)
+        Do Until condition() OrElse Date.Now > limit
+            System.Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(condition())
+    End Sub
+
+    Public Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Dim found As Control() = parent.Controls.Find(name, True)
+        Assert.True(found.Length = 1, name & " on " & parent.GetType().Name)
+        Return CType(found(0), T)
+    End Function
 
     ''' <summary>Counts the rows a query finds; values are passed as @p0, @p1, ...</summary>
     Public Shared Function Count(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
@@ -91,9 +111,7 @@ Public Class WizardDriver
     End Property
 
     Public Function Find(Of T As Control)(ByVal name As String) As T
-        Dim found As Control() = Page.Controls.Find(name, True)
-        Assert.True(found.Length = 1, name & " on " & Page.GetType().Name)
-        Return CType(found(0), T)
+        Return Find(Of T)(Page, name)
     End Function
 
     Public Sub Type(ByVal name As String, ByVal text As String)

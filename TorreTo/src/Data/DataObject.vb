@@ -12,7 +12,7 @@ Namespace Data
     Public Class DataObject
         Implements IDisposable
 
-        Private Shared ReadOnly AuditColumns As String() = {"CreatedDate", "CreatedBy", "ModifiedDate", "ModifiedBy"}
+        Private Shared ReadOnly AuditColumns As New HashSet(Of String)(New String() {"CreatedDate", "CreatedBy", "ModifiedDate", "ModifiedBy"}, StringComparer.OrdinalIgnoreCase)
         Private Shared ReadOnly Properties As New Dictionary(Of String, PropertyInfo)
         Private Shared m_RootBuilder As QueryBuilder
 
@@ -145,7 +145,7 @@ Namespace Data
                 Dim col As String = QueryBuilder.Unbracket(text)
                 Dim isKey As Boolean = keys.Contains(r)
                 Dim flags As ColumnFlags = QueryBuilder.Flags(r)
-                Dim audit As Boolean = Array.IndexOf(AuditColumns, col) >= 0
+                Dim audit As Boolean = AuditColumns.Contains(col)
                 Dim written As Boolean = isKey OrElse (flags And ColumnFlags.Write) = ColumnFlags.Write OrElse _
                     ((flags And ColumnFlags.Key) = ColumnFlags.Key AndAlso Not audit)
                 If Not written OrElse done.Contains(col) Then Continue For
@@ -153,7 +153,8 @@ Namespace Data
                 If p Is Nothing OrElse Not p.CanRead Then Continue For
                 done.Add(col)
                 inserted.Add(col)
-                If Not isKey AndAlso Not col.StartsWith("Created", StringComparison.OrdinalIgnoreCase) Then updated.Add(col)
+                ' The created stamps are written with the row only.
+                If Not isKey AndAlso Not (audit AndAlso col.StartsWith("Created", StringComparison.OrdinalIgnoreCase)) Then updated.Add(col)
                 qi.Parameters.Add(New SqlParameter("@" & col & ParameterSuffix, ParameterValue(p.GetValue(Me, Nothing), isKey)))
             Next
             Dim insert As String = "INSERT INTO " & qb.QuotedTable & " (" & String.Join(", ", inserted.Select(Function(c) "[" & c & "]")) & _
@@ -257,7 +258,7 @@ Namespace Data
                 If Not QueryBuilder.IsPlainColumn(text) Then Continue For
                 Dim prop As String = QueryBuilder.PropertyName(r)
                 If prop.Length > 0 AndAlso (QueryBuilder.Flags(r) And ColumnFlags.Key) = ColumnFlags.Key AndAlso _
-                    Array.IndexOf(AuditColumns, QueryBuilder.Unbracket(text)) < 0 AndAlso _
+                    Not AuditColumns.Contains(QueryBuilder.Unbracket(text)) AndAlso _
                     Not keys.Exists(Function(k) String.Equals(QueryBuilder.ColumnText(k), text, StringComparison.OrdinalIgnoreCase)) Then
                     keys.Add(r)
                 End If

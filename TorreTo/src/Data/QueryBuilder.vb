@@ -161,10 +161,8 @@ Namespace Data
             Dim sb As New StringBuilder("SELECT ")
             If m_Distinct Then sb.Append("DISTINCT ")
             Dim cols As New List(Of String)
-            For Each name As String In SelectedNames()
-                Dim col As String = SelectedColumns(name)
-                If IsPlainColumn(col) Then col = Qualify(col)
-                cols.Add(col)
+            For Each pair As KeyValuePair(Of String, String) In SelectedColumns()
+                cols.Add(If(IsPlainColumn(pair.Value), Qualify(pair.Value) & " AS [" & pair.Key & "]", pair.Value))
             Next
             If cols.Count = 0 Then cols.Add("*")
             sb.Append(String.Join(", ", cols))
@@ -258,10 +256,6 @@ Namespace Data
                 End If
             Next
             Return d
-        End Function
-
-        Private Function SelectedNames() As IEnumerable(Of String)
-            Return SelectedColumns().Keys.ToList()
         End Function
 
         ''' <summary>

@@ -16,6 +16,9 @@ Namespace Shell.Wizard
         Private m_PendingEnter As WizardPage
         Private m_HelpDialog As WizardHelpDialog
 
+        ''' <summary>The frame creating a page on this thread, which the page takes as its Frame.</summary>
+        <ThreadStatic> Friend Shared Creating As WizardFrame
+
         ''' <summary>Raised after a page has been entered, and when its titles change.</summary>
         Public Event PageChanged As EventHandler
 
@@ -122,7 +125,12 @@ Namespace Shell.Wizard
         Private Function GetPage(ByVal type As Type) As WizardPage
             Dim page As WizardPage = Nothing
             If Not m_Pages.TryGetValue(type, page) Then
-                page = DirectCast(Activator.CreateInstance(type), WizardPage)
+                Creating = Me
+                Try
+                    page = DirectCast(Activator.CreateInstance(type), WizardPage)
+                Finally
+                    Creating = Nothing
+                End Try
                 page.Frame = Me
                 page.Visible = False
                 m_Pages.Add(type, page)

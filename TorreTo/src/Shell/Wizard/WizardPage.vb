@@ -21,6 +21,11 @@ Namespace Shell.Wizard
         Private m_Title As String = String.Empty
         Private m_HeaderTitle As String = String.Empty
 
+        Public Sub New()
+            ' A page created by a frame knows it already while its controls are built.
+            Frame = WizardFrame.Creating
+        End Sub
+
         Public Event WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs)
         Public Event WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs)
 
