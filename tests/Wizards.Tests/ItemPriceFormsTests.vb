@@ -10,20 +10,7 @@ Public Class ItemPriceFormsTests
     Public Sub ExportedPricesAreReadBackByTheImport()
         Dim root = WizardDriver.Start("WizardsPriceExport")
         Dim concept = WizardDriver.NewConcept(root, "Price concept")
-        Dim group As PriceTierGroup = concept.CreatePriceTierGroup("Main")
-        group.Save(True)
-        Dim tier As PriceTier = group.AppendPriceTier("Downtown")
-        group.Save(True)
-        Dim item As Item = concept.CreateItem()
-        item.Name = "Burger, large"
-        item.Number = 100
-        item.MajorCategory = concept.MajorCategories(0)
-        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
-        item.PriceTierGroup = group
-        item.Prices.Add(New Price(1, 5.5D, tier.ID))
-        item.Save(True)
-        concept.LoadPriceTierGroups(False)
-        concept.LoadItems(False)
+        Dim item As Item = PricedItem(concept)
         Dim file As String = Path.Combine(Path.GetTempPath(), "WizardsPriceExport.csv")
 
         WizardDriver.Run(Of ExportItemPrices)(Sub() Call New ExportItemPrices With {.CurrentConcept = concept}.ShowDialog(),
@@ -31,7 +18,7 @@ Public Class ItemPriceFormsTests
                 WizardDriver.Find(Of TextBox)(f, "txtFilePath").Text = file
                 WizardDriver.Find(Of System.Windows.Forms.Button)(f, "OK_Button").PerformClick()
             End Sub)
-        Assert.Contains(String.Format("""{0}"",""Downtown"",""100"",""Burger, large"",""5.5"",""0""", tier.ID), IO.File.ReadAllText(file))
+        Assert.Contains(String.Format("""{0}"",""Downtown"",""100"",""Burger, large"",""5.5"",""0""", item.Prices(0).PriceTierID), IO.File.ReadAllText(file))
 
         WizardDriver.Run(Of ImportItemPrices)(Sub() Call New ImportItemPrices With {.CurrentConcept = concept, .CsvFileFolderPath = file}.ShowDialog(),
             Sub(f)
@@ -65,5 +52,44 @@ Public Class ItemPriceFormsTests
         Assert.Equal(DialogResult.OK, reason.DialogResult)
         Assert.Equal("Menu update", reason.Reason)
     End Sub
+
+    <Fact>
+    Public Sub ItemTierPricesAreSavedFromTheNavPanesStartPage()
+        Dim root = WizardDriver.Start("WizardsTierPrices")
+        Dim concept = WizardDriver.NewConcept(root, "Tier price concept")
+        Dim item As Item = PricedItem(concept)
+        item.Load(True)
+        Dim session As New Hashtable From {{"ItemRef", item}, {"PricesOnly", True}, {"ConceptRef", concept}}
+
+        WizardDriver.Run(GetType(ItemEnterPriceTierPrices), session,
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvPrices")
+                Assert.Equal(5.5D, CDec(grid.Rows(0).Cells("clmnPrice1").Value))
+                grid.Rows(0).Cells("clmnPrice1").Value = 6.25D
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] WHERE ItemId = @p0 AND PriceLevelNumber = 1 AND ItemPrice = 6.25", item.ID))
+    End Sub
+
+    ''' <summary>An item numbered 100 priced 5.50 at level 1 of the tier "Downtown" of the group "Main".</summary>
+    Private Shared Function PricedItem(ByVal concept As Concept) As Item
+        Dim group As PriceTierGroup = concept.CreatePriceTierGroup("Main")
+        group.Save(True)
+        Dim tier As PriceTier = group.AppendPriceTier("Downtown")
+        group.Save(True)
+        Dim item As Item = concept.CreateItem()
+        item.Name = "Burger, large"
+        item.Number = 100
+        item.MajorCategory = concept.MajorCategories(0)
+        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
+        item.PriceTierGroup = group
+        item.Prices.Add(New Price(1, 5.5D, tier.ID))
+        item.Save(True)
+        concept.LoadPriceTierGroups(False)
+        concept.LoadItems(False)
+        Return item
+    End Function
 
 End Class

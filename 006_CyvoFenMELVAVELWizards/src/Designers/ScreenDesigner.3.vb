@@ -222,11 +222,11 @@ Partial Public Class ScreenDesigner
         'Create Concept Colors
         Dim lstConceptColors As New List(Of Color)
 
-        ' Index 0 is always the default colour. Concept colours follow in LocalColorNumber order,
+        ' Index 0 is always the default colour. Concept colours follow in ConceptColorNumber order,
         ' so a combo index is a position in this list. For example, local colours 2→POS 5 and
         ' 1→POS 3 give [default, POS 3, POS 5].
         lstConceptColors.Add(POSiButtonColors.ToArray(0)) 'The Default Color
-        For Each c As ColorMap In Concept.Colors.ToArray().OrderBy(Function(col) col.LocalColorNumber)
+        For Each c As ColorMap In Concept.Colors.ToArray().OrderBy(Function(col) col.ConceptColorNumber)
             ' POSColorNumber is used as an index into the POS colour table, so a number outside
             ' that table throws here.
             lstConceptColors.Add(POSiButtonColors.ToArray(c.POSColorNumber))
