@@ -32,8 +32,6 @@ Public Class Button
         Discount
         [Function]
         Coupon
-        Sales
-        Modifier_Function
         Action
         Add
         AddItemToDraft
@@ -44,7 +42,6 @@ Public Class Button
         Combo
         Comp
         Container
-        Control
         CouponActivation
         Couponable
         CreateTransaction
@@ -57,21 +54,15 @@ Public Class Button
         Entertainment
         Final
         FunctionCall
-        FunctionModifier
-        FunctionModifiers
-        Functions
         Green
         Group
-        ITEM
         Image
         ItemFunction
         ItemLookup
         Klose
         LinkGroup
         Lucky7
-        MODIFY
         Menu
-        Modifiers
         Navigation
         Offer
         PLMWorkflow
@@ -86,11 +77,8 @@ Public Class Button
         RedYellow
         Redeemable
         Retail
-        Sale
-        SalesItems
         SaveClose
         SavePages
-        Sell
         SetModifier
         SpecialFunction
         Submenu
@@ -104,6 +92,23 @@ Public Class Button
         VisualComp
         Yellow
         None
+        Initiate
+        Contract
+        Terminate
+        ModifierFunctions = ModifierFunction
+        All = -1
+        Sell = MenuItem
+        SalesItems = MenuItem
+        Sales = MenuItem
+        Sale = MenuItem
+        Item = MenuItem
+        Modify = Modifier
+        Modifiers = Modifier
+        Control = [Function]
+        Functions = [Function]
+        FunctionModifiers = ModifierFunction
+        FunctionModifier = ModifierFunction
+        Modifier_Function = ModifierFunction
     End Enum
 
     ''' <summary>

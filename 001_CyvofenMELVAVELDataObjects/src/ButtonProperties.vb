@@ -30,19 +30,19 @@ Public Class ButtonProperties
         DoubleHighDoubleWide
         FourByFour
         FourByTwo
-        Full
-        High
-        Large
-        Quad
-        Quarter
-        [Single]
-        SingleTall
-        SingleWide
-        Small
-        Tall
         TwoByFour
         TwoByTwo
-        Wide
+        Small = SingleHighSingleWide
+        [Single] = SingleHighSingleWide
+        Quarter = SingleHighSingleWide
+        Wide = SingleHighDoubleWide
+        SingleWide = SingleHighDoubleWide
+        High = DoubleHighSingleWide
+        Tall = DoubleHighSingleWide
+        SingleTall = DoubleHighSingleWide
+        Large = DoubleHighDoubleWide
+        Full = DoubleHighDoubleWide
+        Quad = DoubleHighDoubleWide
     End Enum
 
     Public Enum ItemTypes

@@ -48,7 +48,6 @@ Public Class Coupon
         Competitive
         ConditionalPricing
         CouponAllowance
-        CouponValue
         CustomPricing
         DEAL
         Decrease_Price
@@ -66,38 +65,22 @@ Public Class Coupon
         FixedAmountOffItemByAmount
         FixedAmountOffItemByGroup
         FixedAmountOffItemByItem
-        FixedPercentDiscount
-        FixedPercentDiscountLimited
-        FixedPercentDiscountScreenQualifiers
-        Fixed_Dollar_Amount_Discount
-        Fixed_Dollar_Amount_Discount_535
-        Fixed_Percent_Discount
-        Fixed_Percent_Discount_Screen_Qualifiers
         Free_Item_Select_Products
         Free_Item_Select_Products_With_Combo
         Frequency
         ISN
         ItemSurchargeByGroup
-        LinkToDisc
-        Link_to_Discount
         LinkedDiscount
         MayBuyMay
         Merchandise
         MisReadable
         MustSellEitherOf
         MustSellOneOfEach
-        Non_Qualified_Fixed_Percent_Discount
         OnTheSpot
-        OneHundredPercentComp
-        One_Hundred_Percent_Comp
-        OpenDollarDiscount
-        OpenDollarDiscount535
         OpenDollarDiscountWithoutMaxAmount
         OpenDollarToMaxAmount
-        OpenPercentDiscount
         OpenPercentDiscountWithMaxAmount
         OpenPercentMaxAmt
-        Open_Percent_Discount
         PercentAddToCheck
         PercentAddToItemByCategory
         PercentAddToItemByGroup
@@ -117,7 +100,6 @@ Public Class Coupon
         PercentWithScreenQualifier
         Percent_Off_Select_Products
         PercentageOffDiscount
-        Prevailing
         PriceOverridePOSIOnly
         PriceOverridePricebook
         Price_Limit_Select_Products
@@ -146,6 +128,24 @@ Public Class Coupon
         Tiered_Discounts
         Value
         Welfare
+        Prevailing = PrevailingValue
+        CouponValue = PrevailingValue
+        LinkToDisc = LinkToDiscount
+        Link_to_Discount = LinkToDiscount
+        OneHundredPercentComp = Percent100
+        One_Hundred_Percent_Comp = Percent100
+        OpenDollarDiscount = OpenDollarMaxAmount
+        Fixed_Dollar_Amount_Discount = OpenDollarMaxAmount
+        OpenDollarDiscount535 = OpenDollarCanReportAsDiscount
+        Fixed_Dollar_Amount_Discount_535 = OpenDollarCanReportAsDiscount
+        FixedPercentDiscount = PercentFixedCanReportAsDiscount
+        Non_Qualified_Fixed_Percent_Discount = PercentFixedCanReportAsDiscount
+        FixedPercentDiscountLimited = PercentFixedMaxAmount
+        Fixed_Percent_Discount = PercentFixedMaxAmount
+        FixedPercentDiscountScreenQualifiers = PercentFixedWithScreenQualifiers
+        Fixed_Percent_Discount_Screen_Qualifiers = PercentFixedWithScreenQualifiers
+        OpenPercentDiscount = PercentOpenMaxAmount
+        Open_Percent_Discount = PercentOpenMaxAmount
     End Enum
 
     ''' <summary>

@@ -248,29 +248,32 @@ Public Class Item : Inherits DeployableObject
         Alternate_Menu
         AsSelected
         Dollar
-        LeveledPrices
-        Manage
-        ManagedLocally
         Memo
         MultiDiscountPrice
         NotApplicable
         Percent
         Price
-        PriceLeveledSingleTier
-        PriceLevelsOnly
-        PriceSingleNoTiersNoLevels
-        PriceSingleTier
-        PriceTier
-        PriceTierOnly
-        PriceTierOnlyGrid
-        PriceTiered
-        PromptPriceTierGroup
         ReductionAmount
         ReductionPercentageUpTo
-        TierLevelPrices
-        TieredPrices
         Timed
-        tieredPricing
+        PriceTiered = Tiered
+        TierLevelPrices = Tiered
+        PriceTierOnlyGrid = Tiered
+        tieredPricing = Tiered
+        PriceTier = Tiered
+        PromptPriceTierGroup = Tiered
+        PriceSingleTier = TieredSingleLevel
+        TieredPrices = TieredSingleLevel
+        PriceTierOnly = TieredSingleLevel
+        PriceLeveledSingleTier = LeveledSingleTier
+        LeveledPrices = LeveledSingleTier
+        PriceLevelsOnly = LeveledSingleTier
+        SingleLevel = LeveledSingleTier
+        PriceSingleNoTiersNoLevels = SinglePrice
+        SinglePriceSingleLevel = SinglePrice
+        ManagedLocally = LocallyManaged
+        Manage = LocallyManaged
+        AllLocalPriceOptionsExceptNational = LocallyManaged
     End Enum
 
 #Region " Class Variables "
@@ -705,10 +708,10 @@ Public Class Item : Inherits DeployableObject
         StartAndEndDate
         LocallyManaged
         ActiveOnDeploy
-        AlwaysAvailable
-        Blank
-        EndDateAndStartDate
-        EndDateOnly
+        AlwaysAvailable = None
+        Blank = LocallyManaged
+        EndDateOnly = EndDate
+        EndDateAndStartDate = StartAndEndDate
     End Enum
 
 #Region " Class Variables "

@@ -225,9 +225,9 @@ Public Class BaseWorkItem : Inherits WorkItem
             Dim startInfo As New ProcessStartInfo
 
             startInfo.FileName = String.Format("{0}\Database\ncm.database.exe", _
-                                               System.IO.Path.GetDirectoryName(Application.ExecutablePath))
+                                               System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath))
             startInfo.WorkingDirectory = String.Format("{0}\Database\", _
-                                                       System.IO.Path.GetDirectoryName(Application.ExecutablePath))
+                                                       System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath))
             startInfo.Arguments = String.Format("""{0}""", Security.Connection.ConnectionString)
             startInfo.UseShellExecute = False
 

@@ -51,7 +51,7 @@ Public Class ConceptDBMaintenance
                         item.Properties.HideAutoModifierPopUp = True
                         item.Properties.HideMaySelectPopUp = True
                         item.Save(True)
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                     End If
 
                     'Let's accomodate the new screen button properties modifiers.  
@@ -64,7 +64,7 @@ Public Class ConceptDBMaintenance
                             screenButton.ButtonProperties.HideMaySelectPopUp = True
                             screenButton.Save(True)
                         End If
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                     Next
 
                     For Each screenButton In item.TieredScreenButtons
@@ -73,13 +73,13 @@ Public Class ConceptDBMaintenance
                             screenButton.ButtonProperties.HideMaySelectPopUp = True
                             screenButton.Save(True)
                         End If
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                     Next
 
                     ' Keep this one step per outer button, not per screen button, so the count
                     ' matches Maximum.
                     frmStatus.progBar.Value = frmStatus.progBar.Value + 1
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                 Next
                 frmStatus.lblStatus.Text = "Reloading buttons"
                 frmStatus.Refresh()
@@ -144,19 +144,19 @@ Public Class ConceptDBMaintenance
                         screenButton.ButtonProperties.PrepCategoryOverride = item.Properties.PrepCategoryOverride
                         screenButton.ButtonProperties.PrepSequenceOverride = item.Properties.PrepSequenceOverride
                         screenButton.Save(True)
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                     Next
 
                     For Each screenButton In item.TieredScreenButtons
                         screenButton.ButtonProperties.PrepCategoryOverride = item.Properties.PrepCategoryOverride
                         screenButton.ButtonProperties.PrepSequenceOverride = item.Properties.PrepSequenceOverride
                         screenButton.Save(True)
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                     Next
 
                     ' One step per button, matching Maximum set above.
                     frmStatus.progBar.Value = frmStatus.progBar.Value + 1
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                 Next
                 frmStatus.lblStatus.Text = "Reloading buttons"
                 frmStatus.Refresh()
@@ -212,7 +212,7 @@ Public Class ConceptDBMaintenance
                 ' Saves with False, unlike the other repairs, which pass True.
                 item.Save(False)
                 frmStatus.progBar.Value = frmStatus.progBar.Value + 1
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
             Next
             frmStatus.lblStatus.Text = "Reloading buttons"
             frmStatus.Refresh()
@@ -311,7 +311,7 @@ Public Class ConceptDBMaintenance
                 frmStatus.Refresh()
                 ' One step per site, matching Maximum set from Sites.Count.
                 frmStatus.progBar.Value = frmStatus.progBar.Value + 1
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
             Next
             frmStatus.lblStatus.Text = "Reloading Sites"
             frmStatus.Refresh()

@@ -103,7 +103,7 @@ Partial Public Class ItemListViewForItemTags
         Me.ResumeLayout()
 
         ' Pending window messages run here so the reloaded list paints before returning.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
 
     End Sub
 

@@ -1,5 +1,6 @@
 Imports TorreTo.Shell
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 <System.ComponentModel.ToolboxItem(False)> _
 Partial Class ConceptEnterButtonColors
     Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage

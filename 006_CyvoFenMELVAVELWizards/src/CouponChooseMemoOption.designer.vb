@@ -22,8 +22,8 @@ Partial Class CouponChooseMemoOption
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.optAddMemoToCoupon = New TorreTo.Shell.Wizard.VistaRadioButton
-        Me.optDoNotAddMemoToCoupon = New TorreTo.Shell.Wizard.VistaRadioButton
+        Me.optAddMemoToCoupon = New CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
+        Me.optDoNotAddMemoToCoupon = New CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
         Me.SuspendLayout()
         '
         'optAddMemoToCoupon
@@ -33,7 +33,7 @@ Partial Class CouponChooseMemoOption
         Me.optAddMemoToCoupon.BackColor = System.Drawing.Color.White
         Me.optAddMemoToCoupon.Description = ""
         Me.optAddMemoToCoupon.Image = Nothing
-        Me.optAddMemoToCoupon.ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.CheckShield
+        Me.optAddMemoToCoupon.ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.CheckShield
         Me.optAddMemoToCoupon.Location = New System.Drawing.Point(3, 89)
         Me.optAddMemoToCoupon.Name = "optAddMemoToCoupon"
         Me.optAddMemoToCoupon.Size = New System.Drawing.Size(409, 80)
@@ -47,7 +47,7 @@ Partial Class CouponChooseMemoOption
         Me.optDoNotAddMemoToCoupon.BackColor = System.Drawing.Color.White
         Me.optDoNotAddMemoToCoupon.Description = ""
         Me.optDoNotAddMemoToCoupon.Image = Nothing
-        Me.optDoNotAddMemoToCoupon.ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.CheckShield
+        Me.optDoNotAddMemoToCoupon.ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.CheckShield
         Me.optDoNotAddMemoToCoupon.Location = New System.Drawing.Point(3, 3)
         Me.optDoNotAddMemoToCoupon.Name = "optDoNotAddMemoToCoupon"
         Me.optDoNotAddMemoToCoupon.Size = New System.Drawing.Size(409, 80)
@@ -69,8 +69,8 @@ Partial Class CouponChooseMemoOption
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents optAddMemoToCoupon As TorreTo.Shell.Wizard.VistaRadioButton
-    Friend WithEvents optDoNotAddMemoToCoupon As TorreTo.Shell.Wizard.VistaRadioButton
+    Friend WithEvents optAddMemoToCoupon As CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
+    Friend WithEvents optDoNotAddMemoToCoupon As CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
 
 
 End Class

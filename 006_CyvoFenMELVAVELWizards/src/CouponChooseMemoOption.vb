@@ -102,12 +102,12 @@ Public Class CouponChooseMemoOption
         End Select
 
         With optAddMemoToCoupon
-            .ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.Custom
+            .ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.Custom
             .Image = CyvoFen.MELVAVEL.Wizards.Resources.Coupon.Images.Coupon_Blue_Right_48x48
         End With
 
         With optDoNotAddMemoToCoupon
-            .ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.Custom
+            .ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.Custom
             .Image = CyvoFen.MELVAVEL.Wizards.Resources.Coupon.Images.Coupon_Blue_Right_48x48
         End With
 

@@ -22,8 +22,8 @@ Partial Class CouponChooseReportAsDiscount
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.optReportAsRegular = New TorreTo.Shell.Wizard.VistaRadioButton
-        Me.optReportAsDiscount = New TorreTo.Shell.Wizard.VistaRadioButton
+        Me.optReportAsRegular = New CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
+        Me.optReportAsDiscount = New CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
         Me.SuspendLayout()
         '
         'optReportAsRegular
@@ -33,7 +33,7 @@ Partial Class CouponChooseReportAsDiscount
         Me.optReportAsRegular.BackColor = System.Drawing.Color.White
         Me.optReportAsRegular.Description = ""
         Me.optReportAsRegular.Image = Nothing
-        Me.optReportAsRegular.ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.CheckShield
+        Me.optReportAsRegular.ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.CheckShield
         Me.optReportAsRegular.Location = New System.Drawing.Point(3, 89)
         Me.optReportAsRegular.Name = "optReportAsRegular"
         Me.optReportAsRegular.Size = New System.Drawing.Size(409, 80)
@@ -47,7 +47,7 @@ Partial Class CouponChooseReportAsDiscount
         Me.optReportAsDiscount.BackColor = System.Drawing.Color.White
         Me.optReportAsDiscount.Description = ""
         Me.optReportAsDiscount.Image = Nothing
-        Me.optReportAsDiscount.ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.CheckShield
+        Me.optReportAsDiscount.ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.CheckShield
         Me.optReportAsDiscount.Location = New System.Drawing.Point(3, 3)
         Me.optReportAsDiscount.Name = "optReportAsDiscount"
         Me.optReportAsDiscount.Size = New System.Drawing.Size(409, 80)
@@ -69,7 +69,7 @@ Partial Class CouponChooseReportAsDiscount
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents optReportAsRegular As TorreTo.Shell.Wizard.VistaRadioButton
-    Friend WithEvents optReportAsDiscount As TorreTo.Shell.Wizard.VistaRadioButton
+    Friend WithEvents optReportAsRegular As CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
+    Friend WithEvents optReportAsDiscount As CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton
 
 End Class

@@ -125,12 +125,12 @@ Public Class CouponChooseReportAsDiscount
         End Select
 
         With optReportAsDiscount
-            .ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.Custom
+            .ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.Custom
             .Image = CyvoFen.MELVAVEL.Wizards.Resources.Coupon.Images.Coupon_Blue_Right_48x48
         End With
 
         With optReportAsRegular
-            .ImageType = TorreTo.Shell.Wizard.VistaRadioButton.ImageTypes.Custom
+            .ImageType = CyvoFen.MELVAVEL.Wizards.Deployment.VistaRadioButton.ImageTypes.Custom
             .Image = CyvoFen.MELVAVEL.Wizards.Resources.Coupon.Images.Coupon_Blue_Right_48x48
         End With
 

@@ -10,16 +10,17 @@ Public Class WizardUtilities
         WizardDesign = 4
         WizardMultiRecordChange = 5
         WizardChangeLinkage = 6
-        ' Set by the module's commands; Add, Modify and Design are the modes the pages read as
-        ' WizardAdd, WizardModify and WizardDesign.
+        ' Set by the module's commands; the pages read Add as WizardAdd, Design as WizardDesign and
+        ' the modes that open an existing object (Modify, Manage, Redirect, EditExisting) as
+        ' WizardModify.
         None = 0
         Add = WizardAdd
         Modify = WizardModify
+        Manage = WizardModify
+        Redirect = WizardModify
+        EditExisting = WizardModify
         Design = WizardDesign
-        Manage = 7
-        Redirect = 8
-        EditExisting = 9
-        Selection = 10
+        Selection = 7
     End Enum
 
     Enum SalesMultipleRecordChangeType

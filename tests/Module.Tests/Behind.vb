@@ -21,7 +21,7 @@ Public Class Behind
         Base = Root.WorkItems.AddNew(Of BaseWorkItem)("MELVAVEL.BaseWorkItem")
         Base.Run()
         Root.WorkItems.AddNew(Of WizardWorkItem)("MELVAVEL.WizardWorkItem").Run()
-        Application.DoEvents()
+        Windows.Forms.Application.DoEvents()
     End Sub
 
     Public Shared ReadOnly Property Concepts As ConceptService
@@ -85,13 +85,13 @@ Public Class Dialogs
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
-        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
+        Dim f As Form = Windows.Forms.Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
         If f Is Nothing Then Return
         If Seen.LastOrDefault() <> f.Text Then Seen.Add(f.Text)
         If m_Answers.Count = 0 Then
             f.Close()
         ElseIf TypeOf m_Answers.Peek() Is String Then
-            Dim button As Button = FindButton(f, CStr(m_Answers.Peek()))
+            Dim button As Windows.Forms.Button = FindButton(f, CStr(m_Answers.Peek()))
             If button Is Nothing OrElse Not button.Enabled Then Return
             m_Answers.Dequeue()
             button.PerformClick()
@@ -100,10 +100,10 @@ Public Class Dialogs
         End If
     End Sub
 
-    Public Shared Function FindButton(parent As Control, text As String) As Button
+    Public Shared Function FindButton(parent As Control, text As String) As Windows.Forms.Button
         For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return CType(c, Button)
-            Dim found As Button = FindButton(c, text)
+            If TypeOf c Is Windows.Forms.Button AndAlso c.Text.Replace("&", "") = text Then Return CType(c, Windows.Forms.Button)
+            Dim found As Windows.Forms.Button = FindButton(c, text)
             If found IsNot Nothing Then Return found
         Next
         Return Nothing

@@ -120,6 +120,52 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub DiscountTierWizardSavesTierAndLevels()
+        Dim root = WizardDriver.Start("WizardsDiscountTier")
+        WizardDriver.NewConcept(root, "Discount concept")
+
+        WizardDriver.Run(New DiscountTierWizardCommand("LaunchDiscountTiersWizard", root),
+            Sub(w)
+                w.Click("cmdAddConceptTier")
+                w.Click("cmdCreateBlankDiscountTier")
+                w.Type("txtDiscountTierName", "Staff")
+                w.Type("txtDiscountTierDescription", "Staff discounts")
+                w.Next()
+                w.AddRow("dgvDiscountType", 1, "Employee")
+                w.Next()
+                Assert.IsType(Of DiscountTierEnterDiscounts)(w.Page)
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.DiscountTiers.DiscountLevels] l INNER JOIN [MELVAVEL.DiscountTiers] t ON t.DiscountTierId = l.DiscountTierId WHERE t.DiscountTierName = @p0 AND l.DiscountLevelName = @p1", "Staff", "Employee"))
+    End Sub
+
+    <Fact>
+    Public Sub TaxRateTierWizardSavesRatesRefusingABlankCell()
+        Dim root = WizardDriver.Start("WizardsTaxRateTier")
+        WizardDriver.NewConcept(root, "Tax rate concept")
+
+        WizardDriver.Run(New TaxRateTierWizardCommand("LaunchTaxRateTiersWizard", root),
+            Sub(w)
+                w.Click("cmdAddTaxRateTier")
+                w.Click("cmdCreateBlankTaxRateTier")
+                w.Type("txtTaxRateTierName", "County")
+                w.Type("txtTaxRateTierDescription", "County rates")
+                w.Next()
+                w.AddRow("dgvTaxRate", 1, "Sales")
+                w.Edit("dgvTaxRate", 0, 2, "7.25")
+                w.Next()
+                Assert.IsType(Of TaxRateTierEnterTaxRate)(w.Page)
+                w.Edit("dgvTaxRate", 0, 3, "County sales tax")
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxRateTiers.TaxRates] r INNER JOIN [MELVAVEL.TaxRateTiers] t ON t.TaxRateTierId = r.TaxRateTierId WHERE t.TaxRateTierName = @p0 AND r.TaxRateValue = 7.25", "County"))
+    End Sub
+
+    <Fact>
     Public Sub ItemSaveOffersTheNextNumberWhenTheNumberIsTaken()
         Dim root = WizardDriver.Start("WizardsItemNumber")
         Dim concept = WizardDriver.NewConcept(root, "Item concept")
@@ -136,6 +182,68 @@ Public Class WizardFamilyTests
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemName = @p0 AND ItemOverrideNumber = 101", "Fries"))
+    End Sub
+
+    <Fact>
+    Public Sub CouponQualifierGroupsFollowTheMinimumPurchase()
+        Dim root = WizardDriver.Start("WizardsCouponGroups")
+        Dim concept = WizardDriver.NewConcept(root, "Coupon concept")
+        Dim coupon = concept.CreateCoupon()
+        coupon.Name = "Two for one"
+        Dim minor = concept.MajorCategories(0).MinorCategories(0)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"CouponRef", coupon}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}}
+
+        WizardDriver.Run(GetType(CouponEnterMinimumPurchase), session,
+            Sub(w)
+                w.Type("txtMinimumPurchase", "0")
+                w.Next()
+                Assert.IsType(Of CouponEnterMinimumPurchase)(w.Page)
+                w.Type("txtMinimumPurchase", "2")
+                w.Next()
+                ' An empty group cannot be left; the minor category page fills it and comes back.
+                Assert.False(w.Find(Of Control)("cmdNextGroup").Enabled)
+                coupon.Qualifiers(0).MinorCategories.Add(minor)
+                w.Wizard.Frame.Go(GetType(CouponSelectGroupQualifier))
+                w.Click("cmdNextGroup")
+                Assert.IsType(Of CouponSelectAlternateGroupQualifier)(w.Page)
+                Assert.Equal("Add coupon qualifiers to group 2 of 2", w.Page.Title)
+                coupon.Qualifiers(1).MinorCategories.Add(minor)
+                w.Wizard.Frame.Go(GetType(CouponSelectAlternateGroupQualifier))
+                w.Click("cmdNextGroup")
+                Assert.IsType(Of CouponManageGroupQualifiers)(w.Page)
+                w.Click("cmdYes")
+                Assert.Equal("Add coupon qualifiers to group 3 of 3", w.Page.Title)
+            End Sub)
+
+        Assert.Equal({1, 2, 3}, coupon.Qualifiers.Select(Function(q) q.SequenceNumber).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ModifierGroupWizardSavesGroupWithItsButton()
+        Dim root = WizardDriver.Start("WizardsModifierGroup")
+        Dim concept = WizardDriver.NewConcept(root, "Modifier concept")
+        Dim cheese = concept.CreateButton("Extra cheese")
+        cheese.ButtonType = Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.Modifier
+        cheese.Save(True)
+
+        WizardDriver.Run(New ModifierGroupWizardCommand("LaunchModifierGroupWizardAdd", root),
+            Sub(w)
+                w.Click("cmdCreateBlank")
+                w.Type("txtName", "Toppings")
+                w.Type("txtDescription", "Burger toppings")
+                w.Next()
+                w.Next()
+                w.Find(Of DataGridView)("dgvSearchResults").Rows(0).Cells("Select").Value = True
+                w.Next()
+                Assert.IsType(Of ModifierGroupDesignModifierScreen)(w.Page)
+                Assert.Equal("Extra cheese", w.Find(Of Control)("flpModifierScreen").Controls(0).Text)
+                w.Next()
+                w.Next()
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ModifierGroups.Buttons] b INNER JOIN [MELVAVEL.ModifierGroups] g ON g.ModifierGroupId = b.ModifierGroupId WHERE g.ModifierGroupName = @p0 AND b.ButtonId = @p1", "Toppings", cheese.ID))
     End Sub
 
     Private Shared Function NewItem(ByVal concept As Cyvofen.MELVAVEL.DataObjects.Concept, ByVal name As String, ByVal number As Integer) As Cyvofen.MELVAVEL.DataObjects.Item

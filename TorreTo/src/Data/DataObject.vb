@@ -10,7 +10,7 @@ Namespace Data
     ''' Save and Delete build their SQL from it and run it on Security.Connection.
     ''' </summary>
     Public Class DataObject
-        Implements IDisposable
+        Implements IDisposable, ICloneableObject
 
         Private Shared ReadOnly AuditColumns As New HashSet(Of String)(New String() {"CreatedDate", "CreatedBy", "ModifiedDate", "ModifiedBy"}, StringComparer.OrdinalIgnoreCase)
         Private Shared ReadOnly Properties As New Dictionary(Of String, PropertyInfo)

@@ -117,4 +117,10 @@ Namespace Data
         Inherits Attribute
     End Class
 
+    ''' <summary>
+    ''' A data object as the wizards hold it in their session (004 casts an Item to it).
+    ''' </summary>
+    Public Interface ICloneableObject
+    End Interface
+
 End Namespace

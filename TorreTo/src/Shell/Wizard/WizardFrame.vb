@@ -13,7 +13,6 @@ Namespace Shell.Wizard
         Private ReadOnly m_History As New List(Of Type)()
         Private m_Index As Integer = -1
         Private m_Entering As Boolean
-        Private m_PendingEnter As WizardPage
         Private m_HelpDialog As WizardHelpDialog
 
         ''' <summary>The frame creating a page on this thread, which the page takes as its Frame.</summary>
@@ -77,7 +76,7 @@ Namespace Shell.Wizard
                 If m_Entering Then
                     m_History.RemoveAt(m_Index)
                     m_Index -= 1
-                ElseIf CurrentPage IsNot m_PendingEnter Then
+                Else
                     CurrentPage.RaiseLeave()
                 End If
             End If
@@ -88,7 +87,7 @@ Namespace Shell.Wizard
 
         Public Sub GoBack()
             If m_Index <= 0 Then Return
-            If Not m_Entering AndAlso CurrentPage IsNot m_PendingEnter Then CurrentPage.RaiseLeave()
+            If Not m_Entering Then CurrentPage.RaiseLeave()
             m_Index -= 1
             ShowCurrent()
         End Sub
@@ -144,21 +143,11 @@ Namespace Shell.Wizard
                 If other IsNot page Then other.Visible = False
             Next
             If page.Parent IsNot Me Then Controls.Add(page)
+            page.LoadPage()
+            If page IsNot CurrentPage Then Return
             page.Visible = True
             page.BringToFront()
-            If page.IsLoaded Then
-                Enter(page)
-            Else
-                ' Load comes when the page is first shown; the page is entered after it.
-                m_PendingEnter = page
-            End If
-        End Sub
-
-        Friend Sub OnPageLoaded(ByVal page As WizardPage)
-            If page Is m_PendingEnter Then
-                m_PendingEnter = Nothing
-                If page Is CurrentPage Then Enter(page)
-            End If
+            Enter(page)
         End Sub
 
         Private Sub Enter(ByVal page As WizardPage)

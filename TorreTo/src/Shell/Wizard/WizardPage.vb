@@ -68,9 +68,54 @@ Namespace Shell.Wizard
         End Function
 
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            MyBase.OnLoad(e)
+            If IsLoaded Then Return
             IsLoaded = True
-            If Frame IsNot Nothing Then Frame.OnPageLoaded(Me)
+            MyBase.OnLoad(e)
+        End Sub
+
+        ''' <summary>
+        ''' Raises Load once, before the page's controls get their handles (the frame does this when
+        ''' it first shows the page), so that handlers the controls raise while being created see
+        ''' what Load has set.
+        ''' </summary>
+        Friend Sub LoadPage()
+            If Not IsLoaded Then OnLoad(EventArgs.Empty)
+        End Sub
+
+        ''' <summary>
+        ''' Mono's DataGridView makes its new row current when its handle is created and raises
+        ''' UserAddedRow for it, which the pages take for a row the user added. The grids' new rows
+        ''' are switched off while the page's controls get their handles (from here to
+        ''' OnCreateControl).
+        ''' </summary>
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            m_Grids = New List(Of DataGridView)
+            FindGrids(Me)
+            For Each grid As DataGridView In m_Grids
+                grid.AllowUserToAddRows = False
+            Next
+        End Sub
+
+        Private m_Grids As List(Of DataGridView)
+
+        Private Sub FindGrids(ByVal parent As Control)
+            For Each c As Control In parent.Controls
+                Dim grid As DataGridView = TryCast(c, DataGridView)
+                If grid IsNot Nothing AndAlso grid.AllowUserToAddRows AndAlso Not grid.IsHandleCreated Then m_Grids.Add(grid)
+                FindGrids(c)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnCreateControl()
+            If m_Grids IsNot Nothing Then
+                For Each grid As DataGridView In m_Grids
+                    grid.AllowUserToAddRows = True
+                Next
+                m_Grids = Nothing
+            End If
+            ' UserControl raises Load here; a page loaded by its frame is not loaded twice.
+            If Not IsLoaded Then MyBase.OnCreateControl()
         End Sub
 
         Friend Sub RaiseEnter()
