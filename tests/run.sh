@@ -15,11 +15,18 @@ if [ -n "$server_dll" ]; then
   for _ in $(seq 1 50); do (echo > /dev/tcp/127.0.0.1/$SQLSERVER_PORT) 2>/dev/null && break; sleep 0.2; done
 fi
 
+xvfb_pid=""
+if [ -z "${DISPLAY:-}" ]; then
+  n=97; while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
+  Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1 &
+  xvfb_pid=$!; export DISPLAY=:$n; sleep 1
+fi
+
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 passed=0; failed=0
 for proj in $(grep -oE 'tests[\\/][^"]+\.vbproj' CyvoFen.sln | tr '\\' /); do
   name=$(basename "$proj" .vbproj); dll="$(dirname "$proj")/bin/Debug/$name.dll"
-  out=$(cd "$(dirname "$dll")" && xvfb-run -a mono "$runner" "$name.dll" -parallel none -noshadow 2>&1)
+  out=$(cd "$(dirname "$dll")" && mono "$runner" "$name.dll" -parallel none -noshadow 2>&1)
   echo "$out" | grep -vE "^\s*$" | tail -n 40
   line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -n 1)
   if [ -z "$line" ]; then failed=$((failed + 1)); continue; fi
@@ -30,5 +37,6 @@ for proj in $(grep -oE 'tests[\\/][^"]+\.vbproj' CyvoFen.sln | tr '\\' /); do
   passed=$((passed + total - fails - skips)); failed=$((failed + fails + errs))
 done
 [ -n "$server_pid" ] && kill "$server_pid" 2>/dev/null
+[ -n "$xvfb_pid" ] && kill "$xvfb_pid" 2>/dev/null
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]

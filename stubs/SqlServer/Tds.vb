@@ -128,8 +128,8 @@ Public Class TdsSession
         _loginDb = db
         Try
             _engine = New SqlEngine(Me, db)
-        Catch ex As TdsError
-            WriteError(ex.Number, ex.Message, 14)
+        Catch ex As Exception
+            WriteError(If(TypeOf ex Is TdsError, CType(ex, TdsError).Number, 4060), ex.Message, 14)
             WriteDone(&HFD, 2, 0, 0)
             Return
         End Try
@@ -331,9 +331,9 @@ Public Class TdsSession
         _out.Write(BitConverter.GetBytes(count), 0, 8)
     End Sub
 
-    ''' <summary>Clears the "more" bit of the last DONE, or writes a final DONE when there was none.</summary>
+    ''' <summary>Clears the "more" bit of the last DONE, or writes a final DONE when other tokens follow it.</summary>
     Private Sub FinishDone(type As Byte)
-        If _lastDoneStatus < 0 Then WriteDone(type, 0, 0, 0)
+        If _lastDoneStatus < 0 OrElse _out.Length > _lastDoneStatus + 12 Then WriteDone(type, 0, 0, 0)
         Dim buf = _out.GetBuffer()
         buf(CInt(_lastDoneStatus)) = CByte(buf(CInt(_lastDoneStatus)) And &HFE)
     End Sub

@@ -19,7 +19,7 @@ Public Class WizardDriver
 
     ''' <summary>A fresh database on the stand-in, signed in as admin; returns the module's root work item.</summary>
     Public Shared Function Start(ByVal database As String) As WorkItem
-        Security.Connection = New TorreTo.Data.Connectivity.Connection(TestDatabase.Create(database))
+        Security.Connection = New TorreTo.Data.Connectivity.Connection(TestDatabase.Create(database & Date.Now.Ticks.ToString()))
         Assert.True(Security.Login("admin", "admin"))
         Dim root As New WorkItem()
         root.Services.AddNew(Of CyvoFen.MELVAVEL.ConceptService)()
@@ -37,6 +37,13 @@ Public Class WizardDriver
         Dim service As CyvoFen.MELVAVEL.ConceptService = root.Services.Get(Of CyvoFen.MELVAVEL.ConceptService)()
         service.CurrentConcept = service.Concepts(name)
         Return service.CurrentConcept
+    End Function
+
+    Public Shared Function NewSite(ByVal concept As Concept) As Site
+        Dim site As Site = concept.CreateSite("Main street", "1")
+        site.Save(True)
+        concept.LoadSites(False)
+        Return site
     End Function
 
     ''' <summary>Opens an AeroWizard at a start page with the session given, as the commands do, and runs the steps on it.</summary>

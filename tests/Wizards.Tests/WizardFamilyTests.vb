@@ -120,6 +120,25 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub TaxTierTurnedOffFromManage()
+        Dim root = WizardDriver.Start("WizardsTaxTierOff")
+        Dim concept = WizardDriver.NewConcept(root, "Tax off concept")
+        Dim tier = concept.CreateTaxTier("County", True)
+        tier.Description = "County taxes"
+        tier.Save(True)
+
+        WizardDriver.Run(New TaxTierWizardCommand("LaunchTaxTiersWizardModify", root),
+            Sub(w)
+                w.Click(concept.TaxTiers.Single(Function(t) t.Name = "County"))
+                Assert.IsType(Of TaxTierSelectModifyAction)(w.Page)
+                w.Click("cmdTurnOnOff")
+                w.Click("cmdTurnTaxTierOnOff")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers] WHERE TaxTierName = @p0 AND Disabled = 1", "County"))
+    End Sub
+
+    <Fact>
     Public Sub DiscountTierWizardSavesTierAndLevels()
         Dim root = WizardDriver.Start("WizardsDiscountTier")
         WizardDriver.NewConcept(root, "Discount concept")
@@ -163,6 +182,94 @@ Public Class WizardFamilyTests
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxRateTiers.TaxRates] r INNER JOIN [MELVAVEL.TaxRateTiers] t ON t.TaxRateTierId = r.TaxRateTierId WHERE t.TaxRateTierName = @p0 AND r.TaxRateValue = 7.25", "County"))
+    End Sub
+
+    <Fact>
+    Public Sub PriceTierGroupWizardSavesGroupAndTier()
+        Dim root = WizardDriver.Start("WizardsPriceTierGroup")
+        WizardDriver.NewConcept(root, "Price tier concept")
+
+        WizardDriver.Run(New PriceTierCommands("PriceTiersWizard", root),
+            Sub(w)
+                w.Click("cmdAddPriceTierGroup")
+                w.Click("cmdCreateBlankPriceTierGroup")
+                w.Type("txtPriceTierName", "Regions")
+                w.Type("txtPriceTierDescription", "Regional prices")
+                w.Next()
+                w.Click("cmdAddPriceTier")
+                w.Click("cmdCreateBlankPriceTier")
+                w.Type("txtPriceTierName", "North")
+                w.Type("txtPriceTierDescription", "Northern sites")
+                w.Next()
+                Assert.IsType(Of PriceTierSelectSiteSubscription)(w.Page)
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PriceTiers] t INNER JOIN [MELVAVEL.PriceTierGroups] g ON g.PriceTierGroupId = t.PriceTierGroupId WHERE g.PriceTierGroupName = @p0 AND t.PriceTierName = @p1", "Regions", "North"))
+    End Sub
+
+    <Fact>
+    Public Sub ScreenTierGroupWizardSavesGroupAndTiers()
+        Dim root = WizardDriver.Start("WizardsScreenTierGroup")
+        WizardDriver.NewConcept(root, "Screen tier concept")
+
+        WizardDriver.Run(New ScreenTierGroupCommands("ScreenTierGroupWizardAdd", root),
+            Sub(w)
+                w.Type("txtName", "Day parts")
+                w.Type("txtDescription", "Screens by day part")
+                w.Next()
+                w.Find(Of DataGridView)("dgvScreenTiers").Rows.Add("Breakfast", "Morning screens", False, Nothing)
+                w.Next()
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ScreenTiers] t INNER JOIN [MELVAVEL.ScreenTierGroups] g ON g.ScreenTierGroupId = t.ScreenTierGroupId WHERE g.ScreenTierGroupName = @p0 AND t.ScreenTierName = @p1", "Day parts", "Breakfast"))
+    End Sub
+
+    <Fact>
+    Public Sub LanguageWizardSavesLanguage()
+        Dim root = WizardDriver.Start("WizardsLanguage")
+        WizardDriver.NewConcept(root, "Language concept")
+
+        WizardDriver.Run(New LanguageWizardCommand("LaunchLanguagesWizard", root),
+            Sub(w)
+                w.Click("cmdAddLanguage")
+                w.Click("cmdCreateBlankLanguage")
+                w.Type("txtLanguageName", "French")
+                w.Type("txtLanguageDescription", "Menus in French")
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Languages] WHERE LanguageName = @p0", "French"))
+    End Sub
+
+    <Fact>
+    Public Sub ScreenWizardSavesScreen()
+        Dim root = WizardDriver.Start("WizardsScreen")
+        WizardDriver.NewConcept(root, "Screen concept")
+
+        WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizard", root),
+            Sub(w)
+                w.Click("cmdAddScreen")
+                w.Click("cmdMenuScreen")
+                w.Click("cmdCreateScreenFromScratch")
+                w.Type("txtScreenName", "Lunch")
+                w.Type("txtScreenDescription", "Lunch items")
+                w.Next()
+                Console.WriteLine("DBG " & w.Page.GetType().Name)
+                w.Next()
+                Console.WriteLine("DBG " & w.Page.GetType().Name)
+                w.Next()
+                Console.WriteLine("DBG " & w.Page.GetType().Name)
+                w.Next()
+                Console.WriteLine("DBG " & w.Page.GetType().Name)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens] WHERE ScreenName = @p0", "Lunch"))
     End Sub
 
     <Fact>
@@ -244,6 +351,46 @@ Public Class WizardFamilyTests
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ModifierGroups.Buttons] b INNER JOIN [MELVAVEL.ModifierGroups] g ON g.ModifierGroupId = b.ModifierGroupId WHERE g.ModifierGroupName = @p0 AND b.ButtonId = @p1", "Toppings", cheese.ID))
+    End Sub
+
+    <Fact>
+    Public Sub ProjectWizardSavesProjectWithItsSite()
+        Dim root = WizardDriver.Start("WizardsProject")
+        Dim site = WizardDriver.NewSite(WizardDriver.NewConcept(root, "Project concept"))
+
+        WizardDriver.Run(New ProjectWizardCommand("LaunchProjectWizard", root),
+            Sub(w)
+                w.Click("cmdAddProject")
+                w.Click("cmdCreateBlankGroup")
+                w.Type("txtProjectName", "Spring menu")
+                w.Type("txtProjectDescription", "Spring roll-out")
+                w.Next()
+                CType(w.Find(Of DataGridView)("dgvSearchResults").DataSource, DataView).Table.Rows(0)("AssociateProject") = True
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Projects.Sites] s INNER JOIN [MELVAVEL.Projects] p ON p.ProjectId = s.ProjectId WHERE p.ProjectName = @p0 AND s.SiteId = @p1", "Spring menu", site.ID))
+    End Sub
+
+    <Fact>
+    Public Sub SiteGroupWizardSavesGroupWithItsSite()
+        Dim root = WizardDriver.Start("WizardsSiteGroup")
+        Dim site = WizardDriver.NewSite(WizardDriver.NewConcept(root, "Site group concept"))
+
+        WizardDriver.Run(New SiteGroupCommands("SiteGroupWizard", root),
+            Sub(w)
+                w.Click("cmdAddSiteGroup")
+                w.Click("cmdCreateBlankSiteGroup")
+                w.Type("txtSiteGroupName", "Downtown")
+                w.Type("txtSiteGroupDescription", "Downtown sites")
+                w.Next()
+                CType(w.Find(Of DataGridView)("dgvSearchResults").DataSource, DataView).Table.Rows(0)("AssociateSiteGroup") = True
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Groups.Sites] s INNER JOIN [MELVAVEL.Groups] g ON g.GroupId = s.GroupId WHERE g.GroupName = @p0 AND s.SiteId = @p1", "Downtown", site.ID))
     End Sub
 
     Private Shared Function NewItem(ByVal concept As Cyvofen.MELVAVEL.DataObjects.Concept, ByVal name As String, ByVal number As Integer) As Cyvofen.MELVAVEL.DataObjects.Item
