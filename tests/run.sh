@@ -10,7 +10,7 @@ server_pid=""
 server_dll=$(ls stubs/SqlServer/bin/Debug/SqlServer.dll 2>/dev/null || true)
 if [ -n "$server_dll" ]; then
   data=$(mktemp -d)
-  dotnet "$server_dll" --port "$SQLSERVER_PORT" --data "$data" > "$data/server.log" 2>&1 &
+  dotnet "$server_dll" --port "$SQLSERVER_PORT" --data "$data" > "${SQLSERVER_LOG:-$data/server.log}" 2>&1 &
   server_pid=$!
   for _ in $(seq 1 50); do (echo > /dev/tcp/127.0.0.1/$SQLSERVER_PORT) 2>/dev/null && break; sleep 0.2; done
 fi

@@ -11,7 +11,7 @@ Public Class DeploymentHistoryProcessing
 
     Public Sub ProcessDeploymentHistory(ByVal concept As Concept, ByVal deploymentDate As Date, ByVal effectiveDate As Date, ByVal deploymentType As String, ByVal reason As String, ByVal items As ItemExport, Optional ByVal screens As ScreenExport = Nothing)
         Dim h As MELVAVELDeploymentHistory = NewHistory(concept, deploymentDate, effectiveDate, deploymentType, reason)
-        For Each site As Site In items.ExportedSites
+        For Each site As Site In items.SiteList
             If items.ItemExports.ContainsKey(site.ID) Then
                 For Each i As PosiMenuItem In items.ItemExports(site.ID)
                     h.MELVAVELDeploymentHistorySiteMenuItems.Add(ForSite(New MELVAVELDeploymentHistorySiteMenuItems With {.DeploymentMenuItemId = Guid.NewGuid, .MELVAVELDeploymentHistoryMenuItem = Copy(i, New MELVAVELDeploymentHistoryMenuItem With {.DeploymentMenuItemId = Guid.NewGuid})}, h, concept, site))
@@ -31,7 +31,7 @@ Public Class DeploymentHistoryProcessing
                 h.MELVAVELDeploymentHistorySiteOrderScreens.Add(ForSite(siteScreens, h, concept, site))
             End If
         Next
-        h.TotalSitesDeployed = items.ExportedSites.Count
+        h.TotalSitesDeployed = items.SiteList.Count
         Send(concept, h)
     End Sub
 

@@ -55,7 +55,7 @@ Public Class DeploymentProcessExport
     Private ReadOnly Property ScreenExporter() As ScreenExport
         Get
             If Not Frame.WizardSession.Contains("ScreenExporter") Then
-                Frame.WizardSession("ScreenExporter") = New ScreenExport() With {.FileName = Frame.WizardSession("DataFile"), .Concept = Concept, .BuildPath = BuildPath, .ExportAllModifiers = (.ExportAllModifiers = CBool(Frame.WizardSession("ExportAllModifiers"))), .IncludeNTags = Concept.IncludeNTags}
+                Frame.WizardSession("ScreenExporter") = New ScreenExport() With {.FileName = Frame.WizardSession("DataFile"), .Concept = Concept, .BuildPath = BuildPath, .ExportAllModifiers = CBool(Frame.WizardSession("ExportAllModifiers")), .IncludeNTags = Concept.IncludeNTags}
             End If
             Return Frame.GetSession(Of ScreenExport)("ScreenExporter")
         End Get

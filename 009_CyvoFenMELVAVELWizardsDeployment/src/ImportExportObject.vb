@@ -36,13 +36,7 @@ Public MustInherit Class ImportExportObject
         End Set
     End Property
 
-    Protected ReadOnly Property SiteList As List(Of Site)
-        Get
-            Return m_SiteList
-        End Get
-    End Property
-
-    Friend ReadOnly Property ExportedSites As List(Of Site)
+    Protected Friend ReadOnly Property SiteList As List(Of Site)
         Get
             Return m_SiteList
         End Get

@@ -272,6 +272,7 @@ Public Class SqlEngine
 
     Private Sub Simple(t As List(Of Tok))
         If t.Count = 0 Then Return
+        If t(0).Is("SELECT") OrElse t(0).Is("INSERT") Then t = AliasColumns(t)
         Select Case t(0).Upper
             Case "SELECT" : SelectStmt(t)
             Case "INSERT"
@@ -326,16 +327,33 @@ Public Class SqlEngine
         End If
         Dim hints As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         For Each item In SplitTop(t, k, ClauseEnd(t, k))
-            If item.Count > 3 AndAlso (item(0).Is("CAST") OrElse item(0).Is("CONVERT")) AndAlso item(1).Is("(") Then
-                Dim j = Match(item, 1)
-                If j < item.Count - 1 Then
-                    Dim typeAt = If(item(0).Is("CAST"), LastTopAs(item, 2, j) + 1, 2)
-                    hints(item(item.Count - 1).Text) = item(typeAt).Text.ToLowerInvariant()
-                End If
+            If item.Count >= 2 AndAlso item.Count <= 3 AndAlso item(0).Kind = TK.Num Then hints(item(item.Count - 1).Text) = If(item(0).Text.Contains("."), "decimal", "int")
+            If item.Count < 4 OrElse Not item(1).Is("(") OrElse Match(item, 1) = item.Count - 1 Then Continue For
+            If item(0).Is("CAST") OrElse item(0).Is("CONVERT") Then
+                Dim typeAt = If(item(0).Is("CAST"), LastTopAs(item, 2, Match(item, 1)) + 1, 2)
+                hints(item(item.Count - 1).Text) = item(typeAt).Text.ToLowerInvariant()
+            ElseIf {"ISNULL", "COALESCE", "MAX", "MIN"}.Contains(item(0).Upper) AndAlso Not item(3).Is("(") Then
+                ' ISNULL(x.Col, ...) and MAX(Col) keep the declared type of Col
+                Dim type As String = Nothing
+                If ColumnTypes().TryGetValue(If(item(3).Is("."), item(4), item(2)).Text, type) AndAlso type <> "" Then hints(item(item.Count - 1).Text) = type
             End If
         Next
         Query(Translate(t, 0, t.Count), hints)
     End Sub
+
+    Private Shared ReadOnly SchemaTypes As New Concurrent.ConcurrentDictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
+
+    ''' <summary>Declared type of each column name in the database ("" where tables disagree).</summary>
+    Private Function ColumnTypes() As Dictionary(Of String, String)
+        Return SchemaTypes.GetOrAdd(Db, Function(k)
+                                            Dim d As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                                            For Each r In Rows("SELECT p.name, lower(p.type) FROM main.sqlite_master m, pragma_table_info(m.name) p WHERE m.type = 'table'")
+                                                Dim old As String = Nothing
+                                                d(CStr(r(0))) = If(d.TryGetValue(CStr(r(0)), old) AndAlso old <> CStr(r(1)), "", CStr(r(1)))
+                                            Next
+                                            Return d
+                                        End Function)
+    End Function
 
     Private Sub UpdateStmt(t As List(Of Tok))
         Dim s = FindTop(t, 1, "SET"), f = FindTop(t, s + 1, "FROM"), w = FindTop(t, s + 1, "WHERE")
@@ -370,6 +388,37 @@ Public Class SqlEngine
             Dml("DELETE FROM " & Q(table) & " WHERE rowid IN (SELECT " & Q(target) & ".rowid FROM " & Translate(t, f + 1, t.Count) & ")")
         End If
     End Sub
+
+    ''' <summary>
+    ''' Gives each select-list item of the form x.Col the alias Col, so that ORDER BY Col means that
+    ''' output column (as on SQL Server) and not an ambiguous table column.
+    ''' </summary>
+    Private Shared Function AliasColumns(t As List(Of Tok)) As List(Of Tok)
+        Dim r As New List(Of Tok)(t)
+        For s = r.Count - 1 To 0 Step -1
+            If Not r(s).Is("SELECT") Then Continue For
+            Dim i = s + 1
+            If i < r.Count AndAlso (r(i).Is("DISTINCT") OrElse r(i).Is("ALL")) Then i += 1
+            If i + 1 < r.Count AndAlso r(i).Is("TOP") Then i = If(r(i + 1).Is("("), Match(r, i + 1) + 1, i + 2)
+            Dim items As New List(Of Integer) From {i}
+            Dim depth = 0
+            While i < r.Count
+                If r(i).Is("(") Then depth += 1
+                If r(i).Is(")") Then depth -= 1
+                If depth < 0 OrElse depth = 0 AndAlso {"FROM", "WHERE", "GROUP", "ORDER", "UNION", "INTO", "HAVING", "EXCEPT", "INTERSECT"}.Contains(r(i).Upper) Then Exit While
+                If depth = 0 AndAlso r(i).Is(",") Then items.Add(i + 1)
+                i += 1
+            End While
+            items.Add(i + 1)
+            For k = items.Count - 2 To 0 Step -1
+                Dim a = items(k), b = items(k + 1) - 1
+                If b - a = 3 AndAlso r(a).Kind <> TK.Sym AndAlso r(a).Kind <> TK.Var AndAlso r(a + 1).Is(".") AndAlso (r(a + 2).Kind = TK.Word OrElse r(a + 2).Kind = TK.Quoted) Then
+                    r.InsertRange(b, {New Tok(TK.Word, "AS"), New Tok(TK.Quoted, r(a + 2).Text)})
+                End If
+            Next
+        Next
+        Return r
+    End Function
 
     ''' <summary>Finds the table behind an alias (or name) among FROM-clause tokens.</summary>
     Private Shared Function ResolveAlias(all As List(Of Tok), a As Integer, b As Integer, target As String) As String
@@ -411,9 +460,9 @@ Public Class SqlEngine
         If t.Count < 3 OrElse t(1).Kind <> TK.Var Then Return ' SET NOCOUNT ON and other options
         Dim name = t(1).Text
         If Not _scope.Vars.ContainsKey(name) Then Throw New TdsError(137, "Must declare the scalar variable """ & name & """.")
-        Dim v = Evaluate(t, 3, t.Count)
+        Dim v = Evaluate(t, If(t(2).Is("="), 3, 4), t.Count)
         Select Case t(2).Text
-            Case "+" : v = Scalar("SELECT @a + @b", _scope.Vars(name), v)
+            Case "+" : v = Scalar(If(_scope.IsText(name), "SELECT @a || @b", "SELECT @a + @b"), _scope.Vars(name), v)
             Case "-" : v = Scalar("SELECT @a - @b", _scope.Vars(name), v)
         End Select
         _scope.Set(name, v)
@@ -564,6 +613,7 @@ Public Class SqlEngine
 
     Private Sub Ddl(t As List(Of Tok))
         Dim verb = t(0).Upper, what = t(1).Upper
+        SchemaTypes.Clear()
         If what = "PROC" Then what = "PROCEDURE"
         Select Case verb & " " & what
             Case "CREATE TABLE"

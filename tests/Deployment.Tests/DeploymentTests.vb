@@ -97,12 +97,16 @@ Public Class DeploymentTests
     <Fact>
     Public Sub ExportToPathWritesEachSitesFiles()
         Dim c As Concept = NewConcept("Export to path", "0101")
+        ' On no button: only exported because the export-method page asks for all modifiers.
+        c.ModifierGroups.Add(c.CreateModifierGroup("Toppings"))
+        Assert.True(c.Save(True))
         Dim folder As String = TempFolder()
         Dim session As Hashtable = Deploy(c, c.Sites(0), "DeployAll", "ExportToPath", True, "DataFolder", folder)
         Assert.True(Errors(session) = "", Errors(session))
         Dim screens As String = IO.File.ReadAllText(IO.Path.Combine(folder, "0101", "Screens.xml"))
         Assert.Contains("<Title>Burgers</Title>", screens)
         Assert.Contains("<MenuTitle>Lunch</MenuTitle>", screens)
+        Assert.Contains("<Title>Toppings</Title>", screens)
         Dim items As Xml.XmlDocument = New Xml.XmlDocument
         items.Load(IO.Path.Combine(folder, "0101", ItemExport.ItemFileName))
         Assert.Equal("4.75", items.SelectSingleNode("IndataDbf/MenuItem[ItemNumber='101']/Price1").InnerText)

@@ -26,13 +26,14 @@ Public Class WizardDriver
         Return root
     End Function
 
-    ''' <summary>Saves a concept with one price level and one major and minor category, and makes it current.</summary>
+    ''' <summary>Saves a concept with one price level, major and minor category and cost center, and makes it current.</summary>
     Public Shared Function NewConcept(ByVal root As WorkItem, ByVal name As String) As Concept
         Dim c As New Concept With {.Name = name, .Description = name}
         c.PriceLevels.Add(c.CreatePriceLevel("Regular", 1))
         Dim major As MajorCategory = c.CreateMajorCategory("Food", 1, 0, 0)
         c.MajorCategories.Add(major)
         major.MinorCategories.Add(major.CreateMinorCategory("Entrees", 1, 0, 0))
+        c.CostCenters.Add(c.CreateCostCenter("Kitchen", 0, 0)).Number = 1
         c.Save(True)
         Dim service As CyvoFen.MELVAVEL.ConceptService = root.Services.Get(Of CyvoFen.MELVAVEL.ConceptService)()
         service.CurrentConcept = service.Concepts(name)

@@ -249,7 +249,12 @@ Public Class WizardFamilyTests
     <Fact>
     Public Sub ScreenWizardSavesScreen()
         Dim root = WizardDriver.Start("WizardsScreen")
-        WizardDriver.NewConcept(root, "Screen concept")
+        Dim concept = WizardDriver.NewConcept(root, "Screen concept")
+        Dim group = concept.CreateScreenTierGroup()
+        group.Name = "Day parts"
+        group.Description = "Screens by day part"
+        group.AppendScreenTier("Breakfast")
+        group.Save(True)
 
         WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizard", root),
             Sub(w)
@@ -259,17 +264,45 @@ Public Class WizardFamilyTests
                 w.Type("txtScreenName", "Lunch")
                 w.Type("txtScreenDescription", "Lunch items")
                 w.Next()
-                Console.WriteLine("DBG " & w.Page.GetType().Name)
                 w.Next()
-                Console.WriteLine("DBG " & w.Page.GetType().Name)
+                Assert.IsType(Of ScreenSelectScreenTierGroup)(w.Page)
+                w.Find(Of ComboBox)("cmbScreenTierGroups").SelectedIndex = 0
                 w.Next()
-                Console.WriteLine("DBG " & w.Page.GetType().Name)
                 w.Next()
-                Console.WriteLine("DBG " & w.Page.GetType().Name)
                 w.Click("cmdSave")
             End Sub)
 
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens] WHERE ScreenName = @p0", "Lunch"))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens] WHERE ScreenName = @p0 AND ScreenTierGroupId = @p1", "Lunch", group.ID))
+    End Sub
+
+    <Fact>
+    Public Sub MenuWizardSavesMenuRefusingAMissingProject()
+        Dim root = WizardDriver.Start("WizardsMenu")
+        Dim concept = WizardDriver.NewConcept(root, "Menu concept")
+        Dim project = concept.CreateProject("Spring menu")
+        project.Description = "Spring roll-out"
+        project.Save(True)
+
+        WizardDriver.Run(New MenuWizardCommand("LaunchMenuWizard", root),
+            Sub(w)
+                w.Click("cmdAddMenu")
+                w.Click("cmdCreateNewMenu")
+                w.Type("txtMenuName", "Dinner")
+                w.Type("txtMenuDescription", "Dinner menu")
+                w.Next()
+                w.Type("txtMenuNumber", "5")
+                Do Until TypeOf w.Page Is ProjectSelectProjectSubscription
+                    w.Next()
+                Loop
+                w.Find(Of ComboBox)("cmbProjects").SelectedIndex = -1
+                w.Next()
+                Assert.True(w.Find(Of Label)("lblErrorMessage").Visible)
+                w.Find(Of ComboBox)("cmbProjects").SelectedIndex = 0
+                w.Next()
+                w.Click("cmdSaveMenu")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Menus] WHERE MenuName = @p0 AND MenuNumber = 5", "Dinner"))
     End Sub
 
     <Fact>
