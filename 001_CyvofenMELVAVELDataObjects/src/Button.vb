@@ -91,7 +91,7 @@ Public Class Button
         Transaction
         VisualComp
         Yellow
-        None
+        None = -1
         Initiate
         Contract
         Terminate

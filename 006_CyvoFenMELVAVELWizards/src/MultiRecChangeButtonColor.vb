@@ -134,19 +134,18 @@ Public Class MultiRecChangeButtonColor
                 .Rows.Add(oNewRow)
             Next
         End With
-        dgvButtonList.DataSource = oButtonItems
-
         dgvButtonList.Columns("ButtonName").DataPropertyName = "ButtonName"
         dgvButtonList.Columns("ButtonDescription").DataPropertyName = "ButtonDescription"
         dgvButtonList.Columns("ItemNumber").DataPropertyName = "ItemNumber"
         dgvButtonList.Columns("ItemName").DataPropertyName = "ItemName"
         dgvButtonList.Columns("ItemDescription").DataPropertyName = "ItemDescription"
         dgvButtonList.Columns("ItemId").DataPropertyName = "ItemId"
+        ' Bound after the names are set, so the designer's six columns take the table's values
+        ' (Mono binds no column whose name is set later, and a second entry binds them anyway).
+        dgvButtonList.DataSource = oButtonItems
 
-        ' Columns from index 5 to 11 are hidden: the hidden ItemId column and the columns that
-        ' binding to the table appends after the designer's six. The loop assumes exactly 12
-        ' columns, and Columns(i) throws if there are fewer.
-        For i As Integer = 5 To 11
+        ' From index 5 on: the hidden ItemId column and any column binding appends after it.
+        For i As Integer = 5 To dgvButtonList.Columns.Count - 1
             dgvButtonList.Columns(i).Visible = False
         Next
 

@@ -14,15 +14,18 @@ Public Class DeploymentHistoryProcessing
         For Each site As Site In items.SiteList
             If items.ItemExports.ContainsKey(site.ID) Then
                 For Each i As PosiMenuItem In items.ItemExports(site.ID)
-                    h.MELVAVELDeploymentHistorySiteMenuItems.Add(ForSite(New MELVAVELDeploymentHistorySiteMenuItems With {.DeploymentMenuItemId = Guid.NewGuid, .MELVAVELDeploymentHistoryMenuItem = Copy(i, New MELVAVELDeploymentHistoryMenuItem With {.DeploymentMenuItemId = Guid.NewGuid})}, h, concept, site))
+                    Dim id As Guid = Guid.NewGuid
+                    h.MELVAVELDeploymentHistorySiteMenuItems.Add(ForSite(New MELVAVELDeploymentHistorySiteMenuItems With {.DeploymentMenuItemId = id, .MELVAVELDeploymentHistoryMenuItem = Copy(i, New MELVAVELDeploymentHistoryMenuItem With {.DeploymentMenuItemId = id})}, h, concept, site))
                 Next
             End If
             If screens IsNot Nothing AndAlso screens.SiteExports.ContainsKey(site.ID) Then
                 For Each i As PosiMenuItem In screens.ItemExports(site.ID)
-                    h.MELVAVELDeploymentHistorySiteItemUpdates.Add(ForSite(New MELVAVELDeploymentHistorySiteItemUpdates With {.DeploymentItemUpdateId = Guid.NewGuid, .MELVAVELDeploymentHistoryItemUpdate = Copy(i, New MELVAVELDeploymentHistoryItemUpdate With {.DeploymentItemUpdateId = Guid.NewGuid})}, h, concept, site))
+                    Dim id As Guid = Guid.NewGuid
+                    h.MELVAVELDeploymentHistorySiteItemUpdates.Add(ForSite(New MELVAVELDeploymentHistorySiteItemUpdates With {.DeploymentItemUpdateId = id, .MELVAVELDeploymentHistoryItemUpdate = Copy(i, New MELVAVELDeploymentHistoryItemUpdate With {.DeploymentItemUpdateId = id})}, h, concept, site))
                 Next
                 For Each m As POSitouch.Menu In screens.SiteExports(site.ID).UpdateMenus
-                    h.MELVAVELDeploymentHistorySiteMenus.Add(ForSite(New MELVAVELDeploymentHistorySiteMenus With {.DeploymentMenuId = Guid.NewGuid, .MELVAVELDeploymentHistoryMenu = Copy(m, New MELVAVELDeploymentHistoryMenu With {.DeploymentMenuId = Guid.NewGuid, .OrderScreens = m.OrderScreen})}, h, concept, site))
+                    Dim id As Guid = Guid.NewGuid
+                    h.MELVAVELDeploymentHistorySiteMenus.Add(ForSite(New MELVAVELDeploymentHistorySiteMenus With {.DeploymentMenuId = id, .MELVAVELDeploymentHistoryMenu = Copy(m, New MELVAVELDeploymentHistoryMenu With {.DeploymentMenuId = id, .OrderScreens = m.OrderScreen})}, h, concept, site))
                 Next
                 Dim siteScreens As New MELVAVELDeploymentHistorySiteOrderScreens With {.DeploymentOrderScreenId = Guid.NewGuid, .MELVAVELDeploymentHistoryOrderScreens = New List(Of MELVAVELDeploymentHistoryOrderScreen)}
                 For Each os As POSitouch.OrderScreen In screens.SiteExports(site.ID).NewScreens
@@ -67,8 +70,9 @@ Public Class DeploymentHistoryProcessing
     Private Sub AddTaxRates(ByVal h As MELVAVELDeploymentHistory, ByVal concept As Concept, ByVal site As Site)
         If site.TaxRateTier Is Nothing Then Return
         For Each rate As TaxRate In site.TaxRateTier.TaxRates
-            h.MELVAVELDeploymentHistorySiteTaxRates.Add(ForSite(New MELVAVELDeploymentHistorySiteTaxRates With {.DeploymentTaxRateId = Guid.NewGuid, .MELVAVELDeploymentHistoryTaxRate = New MELVAVELDeploymentHistoryTaxRate With {
-                .DeploymentTaxRateId = Guid.NewGuid, .TaxRateId = rate.ID, .TaxRateTierId = site.TaxRateTier.ID, .Name = rate.Name, .Description = rate.Description, .TaxRateNumber = rate.TaxRateNumber, .Rate = rate.TaxRateValue}}, h, concept, site))
+            Dim id As Guid = Guid.NewGuid
+            h.MELVAVELDeploymentHistorySiteTaxRates.Add(ForSite(New MELVAVELDeploymentHistorySiteTaxRates With {.DeploymentTaxRateId = id, .MELVAVELDeploymentHistoryTaxRate = New MELVAVELDeploymentHistoryTaxRate With {
+                .DeploymentTaxRateId = id, .TaxRateId = rate.ID, .TaxRateTierId = site.TaxRateTier.ID, .Name = rate.Name, .Description = rate.Description, .TaxRateNumber = rate.TaxRateNumber, .Rate = rate.TaxRateValue}}, h, concept, site))
         Next
     End Sub
 

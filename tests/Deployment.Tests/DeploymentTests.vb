@@ -98,8 +98,7 @@ Public Class DeploymentTests
     Public Sub ExportToPathWritesEachSitesFiles()
         Dim c As Concept = NewConcept("Export to path", "0101")
         ' On no button: only exported because the export-method page asks for all modifiers.
-        c.ModifierGroups.Add(c.CreateModifierGroup("Toppings"))
-        Assert.True(c.Save(True))
+        Assert.True(c.ModifierGroups.Add(c.CreateModifierGroup("Toppings")).Save(True))
         Dim folder As String = TempFolder()
         Dim session As Hashtable = Deploy(c, c.Sites(0), "DeployAll", "ExportToPath", True, "DataFolder", folder)
         Assert.True(Errors(session) = "", Errors(session))

@@ -10,6 +10,8 @@ Public Class Behind
     Public Shared ReadOnly Root As New WorkItem
     Public Shared ReadOnly Shell As Office2007Shell
     Public Shared ReadOnly Base As BaseWorkItem
+    ''' <summary>Closes any dialog that no test answers.</summary>
+    Public Shared ReadOnly Unexpected As New Dialogs
 
     Shared Sub New()
         Settings.FileName = Path.Combine(Path.GetTempPath(), "h6settings" & Guid.NewGuid().ToString("N") & ".xml")
@@ -57,6 +59,17 @@ Public Class Behind
         Return Nothing
     End Function
 
+    ''' <summary>Calls a control's protected On... method, as the control does on user input.</summary>
+    Public Shared Sub Raise(target As Object, method As String, e As EventArgs)
+        Dim m As Reflection.MethodInfo = Nothing
+        Dim t As Type = target.GetType()
+        Do While m Is Nothing
+            m = t.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        Loop
+        m.Invoke(target, {e})
+    End Sub
+
     ''' <summary>Runs the command of a module work item with the arguments a caller gives it.</summary>
     Public Shared Sub Execute(command As String, ParamArray args() As Object)
         Base.Commands(command).Execute(args)
@@ -76,15 +89,19 @@ Public Class Dialogs
     Implements IDisposable
     Private ReadOnly m_Timer As New Timer With {.Interval = 200}
     Private ReadOnly m_Answers As Queue(Of Object)
+    Private ReadOnly m_Previous As Dialogs = s_Active
+    Private Shared s_Active As Dialogs
     Public ReadOnly Seen As New List(Of String)
 
     Public Sub New(ParamArray answers() As Object)
+        s_Active = Me
         m_Answers = New Queue(Of Object)(answers)
         AddHandler m_Timer.Tick, AddressOf Answer
         m_Timer.Start()
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
+        If s_Active IsNot Me Then Return
         Dim f As Form = Windows.Forms.Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
         If f Is Nothing Then Return
         If Seen.LastOrDefault() <> f.Text Then Seen.Add(f.Text)
@@ -110,6 +127,7 @@ Public Class Dialogs
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        s_Active = m_Previous
         m_Timer.Dispose()
     End Sub
 End Class

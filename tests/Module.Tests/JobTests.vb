@@ -9,9 +9,8 @@ Public Class JobTests
     <Fact>
     Public Sub SetActiveConceptStoresTheChoiceAndShowsIt()
         Dim menu As ToolStripMenuItem = Behind.Menu("Set Active Concept")
-        menu.ShowDropDown()
+        Behind.Raise(menu, "OnDropDownOpening", EventArgs.Empty)
         menu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Beta").PerformClick()
-        menu.HideDropDown()
         Assert.Equal("Beta", Behind.Concepts.CurrentConcept.Name)
         Assert.Equal("1", TorreTo.Shell.Common.Settings.Load("CurrentConcept").Rows(0)(0).ToString)
         Assert.Contains("Active Concept: Beta", Behind.Find(Of StatusStrip)(Behind.Shell).Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
@@ -26,8 +25,7 @@ Public Class JobTests
         Dim pane As ConceptNavPane = Behind.Find(Of ConceptNavPane)(Behind.Shell)
         Dim tree As TreeView = CType(pane.Controls.Find("tvConcept", True)(0), TreeView)
         Dim burgers As TreeNode = tree.Nodes("Projects").Nodes(0).Nodes("Items").Nodes("Food").Nodes("Burgers")
-        Dim onClick = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        onClick.Invoke(tree, {New TreeNodeMouseClickEventArgs(burgers, MouseButtons.Left, 1, 0, 0)})
+        Behind.Raise(tree, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(burgers, MouseButtons.Left, 1, 0, 0))
         Assert.Equal("Burger", Behind.View("MELVAVEL.ItemListView").Items.Cast(Of ListViewItem).Single().Text)
     End Sub
 

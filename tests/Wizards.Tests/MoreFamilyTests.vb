@@ -26,10 +26,17 @@ Public Class MoreFamilyTests
                 Assert.IsType(Of SiteEnterSiteNumber)(w.Page)
                 w.Type("txtSiteNumber", "2")
                 w.Next()
-                w.Type("txtAddress1", "1 Quay street")
+                w.Type("txtCity", "Portsmouth")
+                w.Type("txtState", "NH")
                 w.Next()
                 Assert.IsType(Of SiteEnterRelatedObjects)(w.Page)
+                For Each tier In {"shiftTier", "taxTier", "taxRateTier", "discountTier", "languageSelect"}
+                    w.Find(Of NamedObjectDropdown)(tier).SelectedIndex = 1
+                Next
                 w.Next()
+                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
+                w.Next()
+                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
                 w.Next()
                 w.Next()
                 w.Next()
@@ -40,17 +47,221 @@ Public Class MoreFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Sites] WHERE SiteName = @p0 AND SiteNumber = 2", "Harbour"))
     End Sub
 
-    ''' <summary>Saves one active tier of each kind a site must point at.</summary>
+    <Fact>
+    Public Sub WorkstationAndApplicationSavedFromManageSiteRefusingAnEmptyName()
+        Dim root = WizardDriver.Start("WizardsWorkstation")
+        Dim concept = WizardDriver.NewConcept(root, "Workstation concept")
+        concept.DIFSEnabled = True
+        WizardDriver.NewSite(concept)
+        SaveTiers(concept)
+
+        WizardDriver.Run(New SiteWizardCommand("LaunchSiteWizardModify", root),
+            Sub(w)
+                w.DoubleClick("dgvSearchResults", 0)
+                w.Click("cmdManageSiteTiers")
+                Assert.IsType(Of SiteManageWorkstations)(w.Page)
+                WizardDriver.Run(Sub() w.Click("cmdAdd"),
+                    Sub(pick)
+                        WizardDriver.Run(Sub() pick.Click("cmdAdd"),
+                            Sub(ws)
+                                ws.Type("txtName", "Till 1")
+                                ws.Type("txtDescription", "Front till")
+                                ws.Next()
+                                WizardDriver.Run(Sub() ws.Click("cmdAdd"),
+                                    Sub(app)
+                                        app.Type("txtName", "")
+                                        app.Type("txtDescription", "Point of sale")
+                                        app.Next()
+                                        Assert.IsType(Of ApplicationEnterName)(app.Page)
+                                        app.Type("txtName", "POS")
+                                        app.Next()
+                                        app.Click("cmdSave")
+                                    End Sub)
+                                CType(ws.Find(Of DataGridView)("dgvSearchResults").DataSource, DataView).Table.Rows(0)("AssociateApplication") = True
+                                ws.Next()
+                                ws.Click("cmdSave")
+                            End Sub)
+                    End Sub)
+                w.Next()
+                For Each tier In {"shiftTier", "taxTier", "taxRateTier", "discountTier", "languageSelect"}
+                    w.Find(Of NamedObjectDropdown)(tier).SelectedIndex = 1
+                Next
+                w.Next()
+                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
+                w.Next()
+                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
+                w.Next()
+                w.Next()
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Workstations] w INNER JOIN [MELVAVEL.Sites.Workstations] sw ON sw.WorkstationId = w.WorkstationId INNER JOIN [MELVAVEL.Sites] s ON s.SiteId = sw.SiteId WHERE w.WorkstationName = @p0 AND s.SiteNumber = 1", "Till 1"))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Workstations.Applications] wa INNER JOIN [MELVAVEL.Applications] a ON a.ApplicationId = wa.ApplicationId WHERE a.ApplicationName = @p0", "POS"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemWizardSavesItemRefusingAnEmptyName()
+        Dim root = WizardDriver.Start("WizardsItem")
+        Dim concept = WizardDriver.NewConcept(root, "Item concept")
+        concept.InventoryBreakpoint = 1000
+        SaveTiers(concept)
+
+        WizardDriver.Run(New ItemWizardCommand("LaunchItemWizardAdd", root),
+            Sub(w)
+                w.Click("cmdCreateNew")
+                w.Type("txtItemName", "")
+                w.Next()
+                Assert.IsType(Of ItemEnterName)(w.Page)
+                w.Type("txtItemName", "Burger")
+                w.Next()
+                w.Next()
+                w.Next()
+                w.Next()
+                Assert.IsType(Of ItemSelectPriceTierOption)(w.Page)
+                w.Click("cmdNo")
+                w.Click("cmdNo")
+                w.Type("txtItemNumber", "4.50")
+                w.Next()
+                w.Next()
+                w.Next()
+                w.Find(Of ComboBox)("cmbProjects").SelectedIndex = 0
+                Do Until TypeOf w.Page Is ItemSaveExit
+                    w.Next()
+                Loop
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] i INNER JOIN [MELVAVEL.Items.Prices] p ON p.ItemId = i.ItemId WHERE i.ItemName = @p0 AND p.ItemPrice = 4.5", "Burger"))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Projects.Items] p INNER JOIN [MELVAVEL.Items] i ON i.ItemId = p.ObjectId WHERE i.ItemName = @p0", "Burger"))
+    End Sub
+
+    <Fact>
+    Public Sub GlobalItemListSavesNewRowRefusingATakenNumber()
+        Dim root = WizardDriver.Start("WizardsGlobalItem")
+        Dim concept = WizardDriver.NewConcept(root, "Global concept")
+        concept.InventoryBreakpoint = 1000
+        SaveTiers(concept)
+        Dim burger As New GlobalItem With {.Name = "Burger", .Description = "Burger", .Number = 100}
+        burger.Save(True)
+
+        WizardDriver.Run(New ItemWizardCommand("LaunchItemWizard", root),
+            Sub(w)
+                w.Click("cmdManageGlobalItemList")
+                Dim grid = w.Find(Of DataGridView)("dgvGlobalItems")
+                CType(grid.DataSource, DataView).Table.Rows.Add(Nothing, "Fries", "French fries")
+                Dim row = grid.Rows.Count - 2
+                w.Edit("dgvGlobalItems", row, grid.Columns("GlobalItemNumber").Index, 100)
+                w.Next()
+                Assert.IsType(Of GlobalItemEnterMultiple)(w.Page)
+                w.Edit("dgvGlobalItems", row, grid.Columns("GlobalItemNumber").Index, 101)
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 101", "Fries"))
+    End Sub
+
+    <Fact>
+    Public Sub ButtonWizardSavesSalesButtonRefusingAnEmptyBitmapNumber()
+        Dim root = WizardDriver.Start("WizardsButton")
+        Dim concept = WizardDriver.NewConcept(root, "Button concept")
+        SaveTiers(concept)
+        Dim burger = SaveItem(concept, "Burger")
+
+        WizardDriver.Run(New ButtonWizardCommand("LaunchButtonWizard", root),
+            Sub(w)
+                w.Click("cmdAddButton")
+                w.Click("cmdCreateButtonFromScratch")
+                w.Click("cmdSellButton")
+                w.Find(Of DataGridView)("dgvSearchResults").Rows(0).Selected = True
+                w.Next()
+                w.Type("txtBitmapNumber", "")
+                w.Next()
+                Assert.IsType(Of MultiRecChangeButtonColor)(w.Page)
+                w.Type("txtBitmapNumber", "0")
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] WHERE ItemId = @p0 AND ButtonName = @p1", burger.ID, "Burger"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemTagWizardSavesTypeAndTagRefusingNoType()
+        Dim root = WizardDriver.Start("WizardsItemTag")
+        Dim concept = WizardDriver.NewConcept(root, "Tag concept")
+        concept.EnableItemTags = True
+
+        WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagsWizard", root),
+            Sub(w)
+                w.Click("cmdManageItemTags")
+                w.Next()
+                Assert.IsType(Of ItemTagEnterItemTagTypes)(w.Page)
+                w.Edit("dgvItemTagTypes", 0, 1, "Diet")
+                w.Next()
+                w.Find(Of ComboBox)("cmbItemTagType").SelectedIndex = 0
+                w.Edit("dgvItemTags", 0, 1, "Vegan")
+                w.Next()
+                Assert.IsType(Of ItemTagSaveExit)(w.Page)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTags] t INNER JOIN [MELVAVEL.ItemTagTypes] y ON y.ItemTagTypeId = t.ItemTagTypeId WHERE y.ItemTagTypeName = @p0 AND t.ItemTagName = @p1", "Diet", "Vegan"))
+    End Sub
+
+    <Fact>
+    Public Sub ItemTagAssignmentSavesTheTickedItem()
+        Dim root = WizardDriver.Start("WizardsItemTagItems")
+        Dim concept = WizardDriver.NewConcept(root, "Tag items concept")
+        SaveTiers(concept)
+        Dim burger = SaveItem(concept, "Burger")
+        Dim diet = concept.CreateItemTagType("Diet", 1)
+        diet.ItemTags.Add(diet.CreateItemTag("Vegan", 1))
+        concept.ItemTagTypes.Add(diet)
+        concept.SaveItemTagTypes()
+
+        WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagItemsWizardModify", root),
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                WizardDriver.WaitFor(Function() grid.Visible)
+                grid.Rows(0).Cells("ItemTag").Value = True
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", burger.ID, diet.ItemTags(0).ID))
+    End Sub
+
+    ''' <summary>Saves one active tier of each kind a site must point at, and a project.</summary>
     Private Shared Sub SaveTiers(ByVal concept As Concept)
         Dim shift = concept.CreateShiftTier("Shifts", True)
         Dim tax = concept.CreateTaxTier("Taxes", True)
         Dim rate = concept.CreateTaxRateTier("Rates", True)
         Dim discount = concept.CreateDiscountTier("Discounts", True)
         Dim language = concept.CreateLanguage("English")
-        For Each tier As Object In {shift, tax, rate, discount, language}
+        Dim prices = concept.CreatePriceTierGroup("Regions")
+        prices.AppendPriceTier("North")
+        Dim screens = concept.CreateScreenTierGroup()
+        screens.Name = "Day parts"
+        screens.AppendScreenTier("Breakfast")
+        Dim project = concept.CreateProject("Spring menu")
+        For Each tier As Object In {shift, tax, rate, discount, language, prices, screens, project}
             tier.Description = tier.Name
             tier.Save(True)
         Next
     End Sub
+
+    ''' <summary>Saves an item numbered 100 in the concept's first categories and project.</summary>
+    Private Shared Function SaveItem(ByVal concept As Concept, ByVal name As String) As Item
+        Dim item = concept.CreateItem(name)
+        item.Name = name
+        item.Number = 100
+        item.MajorCategory = concept.MajorCategories(0)
+        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
+        item.Project = concept.Projects(0)
+        item.Save(True)
+        Return item
+    End Function
 
 End Class

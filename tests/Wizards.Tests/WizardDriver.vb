@@ -148,6 +148,14 @@ Public Class WizardDriver
         Edit(grid, index, column, value)
     End Sub
 
+    ''' <summary>Double-clicks a grid row (first visible cell), as a user picks a row.</summary>
+    Public Sub DoubleClick(ByVal grid As String, ByVal row As Integer)
+        Dim target As DataGridView = Find(Of DataGridView)(grid)
+        Dim column As Integer = target.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+        target.CurrentCell = target.Rows(row).Cells(column)
+        Raise(target, "OnCellDoubleClick", New DataGridViewCellEventArgs(column, row))
+    End Sub
+
     Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {e})
     End Sub

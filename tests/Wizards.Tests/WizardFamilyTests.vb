@@ -92,9 +92,12 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
-    Public Sub TaxTierWizardSavesTierTaxesAndMenuCodes()
+    Public Sub TaxTierWizardSavesTaxesAndMenuCodesRefusingABadCode()
         Dim root = WizardDriver.Start("WizardsTaxTier")
-        WizardDriver.NewConcept(root, "Tax concept")
+        Dim concept = WizardDriver.NewConcept(root, "Tax concept")
+        Dim menu = concept.CreateMenu("Dinner")
+        menu.Number = 5
+        menu.Save(True)
 
         WizardDriver.Run(New TaxTierWizardCommand("LaunchTaxTiersWizard", root),
             Sub(w)
@@ -112,11 +115,16 @@ Public Class WizardFamilyTests
                 w.Next()
                 w.Next()
                 Assert.IsType(Of TaxTierEnterMenuTaxCodes)(w.Page)
+                w.Find(Of DataGridView)("dgvMenuTaxCodes").Rows(0).Cells("TaxCode").Value = "x"
+                w.Next()
+                Assert.IsType(Of TaxTierEnterMenuTaxCodes)(w.Page)
+                w.Find(Of DataGridView)("dgvMenuTaxCodes").Rows(0).Cells("TaxCode").Value = "3"
                 w.Next()
                 w.Click("cmdSaveChangesYes")
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.TaxLevels] l INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = l.TaxTierId WHERE t.TaxTierName = @p0", "State"))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.Menu.TaxeCode] c INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = c.TaxTierId WHERE t.TaxTierName = @p0 AND c.MenuId = @p1 AND c.TaxCode = 3", "State", menu.ID))
     End Sub
 
     <Fact>
