@@ -1716,11 +1716,11 @@ Public Class Item : Inherits DeployableObject
         ReturnValue = IsNumberAvailable(ItemNumber)
 
         ' And binds tighter than Or in VB. The test therefore reads: a count of 0, or a count
-        ' of 1 where ItemNumber equals the current Number. Only ItemNumber is checked, and
-        ' Save writes whatever Number already holds.
-        If ReturnValue = 0 Or ReturnValue = 1 And ItemNumber = Me.Number Then
+        ' of 1 held by this saved item under its own number. The checked number is the one saved.
+        If ReturnValue = 0 Or ReturnValue = 1 And ItemNumber = Me.Number And Me.ID <> Guid.Empty Then
 
             ReturnValue = 0
+            Me.Number = ItemNumber
             Call Save(SaveAll)
 
         End If

@@ -349,7 +349,8 @@ Public Class MultRecChangeSelectButtons
     End Sub
 
     Private Sub dgvSearchResults_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSearchResults.VisibleChanged
-        If Me.dgvSearchResults.Visible = True Then
+        ' The page shows before its worker binds the grid; the binding's filter sets the header then.
+        If Me.dgvSearchResults.Visible = True AndAlso Me.dgvSearchResults.DataSource IsNot Nothing Then
             UpdateCheckBoxHeader()
         End If
     End Sub

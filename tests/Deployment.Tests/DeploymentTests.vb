@@ -203,4 +203,31 @@ Public Class DeploymentTests
         Assert.Equal("Fries", back.Items(102).Name)
         Assert.Equal(2.5D, back.Items(102).Prices(0).Price)
     End Sub
+
+    ''' <summary>
+    ''' The history service (its stand-in, run as a program) gets the reason and, for each site,
+    ''' link records whose key is that of the menu item or menu they name.
+    ''' </summary>
+    <Fact>
+    Public Sub HistoryLinksEachSiteToWhatItGot()
+        Dim c As Concept = NewConcept("History", "0107")
+        c.EnableDeploymentHistory = True
+        c.DeploymentHistoryUrl = "http://127.0.0.1:18733/DeploymentHistory"
+        Assert.True(c.Save(False))
+        Dim folder As String = TempFolder()
+        Dim exe As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DeploymentTests).Assembly.Location), "DeploymentService.exe")
+        Using service As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", exe, c.DeploymentHistoryUrl, folder)) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+            service.StandardOutput.ReadLine()
+            Deploy(c, c.Sites(0), "DeployAll", "ExportToPath", True, "DataFolder", TempFolder(), "DeploymentReason", "Spring menu")
+            service.StandardInput.WriteLine()
+            service.WaitForExit()
+        End Using
+        Dim history As XElement = XDocument.Load(IO.Directory.GetFiles(folder, "*.xml").Single()).Root
+        Assert.Equal("Spring menu", history.Elements.Single(Function(e) e.Name.LocalName = "DeploymentReason").Value)
+        For Each kind As String In {"MenuItem", "Menu"}
+            Dim record As XElement = history.Descendants.Single(Function(e) e.Name.LocalName = "MELVAVELDeploymentHistory" & kind)
+            Dim key As Func(Of XElement, String) = Function(x) x.Elements.Single(Function(e) e.Name.LocalName = "Deployment" & kind & "Id").Value
+            Assert.Equal(key(record.Parent), key(record))
+        Next
+    End Sub
 End Class

@@ -91,6 +91,7 @@ Public Class Dialogs
     Private ReadOnly m_Answers As Queue(Of Object)
     Private ReadOnly m_Previous As Dialogs = s_Active
     Private Shared s_Active As Dialogs
+    Private m_Waited As Integer
     Public ReadOnly Seen As New List(Of String)
 
     Public Sub New(ParamArray answers() As Object)
@@ -105,15 +106,18 @@ Public Class Dialogs
         Dim f As Form = Windows.Forms.Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
         If f Is Nothing Then Return
         If Seen.LastOrDefault() <> f.Text Then Seen.Add(f.Text)
-        If m_Answers.Count = 0 Then
+        m_Waited += 1
+        If m_Answers.Count = 0 OrElse m_Waited > 50 Then
             f.Close()
         ElseIf TypeOf m_Answers.Peek() Is String Then
             Dim button As Windows.Forms.Button = FindButton(f, CStr(m_Answers.Peek()))
             If button Is Nothing OrElse Not button.Enabled Then Return
             m_Answers.Dequeue()
+            m_Waited = 0
             button.PerformClick()
         ElseIf CType(m_Answers.Peek(), Func(Of Form, Boolean))(f) Then
             m_Answers.Dequeue()
+            m_Waited = 0
         End If
     End Sub
 

@@ -9,7 +9,7 @@ Public Class JobTests
     <Fact>
     Public Sub SetActiveConceptStoresTheChoiceAndShowsIt()
         Dim menu As ToolStripMenuItem = Behind.Menu("Set Active Concept")
-        Behind.Raise(menu, "OnDropDownOpening", EventArgs.Empty)
+        Behind.Raise(menu, "OnDropDownShow", EventArgs.Empty)
         menu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Beta").PerformClick()
         Assert.Equal("Beta", Behind.Concepts.CurrentConcept.Name)
         Assert.Equal("1", TorreTo.Shell.Common.Settings.Load("CurrentConcept").Rows(0)(0).ToString)

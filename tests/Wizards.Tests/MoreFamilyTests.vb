@@ -224,13 +224,100 @@ Public Class MoreFamilyTests
         WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagItemsWizardModify", root),
             Sub(w)
                 Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
-                WizardDriver.WaitFor(Function() grid.Visible)
+                WizardDriver.WaitFor(Function() w.Find(Of ComboBox)("cmbItemTag").SelectedItem IsNot Nothing)
                 grid.Rows(0).Cells("ItemTag").Value = True
                 w.Next()
                 w.Click("cmdSave")
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", burger.ID, diet.ItemTags(0).ID))
+    End Sub
+
+    <Fact>
+    Public Sub MultipleRecordChangeSavesPrepMinutesOnEachItemRefusingText()
+        Dim root = WizardDriver.Start("WizardsMultiRecord")
+        Dim concept = WizardDriver.NewConcept(root, "Multi record concept")
+        SaveTiers(concept)
+        SaveItem(concept, "Burger", 100)
+        SaveItem(concept, "Fries", 101)
+
+        WizardDriver.Run(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardItems", root),
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                WizardDriver.WaitFor(Function() grid.Rows.Count = 2)
+                For Each row As DataRow In CType(grid.DataSource, DataView).Table.Rows
+                    row("Select") = True
+                Next
+                w.Next()
+                w.Click("cmdOptions")
+                w.Find(Of CheckBox)("ckPrepMinutes").Checked = True
+                w.Type("txtPrepMinutes", "ten")
+                w.Next()
+                Assert.IsType(Of MultiRecChangeItemAdvanceOption)(w.Page)
+                w.Type("txtPrepMinutes", "10")
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemPrepMinutes = 10"))
+    End Sub
+
+    <Fact>
+    Public Sub MultipleRecordChangeSavesTheButtonsColor()
+        Dim root = WizardDriver.Start("WizardsMultiButtons")
+        Dim concept = WizardDriver.NewConcept(root, "Multi button concept")
+        SaveTiers(concept)
+        Dim burger = concept.CreateButton("Burger")
+        burger.Description = "Burger"
+        burger.Item = SaveItem(concept, "Burger")
+        burger.Project = concept.Projects(0)
+        burger.Save(True)
+
+        WizardDriver.Run(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardButtons", root),
+            Sub(w)
+                w.Click("cmdSalesItems")
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                WizardDriver.WaitFor(Function() grid.Rows.Count = 1)
+                CType(grid.DataSource, DataView).Table.Rows(0)("Select") = True
+                w.Next()
+                w.Click("cmdColor")
+                w.Find(Of POSiButtonConfig)("buttonConfig").CellColor = 3
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] b INNER JOIN [MELVAVEL.Buttons.Properties] p ON p.ButtonPropertiesId = b.ButtonPropertiesId WHERE b.ButtonId = @p0 AND p.ButtonDefaultColor = 3", burger.ID))
+    End Sub
+
+    <Fact>
+    Public Sub ScreenDesignerSavesTheAddedItemButton()
+        Dim root = WizardDriver.Start("WizardsScreenDesigner")
+        Dim concept = WizardDriver.NewConcept(root, "Designer concept")
+        SaveTiers(concept)
+        Dim burger = concept.CreateButton("Burger")
+        burger.Description = "Burger"
+        burger.Item = SaveItem(concept, "Burger")
+        burger.Project = concept.Projects(0)
+        burger.Save(True)
+        Dim lunch = concept.CreateScreen("Lunch", 1)
+        lunch.Description = "Lunch items"
+        lunch.ScreenTierGroup = concept.ScreenTierGroups(0)
+        lunch.Project = concept.Projects(0)
+        lunch.Save(True)
+
+        WizardDriver.Run(Of Designers.ScreenDesigner)(
+            Sub() WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardDesign", root), Sub(w) w.DoubleClick("dgvSearchResults", 0)),
+            Sub(designer)
+                WizardDriver.Run(Sub() ClickItem(designer, "cmdAddMenuItemButton"),
+                    Sub(pick)
+                        pick.Find(Of DataGridView)("dgvSearchResults").Rows(0).Selected = True
+                        pick.Click("cmdAddButtonsToScreen")
+                    End Sub)
+                ClickItem(designer, "cmdSaveLayout")
+                designer.Close()
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens.Layouts] WHERE ScreenId = @p0 AND ButtonId = @p1", lunch.ID, burger.ID))
     End Sub
 
     ''' <summary>Saves one active tier of each kind a site must point at, and a project.</summary>
@@ -252,16 +339,23 @@ Public Class MoreFamilyTests
         Next
     End Sub
 
-    ''' <summary>Saves an item numbered 100 in the concept's first categories and project.</summary>
-    Private Shared Function SaveItem(ByVal concept As Concept, ByVal name As String) As Item
+    ''' <summary>Saves an item in the concept's first categories and project.</summary>
+    Private Shared Function SaveItem(ByVal concept As Concept, ByVal name As String, Optional ByVal number As Integer = 100) As Item
         Dim item = concept.CreateItem(name)
         item.Name = name
-        item.Number = 100
+        item.Number = number
         item.MajorCategory = concept.MajorCategories(0)
         item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
         item.Project = concept.Projects(0)
         item.Save(True)
         Return item
     End Function
+
+    ''' <summary>Clicks a ribbon item of a form, as a user does.</summary>
+    Private Shared Sub ClickItem(ByVal owner As Form, ByVal name As String)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim item As Object = owner.GetType().GetProperty(name, flags).GetValue(owner)
+        item.GetType().GetMethod("OnClick", flags).Invoke(item, {EventArgs.Empty})
+    End Sub
 
 End Class

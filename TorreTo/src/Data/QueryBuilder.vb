@@ -161,8 +161,11 @@ Namespace Data
             Dim sb As New StringBuilder("SELECT ")
             If m_Distinct Then sb.Append("DISTINCT ")
             Dim cols As New List(Of String)
+            ' Only an object's own (property) columns are qualified; a bare column a query adds,
+            ' such as a joined table's MajorCategoryName, stands as written.
+            Dim mapped As New HashSet(Of String)(m_Schema.Rows.Cast(Of DataRow)().Where(Function(r) PropertyName(r).Length > 0).Select(Function(r) Unbracket(ColumnText(r))), StringComparer.OrdinalIgnoreCase)
             For Each pair As KeyValuePair(Of String, String) In SelectedColumns()
-                cols.Add(If(IsPlainColumn(pair.Value), Qualify(pair.Value) & " AS [" & pair.Key & "]", pair.Value))
+                cols.Add(If(IsPlainColumn(pair.Value) AndAlso mapped.Contains(Unbracket(pair.Value)), Qualify(pair.Value) & " AS [" & pair.Key & "]", pair.Value))
             Next
             If cols.Count = 0 Then cols.Add("*")
             sb.Append(String.Join(", ", cols))
