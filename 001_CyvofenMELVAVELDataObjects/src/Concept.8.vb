@@ -33,6 +33,7 @@ Partial Public Class Concept
         Me.DiscountTiers.Delete()
         Me.ShiftTiers.Delete()
         Me.TaxTiers.Delete()
+        Me.TaxRateTiers.Delete()
         Me.Languages.Delete()
         Me.Colors.Delete()
         Me.PrepSequences.Delete()

@@ -41,7 +41,6 @@ Public Class Coupon
         CheckFee
         ClubCardDiscount
         Combination
-        CompCheckItemCoupon
         CompDiscount
         CompDiscountCheck
         CompDiscountItem
@@ -62,9 +61,6 @@ Public Class Coupon
         Dollar_Off_Select_Products_With_Combo
         Dollar_Quantity_Eligible
         FixedAmountOffCheck
-        FixedAmountOffItemByAmount
-        FixedAmountOffItemByGroup
-        FixedAmountOffItemByItem
         Free_Item_Select_Products
         Free_Item_Select_Products_With_Combo
         Frequency
@@ -146,6 +142,11 @@ Public Class Coupon
         Fixed_Percent_Discount_Screen_Qualifiers = PercentFixedWithScreenQualifiers
         OpenPercentDiscount = PercentOpenMaxAmount
         Open_Percent_Discount = PercentOpenMaxAmount
+        ' The first coupon page's BOGO button, and the routing names of the pages after it.
+        CompCheckItemCoupon = BOGO
+        FixedAmountOffItemByGroup = BOGO
+        FixedAmountOffItemByItem = Comp
+        FixedAmountOffItemByAmount = PriceReduction
     End Enum
 
     ''' <summary>

@@ -326,7 +326,7 @@ Public Class ScreenButton
         Dim q As New QueryInfo
 
         ' Delete related Buttons Qualifier information
-        q.Queries.Add("DELETE FROM [MELVAVEL.Coupons.Qualifiers.Buttons] WHERE ButtonId = @ScreenLayoutId")
+        q.Queries.Add("DELETE FROM [MELVAVEL.Coupons.Qualifiers.Buttons] WHERE ButtonId = @ScreenLayoutId" & ParameterSuffix)
 
         ' delete the base object from the MELVAVEL database along
         ' with any DataObjectList parent id records

@@ -25,7 +25,8 @@ Public Class DataTests
 
     ''' <summary>
     ''' A concept with categories, a price tier, an item with a price and a site is saved, read
-    ''' back through a new Concept, and deleted with all its children.
+    ''' back through a new Concept, and deleted with all its children, tax rate tiers and screen
+    ''' buttons too.
     ''' </summary>
     <Fact>
     Public Sub ConceptRoundTrip()
@@ -47,6 +48,12 @@ Public Class DataTests
         item.PriceTierGroupId = group.ID
         item.Prices.Add(New Price(1, 4.75D, tier.ID))
         c.Items.Add(item)
+        Assert.True(c.Save(True))
+        Assert.True(c.CreateTaxRateTier("Sales tax", True).Save(True))
+        Dim button As Button = c.Buttons.Add(c.CreateButton("Cheeseburger"))
+        button.Item = item
+        Dim screen As Screen = c.Screens.Add(c.CreateScreen("Lunch", 1))
+        screen.MasterScreenButtons.Add(New ScreenButton(button))
         Assert.True(c.Save(True))
 
         Dim back As New Concept(c.ID)
@@ -71,6 +78,8 @@ Public Class DataTests
         Assert.Equal(0, Count("MELVAVEL.MinorCategories", "MajorCategoryId", major.ID))
         Assert.Equal(0, Count("MELVAVEL.PriceTiers", "PriceTierGroupId", group.ID))
         Assert.Equal(0, Count("MELVAVEL.Sites", "ConceptId", c.ID))
+        Assert.Equal(0, Count("MELVAVEL.TaxRateTiers", "ConceptId", c.ID))
+        Assert.Equal(0, Count("MELVAVEL.Screens.Layouts", "ScreenId", screen.ID))
     End Sub
 
     ''' <summary>

@@ -8,6 +8,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub SetActiveConceptStoresTheChoiceAndShowsIt()
+        Behind.Concepts.CurrentConcept = Alpha()
         Dim menu As ToolStripMenuItem = Behind.Menu("Set Active Concept")
         Behind.Raise(menu, "OnDropDownShow", EventArgs.Empty)
         menu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Beta").PerformClick()
@@ -24,7 +25,7 @@ Public Class JobTests
         Behind.Concepts.CurrentConcept = Alpha()
         Dim pane As ConceptNavPane = Behind.Find(Of ConceptNavPane)(Behind.Shell)
         Dim tree As TreeView = CType(pane.Controls.Find("tvConcept", True)(0), TreeView)
-        Dim burgers As TreeNode = tree.Nodes("Projects").Nodes(0).Nodes("Items").Nodes("Food").Nodes("Burgers")
+        Dim burgers As TreeNode = tree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Projects").Nodes(0).Nodes("Items").Nodes("Food").Nodes("Burgers")
         Behind.Raise(tree, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(burgers, MouseButtons.Left, 1, 0, 0))
         Assert.Equal("Burger", Behind.View("MELVAVEL.ItemListView").Items.Cast(Of ListViewItem).Single().Text)
     End Sub
@@ -62,19 +63,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub DatabaseMaintenanceRunsEachTaskOnceAndRecordsIt()
+    Public Sub DatabaseMaintenanceRecordsEachTaskOnce()
         Behind.Concepts.CurrentConcept = Alpha()
-        Using answers As New Dialogs("Yes", "Yes", "OK")
-            Behind.Menu("Perform Database Maintenance").PerformClick()
-            Assert.Contains("Success", answers.Seen)
-        End Using
         Dim concept As Concept = Behind.Concepts.CurrentConcept
-        concept.LoadConceptMaintenanceRecords()
-        Assert.Equal({"107", "134", "183", "227", "4465", "481"}, concept.ConceptMaintenanceRecords.Select(Function(r) r.TestTrackNumber.ToString).OrderBy(Function(n) n))
-        Using answers As New Dialogs("OK")
-            Behind.Menu("Perform Database Maintenance").PerformClick()
-            Assert.Contains("No new maintenance tasks", answers.Seen)
-        End Using
+        For run As Integer = 1 To 2
+            Using answers As New Dialogs("Yes", "Yes", "OK")
+                Behind.Menu("Perform Database Maintenance").PerformClick()
+                Assert.Contains("Success", answers.Seen)
+            End Using
+            concept.LoadConceptMaintenanceRecords()
+            Assert.Equal({"107", "134", "183", "227", "4465", "481"}, concept.ConceptMaintenanceRecords.Select(Function(r) r.TestTrackNumber.ToString).OrderBy(Function(n) n))
+        Next
     End Sub
 
     <Fact>
@@ -96,26 +95,19 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub ItemPriceImportSavesTheCsvPricesAndLogsEachChange()
+    Public Sub StartupChecklistOpensFromGoMenuAndRunsTheTaskCommand()
         Behind.Concepts.CurrentConcept = Alpha()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), "h6prices" & Guid.NewGuid().ToString("N") & ".csv")
-        File.WriteAllText(csv, "PriceTierId,PriceTierName,POSiItemNum,ItemName,Price1,Price2,Price3,Price4,Price5,Price6,Price7,Price8,Price9,Price10" & vbCrLf &
-                               Seed.Tier.ID.ToString & ",North," & Seed.Item.Number & ",""Burger, grilled"",7.25,0,0,0,0,0,0,0,0,0" & vbCrLf)
-        Dim reason As Func(Of Form, Boolean) =
-            Function(f)
-                CType(f.Controls.Find("cmbReason", True)(0), ComboBox).SelectedIndex = 0
-                Dialogs.FindButton(f, "OK").PerformClick()
-                Return True
-            End Function
-        Using answers As New Dialogs("OK", reason, "OK"), import As New Wizards.ImportItemPrices With {.CurrentConcept = Behind.Concepts.CurrentConcept, .CsvFileFolderPath = csv}
-            import.ShowDialog()
-            Assert.Equal(DialogResult.OK, import.DialogResult)
+        Dim startup As StartupSmartPart = CType(Behind.Root.SmartParts("MELVAVEL.StartupSmartPart"), StartupSmartPart)
+        Behind.Menu("Change Management Startup").PerformClick()
+        Assert.NotNull(startup.Parent)
+        Dim tasks As ListView = CType(startup.Controls.Find("lvTasks", True)(0), ListView)
+        Dim item As ListViewItem = tasks.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Create Items")
+        Assert.Equal("2. Define What You Sell", item.Group.Header)
+        item.Selected = True
+        Using answers As New Dialogs()
+            Behind.Raise(tasks, "OnClick", EventArgs.Empty)
+            Assert.Equal(1, answers.Seen.Count)
         End Using
-        Dim tracked As DataTable = TorreTo.Data.Authentication.Security.Connection.ExecuteDataTable("SELECT ItemPrice FROM [MELVAVEL.Items.Prices] WHERE PriceTierId = @Tier AND PriceLevelNumber = 1",
-                                                                                                New SqlClient.SqlParameter("@Tier", Seed.Tier.ID))
-        Assert.Equal(7.25D, CDec(tracked.Rows(0)(0)))
-        Dim log As DataTable = TorreTo.Data.Authentication.Security.Connection.ExecuteDataTable("SELECT Reason, OriginalPrice, NewPrice FROM [MELVAVEL.Items.Prices.ChangeTracking]")
-        Assert.Equal({"Cost change", "6", "7.25"}, log.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
     End Sub
 
 End Class

@@ -30,14 +30,7 @@ Public Class MoreFamilyTests
                 w.Type("txtState", "NH")
                 w.Next()
                 Assert.IsType(Of SiteEnterRelatedObjects)(w.Page)
-                For Each tier In {"shiftTier", "taxTier", "taxRateTier", "discountTier", "languageSelect"}
-                    w.Find(Of NamedObjectDropdown)(tier).SelectedIndex = 1
-                Next
-                w.Next()
-                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
-                w.Next()
-                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
-                w.Next()
+                PickSiteTiers(w)
                 w.Next()
                 w.Next()
                 Assert.IsType(Of SiteSaveExit)(w.Page)
@@ -83,14 +76,7 @@ Public Class MoreFamilyTests
                             End Sub)
                     End Sub)
                 w.Next()
-                For Each tier In {"shiftTier", "taxTier", "taxRateTier", "discountTier", "languageSelect"}
-                    w.Find(Of NamedObjectDropdown)(tier).SelectedIndex = 1
-                Next
-                w.Next()
-                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
-                w.Next()
-                CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
-                w.Next()
+                PickSiteTiers(w)
                 w.Next()
                 w.Next()
                 w.Click("cmdSave")
@@ -267,11 +253,8 @@ Public Class MoreFamilyTests
         Dim root = WizardDriver.Start("WizardsMultiButtons")
         Dim concept = WizardDriver.NewConcept(root, "Multi button concept")
         SaveTiers(concept)
-        Dim burger = concept.CreateButton("Burger")
-        burger.Description = "Burger"
-        burger.Item = SaveItem(concept, "Burger")
-        burger.Project = concept.Projects(0)
-        burger.Save(True)
+        concept.Colors.Add(concept.CreateColorMap(1, 5))
+        Dim burger = SaveButton(concept, "Burger")
 
         WizardDriver.Run(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardButtons", root),
             Sub(w)
@@ -281,12 +264,12 @@ Public Class MoreFamilyTests
                 CType(grid.DataSource, DataView).Table.Rows(0)("Select") = True
                 w.Next()
                 w.Click("cmdColor")
-                w.Find(Of POSiButtonConfig)("buttonConfig").CellColor = 3
+                w.Find(Of POSiButtonConfig)("buttonConfig").CellColor = 1
                 w.Next()
                 w.Click("cmdSave")
             End Sub)
 
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] b INNER JOIN [MELVAVEL.Buttons.Properties] p ON p.ButtonPropertiesId = b.ButtonPropertiesId WHERE b.ButtonId = @p0 AND p.ButtonDefaultColor = 3", burger.ID))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] b INNER JOIN [MELVAVEL.Buttons.Properties] p ON p.ButtonPropertyId = b.ButtonPropertyId WHERE b.ButtonId = @p0 AND p.ButtonDefaultColor = 1", burger.ID))
     End Sub
 
     <Fact>
@@ -294,11 +277,7 @@ Public Class MoreFamilyTests
         Dim root = WizardDriver.Start("WizardsScreenDesigner")
         Dim concept = WizardDriver.NewConcept(root, "Designer concept")
         SaveTiers(concept)
-        Dim burger = concept.CreateButton("Burger")
-        burger.Description = "Burger"
-        burger.Item = SaveItem(concept, "Burger")
-        burger.Project = concept.Projects(0)
-        burger.Save(True)
+        Dim burger = SaveButton(concept, "Burger")
         Dim lunch = concept.CreateScreen("Lunch", 1)
         lunch.Description = "Lunch items"
         lunch.ScreenTierGroup = concept.ScreenTierGroups(0)
@@ -350,6 +329,28 @@ Public Class MoreFamilyTests
         item.Save(True)
         Return item
     End Function
+
+    ''' <summary>Saves a sales button for a new item of that name.</summary>
+    Private Shared Function SaveButton(ByVal concept As Concept, ByVal name As String) As Button
+        Dim button = concept.CreateButton(name)
+        button.Description = name
+        button.Item = SaveItem(concept, name)
+        button.Project = concept.Projects(0)
+        button.Save(True)
+        Return button
+    End Function
+
+    ''' <summary>From SiteEnterRelatedObjects, picks each tier the site pages ask for and goes on to the projects.</summary>
+    Private Shared Sub PickSiteTiers(ByVal w As WizardDriver)
+        For Each tier In {"shiftTier", "taxTier", "taxRateTier", "discountTier", "languageSelect"}
+            w.Find(Of NamedObjectDropdown)(tier).SelectedIndex = 1
+        Next
+        For Each page In {"price tiers", "screen tiers"}
+            w.Next()
+            CType(w.Find(Of Control)("flpSiteTiers").Controls(0), NamedObjectDropdown).SelectedIndex = 0
+        Next
+        w.Next()
+    End Sub
 
     ''' <summary>Clicks a ribbon item of a form, as a user does.</summary>
     Private Shared Sub ClickItem(ByVal owner As Form, ByVal name As String)

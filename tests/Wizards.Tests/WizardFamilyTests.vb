@@ -317,6 +317,7 @@ Public Class WizardFamilyTests
     Public Sub ItemSaveOffersTheNextNumberWhenTheNumberIsTaken()
         Dim root = WizardDriver.Start("WizardsItemNumber")
         Dim concept = WizardDriver.NewConcept(root, "Item concept")
+        concept.InventoryBreakpoint = 1000
         NewItem(concept, "Burger", 100).Save(True)
         Dim session As New Hashtable From {{"ConceptRef", concept}, {"ItemRef", NewItem(concept, "Fries", 100)}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}}
 
@@ -324,12 +325,12 @@ Public Class WizardFamilyTests
             Sub(w)
                 w.Click("cmdSave")
                 Assert.True(w.Find(Of Label)("lblAlterateNumber").Visible)
-                Assert.Equal("101", w.Find(Of TextBox)("txtAlternateNumber").Text)
+                Assert.Equal("1", w.Find(Of TextBox)("txtAlternateNumber").Text)
                 w.Click("cmdSave")
                 Assert.Equal(DialogResult.OK, w.Wizard.DialogResult)
             End Sub)
 
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemName = @p0 AND ItemOverrideNumber = 101", "Fries"))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemName = @p0 AND ItemOverrideNumber = 1", "Fries"))
     End Sub
 
     <Fact>
