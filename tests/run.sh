@@ -5,7 +5,7 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build CyvoFen.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; exit 1; }
 
-SQLSERVER_PORT="${SQLSERVER_PORT:-1433}"; export SQLSERVER_PORT
+SQLSERVER_PORT="${SQLSERVER_PORT:-14330}"; export SQLSERVER_PORT
 server_pid=""
 server_dll=$(ls stubs/SqlServer/bin/Debug/SqlServer.dll 2>/dev/null || true)
 if [ -n "$server_dll" ]; then

@@ -1847,6 +1847,8 @@ Public Class Item : Inherits DeployableObject
     End Sub
 
     Public Sub SavePrepTimeOverrides()
+        ' An unloaded list leaves the stored prep time overrides untouched, as with the taxes.
+        If m_PrepMinutesOverrides Is Nothing Then Return
 
         'Use standard transactions for greater performance
         Dim commandStatements As New List(Of String)
@@ -1864,8 +1866,7 @@ Public Class Item : Inherits DeployableObject
         query.AppendLine("[MELVAVEL.Items.Overrides.PrepTimes]")
         query.AppendLine("WHERE")
         query.AppendLine("[ItemId]=@ItemId")
-        ' The delete always runs. When the overrides were never loaded, nothing is written
-        ' back and the item is left with no prep time overrides.
+        ' The old rows are removed before the list's entries are written back.
         commandStatements.Add(query.ToString)
 
         'Add to transaction
@@ -1944,6 +1945,7 @@ Public Class Item : Inherits DeployableObject
         ' come with the combined query info.
         DeleteQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Items.Overrides.Taxes] WHERE ItemId = @ItemId" & ParameterSuffix)
         DeleteQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Items.Overrides.Discounts] WHERE ItemId = @ItemId" & ParameterSuffix)
+        DeleteQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Items.Overrides.PrepTimes] WHERE ItemId = @ItemId" & ParameterSuffix)
         DeleteQueryInfo.Queries.Add("DELETE FROM [MELVAVEL.Items.Prices] WHERE ItemId = @ItemId" & ParameterSuffix)
         ' The base queries are appended after these, so the rows that reference the item are
         ' deleted first.

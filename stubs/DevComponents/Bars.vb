@@ -227,31 +227,21 @@ Namespace DotNetBar
         Inherits System.Windows.Forms.Button
     End Class
 
-    ''' <summary>Header, body and footer of a rich tooltip.</summary>
+    ''' <summary>Header, body and footer of a rich tooltip, shown as lines of text.</summary>
     Public Class SuperTooltipInfo
 
+        Private ReadOnly m_Text As String
+
         Public Sub New(ByVal headerText As String, ByVal footerText As String, ByVal bodyText As String, ByVal bodyImage As Image, ByVal footerImage As Image, ByVal color As eTooltipColor)
-            Me.HeaderText = headerText
-            Me.FooterText = footerText
-            Me.BodyText = bodyText
-            Me.BodyImage = bodyImage
-            Me.FooterImage = footerImage
-            Me.Color = color
+            m_Text = String.Join(Environment.NewLine, New String() {headerText, bodyText, footerText}.Where(Function(s) Not String.IsNullOrEmpty(s)))
         End Sub
 
         Public Sub New(ByVal headerText As String, ByVal footerText As String, ByVal bodyText As String, ByVal bodyImage As Image, ByVal footerImage As Image, ByVal color As eTooltipColor, ByVal footerVisible As Boolean, ByVal headerVisible As Boolean, ByVal customSize As Size)
             Me.New(headerText, footerText, bodyText, bodyImage, footerImage, color)
         End Sub
 
-        Public Property HeaderText As String
-        Public Property FooterText As String
-        Public Property BodyText As String
-        Public Property BodyImage As Image
-        Public Property FooterImage As Image
-        Public Property Color As eTooltipColor
-
         Public Overrides Function ToString() As String
-            Return String.Join(Environment.NewLine, New String() {HeaderText, BodyText, FooterText}.Where(Function(s) Not String.IsNullOrEmpty(s)))
+            Return m_Text
         End Function
 
     End Class
@@ -265,7 +255,7 @@ Namespace DotNetBar
         Public Property LicenseKey As String
 
         Public Sub SetSuperTooltip(ByVal item As Object, ByVal info As SuperTooltipInfo)
-            Dim text As String = If(info Is Nothing, String.Empty, info.ToString())
+            Dim text As String = info.ToString()
             If TypeOf item Is BaseItem Then
                 DirectCast(item, BaseItem).Tooltip = text
             ElseIf TypeOf item Is Control Then

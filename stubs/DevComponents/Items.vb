@@ -69,7 +69,6 @@ Namespace DotNetBar
 
         Private ReadOnly m_Strip As ToolStripItem
         Private ReadOnly m_SubItems As SubItemsCollection
-        Private m_Parent As ToolStripItemCollection
 
         Public Event Click As EventHandler
         Public Event EnabledChanged As EventHandler
@@ -163,7 +162,6 @@ Namespace DotNetBar
 
         ''' <summary>Adds this item to target, after a separator when it begins a group.</summary>
         Friend Overridable Sub AddTo(ByVal target As ToolStripItemCollection)
-            m_Parent = target
             If BeginGroup AndAlso target.Count > 0 Then target.Add(New ToolStripSeparator())
             target.Add(m_Strip)
         End Sub

@@ -5,10 +5,6 @@
 Namespace DotNetBar
 
     Public Enum eDotNetBarStyle
-        Office2000
-        OfficeXP
-        Office2003
-        VS2005
         Office2007
     End Enum
 
@@ -18,16 +14,13 @@ Namespace DotNetBar
     End Enum
 
     Public Enum eTooltipColor
-        [Default]
         Office2003
         Office2007
         Office2007Yellow
     End Enum
 
     Public Enum eButtonStyle
-        [Default]
         ImageAndText
-        TextOnlyAlways
     End Enum
 
     Public Enum eBorderType
@@ -38,18 +31,13 @@ Namespace DotNetBar
 
     Public Enum eMenuVisibility
         VisibleAlways
-        VisibleIfRecentlyUsed
     End Enum
 
     Public Enum eImagePosition
-        Left
-        Right
         Top
-        Bottom
     End Enum
 
     Public Enum eColorSchemePart
-        None
         PanelBackground
         PanelBackground2
         PanelText
@@ -59,31 +47,23 @@ Namespace DotNetBar
     End Enum
 
     Public Enum eButtonColor
-        [Default]
         OrangeWithBackground
     End Enum
 
     Public Enum eHotTrackingStyle
-        [Default]
         Image
     End Enum
 
     Public Enum eHorizontalItemsAlignment
-        Left
         Center
         Right
     End Enum
 
     Public Enum eBarType
-        Toolbar
         StatusBar
     End Enum
 
     Public Enum eBorderSide
-        None
-        Left
-        Top
-        Right
         Bottom
     End Enum
 
@@ -112,7 +92,7 @@ Namespace DotNetBar
     ''' <summary>Colours of the Office 2007 look.</summary>
     Public Class ColorScheme
         Public Property ItemDesignTimeBorder As Color = SystemColors.ControlDark
-        Public Property PanelBorder As Color = SystemColors.ControlDark
+        Public Property PanelBorder As Color = Color.FromArgb(101, 147, 207)
         Public Property PanelBackground As Color = Color.FromArgb(227, 239, 255)
         Public Property PanelBackground2 As Color = Color.FromArgb(175, 210, 255)
         Public Property PanelBackgroundGradientAngle As Integer = 90

@@ -25,7 +25,8 @@ Public Class ErrorReportingService
         Next
         Dim service As New ErrorReportingService(port, folder)
         Console.WriteLine("Error-report service stand-in on 127.0.0.1:{0}, reports in {1}", port, Path.GetFullPath(folder))
-        service.Run()
+        service.Start()
+        Threading.Thread.Sleep(Threading.Timeout.Infinite)
     End Sub
 
     ''' <summary>Starts listening and answers requests on a background thread.</summary>
@@ -33,11 +34,6 @@ Public Class ErrorReportingService
         m_Listener.Start()
         Dim t As New Threading.Thread(AddressOf Serve) With {.IsBackground = True}
         t.Start()
-    End Sub
-
-    Public Sub Run()
-        m_Listener.Start()
-        Serve()
     End Sub
 
     Public Sub [Stop]()

@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft SQL Server: runs T-SQL batches, procedures and functions on SQLite. Control
-' flow (IF/ELSE, WHILE, BEGIN/END, TRY/CATCH, DECLARE/SET variables, EXEC, RETURN) is interpreted
+' flow (IF/ELSE, BEGIN/END, DECLARE/SET variables, EXEC, RETURN) is interpreted
 ' here; each plain statement is translated to SQLite SQL and run with its variables as parameters.
 ' Procedure and function definitions are kept in the table __routines of the database file.
 Imports System.Globalization
@@ -33,10 +33,6 @@ Public Class SqlEngine
     Private Class ReturnSignal
         Inherits Exception
         Public Value As Object
-    End Class
-    Private Class LoopSignal
-        Inherits Exception
-        Public IsBreak As Boolean
     End Class
 
     Private ReadOnly _tds As TdsSession
@@ -99,13 +95,7 @@ Public Class SqlEngine
             "CREATE TEMP VIEW ""sys.objects"" AS SELECT rowid AS object_id, name, CASE type WHEN 'table' THEN 'U' ELSE 'V' END AS type, " &
                 "CASE type WHEN 'table' THEN 'USER_TABLE' ELSE 'VIEW' END AS type_desc FROM main.sqlite_master WHERE type IN ('table','view') " &
                 "AND name NOT LIKE 'sqlite%' AND name <> '__routines' UNION ALL SELECT 1000000 + rowid, name, kind, " &
-                "CASE kind WHEN 'P' THEN 'SQL_STORED_PROCEDURE' ELSE 'SQL_SCALAR_FUNCTION' END FROM main.__routines",
-            "CREATE TEMP VIEW ""sys.tables"" AS SELECT * FROM ""sys.objects"" WHERE type = 'U'",
-            "CREATE TEMP VIEW ""sys.procedures"" AS SELECT * FROM ""sys.objects"" WHERE type = 'P'",
-            "CREATE TEMP VIEW ""sys.columns"" AS SELECT o.object_id, c.name FROM ""sys.objects"" o, pragma_table_info(o.name) c WHERE o.type = 'U'",
-            "CREATE TEMP VIEW ""INFORMATION_SCHEMA.TABLES"" AS SELECT 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM ""sys.objects"" WHERE type = 'U'",
-            "CREATE TEMP VIEW ""INFORMATION_SCHEMA.COLUMNS"" AS SELECT 'dbo' AS TABLE_SCHEMA, o.name AS TABLE_NAME, c.name AS COLUMN_NAME, c.type AS DATA_TYPE FROM ""sys.objects"" o, pragma_table_info(o.name) c WHERE o.type = 'U'",
-            "CREATE TEMP VIEW ""INFORMATION_SCHEMA.ROUTINES"" AS SELECT 'dbo' AS ROUTINE_SCHEMA, name AS ROUTINE_NAME, CASE kind WHEN 'P' THEN 'PROCEDURE' ELSE 'FUNCTION' END AS ROUTINE_TYPE FROM main.__routines"}
+                "CASE kind WHEN 'P' THEN 'SQL_STORED_PROCEDURE' ELSE 'SQL_SCALAR_FUNCTION' END FROM main.__routines"}
             Exec(s)
         Next
         Register()
@@ -113,17 +103,8 @@ Public Class SqlEngine
 
     Private Sub Register()
         _conn.CreateFunction("getdate", Function() DateTime.Now.ToString(DateFormat, Inv), False)
-        _conn.CreateFunction("getutcdate", Function() DateTime.UtcNow.ToString(DateFormat, Inv), False)
         _conn.CreateFunction("newid", Function() Guid.NewGuid().ToString(), False)
         _conn.CreateFunction("len", Function(s As String) If(s Is Nothing, CType(Nothing, Long?), s.TrimEnd().Length))
-        _conn.CreateFunction("tsql_left", Function(s As String, n As Long) If(s Is Nothing, Nothing, s.Substring(0, CInt(Math.Min(n, s.Length)))))
-        _conn.CreateFunction("tsql_right", Function(s As String, n As Long) If(s Is Nothing, Nothing, s.Substring(s.Length - CInt(Math.Min(n, s.Length)))))
-        _conn.CreateFunction("charindex", Function(f As String, s As String) If(s Is Nothing OrElse f Is Nothing, 0L, CLng(s.IndexOf(f, StringComparison.OrdinalIgnoreCase) + 1)))
-        _conn.CreateFunction("dateadd", Function(part As String, n As Double, d As String) If(d Is Nothing, Nothing, DateAdd(part, n, ParseDate(d)).ToString(DateFormat, Inv)))
-        _conn.CreateFunction("datediff", Function(part As String, a As String, b As String) If(a Is Nothing OrElse b Is Nothing, CType(Nothing, Long?), DateDiff(part, ParseDate(a), ParseDate(b))))
-        _conn.CreateFunction("year", Function(d As String) If(d Is Nothing, CType(Nothing, Long?), ParseDate(d).Year))
-        _conn.CreateFunction("month", Function(d As String) If(d Is Nothing, CType(Nothing, Long?), ParseDate(d).Month))
-        _conn.CreateFunction("day", Function(d As String) If(d Is Nothing, CType(Nothing, Long?), ParseDate(d).Day))
         RegisterFunctions()
     End Sub
 
@@ -138,31 +119,6 @@ Public Class SqlEngine
     Private Sub RegisterFunction(name As String)
         _conn.CreateFunction(Of Object)(name, Function(args As Object()) CallFunction(name, args), False)
     End Sub
-
-    Private Shared Function DateAdd(part As String, n As Double, d As DateTime) As DateTime
-        Select Case part.ToLowerInvariant()
-            Case "year", "yy", "yyyy" : Return d.AddYears(CInt(n))
-            Case "month", "mm", "m" : Return d.AddMonths(CInt(n))
-            Case "day", "dd", "d", "dayofyear", "dy", "y" : Return d.AddDays(n)
-            Case "week", "wk", "ww" : Return d.AddDays(7 * n)
-            Case "hour", "hh" : Return d.AddHours(n)
-            Case "minute", "mi", "n" : Return d.AddMinutes(n)
-            Case "second", "ss", "s" : Return d.AddSeconds(n)
-            Case Else : Return d.AddMilliseconds(n)
-        End Select
-    End Function
-
-    Private Shared Function DateDiff(part As String, a As DateTime, b As DateTime) As Long
-        Select Case part.ToLowerInvariant()
-            Case "year", "yy", "yyyy" : Return b.Year - a.Year
-            Case "month", "mm", "m" : Return (b.Year - a.Year) * 12 + b.Month - a.Month
-            Case "day", "dd", "d" : Return CLng((b.Date - a.Date).TotalDays)
-            Case "hour", "hh" : Return CLng(Math.Floor((b - a).TotalHours))
-            Case "minute", "mi", "n" : Return CLng(Math.Floor((b - a).TotalMinutes))
-            Case "second", "ss", "s" : Return CLng(Math.Floor((b - a).TotalSeconds))
-            Case Else : Return CLng((b - a).TotalMilliseconds)
-        End Select
-    End Function
 
     Private Shared Function ParseDate(s As String) As DateTime
         Return DateTime.Parse(s, Inv)
@@ -248,20 +204,6 @@ Public Class SqlEngine
                 ElseIf s.ElseBody IsNot Nothing Then
                     Run(s.ElseBody)
                 End If
-            Case "WHILE"
-                While Condition(s.Toks)
-                    Try
-                        Run(s.ThenBody)
-                    Catch l As LoopSignal
-                        If l.IsBreak Then Exit While
-                    End Try
-                End While
-            Case "TRY"
-                Try
-                    Run(s.ThenBody)
-                Catch ex As TdsError
-                    If s.ElseBody IsNot Nothing Then Run(s.ElseBody)
-                End Try
             Case Else : Simple(s.Toks)
         End Select
     End Sub
@@ -285,19 +227,11 @@ Public Class SqlEngine
             Case "EXEC", "EXECUTE" : ExecStmt(t)
             Case "RETURN"
                 Throw New ReturnSignal With {.Value = If(t.Count > 1, Evaluate(t, 1, t.Count), Nothing)}
-            Case "BREAK" : Throw New LoopSignal With {.IsBreak = True}
-            Case "CONTINUE" : Throw New LoopSignal()
             Case "BEGIN" : BeginTran()
             Case "COMMIT" : CommitTran()
             Case "ROLLBACK" : RollbackTran()
             Case "CREATE", "ALTER", "DROP" : Ddl(t)
-            Case "TRUNCATE" : Exec("DELETE FROM " & Q(NameAt(t, 2)))
             Case "USE" : UseDb(t(1).Text)
-            Case "PRINT", "GRANT", "DENY"
-            Case "RAISERROR"
-                Dim args = SplitTop(t, 2, Match(t, 1) - 1)
-                Dim msg = Convert.ToString(Evaluate(args(0), 0, args(0).Count), Inv)
-                If args.Count < 2 OrElse CLng(Evaluate(args(1), 0, args(1).Count)) > 10 Then Throw New TdsError(50000, msg)
             Case Else : Throw New TdsError(156, "Incorrect syntax near '" & t(0).Text & "' (not supported by the stand-in).")
         End Select
     End Sub
@@ -305,7 +239,6 @@ Public Class SqlEngine
     Private Sub SelectStmt(t As List(Of Tok))
         Dim k = 1
         If t.Count > k AndAlso (t(k).Is("DISTINCT") OrElse t(k).Is("ALL")) Then k += 1
-        If t.Count > k + 1 AndAlso t(k).Is("TOP") Then k = If(t(k + 1).Is("("), Match(t, k + 1) + 1, k + 2)
         If t.Count > k + 1 AndAlso t(k).Kind = TK.Var AndAlso t(k + 1).Is("=") Then
             ' SELECT @a = x, @b = y FROM ...: assigns the last row
             Dim endList = ClauseEnd(t, k)
@@ -399,7 +332,6 @@ Public Class SqlEngine
             If Not r(s).Is("SELECT") Then Continue For
             Dim i = s + 1
             If i < r.Count AndAlso (r(i).Is("DISTINCT") OrElse r(i).Is("ALL")) Then i += 1
-            If i + 1 < r.Count AndAlso r(i).Is("TOP") Then i = If(r(i + 1).Is("("), Match(r, i + 1) + 1, i + 2)
             Dim items As New List(Of Integer) From {i}
             Dim depth = 0
             While i < r.Count
@@ -841,7 +773,6 @@ Public Class SqlEngine
     Private Function Translate(t As List(Of Tok), a As Integer, b As Integer) As String
         Dim sb As New StringBuilder()
         Dim depth = 0
-        Dim limits As New Dictionary(Of Integer, String)
         Dim onSeen As New Dictionary(Of Integer, Boolean)
         Dim i = a
         While i < b
@@ -852,23 +783,8 @@ Public Class SqlEngine
                 Case TK.Word, TK.Quoted
                     Dim u = cur.Text.ToUpperInvariant()
                     If u = "DBO" AndAlso nx.Is(".") Then i += 2 : Continue While
-                    If cur.Kind = TK.Word AndAlso (u = "SYS" OrElse u = "INFORMATION_SCHEMA") AndAlso nx.Is(".") AndAlso i + 2 < b Then
-                        sb.Append(Q(cur.Text.ToLowerInvariant().Replace("information_schema", "INFORMATION_SCHEMA") & "." & t(i + 2).Text)).Append(" "c)
-                        i += 3 : Continue While
-                    End If
                     If cur.Kind = TK.Quoted Then
                         emit = Q(cur.Text)
-                    ElseIf u = "TOP" AndAlso cur.Kind = TK.Word Then
-                        Dim lim As String
-                        If nx.Is("(") Then
-                            Dim j = Match(t, i + 1)
-                            lim = Translate(t, i + 2, j) : i = j + 1
-                        Else
-                            lim = nx.Text : i += 2
-                        End If
-                        If i < b AndAlso t(i).Is("PERCENT") Then i += 1
-                        limits(depth) = lim
-                        Continue While
                     ElseIf nx.Is("(") Then
                         Dim j = Match(t, i + 1)
                         Select Case u
@@ -888,18 +804,8 @@ Public Class SqlEngine
                             Case "DB_ID"
                                 emit = If(DbExists(t(i + 2).Text), "1", "NULL")
                                 i = j + 1 : sb.Append(emit).Append(" "c) : Continue While
-                            Case "DATEADD", "DATEDIFF", "DATEPART"
-                                sb.Append(u.ToLowerInvariant() & "(" & Lit(t(i + 2).Text)).Append(" "c)
-                                depth += 1 : i += 3 : Continue While
                             Case "ISNULL" : emit = "ifnull"
-                            Case "LEFT", "RIGHT" : emit = "tsql_" & u.ToLowerInvariant()
-                            Case "COUNT_BIG" : emit = "count"
-                            Case "SCOPE_IDENTITY" : emit = "last_insert_rowid"
                         End Select
-                    ElseIf u = "CURRENT_TIMESTAMP" Then
-                        emit = "getdate()"
-                    ElseIf u = "WITH" AndAlso nx.Is("(") AndAlso i + 2 < b AndAlso {"NOLOCK", "ROWLOCK", "UPDLOCK", "HOLDLOCK", "READPAST", "TABLOCK", "TABLOCKX", "READUNCOMMITTED"}.Contains(t(i + 2).Upper) Then
-                        i = Match(t, i + 1) + 1 : Continue While
                     End If
                     If u = "JOIN" OrElse u = "WHERE" OrElse u = "FROM" Then
                         onSeen(depth) = False
@@ -928,16 +834,12 @@ Public Class SqlEngine
                     End Select
                 Case TK.Sym
                     If cur.Is("(") Then depth += 1
-                    If cur.Is(")") Then
-                        If limits.ContainsKey(depth) Then sb.Append(" LIMIT " & limits(depth) & " ") : limits.Remove(depth)
-                        depth -= 1
-                    End If
+                    If cur.Is(")") Then depth -= 1
                     If cur.Is("+") AndAlso (IsTextOperand(t, i + 1, True) OrElse (i > a AndAlso IsTextOperand(t, i - 1, False))) Then emit = "||"
             End Select
             sb.Append(emit).Append(" "c)
             i += 1
         End While
-        If limits.ContainsKey(0) Then sb.Append(" LIMIT " & limits(0))
         Return sb.ToString()
     End Function
 

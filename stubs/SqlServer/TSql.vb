@@ -1,5 +1,5 @@
-' Stand-in for Microsoft SQL Server: the T-SQL tokenizer and the statement parser (blocks, IF/ELSE,
-' WHILE, TRY/CATCH and plain statements found without semicolons).
+' Stand-in for Microsoft SQL Server: the T-SQL tokenizer and the statement parser (blocks, IF/ELSE
+' and plain statements found without semicolons).
 
 Public Enum TK
     Word
@@ -31,7 +31,7 @@ Public Class Tok
 End Class
 
 Public Class Stmt
-    Public Kind As String           ' SIMPLE, BLOCK, IF, WHILE, TRY
+    Public Kind As String           ' SIMPLE, BLOCK, IF
     Public Toks As List(Of Tok)     ' statement tokens, or the condition
     Public Body As List(Of Stmt)
     Public ElseBody As Stmt
@@ -118,8 +118,8 @@ Public Module TSql
     End Function
 
     Private ReadOnly Starters As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-        "IF", "WHILE", "BEGIN", "DECLARE", "EXEC", "EXECUTE", "PRINT", "RETURN", "CREATE", "ALTER", "DROP", "TRUNCATE",
-        "USE", "RAISERROR", "COMMIT", "ROLLBACK", "BREAK", "CONTINUE", "GRANT", "DENY", "INSERT", "DELETE", "UPDATE",
+        "IF", "BEGIN", "DECLARE", "EXEC", "EXECUTE", "RETURN", "CREATE", "ALTER", "DROP",
+        "USE", "COMMIT", "ROLLBACK", "INSERT", "DELETE", "UPDATE",
         "SELECT", "SET", "END", "ELSE"}
 
     ''' <summary>Parses a batch into statements.</summary>
@@ -150,26 +150,15 @@ Public Module TSql
             Dim t = Cur()
             While t.Is(";") : Pos += 1 : t = Cur() : End While
             Select Case t.Upper
-                Case "IF", "WHILE"
+                Case "IF"
                     Pos += 1
                     Dim s As New Stmt With {.Kind = t.Upper, .Toks = Until(True)}
                     s.ThenBody = Statement()
                     While Cur().Is(";") : Pos += 1 : End While
-                    If t.Upper = "IF" AndAlso Cur().Is("ELSE") Then Pos += 1 : s.ElseBody = Statement()
+                    If Cur().Is("ELSE") Then Pos += 1 : s.ElseBody = Statement()
                     Return s
                 Case "BEGIN"
                     Dim nx = Cur(1).Upper
-                    If nx = "TRY" Then
-                        Pos += 2
-                        Dim s As New Stmt With {.Kind = "TRY", .ThenBody = New Stmt With {.Kind = "BLOCK", .Body = List(True)}}
-                        Pos += 2 ' END TRY
-                        If Cur().Is("BEGIN") AndAlso Cur(1).Is("CATCH") Then
-                            Pos += 2
-                            s.ElseBody = New Stmt With {.Kind = "BLOCK", .Body = List(True)}
-                            Pos += 2
-                        End If
-                        Return s
-                    End If
                     If nx <> "TRAN" AndAlso nx <> "TRANSACTION" Then
                         Pos += 1
                         Dim s As New Stmt With {.Kind = "BLOCK", .Body = List(True)}

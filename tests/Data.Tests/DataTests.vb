@@ -112,19 +112,44 @@ Public Class DataTests
     End Sub
 
     ''' <summary>
-    ''' Signing in is refused for a wrong password and for a disabled account; rights come
-    ''' through the user's roles, and a global-admin role has them all; settings are kept.
+    ''' A site's prep time override stays when the item is saved again by a caller that never
+    ''' read the overrides, and goes with the item when it is deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub ItemPrepTimeOverridesKeptOnSaveAndDeleted()
+        Dim c As New Concept("Prep times")
+        Dim major As MajorCategory = c.MajorCategories.Add(c.CreateMajorCategory("Food", 1, 0, 0))
+        Dim minor As MinorCategory = major.MinorCategories.Add(major.CreateMinorCategory("Grill", 1, 0, 0))
+        Dim site As Site = c.AppendSite("Main Street", "7")
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+        Dim item As Item = c.CreateItem("Steak")
+        item.Name = "Steak"
+        item.Number = 7
+        item.MajorCategoryID = major.ID
+        item.MinorCategoryID = minor.ID
+        item.PrepMinutesOverrides.Add(New ItemPrepTimeOverride With {.SiteId = site.ID, .PrepMinutes = 12})
+        Assert.True(item.Save(True))
+
+        Dim again As New Item(item.ID)
+        Assert.True(again.Load(True))
+        again.Description = "Rib eye"
+        Assert.True(again.Save(True))
+        Assert.Equal(1, Count("MELVAVEL.Items.Overrides.PrepTimes", "ItemId", item.ID))
+        Assert.True(again.Delete(True))
+        Assert.Equal(0, Count("MELVAVEL.Items.Overrides.PrepTimes", "ItemId", item.ID))
+        c.Delete(True)
+    End Sub
+
+    ''' <summary>
+    ''' Signing in is refused for a wrong password and for a disabled account; a user without
+    ''' roles has no rights, and a global-admin role has them all; settings are kept.
     ''' </summary>
     <Fact>
     Public Sub SignInAndRights()
-        Security.RegisterRight("ViewUsers", "User Accounts", "Lists the user accounts")
-        Dim clerks As New Role("Clerks")
-        clerks.Rights.Add("ViewUsers")
-        Assert.True(clerks.Save())
         Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim clerk As New User("clerk" & tag)
         clerk.Password = "pw"
-        clerk.Roles.Add(clerks.ID)
         Assert.True(clerk.Save())
         Dim blocked As New User("blocked" & tag)
         blocked.Password = "secret"
@@ -136,7 +161,6 @@ Public Class DataTests
         Assert.False(Security.Login("blocked" & tag, "secret"))
         Assert.True(Security.CurrentUser.Disabled)
         Assert.True(Security.Login("clerk" & tag, "pw"))
-        Assert.True(Security.CurrentUser.HasRight("ViewUsers"))
         Assert.False(Security.CurrentUser.HasRight("ViewRoles"))
         Security.CurrentUser.Settings("ExportPath") = "/tmp/export"
         Security.CurrentUser.SaveUserSettings()

@@ -102,7 +102,8 @@ Public Class ShellJobsTests
     <Fact>
     Public Sub ResetForgetsTheRememberedLogin()
         StartTests.UseNewDatabase("DesktopRemember")
-        Using dialog As New LoginDialog With {.UserName = "admin", .Password = "admin", .RememberLogin = True}
+        Using dialog As New LoginDialog With {.UserName = "admin", .Password = "admin"}
+            CType(dialog.Controls.Find("ckRemember", True)(0), CheckBox).Checked = True
             dialog.Show()
             dialog.AcceptButton.PerformClick()
         End Using

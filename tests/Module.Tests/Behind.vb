@@ -82,7 +82,8 @@ Public Class Behind
 End Class
 
 ''' <summary>
-''' Answers the modal dialogs a job opens, in turn: a String clicks the enabled button of that text,
+''' Answers the modal dialogs a job opens, in turn: a String clicks (after the tick, so that a dialog
+''' it opens can be answered too) the enabled button of that text,
 ''' an action is done once it returns True; with no answer left the dialog is closed.
 ''' </summary>
 Public Class Dialogs
@@ -114,7 +115,7 @@ Public Class Dialogs
             If button Is Nothing OrElse Not button.Enabled Then Return
             m_Answers.Dequeue()
             m_Waited = 0
-            button.PerformClick()
+            f.BeginInvoke(New Action(AddressOf button.PerformClick))
         ElseIf CType(m_Answers.Peek(), Func(Of Form, Boolean))(f) Then
             m_Answers.Dequeue()
             m_Waited = 0

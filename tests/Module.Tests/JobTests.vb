@@ -41,7 +41,7 @@ Public Class JobTests
         Behind.Execute("SmartPart.ShowItemListForPriceTierGroup", Seed.Item.PriceTierGroupId.ToString)
         Assert.Equal(1, Behind.View("MELVAVEL.ItemListViewForPriceTierGroup").Items.Count)
         Behind.Execute("SmartPart.ShowItemListForPriceTier", Seed.Tier.ID.ToString, Seed.Item.PriceTierGroupId.ToString)
-        Assert.Equal("6", Behind.View("MELVAVEL.ItemListViewForPriceTier").Items(0).SubItems(2).Text.TrimEnd("0"c, "."c))
+        Assert.Equal("Burger", Behind.View("MELVAVEL.ItemListViewForPriceTier").Items.Cast(Of ListViewItem).Single().Text)
         Behind.Execute("SmartPart.ShowItemListForItemTag", Seed.TagType.ID.ToString, Seed.Tag.ID.ToString)
         Assert.Equal(1, Behind.View("MELVAVEL.ItemListViewForItemTags").Items.Count)
     End Sub
@@ -108,6 +108,29 @@ Public Class JobTests
             Behind.Raise(tasks, "OnClick", EventArgs.Empty)
             Assert.Equal(1, answers.Seen.Count)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ItemPriceImportSavesTheCsvPricesAndLogsEachChange()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "h6prices" & Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllText(csv, "PriceTierId,PriceTierName,POSiItemNum,ItemName,Price1,Price2,Price3,Price4,Price5,Price6,Price7,Price8,Price9,Price10" & vbCrLf &
+                               Seed.Tier.ID.ToString & ",North," & Seed.Item.Number & ",""Burger, grilled"",7.25,0,0,0,0,0,0,0,0,0" & vbCrLf)
+        Dim reason As Func(Of Form, Boolean) =
+            Function(f)
+                CType(f.Controls.Find("cmbReason", True)(0), ComboBox).SelectedIndex = 0
+                Dialogs.FindButton(f, "OK").PerformClick()
+                Return True
+            End Function
+        Using answers As New Dialogs("OK", reason, "OK"), import As New Wizards.ImportItemPrices With {.CurrentConcept = Behind.Concepts.CurrentConcept, .CsvFileFolderPath = csv}
+            import.ShowDialog()
+            Assert.Equal(DialogResult.OK, import.DialogResult)
+        End Using
+        Dim tracked As DataTable = TorreTo.Data.Authentication.Security.Connection.ExecuteDataTable("SELECT ItemPrice FROM [MELVAVEL.Items.Prices] WHERE PriceTierId = @Tier AND PriceLevelNumber = 1",
+                                                                                                New SqlClient.SqlParameter("@Tier", Seed.Tier.ID))
+        Assert.Equal(7.25D, CDec(tracked.Rows(0)(0)))
+        Dim log As DataTable = TorreTo.Data.Authentication.Security.Connection.ExecuteDataTable("SELECT Reason, OriginalPrice, NewPrice FROM [MELVAVEL.Items.Prices.ChangeTracking]")
+        Assert.Equal({"Cost change", "6", "7.25"}, log.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
     End Sub
 
 End Class

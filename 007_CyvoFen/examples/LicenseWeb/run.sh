@@ -1,6 +1,7 @@
 #!/bin/sh
 # Example: serves Default.aspx, which hosts CyvoFen.LicenseWebGUI, with Mono's xsp4 on 127.0.0.1:8086.
 # Builds part 007 into a scratch site folder first. Usage: 007_CyvoFen/examples/LicenseWeb/run.sh [port]
+# Debian's xsp4 (4.2) stops at start under Mono 6.8 (TypeLoadException: Mono.Security's old TLS types are gone).
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 site=${TMPDIR:-/tmp}/LicenseWeb

@@ -56,12 +56,6 @@ Namespace CompositeUI.Collections
             Return m_Items.ContainsKey(id)
         End Function
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return m_Items.Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator(Of TItem) Implements IEnumerable(Of TItem).GetEnumerator
             Return m_Items.Values.GetEnumerator()
         End Function

@@ -6,13 +6,7 @@ Namespace CompositeUI.SmartParts
         Inherits Attribute
     End Class
 
-    Public Interface ISmartPartInfo
-        ReadOnly Property Title() As String
-        ReadOnly Property Description() As String
-    End Interface
-
     Public Class SmartPartInfo
-        Implements ISmartPartInfo
 
         Private ReadOnly m_Title As String
         Private ReadOnly m_Description As String
@@ -22,13 +16,13 @@ Namespace CompositeUI.SmartParts
             m_Description = description
         End Sub
 
-        Public ReadOnly Property Title() As String Implements ISmartPartInfo.Title
+        Public ReadOnly Property Title() As String
             Get
                 Return m_Title
             End Get
         End Property
 
-        Public ReadOnly Property Description() As String Implements ISmartPartInfo.Description
+        Public ReadOnly Property Description() As String
             Get
                 Return m_Description
             End Get
@@ -38,7 +32,7 @@ Namespace CompositeUI.SmartParts
     ''' <summary>An area of the shell that shows smart parts.</summary>
     Public Interface IWorkspace
         Sub Show(ByVal smartPart As Object)
-        Sub Show(ByVal smartPart As Object, ByVal smartPartInfo As ISmartPartInfo)
+        Sub Show(ByVal smartPart As Object, ByVal smartPartInfo As SmartPartInfo)
     End Interface
 
 End Namespace

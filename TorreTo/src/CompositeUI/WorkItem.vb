@@ -79,10 +79,6 @@ Namespace CompositeUI
             OnRunStarted()
         End Sub
 
-        Public Sub Activate()
-            OnActivated()
-        End Sub
-
         ''' <summary>Ends the child work items first, then this one.</summary>
         Public Sub Terminate()
             For Each child As WorkItem In m_WorkItems
@@ -213,10 +209,6 @@ Namespace CompositeUI
                 Throw New KeyNotFoundException("UI extension site not registered: " & siteName)
             End Get
         End Property
-
-        Public Function Contains(ByVal siteName As String) As Boolean
-            Return m_Sites.ContainsKey(siteName)
-        End Function
     End Class
 
     Public Class WorkspaceCollection

@@ -175,7 +175,7 @@ Namespace Data
         ''' MarkDeleted has the next Save delete the values now held.
         ''' </summary>
         Public Overloads Sub Clear(ByVal MarkDeleted As Boolean)
-            If MarkDeleted Then m_DeletedItems.AddRange(Me.Values) Else m_DeletedItems.Clear()
+            If MarkDeleted Then m_DeletedItems.AddRange(Me.Values)
             MyBase.Clear()
         End Sub
 

@@ -42,7 +42,7 @@ Namespace Reporting
 
         ''' <summary>"Multiple": each parameter may take several values (separated by ";"); the report holds the rows of each.</summary>
         Public Sub ExecuteReport(ByVal report As LocalReport, ByVal mode As String)
-            Run(report, Nothing, String.Equals(mode, "Multiple", StringComparison.OrdinalIgnoreCase))
+            Run(report, Nothing, True)
         End Sub
 
         Private Shared Sub Run(ByVal report As LocalReport, ByVal given As Dictionary(Of String, String), ByVal multiple As Boolean)

@@ -9,7 +9,7 @@ Namespace Shell
 
         Private ReadOnly txtUserName As New TextBox With {.Width = 200}
         Private ReadOnly txtPassword As New TextBox With {.Width = 200, .UseSystemPasswordChar = True}
-        Private ReadOnly ckRemember As New CheckBox With {.Text = "Remember me", .AutoSize = True}
+        Private ReadOnly ckRemember As New CheckBox With {.Name = "ckRemember", .Text = "Remember me", .AutoSize = True}
         Private ReadOnly cmdOK As New Button With {.Text = "OK"}
         Private ReadOnly cmdCancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel}
 
@@ -53,24 +53,11 @@ Namespace Shell
             End Set
         End Property
 
-        Public Property RememberLogin() As Boolean
-            Get
-                Return ckRemember.Checked
-            End Get
-            Set(ByVal value As Boolean)
-                ckRemember.Checked = value
-            End Set
-        End Property
-
-        Private Sub SignIn()
-            RememberUserLogin.SignIn(UserName, Password)
-            If RememberLogin Then RememberUserLogin.Save(UserName, Password)
-        End Sub
-
         Private Sub OK_Click(ByVal sender As Object, ByVal e As EventArgs)
             Cursor = Cursors.WaitCursor
             Try
-                SignIn()
+                RememberUserLogin.SignIn(UserName, Password)
+                If ckRemember.Checked Then RememberUserLogin.Save(UserName, Password)
             Finally
                 Cursor = Cursors.Default
             End Try

@@ -122,7 +122,7 @@ Namespace Shell
             Show(smartPart, Nothing)
         End Sub
 
-        Public Overloads Sub Show(ByVal smartPart As Object, ByVal smartPartInfo As ISmartPartInfo) Implements IWorkspace.Show
+        Public Overloads Sub Show(ByVal smartPart As Object, ByVal smartPartInfo As SmartPartInfo) Implements IWorkspace.Show
             Dim part As Control = CType(smartPart, Control)
             Dim page As TabPage = TryCast(part.Parent, TabPage)
             If page Is Nothing OrElse page.Parent IsNot Me Then

@@ -10,7 +10,6 @@ Namespace Data.Authentication
         Private Shared m_Connection As New Connectivity.Connection()
         Private Shared m_CurrentUser As User
         Private Shared m_Users As NamedObjectList(Of User)
-        Private Shared m_Roles As NamedObjectList(Of Role)
 
         Private Sub New()
         End Sub
@@ -22,7 +21,6 @@ Namespace Data.Authentication
             Set(ByVal value As Connectivity.Connection)
                 m_Connection = value
                 m_Users = Nothing
-                m_Roles = Nothing
             End Set
         End Property
 
@@ -56,35 +54,6 @@ Namespace Data.Authentication
                 Return m_Users
             End Get
         End Property
-
-        ''' <summary>
-        ''' All security roles, loaded on first use.
-        ''' </summary>
-        Public Shared ReadOnly Property Roles() As NamedObjectList(Of Role)
-            Get
-                If m_Roles Is Nothing Then
-                    Dim list As New NamedObjectList(Of Role)
-                    Dim qb As QueryBuilder = New Role().QueryBuilder
-                    qb.AppendOrderBy("RoleName")
-                    Using dt As DataTable = m_Connection.ExecuteDataTable(qb.GetSelectQuery())
-                        For Each r As DataRow In dt.Rows
-                            Dim o As New Role()
-                            o.Fill(r)
-                            list.Add(o)
-                        Next
-                    End Using
-                    m_Roles = list
-                End If
-                Return m_Roles
-            End Get
-        End Property
-
-        ''' <summary>
-        ''' The registered rights: RightName, RightTitle and RightDescription, by title.
-        ''' </summary>
-        Public Shared Function GetRights() As DataTable
-            Return m_Connection.ExecuteDataTable("SELECT RightName, RightTitle, RightDescription FROM [Security.Rights] ORDER BY RightTitle")
-        End Function
 
         ''' <summary>
         ''' Signs in with the account's name and password. CurrentUser becomes that account

@@ -18,7 +18,6 @@ Namespace Data.Authentication
         Private m_Rights As HashSet(Of String)
         Private m_IsGlobalAdmin As Boolean
         Private m_Settings As Dictionary(Of String, String)
-        Private m_Roles As List(Of Guid)
 
         Public Sub New()
         End Sub
@@ -139,51 +138,7 @@ Namespace Data.Authentication
         Public Overrides Sub SaveAssociatedObjects()
             MyBase.SaveAssociatedObjects()
             SaveUserSettings()
-            SaveRoles()
         End Sub
-
-        ''' <summary>
-        ''' The IDs of the user's roles ([Security.Users.Roles]), loaded on first use; Save stores them.
-        ''' </summary>
-        Public ReadOnly Property Roles() As List(Of Guid)
-            Get
-                If m_Roles Is Nothing Then
-                    m_Roles = New List(Of Guid)
-                    If ID <> Guid.Empty Then
-                        Using dt As DataTable = Connection.ExecuteDataTable("SELECT RoleId FROM [Security.Users.Roles] WHERE UserId = @UserId", New SqlParameter("@UserId", ID))
-                            For Each r As DataRow In dt.Rows
-                                m_Roles.Add(CType(r("RoleId"), Guid))
-                            Next
-                        End Using
-                    End If
-                End If
-                Return m_Roles
-            End Get
-        End Property
-
-        Private Sub SaveRoles()
-            If m_Roles Is Nothing Then Return
-            Dim queries As New List(Of String) From {"DELETE FROM [Security.Users.Roles] WHERE UserId = @UserId"}
-            Dim parameters As New List(Of System.Data.Common.DbParameter) From {New SqlParameter("@UserId", ID)}
-            For i As Integer = 0 To m_Roles.Count - 1
-                queries.Add("INSERT INTO [Security.Users.Roles] (UserId, RoleId) VALUES (@UserId, @RoleId" & i & ")")
-                parameters.Add(New SqlParameter("@RoleId" & i, m_Roles(i)))
-            Next
-            Connection.ExecuteTransaction(queries, parameters.ToArray())
-            m_Rights = Nothing
-        End Sub
-
-        ''' <summary>
-        ''' The user's settings, role and right links go before the account row.
-        ''' </summary>
-        Public Overrides Function GetDeleteQueryInfo(Optional ByVal ParameterSuffix As String = "") As QueryInfo
-            Dim qi As New QueryInfo
-            For Each table As String In New String() {"Security.Users.Settings", "Security.Users.Roles", "Security.Users.Rights"}
-                qi.Queries.Add("DELETE FROM [" & table & "] WHERE UserId = @UserId" & ParameterSuffix)
-            Next
-            qi.Append(MyBase.GetDeleteQueryInfo(ParameterSuffix))
-            Return qi
-        End Function
 
         ''' <summary>
         ''' Checks the password against the stored hash; ValidUser tells the result.

@@ -26,17 +26,15 @@ Namespace Shell.Common
         End Sub
 
         ''' <summary>
-        ''' Adds an entry to the Help menu that opens the help file, or the url when there is no
-        ''' help file; a missing help file is reported.
+        ''' Adds an entry to the Help menu that opens the help file; a missing help file is reported
+        ''' with the url where help is also found.
         ''' </summary>
         Public Sub RegisterHelpFile(ByVal title As String, ByVal helpFile As String, ByVal url As String, ByVal image As Image)
             m_RootWorkItem.UIExtensionSites("HelpMenuItem").Add(New ToolStripMenuItem(title, image, Sub() ShowHelp(helpFile, url)))
         End Sub
 
         Friend Sub ShowHelp(ByVal helpFile As String, ByVal url As String)
-            If String.IsNullOrEmpty(helpFile) Then
-                Process.Start(url)
-            ElseIf IO.File.Exists(helpFile) Then
+            If IO.File.Exists(helpFile) Then
                 Help.ShowHelp(m_ParentForm, helpFile)
             Else
                 MessageBox.Show(m_ParentForm, "The help file " & helpFile & " was not found." & ControlChars.NewLine & "Help is also available at " & url, "Help", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -48,10 +46,10 @@ Namespace Shell.Common
             Return root.WorkItems.Contains("Licensing")
         End Function
 
-        Private ReadOnly m_ColorScheme As New ColorScheme
+        Private ReadOnly m_ColorScheme As New DevComponents.DotNetBar.ColorScheme
 
         ''' <summary>The colours of the Office 2007 (blue) look used by the designers.</summary>
-        Public ReadOnly Property Office2007ColorScheme() As ColorScheme
+        Public ReadOnly Property Office2007ColorScheme() As DevComponents.DotNetBar.ColorScheme
             Get
                 Return m_ColorScheme
             End Get
@@ -67,15 +65,5 @@ Namespace Shell.Common
             Return value
         End Function
     End Module
-
-    Public Class ColorScheme
-        Public PanelBorder As Color = Color.FromArgb(101, 147, 207)
-        Public PanelBackground As Color = Color.FromArgb(227, 239, 255)
-        Public PanelBackground2 As Color = Color.FromArgb(175, 210, 255)
-        Public PanelBackgroundGradientAngle As Single = 90
-        Public ItemPressedBackground As Color = Color.FromArgb(248, 181, 106)
-        Public ItemPressedBackground2 As Color = Color.FromArgb(255, 208, 134)
-        Public ItemPressedBackgroundGradientAngle As Single = 90
-    End Class
 
 End Namespace

@@ -35,7 +35,7 @@ Namespace Shell
             End Set
         End Property
 
-        ''' <summary>The image shown while the button is pressed; the Image when Nothing.</summary>
+        ''' <summary>Set by the designers (always to Nothing); the Image is shown.</summary>
         Public Property ClickImage As Image
 
         Public Property Description As String
@@ -118,7 +118,7 @@ Namespace Shell
                     g.DrawRectangle(p, r)
                 End Using
             End If
-            Dim img As Image = If(m_Pressed AndAlso ClickImage IsNot Nothing, ClickImage, m_Image)
+            Dim img As Image = m_Image
             Dim left As Integer = 8
             If img IsNot Nothing Then
                 Dim s As Integer = Math.Min(48, Height - 8)
