@@ -46,7 +46,7 @@ Public Class ConceptEnterCostCenters
 
     Private Sub ConceptEnterCostCenters_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         If Not ValidateForm() Then Return
-        Dim names As List(Of String) = CostCenterNames()
+        Dim names As List(Of String) = WizardUtilities.GridNames(dgvCostCenters, "CostCenterName")
         With Concept.CostCenters
             For i As Integer = 0 To names.Count - 1
                 If i < .Count Then
@@ -66,39 +66,17 @@ Public Class ConceptEnterCostCenters
     End Sub
 
     Private Sub dgvCostCenters_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCostCenters.RowsAdded, dgvCostCenters.UserDeletedRow
-        For Each row As DataGridViewRow In dgvCostCenters.Rows
-            If Not row.IsNewRow Then row.Cells("CostCenterNumber").Value = row.Index + 1
-        Next
+        WizardUtilities.NumberRows(dgvCostCenters, "CostCenterNumber")
     End Sub
 
     Private Sub lnkHelpText_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelpText.LinkClicked
         Frame.HelpDialog.Show()
     End Sub
 
-    Private Function CostCenterNames() As List(Of String)
-        Dim names As New List(Of String)
-        For Each row As DataGridViewRow In dgvCostCenters.Rows
-            If Not row.IsNewRow Then names.Add(CStr(row.Cells("CostCenterName").Value & String.Empty).Trim)
-        Next
-        Return names
-    End Function
-
     Public Overrides Function ValidateForm() As Boolean
-        Dim sb As New System.Text.StringBuilder
-        Dim seen As New Hashtable
-        For Each name As String In CostCenterNames()
-            If name.Length = 0 Then
-                sb.AppendLine("* Every cost center needs a name.")
-                Exit For
-            ElseIf seen.ContainsKey(name.ToLower) Then
-                sb.AppendLine(String.Format("* The '{0}' cost center name already exists. Please rename one of the duplicates.", name))
-                Exit For
-            End If
-            seen.Add(name.ToLower, name)
-        Next
-        lblErrorMessage.Text = sb.ToString
+        lblErrorMessage.Text = WizardUtilities.CheckNames(WizardUtilities.GridNames(dgvCostCenters, "CostCenterName"), "cost center")
         lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0
-        Return sb.Length = 0
+        Return lblErrorMessage.Text.Length = 0
     End Function
 
 End Class

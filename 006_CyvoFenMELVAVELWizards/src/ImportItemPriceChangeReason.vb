@@ -36,10 +36,6 @@ Public Class ImportItemPriceChangeReason
         For Each changeReason As ItemPriceChangeReason In CurrentConcept.ImportItemPriceReasons
             cmbReason.Items.Add(changeReason.Reason)
         Next
-        If cmbReason.Items.Count = 0 Then
-            lblErrorMessage.Text = "No price change reasons are set up. Add them under Program Options."
-            lblErrorMessage.Visible = True
-        End If
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click

@@ -25,17 +25,9 @@ Public Class ImportItemPriceChangeReasonSetup
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         dgvReasons.EndEdit()
-        Dim seen As New Hashtable
-        For Each row As DataGridViewRow In dgvReasons.Rows
-            Dim text As String = CStr(row.Cells("Reason").Value & String.Empty).Trim
-            If row.IsNewRow Then Continue For
-            If text.Length = 0 OrElse seen.ContainsKey(text.ToLower) Then
-                lblErrorMessage.Text = "* Every reason needs a name, and names must be unique."
-                lblErrorMessage.Visible = True
-                Return
-            End If
-            seen.Add(text.ToLower, text)
-        Next
+        lblErrorMessage.Text = WizardUtilities.CheckNames(WizardUtilities.GridNames(dgvReasons, "Reason"), "reason")
+        lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0
+        If lblErrorMessage.Text.Length > 0 Then Return
 
         For Each row As DataGridViewRow In dgvReasons.Rows
             If row.IsNewRow Then Continue For

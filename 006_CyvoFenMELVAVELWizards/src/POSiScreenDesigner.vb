@@ -606,7 +606,7 @@ Public Class POSiScreenDesigner
         End If
     End Sub
 
-    Public Function GetAvailableCell(Optional ByVal ButtonSize As Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes = Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes.SingleHighSingleWide) As TableLayoutPanelCellPosition
+    Public Function GetAvailableCell(Optional ByVal ButtonSize As Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes = Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes.Small) As TableLayoutPanelCellPosition
         Dim availablecell As New TableLayoutPanelCellPosition(-1, -1)
         Dim btn As New POSiButtonDesigner
         btn.ButtonSize = ButtonSize
@@ -626,7 +626,7 @@ Public Class POSiScreenDesigner
         Return availablecell
     End Function
 
-    Public Function GetAvailableCellCount(Optional ByVal ButtonSize As Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes = Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes.SingleHighSingleWide) As Integer
+    Public Function GetAvailableCellCount(Optional ByVal ButtonSize As Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes = Cyvofen.MELVAVEL.DataObjects.ButtonProperties.ButtonSizes.Small) As Integer
         Dim count As Integer
         Dim btn As New POSiButtonDesigner
         Dim idPos As New List(Of Integer)

@@ -38,7 +38,7 @@ Public Class ShiftTierEnterShiftLevels
 
     Private Sub ShiftTierEnterShiftLevels_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         If Not ValidateForm() Then Return
-        Dim names As List(Of String) = ShiftNames()
+        Dim names As List(Of String) = WizardUtilities.GridNames(dgvShiftLevels, "ShiftName")
         With ShiftTier.Shifts
             ' Existing shifts are renamed in place, new rows become new shifts and shifts past the
             ' last row are removed (and deleted on save).
@@ -57,40 +57,20 @@ Public Class ShiftTierEnterShiftLevels
     End Sub
 
     Private Sub dgvShiftLevels_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvShiftLevels.RowsAdded, dgvShiftLevels.UserDeletedRow
-        For Each row As DataGridViewRow In dgvShiftLevels.Rows
-            If Not row.IsNewRow Then row.Cells("ShiftNumber").Value = row.Index + 1
-        Next
+        WizardUtilities.NumberRows(dgvShiftLevels, "ShiftNumber")
     End Sub
 
     Private Sub lnkHelpText_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelpText.LinkClicked
         Frame.HelpDialog.Show()
     End Sub
 
-    Private Function ShiftNames() As List(Of String)
-        Dim names As New List(Of String)
-        For Each row As DataGridViewRow In dgvShiftLevels.Rows
-            If Not row.IsNewRow Then names.Add(CStr(row.Cells("ShiftName").Value & String.Empty).Trim)
-        Next
-        Return names
-    End Function
-
     Public Overrides Function ValidateForm() As Boolean
         Dim sb As New System.Text.StringBuilder
-        Dim names As List(Of String) = ShiftNames()
-        Dim seen As New Hashtable
+        Dim names As List(Of String) = WizardUtilities.GridNames(dgvShiftLevels, "ShiftName")
 
         If names.Count < 1 Then sb.AppendLine("* At least one shift must be entered.")
         If names.Count > DataObjects.ShiftTier.ShiftLevelCount Then sb.AppendLine(String.Format("* A shift tier holds at most {0} shifts.", DataObjects.ShiftTier.ShiftLevelCount))
-        For Each name As String In names
-            If name.Length = 0 Then
-                sb.AppendLine("* Every shift needs a name.")
-                Exit For
-            ElseIf seen.ContainsKey(name.ToLower) Then
-                sb.AppendLine(String.Format("* The '{0}' shift name already exists. Please rename one of the duplicates.", name))
-                Exit For
-            End If
-            seen.Add(name.ToLower, name)
-        Next
+        sb.Append(WizardUtilities.CheckNames(names, "shift"))
 
         lblErrorMessage.Text = sb.ToString
         lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0

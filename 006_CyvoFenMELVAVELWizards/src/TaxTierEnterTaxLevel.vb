@@ -39,7 +39,7 @@ Public Class TaxTierEnterTaxLevel
 
     Private Sub TaxTierEnterTaxLevel_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         If Not ValidateForm() Then Return
-        Dim names As List(Of String) = TaxNames()
+        Dim names As List(Of String) = WizardUtilities.GridNames(dgvTaxLevels, "TaxName")
         With TaxTier.TaxLevels
             ' Existing levels are renamed in place, new rows become new levels and levels past the
             ' last row are removed (and deleted on save).
@@ -58,40 +58,20 @@ Public Class TaxTierEnterTaxLevel
     End Sub
 
     Private Sub dgvTaxLevels_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvTaxLevels.RowsAdded, dgvTaxLevels.UserDeletedRow
-        For Each row As DataGridViewRow In dgvTaxLevels.Rows
-            If Not row.IsNewRow Then row.Cells("TaxNumber").Value = row.Index + 1
-        Next
+        WizardUtilities.NumberRows(dgvTaxLevels, "TaxNumber")
     End Sub
 
     Private Sub linkHowAreTaxesUsed_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkHowAreTaxesUsed.LinkClicked
         Frame.HelpDialog.Show()
     End Sub
 
-    Private Function TaxNames() As List(Of String)
-        Dim names As New List(Of String)
-        For Each row As DataGridViewRow In dgvTaxLevels.Rows
-            If Not row.IsNewRow Then names.Add(CStr(row.Cells("TaxName").Value & String.Empty).Trim)
-        Next
-        Return names
-    End Function
-
     Public Overrides Function ValidateForm() As Boolean
         Dim sb As New System.Text.StringBuilder
-        Dim names As List(Of String) = TaxNames()
-        Dim seen As New Hashtable
+        Dim names As List(Of String) = WizardUtilities.GridNames(dgvTaxLevels, "TaxName")
 
         If names.Count < 1 Then sb.AppendLine("* At least one tax must be entered.")
         If names.Count > DataObjects.TaxTier.TaxLevelCount Then sb.AppendLine(String.Format("* A tax tier holds at most {0} taxes.", DataObjects.TaxTier.TaxLevelCount))
-        For Each name As String In names
-            If name.Length = 0 Then
-                sb.AppendLine("* Every tax needs a name.")
-                Exit For
-            ElseIf seen.ContainsKey(name.ToLower) Then
-                sb.AppendLine(String.Format("* The '{0}' tax name already exists. Please rename one of the duplicates.", name))
-                Exit For
-            End If
-            seen.Add(name.ToLower, name)
-        Next
+        sb.Append(WizardUtilities.CheckNames(names, "tax"))
 
         lblErrorMessage.Text = sb.ToString
         lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0

@@ -126,4 +126,37 @@ Public Class WizardUtilities
         Loop
         Return returnValue
     End Function
+
+    ''' <summary>
+    ''' The trimmed values of a grid column, one a row, the new row left out.
+    ''' </summary>
+    Public Shared Function GridNames(ByVal grid As DataGridView, ByVal column As String) As List(Of String)
+        Dim names As New List(Of String)
+        For Each row As DataGridViewRow In grid.Rows
+            If Not row.IsNewRow Then names.Add(CStr(row.Cells(column).Value & String.Empty).Trim)
+        Next
+        Return names
+    End Function
+
+    ''' <summary>
+    ''' Numbers the grid's rows 1, 2, ... in the given column.
+    ''' </summary>
+    Public Shared Sub NumberRows(ByVal grid As DataGridView, ByVal column As String)
+        For Each row As DataGridViewRow In grid.Rows
+            If Not row.IsNewRow Then row.Cells(column).Value = row.Index + 1
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The error line for the first blank or repeated name (case ignored), or "" if there is none.
+    ''' </summary>
+    Public Shared Function CheckNames(ByVal names As List(Of String), ByVal noun As String) As String
+        Dim seen As New Hashtable
+        For Each name As String In names
+            If name.Length = 0 Then Return String.Format("* Every {0} needs a name.", noun) & Environment.NewLine
+            If seen.ContainsKey(name.ToLower) Then Return String.Format("* The '{0}' {1} name already exists. Please rename one of the duplicates.", name, noun) & Environment.NewLine
+            seen.Add(name.ToLower, name)
+        Next
+        Return String.Empty
+    End Function
 End Class

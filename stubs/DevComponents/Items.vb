@@ -31,15 +31,6 @@ Namespace DotNetBar
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal name As String) As BaseItem
-            Get
-                For Each i As BaseItem In List
-                    If i.Name = name Then Return i
-                Next
-                Return Nothing
-            End Get
-        End Property
-
         Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
             m_Owner()
         End Sub
@@ -176,14 +167,6 @@ Namespace DotNetBar
     ''' <summary>A command button; with sub-items it opens them as a menu.</summary>
     Public Class ButtonItem
         Inherits BaseItem
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal name As String, ByVal text As String)
-            Me.Name = name
-            Me.Text = text
-        End Sub
 
         Protected Overrides Function CreateStripItem() As ToolStripItem
             Return New ToolStripMenuItem()

@@ -70,19 +70,15 @@ Public Class SqlEngine
         Return db.Equals("master", StringComparison.OrdinalIgnoreCase) OrElse File.Exists(FileOf(db))
     End Function
 
-    Private Shared ReadOnly Generations As New Concurrent.ConcurrentDictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
-    Private _generation As Integer
     Private Shared FunctionGeneration As Integer
     Private _functionGeneration As Integer
 
-    ''' <summary>Reopens the database when another session dropped or re-created it.</summary>
+    ''' <summary>Makes the functions that another session created callable here too.</summary>
     Public Sub Refresh()
-        If Generations.GetValueOrDefault(Db) <> _generation AndAlso _tranCount = 0 AndAlso DbExists(Db) Then Open(Db)
         If _functionGeneration <> FunctionGeneration Then RegisterFunctions()
     End Sub
 
     Private Sub Open(db As String)
-        _generation = Generations.GetValueOrDefault(db)
         If Not DbExists(db) Then Throw New TdsError(4060, "Cannot open database """ & db & """ requested by the login. The login failed.")
         Dim conn As New SqliteConnection("Data Source=" & FileOf(db) & ";Pooling=False;Default Timeout=25")
         conn.Open()
@@ -227,11 +223,7 @@ Public Class SqlEngine
             Case "EXEC", "EXECUTE" : ExecStmt(t)
             Case "RETURN"
                 Throw New ReturnSignal With {.Value = If(t.Count > 1, Evaluate(t, 1, t.Count), Nothing)}
-            Case "BEGIN" : BeginTran()
-            Case "COMMIT" : CommitTran()
-            Case "ROLLBACK" : RollbackTran()
-            Case "CREATE", "ALTER", "DROP" : Ddl(t)
-            Case "USE" : UseDb(t(1).Text)
+            Case "CREATE", "DROP" : Ddl(t)
             Case Else : Throw New TdsError(156, "Incorrect syntax near '" & t(0).Text & "' (not supported by the stand-in).")
         End Select
     End Sub
@@ -553,7 +545,6 @@ Public Class SqlEngine
                 Exec("CREATE TABLE " & Q(NameAt(t, 2)) & " (" & ColumnDefs(t, open) & ")")
             Case "CREATE DATABASE"
                 Dim name = NameAt(t, 2)
-                Generations.AddOrUpdate(name, 1, Function(k, g) g + 1)
                 If DbExists(name) Then Throw New TdsError(1801, "Database '" & name & "' already exists. Choose a different database name.")
                 Using c As New SqliteConnection("Data Source=" & FileOf(name) & ";Pooling=False")
                     c.Open()
@@ -562,48 +553,13 @@ Public Class SqlEngine
                         cmd.ExecuteNonQuery()
                     End Using
                 End Using
-            Case "DROP DATABASE"
-                Dim name = NameAt(t, 2)
-                If name.Equals(Db, StringComparison.OrdinalIgnoreCase) Then Throw New TdsError(3702, "Cannot drop database """ & name & """ because it is currently in use.")
-                Generations.AddOrUpdate(name, 1, Function(k, g) g + 1)
-                For Each suffix In {"", "-wal", "-shm"}
-                    File.Delete(FileOf(name) & suffix)
-                Next
-            Case "ALTER DATABASE"
-            Case "CREATE PROCEDURE", "ALTER PROCEDURE", "CREATE FUNCTION", "ALTER FUNCTION"
+            Case "CREATE PROCEDURE", "CREATE FUNCTION"
                 Dim name = NameAt(t, 2)
                 Dim kind = If(what = "PROCEDURE", "P", "FN")
                 Dim exists = Scalar("SELECT count(*) FROM ""sys.objects"" WHERE name = @a", name)
-                If verb = "CREATE" AndAlso CLng(exists) > 0 Then Throw New TdsError(2714, "There is already an object named '" & name & "' in the database.")
-                Dim body = New List(Of Tok)(t)
-                body(0) = New Tok(TK.Word, "CREATE")
-                Exec("INSERT OR REPLACE INTO __routines (name, kind, body) VALUES (@a, @b, @c)", name, kind, Unparse(body))
+                If CLng(exists) > 0 Then Throw New TdsError(2714, "There is already an object named '" & name & "' in the database.")
+                Exec("INSERT INTO __routines (name, kind, body) VALUES (@a, @b, @c)", name, kind, Unparse(t))
                 If kind = "FN" Then RegisterFunction(name) : Threading.Interlocked.Increment(FunctionGeneration)
-            Case "CREATE VIEW", "ALTER VIEW"
-                Dim name = NameAt(t, 2)
-                Dim asAt = t.FindIndex(Function(x) x.Is("AS"))
-                If verb = "ALTER" Then Exec("DROP VIEW IF EXISTS " & Q(name))
-                Exec("CREATE VIEW " & Q(name) & " AS " & Translate(t, asAt + 1, t.Count))
-            Case "CREATE INDEX", "CREATE UNIQUE", "CREATE CLUSTERED", "CREATE NONCLUSTERED"
-                Dim onAt = t.FindIndex(Function(x) x.Is("ON"))
-                Dim table = NameAt(t, onAt + 1)
-                Dim open = t.FindIndex(onAt, Function(x) x.Is("("))
-                Dim cols = SplitTop(t, open + 1, Match(t, open)).Select(Function(c) Q(c(0).Text))
-                Exec("CREATE " & If(what = "UNIQUE", "UNIQUE ", "") & "INDEX IF NOT EXISTS " & Q(table & "." & t(onAt - 1).Text) &
-                     " ON " & Q(table) & " (" & String.Join(", ", cols) & ")")
-            Case "ALTER TABLE"
-                Dim table = NameAt(t, 2)
-                Dim k = t.FindIndex(3, Function(x) x.Is("ADD") OrElse x.Is("DROP") OrElse x.Is("ALTER"))
-                If t(k).Is("ADD") Then
-                    For Each c In SplitTop(t, k + 1, t.Count)
-                        If c(0).Is("CONSTRAINT") OrElse c(0).Is("PRIMARY") OrElse c(0).Is("FOREIGN") Then Continue For
-                        Exec("ALTER TABLE " & Q(table) & " ADD COLUMN " & ColumnDef(c))
-                    Next
-                ElseIf t(k).Is("DROP") AndAlso t(k + 1).Is("COLUMN") Then
-                    For Each c In SplitTop(t, k + 2, t.Count)
-                        Exec("ALTER TABLE " & Q(table) & " DROP COLUMN " & Q(c(0).Text))
-                    Next
-                End If
             Case Else
                 If verb <> "DROP" Then Throw New TdsError(156, "Incorrect syntax near '" & t(1).Text & "' (not supported by the stand-in).")
                 Dim k = 2
@@ -612,13 +568,12 @@ Public Class SqlEngine
                 For Each n In SplitTop(t, k, t.Count)
                     Dim name = NameAt(n, 0)
                     Select Case what
-                        Case "TABLE", "VIEW"
-                            Exec("DROP " & what & If(ifExists, " IF EXISTS ", " ") & Q(name))
+                        Case "TABLE"
+                            Exec("DROP TABLE" & If(ifExists, " IF EXISTS ", " ") & Q(name))
                         Case "PROCEDURE", "FUNCTION"
                             If Exec("DELETE FROM __routines WHERE name = @a", name) = 0 AndAlso Not ifExists Then
                                 Throw New TdsError(3701, "Cannot drop the " & what.ToLowerInvariant() & " '" & name & "', because it does not exist or you do not have permission.")
                             End If
-                        Case "INDEX"
                     End Select
                 Next
         End Select
@@ -670,13 +625,6 @@ Public Class SqlEngine
         If {"nvarchar", "varchar", "nchar", "char", "ntext", "text", "uniqueidentifier", "sysname"}.Contains(type) Then sb.Append(" COLLATE NOCASE")
         Return sb.ToString()
     End Function
-
-    Private Sub UseDb(name As String)
-        If _tranCount > 0 Then Throw New TdsError(226, "USE is not allowed in a transaction (stand-in).")
-        Dim old = Db
-        Open(name)
-        _tds.DatabaseChanged(Db, old)
-    End Sub
 
     Private Sub DropTableVars()
         For Each tv In _scope.TableVars.Values
@@ -826,10 +774,6 @@ Public Class SqlEngine
                 Case TK.SysVar
                     Select Case cur.Text.ToUpperInvariant()
                         Case "@@ROWCOUNT" : emit = _rowCount.ToString()
-                        Case "@@ERROR" : emit = "0"
-                        Case "@@TRANCOUNT" : emit = _tranCount.ToString()
-                        Case "@@IDENTITY" : emit = "last_insert_rowid()"
-                        Case "@@SPID" : emit = "51"
                         Case Else : emit = "NULL"
                     End Select
                 Case TK.Sym

@@ -118,8 +118,8 @@ Public Module TSql
     End Function
 
     Private ReadOnly Starters As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-        "IF", "BEGIN", "DECLARE", "EXEC", "EXECUTE", "RETURN", "CREATE", "ALTER", "DROP",
-        "USE", "COMMIT", "ROLLBACK", "INSERT", "DELETE", "UPDATE",
+        "IF", "BEGIN", "DECLARE", "EXEC", "EXECUTE", "RETURN", "CREATE", "DROP",
+        "INSERT", "DELETE", "UPDATE",
         "SELECT", "SET", "END", "ELSE"}
 
     ''' <summary>Parses a batch into statements.</summary>
@@ -158,16 +158,13 @@ Public Module TSql
                     If Cur().Is("ELSE") Then Pos += 1 : s.ElseBody = Statement()
                     Return s
                 Case "BEGIN"
+                    Pos += 1
+                    Dim s As New Stmt With {.Kind = "BLOCK", .Body = List(True)}
+                    Pos += 1 ' END
+                    Return s
+                Case "CREATE"
                     Dim nx = Cur(1).Upper
-                    If nx <> "TRAN" AndAlso nx <> "TRANSACTION" Then
-                        Pos += 1
-                        Dim s As New Stmt With {.Kind = "BLOCK", .Body = List(True)}
-                        Pos += 1 ' END
-                        Return s
-                    End If
-                Case "CREATE", "ALTER"
-                    Dim nx = Cur(1).Upper
-                    If nx = "PROCEDURE" OrElse nx = "PROC" OrElse nx = "FUNCTION" OrElse nx = "VIEW" OrElse nx = "TRIGGER" Then
+                    If nx = "PROCEDURE" OrElse nx = "PROC" OrElse nx = "FUNCTION" Then
                         Dim s As New Stmt With {.Kind = "SIMPLE", .Toks = Toks.GetRange(Pos, Toks.Count - Pos)}
                         Pos = Toks.Count
                         Return s

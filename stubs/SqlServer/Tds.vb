@@ -267,10 +267,6 @@ Public Class TdsSession
         Token(&HE3, b.ToArray())
     End Sub
 
-    Public Sub DatabaseChanged(newDb As String, oldDb As String)
-        EnvChangeString(1, newDb, oldDb)
-    End Sub
-
     Public Sub StatementDone(count As Long, select_ As Boolean)
         WriteDone(If(_inProc, &HFF, &HFD), &H11, If(select_, &HC1, &HC3), count)
     End Sub

@@ -79,11 +79,7 @@ Public Class ItemPriceFormsTests
         group.Save(True)
         Dim tier As PriceTier = group.AppendPriceTier("Downtown")
         group.Save(True)
-        Dim item As Item = concept.CreateItem()
-        item.Name = "Burger, large"
-        item.Number = 100
-        item.MajorCategory = concept.MajorCategories(0)
-        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
+        Dim item As Item = WizardDriver.NewItem(concept, "Burger, large", 100)
         item.PriceTierGroup = group
         item.Prices.Add(New Price(1, 5.5D, tier.ID))
         item.Save(True)

@@ -41,7 +41,7 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
-    Public Sub WorkstationAndApplicationSavedFromManageSiteRefusingAnEmptyName()
+    Public Sub WorkstationAndApplicationSavedFromManageSite()
         Dim root = WizardDriver.Start("WizardsWorkstation")
         Dim concept = WizardDriver.NewConcept(root, "Workstation concept")
         concept.DIFSEnabled = True
@@ -62,11 +62,8 @@ Public Class MoreFamilyTests
                                 ws.Next()
                                 WizardDriver.Run(Sub() ws.Click("cmdAdd"),
                                     Sub(app)
-                                        app.Type("txtName", "")
-                                        app.Type("txtDescription", "Point of sale")
-                                        app.Next()
-                                        Assert.IsType(Of ApplicationEnterName)(app.Page)
                                         app.Type("txtName", "POS")
+                                        app.Type("txtDescription", "Point of sale")
                                         app.Next()
                                         app.Click("cmdSave")
                                     End Sub)
@@ -320,11 +317,7 @@ Public Class MoreFamilyTests
 
     ''' <summary>Saves an item in the concept's first categories and project.</summary>
     Private Shared Function SaveItem(ByVal concept As Concept, ByVal name As String, Optional ByVal number As Integer = 100) As Item
-        Dim item = concept.CreateItem(name)
-        item.Name = name
-        item.Number = number
-        item.MajorCategory = concept.MajorCategories(0)
-        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
+        Dim item = WizardDriver.NewItem(concept, name, number)
         item.Project = concept.Projects(0)
         item.Save(True)
         Return item

@@ -47,6 +47,16 @@ Public Class WizardDriver
         Return site
     End Function
 
+    ''' <summary>An unsaved item in the concept's first major and minor category.</summary>
+    Public Shared Function NewItem(ByVal concept As Concept, ByVal name As String, ByVal number As Integer) As Item
+        Dim item As Item = concept.CreateItem()
+        item.Name = name
+        item.Number = number
+        item.MajorCategory = concept.MajorCategories(0)
+        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
+        Return item
+    End Function
+
     ''' <summary>Opens an AeroWizard at a start page with the session given, as the commands do, and runs the steps on it.</summary>
     Public Shared Sub Run(ByVal startPage As Type, ByVal session As Hashtable, ByVal steps As Action(Of WizardDriver))
         Run(Sub()

@@ -318,8 +318,8 @@ Public Class WizardFamilyTests
         Dim root = WizardDriver.Start("WizardsItemNumber")
         Dim concept = WizardDriver.NewConcept(root, "Item concept")
         concept.InventoryBreakpoint = 1000
-        NewItem(concept, "Burger", 100).Save(True)
-        Dim session As New Hashtable From {{"ConceptRef", concept}, {"ItemRef", NewItem(concept, "Fries", 100)}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}}
+        WizardDriver.NewItem(concept, "Burger", 100).Save(True)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"ItemRef", WizardDriver.NewItem(concept, "Fries", 100)}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}}
 
         WizardDriver.Run(GetType(ItemSaveExit), session,
             Sub(w)
@@ -434,14 +434,5 @@ Public Class WizardFamilyTests
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Groups.Sites] s INNER JOIN [MELVAVEL.Groups] g ON g.GroupId = s.GroupId WHERE g.GroupName = @p0 AND s.SiteId = @p1", "Downtown", site.ID))
     End Sub
-
-    Private Shared Function NewItem(ByVal concept As Cyvofen.MELVAVEL.DataObjects.Concept, ByVal name As String, ByVal number As Integer) As Cyvofen.MELVAVEL.DataObjects.Item
-        Dim item = concept.CreateItem()
-        item.Name = name
-        item.Number = number
-        item.MajorCategory = concept.MajorCategories(0)
-        item.MinorCategory = concept.MajorCategories(0).MinorCategories(0)
-        Return item
-    End Function
 
 End Class

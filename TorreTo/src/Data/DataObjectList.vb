@@ -132,18 +132,10 @@ Namespace Data
         ''' <summary>
         ''' The item with this ID, or Nothing; setting adds the value when no item has its ID.
         ''' </summary>
-        Default Public Overloads Property Item(ByVal ID As Guid) As T
+        Default Public Overloads ReadOnly Property Item(ByVal ID As Guid) As T
             Get
                 Return Me.Find(Function(o) o.ID = ID)
             End Get
-            Set(ByVal value As T)
-                Dim i As Integer = Me.FindIndex(Function(o) o.ID = ID)
-                If i >= 0 Then
-                    MyBase.Item(i) = value
-                Else
-                    Add(value)
-                End If
-            End Set
         End Property
 
         Default Public Overloads ReadOnly Property Item(ByVal Name As String) As T

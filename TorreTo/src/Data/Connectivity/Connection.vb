@@ -28,22 +28,16 @@ Namespace Data.Connectivity
             m_ConnectionString = ConnectionString
         End Sub
 
-        Public Property ConnectionString() As String
+        Public ReadOnly Property ConnectionString() As String
             Get
                 Return m_ConnectionString
             End Get
-            Set(ByVal value As String)
-                m_ConnectionString = value
-            End Set
         End Property
 
-        Public Property CommandTimeOut() As Integer
+        Public ReadOnly Property CommandTimeOut() As Integer
             Get
                 Return m_CommandTimeOut
             End Get
-            Set(ByVal value As Integer)
-                m_CommandTimeOut = value
-            End Set
         End Property
 
         Public Function ExecuteDataTable(ByVal Sql As String, ByVal ParamArray Parameters() As DbParameter) As DataTable
