@@ -136,7 +136,15 @@ Public MustInherit Class ImportExportObject
                 End If
             End If
             Using Handler
-                GetLPadSitePathByNumber = CStr(TorreTo.Shell.Common.Functions.IsNull(Handler.GetDataValue(String.Format("SELECT MasterDataPath FROM tblRocketClients WHERE UnitNum='{0}'", Replace(siteNumber, "'", "''"))), ""))
+                Handler.Connection.Open()
+                Using command As System.Data.Common.DbCommand = Handler.Connection.CreateCommand()
+                    command.CommandText = "SELECT MasterDataPath FROM tblRocketClients WHERE UnitNum=@UnitNum"
+                    Dim unitNumber As System.Data.Common.DbParameter = command.CreateParameter()
+                    unitNumber.ParameterName = "@UnitNum"
+                    unitNumber.Value = siteNumber
+                    command.Parameters.Add(unitNumber)
+                    GetLPadSitePathByNumber = CStr(TorreTo.Shell.Common.Functions.IsNull(command.ExecuteScalar(), ""))
+                End Using
             End Using
         Catch ex As Exception
             Errors.Add("An Error has occurred trying to retreive the Rocket Working Folder.")
