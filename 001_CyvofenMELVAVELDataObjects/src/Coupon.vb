@@ -108,7 +108,6 @@ Public Class Coupon
         Qty_Limit_1_Item_w_Select_Item
         Qty_Minimum_Select_Products
         Redeemable
-        ReductionAmount
         ReductionAmountUpTo
         ReductionAmountWithSpecificAmountUpTo
         ReductionPercentageUpTo
@@ -147,6 +146,7 @@ Public Class Coupon
         FixedAmountOffItemByGroup = BOGO
         FixedAmountOffItemByItem = Comp
         FixedAmountOffItemByAmount = PriceReduction
+        ReductionAmount = PriceReduction
     End Enum
 
     ''' <summary>
@@ -156,12 +156,12 @@ Public Class Coupon
     Public Enum CouponOptions
         CompHighestValueItem
         CompLowestValueItem
-        Highest
-        HighestPriceFree
-        HighestValue
-        Lower
-        LowestPriceFree
-        LowestValue
+        Highest = CompHighestValueItem
+        HighestPriceFree = CompHighestValueItem
+        HighestValue = CompHighestValueItem
+        Lower = CompLowestValueItem
+        LowestPriceFree = CompLowestValueItem
+        LowestValue = CompLowestValueItem
     End Enum
 #End Region
 

@@ -35,8 +35,7 @@ Public Class CouponChooseCompOption
         With optLowPrice
             .ImageType = VistaRadioButton.ImageTypes.Custom
             .Image = CyvoFen.MELVAVEL.Wizards.Resources.Coupon.Images.Coupon_Blue_Right_48x48
-            ' Each option is checked from CompOption. If CompOption is neither value, both stay
-            ' unchecked.
+            ' Each option is checked from CompOption, so exactly one is checked on entry.
             .Checked = (Coupon.CompOption = CouponOptions.LowestPriceFree)
         End With
         With optHighPrice

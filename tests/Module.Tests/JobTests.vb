@@ -6,6 +6,12 @@ Public Class JobTests
         Return Concept.Concepts.Single(Function(c) c.Name = "Alpha")
     End Function
 
+    ''' <summary>The module's page of Tools › Options, as the shell holds it.</summary>
+    Private Shared Function OptionsPage() As MELVAVELOptions
+        Dim options = GetType(TorreTo.Shell.Office2007Shell).GetField("m_Options", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return CType(options.GetValue(Behind.Shell), IEnumerable).OfType(Of MELVAVELOptions).Single()
+    End Function
+
     <Fact>
     Public Sub SetActiveConceptStoresTheChoiceAndShowsIt()
         Behind.Concepts.CurrentConcept = Alpha()
@@ -49,8 +55,7 @@ Public Class JobTests
     <Fact>
     Public Sub OptionsPageSavesTheActiveConcept()
         Behind.Concepts.CurrentConcept = Alpha()
-        Dim options = GetType(TorreTo.Shell.Office2007Shell).GetField("m_Options", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim page As MELVAVELOptions = CType(options.GetValue(Behind.Shell), IEnumerable).OfType(Of MELVAVELOptions).Single()
+        Dim page As MELVAVELOptions = OptionsPage()
         Using host As New Form
             host.Controls.Add(page)
             host.Show()
@@ -60,6 +65,21 @@ Public Class JobTests
         End Using
         Concept.LoadConcepts()
         Assert.Equal("http://127.0.0.1/history", Alpha().DeploymentHistoryUrl)
+    End Sub
+
+    <Fact>
+    Public Sub EnablingTheGlobalItemListLinksEachItemByNumber()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim page As MELVAVELOptions = OptionsPage()
+        Using host As New Form, answers As New Dialogs("Yes")
+            host.Controls.Add(page)
+            host.Show()
+            CType(page.Controls.Find("chkEnableGlobalItemList", True)(0), CheckBox).Checked = True
+            Assert.Contains("Enable Global Item List?", answers.Seen)
+            host.Controls.Remove(page)
+        End Using
+        Assert.Equal(1, CInt(TorreTo.Data.Authentication.Security.Connection.ExecuteScalar("SELECT COUNT(*) FROM [MELVAVEL.Items] i INNER JOIN [MELVAVEL.Globals.Items] g ON g.GlobalItemId = i.GlobalItemId WHERE i.ItemId = @Item AND g.GlobalItemNumber = i.ItemOverrideNumber",
+                                                                                            New SqlClient.SqlParameter("@Item", Seed.Item.ID))))
     End Sub
 
     <Fact>

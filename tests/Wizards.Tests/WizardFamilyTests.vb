@@ -334,6 +334,42 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub CouponWizardSavesPriceReductionRefusingAZeroAmount()
+        Dim root = WizardDriver.Start("WizardsCoupon")
+        Dim concept = WizardDriver.NewConcept(root, "Comp concept")
+        Dim group = concept.CreatePriceTierGroup("Main")
+        group.Save(True)
+        Dim tier = group.AppendPriceTier("Downtown")
+        group.Save(True)
+        Dim item = WizardDriver.NewItem(concept, "Two off", 900)
+        item.PriceTierGroup = group
+        item.Prices.Add(New Cyvofen.MELVAVEL.DataObjects.Price(1, 5D, tier.ID))
+        item.Save(True)
+        concept.LoadPriceTierGroups(False)
+
+        WizardDriver.Run(New CouponWizardCommand("LaunchCouponWizard", root),
+            Sub(w)
+                w.Click("cmdAddCoupon")
+                w.Click("cmdCreateNewCoupon")
+                w.Click("cmdPriceReductionCoupon")
+                w.DoubleClick("dgvSearchResults", 0)
+                w.Next()
+                w.Next()
+                w.Next()
+                w.Type("txtReductionAmount", "0")
+                w.Next()
+                Assert.IsType(Of CouponEnterAmount)(w.Page)
+                w.Type("txtReductionAmount", "2")
+                w.Next()
+                w.Click("cmdSingleItem")
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Coupons] c INNER JOIN [MELVAVEL.Buttons] b ON b.ButtonId = c.ButtonId INNER JOIN [MELVAVEL.Items.Prices] p ON p.ItemId = b.ItemId WHERE c.CouponName = @p0 AND c.CouponType = @p1 AND p.ItemPrice = -2", "Two off", CInt(Cyvofen.MELVAVEL.DataObjects.Coupon.CouponTypes.PriceReduction)))
+    End Sub
+
+    <Fact>
     Public Sub CouponQualifierGroupsFollowTheMinimumPurchase()
         Dim root = WizardDriver.Start("WizardsCouponGroups")
         Dim concept = WizardDriver.NewConcept(root, "Coupon concept")
