@@ -1,5 +1,6 @@
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports System.IO
+Imports System.IO.Path
 
 ''' <summary>
 ''' Base of the exporters and importers: the concept, the sites worked on, the build folder and
@@ -94,26 +95,49 @@ Public MustInherit Class ImportExportObject
     End Function
 
     ''' <summary>
-    ''' Copies every file of BuildPath\SiteNumber to the site's landing pad folder.
+    ''' Copies every file in BuildPath\SiteNumber to the site's deployment folder, overwriting files
+    ''' already there.
     ''' </summary>
     Public Overridable Function Save() As Boolean
         Dim success As Boolean = True
         For Each site As Site In SiteList
-            Dim lpadPath As String = GetLPadSitePathByNumber(site.SiteNumber)
+
+            Dim lpadPath As String = Me.GetLPadSitePathByNumber(site.SiteNumber)
+            ' In Visual Basic, comparing a string with Nothing is also true for an empty string, so a
+            ' blank path counts as not found.
             If lpadPath = Nothing Then
-                Errors.Add("Site " & site.SiteNumber & "; An error occurred.")
-                Errors.Add(String.Format("Unit Number '{0}' does not exist in lpad.mdb", site.SiteNumber))
-                Errors.Add("Verify the SITE NUMBER in change management and UNIT NUMBER in mission control match and try again.")
+                Me.Errors.Add("Site " + site.SiteNumber + "; An error occurred.")
+                Me.Errors.Add(String.Format("Unit Number '{0}' does not exist in lpad.mdb", site.SiteNumber))
+                Me.Errors.Add("Verify the SITE NUMBER in change management and UNIT NUMBER in mission control match and try again.")
                 success = False
             Else
-                Dim dest As String = String.Format("{0}\", lpadPath)
-                If Concept.LPadUseLegacyExportPath Then dest = String.Format("{0}\MELVAVEL\", lpadPath)
-                Directory.CreateDirectory(dest)
-                For Each file As String In Directory.GetFiles(String.Format("{0}\{1}", BuildPath, site.SiteNumber))
-                    System.IO.File.Copy(file, dest & Path.GetFileName(file), True)
-                Next
-                If Errors.Count = 0 Then Messages.Add(String.Format("Moved files for site {0} to deployment folder {1}", site.SiteNumber, lpadPath))
+                If Not Me.Errors.Contains(site.SiteNumber) Then
+
+                    Dim dest As String = String.Format("{0}\", lpadPath)
+
+                    ' LegacyExportPath puts the files in an MELVAVEL subfolder of the deployment path.
+                    If Concept.LPadUseLegacyExportPath Then
+                        dest = String.Format("{0}\MELVAVEL\", lpadPath)
+                    End If
+
+                    Dim files As String() = Directory.GetFiles(String.Format("{0}\{1}", Me.BuildPath, site.SiteNumber.ToString))
+
+                    If Not System.IO.Directory.Exists(dest) Then
+                        ' dest ends with a separator, so GetDirectoryName returns the folder itself:
+                        ' "X\MELVAVEL\" gives "X\MELVAVEL".
+                        System.IO.Directory.CreateDirectory(GetDirectoryName(dest))
+                    End If
+                    For Each file As String In files
+                        System.IO.File.Copy(file, dest + System.IO.Path.GetFileName(file), True)
+                    Next
+
+                    If Me.Errors.Count = 0 Then
+                        Me.Messages.Add(String.Format("Moved files for site {0} to deployment folder {1}", site.SiteNumber, lpadPath))
+                    End If
+
+                End If
             End If
+            success = True
         Next
         Return success
     End Function

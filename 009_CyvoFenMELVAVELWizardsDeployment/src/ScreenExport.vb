@@ -342,54 +342,6 @@ Public Class ScreenExport
   End Function
 
   ''' <summary>
-  ''' Copies every file in BuildPath\SiteNumber to the site's deployment folder, overwriting files
-  ''' already there.
-  ''' </summary>
-  Public Overrides Function Save() As Boolean
-    Dim success As Boolean = True
-    For Each site As Site In SiteList
-
-      Dim lpadPath As String = Me.GetLPadSitePathByNumber(site.SiteNumber)
-      ' In Visual Basic, comparing a string with Nothing is also true for an empty string, so a
-      ' blank path counts as not found.
-      If lpadPath = Nothing Then
-        Me.Errors.Add("Site " + site.SiteNumber + "; An error occurred.")
-        Me.Errors.Add(String.Format("Unit Number '{0}' does not exist in lpad.mdb", site.SiteNumber))
-        Me.Errors.Add("Verify the SITE NUMBER in change management and UNIT NUMBER in mission control match and try again.")
-        success = False
-      Else
-        If Not Me.Errors.Contains(site.SiteNumber) Then
-
-          Dim dest As String = String.Format("{0}\", lpadPath)
-
-          ' LegacyExportPath puts the files in an MELVAVEL subfolder of the deployment path.
-          If Concept.LPadUseLegacyExportPath Then
-            dest = String.Format("{0}\MELVAVEL\", lpadPath)
-          End If
-
-          Dim files As String() = Directory.GetFiles(String.Format("{0}\{1}", Me.BuildPath, site.SiteNumber.ToString))
-
-          If Not System.IO.Directory.Exists(dest) Then
-            ' dest ends with a separator, so GetDirectoryName returns the folder itself:
-            ' "X\MELVAVEL\" gives "X\MELVAVEL".
-            System.IO.Directory.CreateDirectory(GetDirectoryName(dest))
-          End If
-          For Each file As String In files
-            System.IO.File.Copy(file, dest + System.IO.Path.GetFileName(file), True)
-          Next
-
-          If Me.Errors.Count = 0 Then
-            Me.Messages.Add(String.Format("Moved files for site {0} to deployment folder {1}", site.SiteNumber, lpadPath))
-          End If
-
-        End If
-      End If
-      success = True
-    Next
-    Return success
-  End Function
-
-  ''' <summary>
   ''' Path must end with a separator, because the file name is appended directly.
   ''' </summary>
   Private Sub SaveItemUpdates(ByVal site As Site, ByVal Path As String)
