@@ -20,18 +20,10 @@ SELECT DISTINCT s.SiteId, i.ItemId, i.ItemName AS Description, ISNULL(i.ItemDesc
 	CAST(ISNULL(i.ItemPoints, 0) AS int) AS Points, CAST(ISNULL(i.ItemCovers, 0) AS decimal(18,4)) AS Covers,
 	ISNULL(mj.MajorCategoryNumber, 0) AS MajorCategory, ISNULL(mi.MinorCategoryNumber, 0) AS MinorCategory,
 	ISNULL(i.ItemReportSequence, 0) AS ReportSequence,
-	CASE WHEN (i.ItemUseTaxOverrides = 1 AND EXISTS (SELECT * FROM [MELVAVEL.Items.Overrides.Taxes] o WHERE o.ItemId = i.ItemId AND o.TaxNumber = 1 AND o.ItemOverrideTax = 1))
-		OR (i.ItemUseTaxOverrides = 0 AND EXISTS (SELECT * FROM [MELVAVEL.TaxTiers.MinorCategory.Taxes] t WHERE t.TaxTierId = st.TaxTierId AND t.MinorCategoryId = i.MinorCategoryId AND t.TaxNumber = 1 AND t.UseTaxRules = 1))
-		THEN 'Y' ELSE 'N' END AS TaxFlag1,
-	CASE WHEN (i.ItemUseTaxOverrides = 1 AND EXISTS (SELECT * FROM [MELVAVEL.Items.Overrides.Taxes] o WHERE o.ItemId = i.ItemId AND o.TaxNumber = 2 AND o.ItemOverrideTax = 1))
-		OR (i.ItemUseTaxOverrides = 0 AND EXISTS (SELECT * FROM [MELVAVEL.TaxTiers.MinorCategory.Taxes] t WHERE t.TaxTierId = st.TaxTierId AND t.MinorCategoryId = i.MinorCategoryId AND t.TaxNumber = 2 AND t.UseTaxRules = 1))
-		THEN 'Y' ELSE 'N' END AS TaxFlag2,
-	CASE WHEN (i.ItemUseTaxOverrides = 1 AND EXISTS (SELECT * FROM [MELVAVEL.Items.Overrides.Taxes] o WHERE o.ItemId = i.ItemId AND o.TaxNumber = 3 AND o.ItemOverrideTax = 1))
-		OR (i.ItemUseTaxOverrides = 0 AND EXISTS (SELECT * FROM [MELVAVEL.TaxTiers.MinorCategory.Taxes] t WHERE t.TaxTierId = st.TaxTierId AND t.MinorCategoryId = i.MinorCategoryId AND t.TaxNumber = 3 AND t.UseTaxRules = 1))
-		THEN 'Y' ELSE 'N' END AS TaxFlag3,
-	CASE WHEN (i.ItemUseTaxOverrides = 1 AND EXISTS (SELECT * FROM [MELVAVEL.Items.Overrides.Taxes] o WHERE o.ItemId = i.ItemId AND o.TaxNumber = 4 AND o.ItemOverrideTax = 1))
-		OR (i.ItemUseTaxOverrides = 0 AND EXISTS (SELECT * FROM [MELVAVEL.TaxTiers.MinorCategory.Taxes] t WHERE t.TaxTierId = st.TaxTierId AND t.MinorCategoryId = i.MinorCategoryId AND t.TaxNumber = 4 AND t.UseTaxRules = 1))
-		THEN 'Y' ELSE 'N' END AS TaxFlag4,
+	CASE i.ItemUseTaxOverrides WHEN 1 THEN dbo.GetTaxFlagsOverride(i.ItemId, 1) WHEN 0 THEN dbo.GetTaxFlags(i.MinorCategoryId, st.TaxTierId, 1) ELSE 'N' END AS TaxFlag1,
+	CASE i.ItemUseTaxOverrides WHEN 1 THEN dbo.GetTaxFlagsOverride(i.ItemId, 2) WHEN 0 THEN dbo.GetTaxFlags(i.MinorCategoryId, st.TaxTierId, 2) ELSE 'N' END AS TaxFlag2,
+	CASE i.ItemUseTaxOverrides WHEN 1 THEN dbo.GetTaxFlagsOverride(i.ItemId, 3) WHEN 0 THEN dbo.GetTaxFlags(i.MinorCategoryId, st.TaxTierId, 3) ELSE 'N' END AS TaxFlag3,
+	CASE i.ItemUseTaxOverrides WHEN 1 THEN dbo.GetTaxFlagsOverride(i.ItemId, 4) WHEN 0 THEN dbo.GetTaxFlags(i.MinorCategoryId, st.TaxTierId, 4) ELSE 'N' END AS TaxFlag4,
 	CASE WHEN (i.ItemUseDiscountOverrides = 1 AND EXISTS (SELECT * FROM [MELVAVEL.Items.Overrides.Discounts] o WHERE o.ItemId = i.ItemId AND o.DiscountNumber = 1 AND o.ItemOverrideDiscount = 1))
 		OR (i.ItemUseDiscountOverrides = 0 AND EXISTS (SELECT * FROM [MELVAVEL.DiscountTiers.MinorCategory.Discounts] d WHERE d.DiscountTierId = st.DiscountTierId AND d.MinorCategoryId = i.MinorCategoryId AND d.DiscountNumber = 1 AND d.DiscountAllowed = 1))
 		THEN 'Y' ELSE 'N' END AS DiscountFlag1,

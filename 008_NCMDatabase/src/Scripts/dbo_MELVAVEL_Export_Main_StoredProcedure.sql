@@ -107,7 +107,7 @@ SELECT c.ExportScreenId,
 	ISNULL(pq.PrepSequenceNumber, 0) AS PrepSequence,
 	ISNULL(bp.ButtonRoutingOption, 0) AS OptionRouting,
 	CASE WHEN bp.ButtonItemUsesPriceTableFile = 1 THEN 'Y' ELSE 'N' END AS Price10IsPriceTableNumber,
-	ISNULL((SELECT STRING_AGG(CAST(pr.ItemPrice AS nvarchar(30)), ',') FROM [MELVAVEL.Items.Prices] pr WHERE pr.ItemId = i.ItemId AND pr.PriceTierId = spt.PriceTierId), '') AS Prices,
+	ISNULL(dbo.GetPricesList(i.ItemId, spt.PriceTierId), '') AS Prices,
 	CASE WHEN bp.ButtonPrintScaleLabel = 1 THEN 'Y' ELSE 'N' END AS PrintScaleLabel,
 	CAST(ISNULL(cp.CouponCompQuantity, 1) AS decimal(18,4)) AS Quantity,
 	CASE WHEN bp.ButtonHasReorder = 1 THEN 'Y' ELSE 'N' END AS Reorder,
@@ -134,9 +134,7 @@ ORDER BY c.CellNumber
 
 SELECT DISTINCT bm.ButtonId, bm.ButtonModifierId, ISNULL(bm.ButtonModifierType, 0) AS Type, ISNULL(mg.ScreenNumber, 0) AS ScreenNumber,
 	ISNULL(bm.ButtonModifierSequenceNumber, 0) AS ButtonModifierSequenceNumber,
-	ISNULL((SELECT STRING_AGG(CAST(mgb.ModifierGroupButtonSequenceNumber AS nvarchar(10)), ',') FROM [MELVAVEL.Buttons.Modifiers.Buttons] bmb
-		INNER JOIN [MELVAVEL.ModifierGroups.Buttons] mgb ON mgb.ModifierGroupButtonId = bmb.ModifierGroupButtonId
-		WHERE bmb.ButtonModifierId = bm.ButtonModifierId), '') AS Cells
+	ISNULL(dbo.GetOptionGroupCell(bm.ButtonModifierId), '') AS Cells
 FROM [MELVAVEL.Buttons.Modifiers] bm
 INNER JOIN [MELVAVEL.ModifierGroups] mg ON mg.ModifierGroupId = bm.ModifierGroupId
 WHERE bm.ButtonId IN (SELECT c.ButtonId FROM @Cells c)
@@ -167,11 +165,11 @@ SELECT s.SiteId, m.MenuId, m.MenuNumber, m.MenuName AS MenuTitle, ISNULL(am.Menu
 	ISNULL(m.MenuAutoReprintCopies, 0) AS AutoReprintCopies,
 	ISNULL(CASE WHEN m.MenuUseShiftOverrides = 1
 		THEN (SELECT STRING_AGG(CAST(o.PriceLevelNumber AS nvarchar(10)), ',') FROM [MELVAVEL.Menus.Overrides.ShiftPrices] o WHERE o.MenuId = m.MenuId)
-		ELSE (SELECT STRING_AGG(CAST(sl.PriceNumber AS nvarchar(10)), ',') FROM [MELVAVEL.ShiftTiers.ShiftLevels] sl WHERE sl.ShiftTierId = st.ShiftTierId) END, '') AS PriceForShifts,
+		ELSE dbo.GetPriceForShifts(st.ShiftTierId) END, '') AS PriceForShifts,
 	ISNULL(m.MenuStationNumber, 0) AS StationNumber, 'N' AS SuperFastOrder,
 	ISNULL(CASE WHEN m.MenuUseTaxOverrides = 1
 		THEN (SELECT STRING_AGG(CASE WHEN o.MenuOverrideTax = 1 THEN 'Y' ELSE 'N' END, ',') FROM [MELVAVEL.Menus.Overrides.Taxes] o WHERE o.MenuId = m.MenuId)
-		ELSE (SELECT STRING_AGG(CASE WHEN t.UseTaxRules = 1 THEN 'Y' ELSE 'N' END, ',') FROM [MELVAVEL.TaxTiers.Menu.Taxes] t WHERE t.MenuId = m.MenuId AND t.TaxTierId = st.TaxTierId) END, 'N,N,N,N') AS TaxesThatApply,
+		ELSE dbo.GetTaxesThatApply(m.MenuId, st.TaxTierId) END, 'N,N,N,N') AS TaxesThatApply,
 	'N' AS UseAltTipLabel, 0 AS VDUBannerBackground, 0 AS VDUBannerForeground,
 	CONCAT(',', (SELECT STRING_AGG(CAST(x.ScreenNumber AS nvarchar(10)), ',') FROM [MELVAVEL.Menus.Screens] ms
 		INNER JOIN @Screens x ON x.ScreenId = ms.ScreenId AND x.SiteId = s.SiteId WHERE ms.MenuId = m.MenuId)) AS OrderScreens,
