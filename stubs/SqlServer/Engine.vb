@@ -157,13 +157,7 @@ Public Class SqlEngine
     End Function
 
     Public Function ExecuteProcedure(name As String, args As List(Of Param)) As Integer
-        Dim saved = _scope
-        _scope = New Scope()
-        Try
-            Return CallProcedure(TSql.ObjectName(name), args)
-        Finally
-            _scope = saved
-        End Try
+        Return CallProcedure(TSql.ObjectName(name), args)
     End Function
 
     Public Sub BeginTran()
@@ -419,17 +413,9 @@ Public Class SqlEngine
         Next
         Dim status As Integer
         If name.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) Then
-            Dim saved = _scope
             status = ExecuteSql(CStr(args(0).Value), If(args.Count > 1, CStr(args(1).Value), ""), args.Skip(2).ToList())
-            _scope = saved
         Else
-            Dim saved = _scope
-            _scope = New Scope()
-            Try
-                status = CallProcedure(name, args)
-            Finally
-                _scope = saved
-            End Try
+            status = CallProcedure(name, args)
         End If
         For Each kv In outVars
             _scope.Set(kv.Value, ToDb(kv.Key.Value))
@@ -490,22 +476,28 @@ Public Class SqlEngine
     End Function
 
     Private Function CallProcedure(name As String, args As List(Of Param)) As Integer
-        Dim t = LoadRoutine(name, "P")
-        Dim outs As New List(Of (Param, String))
-        Dim i = BindParams(t, name, args, outs)
-        While i < t.Count AndAlso Not t(i).Is("AS") : i += 1 : End While
-        Dim status = 0
+        Dim saved = _scope
+        _scope = New Scope()
         Try
-            RunList(TSql.Parse(t.GetRange(i + 1, t.Count - i - 1)))
-        Catch r As ReturnSignal
-            If r.Value IsNot Nothing Then status = CInt(Convert.ToInt64(r.Value, Inv))
+            Dim t = LoadRoutine(name, "P")
+            Dim outs As New List(Of (Param, String))
+            Dim i = BindParams(t, name, args, outs)
+            While i < t.Count AndAlso Not t(i).Is("AS") : i += 1 : End While
+            Dim status = 0
+            Try
+                RunList(TSql.Parse(t.GetRange(i + 1, t.Count - i - 1)))
+            Catch r As ReturnSignal
+                If r.Value IsNot Nothing Then status = CInt(Convert.ToInt64(r.Value, Inv))
+            Finally
+                DropTableVars()
+            End Try
+            For Each o In outs
+                o.Item1.Value = _scope.Vars(o.Item2)
+            Next
+            Return status
         Finally
-            DropTableVars()
+            _scope = saved
         End Try
-        For Each o In outs
-            o.Item1.Value = _scope.Vars(o.Item2)
-        Next
-        Return status
     End Function
 
     Private Function CallFunction(name As String, values As Object()) As Object
