@@ -37,9 +37,6 @@ Public Class NumberedObjectList(Of T As NumberedObject)
     End Property
 
     ''' <summary>
-    ''' Wraps the base result in a new numbered list so callers keep the Number lookups on it.
-    ''' </summary>
-    ''' <summary>
     ''' The item with this ID, or Nothing (the by-number default hides the base's by-ID one).
     ''' </summary>
     Public Default Overloads ReadOnly Property ItemByNumber(ByVal ID As Guid) As T
@@ -48,6 +45,9 @@ Public Class NumberedObjectList(Of T As NumberedObject)
         End Get
     End Property
 
+    ''' <summary>
+    ''' Wraps the base result in a new numbered list so callers keep the Number lookups on it.
+    ''' </summary>
     Public Overloads Function GetActive() As NumberedObjectList(Of T)
         Dim tos As New NumberedObjectList(Of T)
         tos.AddRange(MyBase.GetActive())

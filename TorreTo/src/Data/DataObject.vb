@@ -88,9 +88,10 @@ Namespace Data
 
         ''' <summary>
         ''' Copies the mapped columns of the row into the properties and marks the object loaded.
+        ''' An object whose own builder was never made reads through the class's one, uncopied.
         ''' </summary>
         Public Sub Fill(ByVal Row As DataRow)
-            Fill(Row, QueryBuilder)
+            Fill(Row, If(m_QueryBuilder, BaseQueryBuilder))
         End Sub
 
         Friend Sub Fill(ByVal Row As DataRow, ByVal Builder As QueryBuilder)
