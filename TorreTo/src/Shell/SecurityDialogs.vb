@@ -106,7 +106,7 @@ Namespace Shell
             lstRights = AddField("Rights:", New CheckedListBox With {.Name = "lstRights", .CheckOnClick = True, .Height = 150}, cu.HasRight("Admin.EditUserRights"))
             Dim id As New SqlParameter("@UserId", user.ID)
             FillChoices(lstRoles, Query("SELECT RoleId, RoleName FROM [Security.Roles] ORDER BY RoleName"), Query("SELECT RoleId FROM [Security.Users.Roles] WHERE UserId = @UserId", id))
-            FillChoices(lstRights, Query("SELECT RightId, RightTitle FROM [Security.Rights] ORDER BY RightTitle"), Query("SELECT RightId FROM [Security.Users.Rights] WHERE UserId = @UserId", New SqlParameter("@UserId", user.ID)))
+            FillChoices(lstRights, Query("SELECT RightId, RightTitle FROM [Security.Rights] ORDER BY RightTitle"), Query("SELECT RightId FROM [Security.Users.Rights] WHERE UserId = @UserId", id))
         End Sub
 
         Protected Overrides Function Apply() As Boolean
