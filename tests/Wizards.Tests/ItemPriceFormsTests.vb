@@ -10,7 +10,7 @@ Public Class ItemPriceFormsTests
     Public Sub ExportedPricesAreReadBackByTheImport()
         Dim root = WizardDriver.Start("WizardsPriceExport")
         Dim concept = WizardDriver.NewConcept(root, "Price concept")
-        Dim item As Item = PricedItem(concept)
+        Dim item As Item = WizardDriver.PricedItem(concept, "Burger, large", 100)
         Dim file As String = Path.Combine(Path.GetTempPath(), "WizardsPriceExport.csv")
 
         WizardDriver.Run(Of ExportItemPrices)(Sub() Call New ExportItemPrices With {.CurrentConcept = concept}.ShowDialog(),
@@ -57,7 +57,7 @@ Public Class ItemPriceFormsTests
     Public Sub ItemTierPricesAreSavedFromTheNavPanesStartPage()
         Dim root = WizardDriver.Start("WizardsTierPrices")
         Dim concept = WizardDriver.NewConcept(root, "Tier price concept")
-        Dim item As Item = PricedItem(concept)
+        Dim item As Item = WizardDriver.PricedItem(concept, "Burger, large", 100)
         item.Load(True)
         Dim session As New Hashtable From {{"ItemRef", item}, {"PricesOnly", True}, {"ConceptRef", concept}}
 
@@ -72,20 +72,5 @@ Public Class ItemPriceFormsTests
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] WHERE ItemId = @p0 AND PriceLevelNumber = 1 AND ItemPrice = 6.25", item.ID))
     End Sub
-
-    ''' <summary>An item numbered 100 priced 5.50 at level 1 of the tier "Downtown" of the group "Main".</summary>
-    Private Shared Function PricedItem(ByVal concept As Concept) As Item
-        Dim group As PriceTierGroup = concept.CreatePriceTierGroup("Main")
-        group.Save(True)
-        Dim tier As PriceTier = group.AppendPriceTier("Downtown")
-        group.Save(True)
-        Dim item As Item = WizardDriver.NewItem(concept, "Burger, large", 100)
-        item.PriceTierGroup = group
-        item.Prices.Add(New Price(1, 5.5D, tier.ID))
-        item.Save(True)
-        concept.LoadPriceTierGroups(False)
-        concept.LoadItems(False)
-        Return item
-    End Function
 
 End Class

@@ -57,6 +57,21 @@ Public Class WizardDriver
         Return item
     End Function
 
+    ''' <summary>A saved item priced 5.50 at level 1 of the tier "Downtown" of the group "Main".</summary>
+    Public Shared Function PricedItem(ByVal concept As Concept, ByVal name As String, ByVal number As Integer) As Item
+        Dim group As PriceTierGroup = concept.CreatePriceTierGroup("Main")
+        group.Save(True)
+        Dim tier As PriceTier = group.AppendPriceTier("Downtown")
+        group.Save(True)
+        Dim item As Item = NewItem(concept, name, number)
+        item.PriceTierGroup = group
+        item.Prices.Add(New Price(1, 5.5D, tier.ID))
+        item.Save(True)
+        concept.LoadPriceTierGroups(False)
+        concept.LoadItems(False)
+        Return item
+    End Function
+
     ''' <summary>Opens an AeroWizard at a start page with the session given, as the commands do, and runs the steps on it.</summary>
     Public Shared Sub Run(ByVal startPage As Type, ByVal session As Hashtable, ByVal steps As Action(Of WizardDriver))
         Run(Sub()

@@ -337,15 +337,7 @@ Public Class WizardFamilyTests
     Public Sub CouponWizardSavesPriceReductionRefusingAZeroAmount()
         Dim root = WizardDriver.Start("WizardsCoupon")
         Dim concept = WizardDriver.NewConcept(root, "Comp concept")
-        Dim group = concept.CreatePriceTierGroup("Main")
-        group.Save(True)
-        Dim tier = group.AppendPriceTier("Downtown")
-        group.Save(True)
-        Dim item = WizardDriver.NewItem(concept, "Two off", 900)
-        item.PriceTierGroup = group
-        item.Prices.Add(New Cyvofen.MELVAVEL.DataObjects.Price(1, 5D, tier.ID))
-        item.Save(True)
-        concept.LoadPriceTierGroups(False)
+        WizardDriver.PricedItem(concept, "Two off", 900)
 
         WizardDriver.Run(New CouponWizardCommand("LaunchCouponWizard", root),
             Sub(w)
