@@ -4,7 +4,7 @@
 <head><title>CyvoFen Site License Manager</title></head>
 <body>
   <form runat="server">
-    <%-- The licence files are looked for in the site's bin folder (relative to where xsp4 runs). --%>
+    <%-- The licence files are looked for in the site's bin folder (relative to where the FastCGI server runs). --%>
     <cf:License ID="License" runat="server" ApplicationID="0" EvalPeriod="30" PathForLicense="bin" />
   </form>
 </body>
