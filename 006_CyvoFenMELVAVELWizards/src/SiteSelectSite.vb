@@ -154,7 +154,7 @@ Public Class SiteSelectSite
 
             End If
 
-        Else
+        ElseIf WizardMode <> WizardUtilities.WizardMode.WizardCopy Then
             'WE set the Session DataObject to the site selected
             Me.Frame.WizardSession("SiteRef") = Me.Concept.Sites(New Guid(Me.dgvSearchResults.SelectedRows(0).Cells("SiteId").Value.ToString))
 

@@ -297,7 +297,7 @@ Public Class MoreFamilyTests
     End Sub
 
     ''' <summary>Saves one active tier of each kind a site must point at, and a project.</summary>
-    Private Shared Sub SaveTiers(ByVal concept As Concept)
+    Friend Shared Sub SaveTiers(ByVal concept As Concept)
         Dim shift = concept.CreateShiftTier("Shifts", True)
         Dim tax = concept.CreateTaxTier("Taxes", True)
         Dim rate = concept.CreateTaxRateTier("Rates", True)
@@ -334,7 +334,7 @@ Public Class MoreFamilyTests
     End Function
 
     ''' <summary>From SiteEnterRelatedObjects, picks each tier the site pages ask for and goes on to the projects.</summary>
-    Private Shared Sub PickSiteTiers(ByVal w As WizardDriver)
+    Friend Shared Sub PickSiteTiers(ByVal w As WizardDriver)
         For Each tier In {"shiftTier", "taxTier", "taxRateTier", "discountTier", "languageSelect"}
             w.Find(Of NamedObjectDropdown)(tier).SelectedIndex = 1
         Next
