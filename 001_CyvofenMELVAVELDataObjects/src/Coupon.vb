@@ -50,7 +50,6 @@ Public Class Coupon
         CustomPricing
         DEAL
         Decrease_Price
-        Discount
         DollarOffCheck
         DollarOffItem
         DollarOffPerServingMeal
@@ -74,26 +73,19 @@ Public Class Coupon
         MustSellOneOfEach
         OnTheSpot
         OpenDollarDiscountWithoutMaxAmount
-        OpenDollarToMaxAmount
         OpenPercentDiscountWithMaxAmount
-        OpenPercentMaxAmt
         PercentAddToCheck
         PercentAddToItemByCategory
         PercentAddToItemByGroup
         PercentAddToItemByItem
         PercentDiscount
-        PercentDiscountMaxAmount
-        PercentDiscountReportAsDiscount
         PercentDiscountWithMaxAmount
         PercentOffCheck
-        PercentOffExtItemOrDept
         PercentOffItemByCategory
         PercentOffItemByGroup
         PercentOffItemByItem
         PercentOffItems
         PercentOffOneItem
-        PercentQualifiedItems
-        PercentWithScreenQualifier
         Percent_Off_Select_Products
         PercentageOffDiscount
         PriceOverridePOSIOnly
@@ -108,10 +100,6 @@ Public Class Coupon
         Qty_Limit_1_Item_w_Select_Item
         Qty_Minimum_Select_Products
         Redeemable
-        ReductionAmountUpTo
-        ReductionAmountWithSpecificAmountUpTo
-        ReductionPercentageUpTo
-        ReductionPercentageWithSpecificAmountUpTo
         SECHOC
         SetPriceLevel
         SingleTieredBenefitFixed
@@ -147,6 +135,19 @@ Public Class Coupon
         FixedAmountOffItemByItem = Comp
         FixedAmountOffItemByAmount = PriceReduction
         ReductionAmount = PriceReduction
+        ' The comp type page's buttons, and the amount and percent pages' names for them.
+        Discount = LinkToDiscount
+        PercentQualifiedItems = Percent100
+        OpenDollarToMaxAmount = OpenDollarMaxAmount
+        PercentDiscountMaxAmount = PercentFixedMaxAmount
+        PercentWithScreenQualifier = PercentFixedWithScreenQualifiers
+        PercentDiscountReportAsDiscount = PercentFixedCanReportAsDiscount
+        OpenPercentMaxAmt = PercentOpenMaxAmount
+        ReductionPercentageUpTo = PercentFixedMaxAmount
+        ReductionAmountWithSpecificAmountUpTo = OpenDollarMaxAmount
+        ReductionPercentageWithSpecificAmountUpTo = PercentOpenMaxAmount
+        ReductionAmountUpTo = PercentFixedWithScreenQualifiers
+        PercentOffExtItemOrDept = PercentFixedCanReportAsDiscount
     End Enum
 
     ''' <summary>

@@ -105,7 +105,8 @@ Public Class CouponChooseCouponAccess
                 NextPage = GetType(CouponChooseCompOption)
             Case CouponTypes.PercentOffItemByGroup, CouponTypes.PercentOffItemByCategory, CouponTypes.PercentAddToItemByGroup, CouponTypes.PercentAddToItemByCategory, CouponTypes.ItemSurchargeByGroup
                 NextPage = GetType(CouponChooseCouponReportingDiscount)
-            Case CouponTypes.FixedAmountOffItemByAmount, CouponTypes.FixedAmountOffCheck, CouponTypes.PercentOffCheck, CouponTypes.PercentOffItemByItem, CouponTypes.PercentAddToCheck, CouponTypes.PercentAddToItemByItem
+            Case CouponTypes.FixedAmountOffItemByAmount, CouponTypes.FixedAmountOffCheck, CouponTypes.PercentOffCheck, CouponTypes.PercentOffItemByItem, CouponTypes.PercentAddToCheck, CouponTypes.PercentAddToItemByItem, _
+                CouponTypes.PrevailingValue, CouponTypes.LinkToDiscount, CouponTypes.Percent100, CouponTypes.OpenDollarCanReportAsDiscount, CouponTypes.OpenDollarMaxAmount, CouponTypes.PercentFixedCanReportAsDiscount, CouponTypes.PercentFixedMaxAmount, CouponTypes.PercentOpenMaxAmount, CouponTypes.SingleItem, CouponTypes.PercentFixedWithScreenQualifiers
                 NextPage = GetType(CouponChooseCouponAllowance)
         End Select
     End Sub

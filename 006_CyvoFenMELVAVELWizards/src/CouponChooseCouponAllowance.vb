@@ -99,7 +99,7 @@ Public Class CouponChooseCouponAllowance
                 End If
             Case CouponTypes.FixedAmountOffItemByItem
                 NextPage = GetType(CouponEnterMinimumPurchase)
-            Case CouponTypes.FixedAmountOffCheck
+            Case CouponTypes.FixedAmountOffCheck, CouponTypes.PercentFixedMaxAmount, CouponTypes.OpenDollarMaxAmount, CouponTypes.PercentOpenMaxAmount, CouponTypes.PercentFixedWithScreenQualifiers
                 NextPage = GetType(CouponEnterAmount)
             Case CouponTypes.FixedAmountOffItemByAmount
                 ' The coupon counts as open dollar if either the session flag or the coupon's own
@@ -109,10 +109,12 @@ Public Class CouponChooseCouponAllowance
                 Else
                     NextPage = GetType(CouponEnterAmount)
                 End If
-            Case CouponTypes.PercentOffCheck
+            Case CouponTypes.PercentOffCheck, CouponTypes.LinkToDiscount
                 NextPage = GetType(CouponChooseDiscountLevel)
-            Case CouponTypes.PercentOffItemByGroup, CouponTypes.PercentAddToItemByItem, CouponTypes.PercentOffItemByItem, CouponTypes.PercentAddToCheck
+            Case CouponTypes.PercentOffItemByGroup, CouponTypes.PercentAddToItemByItem, CouponTypes.PercentOffItemByItem, CouponTypes.PercentAddToCheck, CouponTypes.Percent100, CouponTypes.OpenDollarCanReportAsDiscount, CouponTypes.PercentFixedCanReportAsDiscount, CouponTypes.SingleItem
                 NextPage = GetType(CouponChooseReportAsDiscount)
+            Case CouponTypes.PrevailingValue
+                NextPage = GetType(CouponSelectProject)
             ' These three cases all lead to CouponChooseExcludeFromCheck. A type not listed in
             ' this Select leaves NextPage unchanged.
             Case CouponTypes.PercentAddToItemByCategory

@@ -151,7 +151,7 @@ Public Class CouponSelectCompType
 		Select Case Me.WizardMode
 			Case Wizards.WizardUtilities.WizardMode.WizardAdd
 				'Set the properties of the discount.
-				Me.Coupon.CouponType = Coupon.CouponTypes.OpenDollarMaxAmount
+				Me.Coupon.CouponType = Coupon.CouponTypes.OpenDollarCanReportAsDiscount
 				Me.Coupon.IsOpenDollar = False
 				Me.Coupon.CompQuantity = 0
 
@@ -166,7 +166,7 @@ Public Class CouponSelectCompType
 				End If
 
 			Case Wizards.WizardUtilities.WizardMode.WizardCopy, Wizards.WizardUtilities.WizardMode.WizardModify
-				Me.Frame.WizardSession("CouponType") = Coupon.CouponTypes.OpenDollarMaxAmount
+				Me.Frame.WizardSession("CouponType") = Coupon.CouponTypes.OpenDollarCanReportAsDiscount
 				Me.Frame.Go(GetType(CouponSelectCoupon))
 		End Select
 

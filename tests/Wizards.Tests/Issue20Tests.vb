@@ -39,4 +39,30 @@ Public Class Issue20Tests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Sites] WHERE SiteName = @p0 AND SiteNumber = 2", "Dock"))
     End Sub
 
+    <Fact>
+    Public Sub PercentAndPrevailingCompsReachTheSavePage()
+        Dim root = WizardDriver.Start("WizardsCompTypes")
+        Dim concept = WizardDriver.NewConcept(root, "Comp types concept")
+        WizardDriver.PricedItem(concept, "Ten percent", 900)
+        WizardDriver.PricedItem(concept, "Combo", 901)
+        For Each buttons In {({"cmdDiscounts", "cmdSetPercentMaxAmount"}), ({"cmdPrevailingCoupon"})}
+            WizardDriver.Run(New CouponWizardCommand("LaunchCouponWizard", root),
+                Sub(w)
+                    w.Click("cmdAddCoupon")
+                    w.Click("cmdCreateNewCoupon")
+                    Array.ForEach(buttons, AddressOf w.Click)
+                    w.DoubleClick("dgvSearchResults", w.Find(Of DataGridView)("dgvSearchResults").Rows.Cast(Of DataGridViewRow).First(Function(r) CBool(r.Cells("CanEdit").Value)).Index)
+                    For i = 1 To 8
+                        If TypeOf w.Page Is CouponEnterAmount Then w.Type("txtReductionAmount", "25")
+                        If TypeOf w.Page Is CouponSaveExit Then Exit For
+                        w.Next()
+                    Next
+                    w.Click("cmdSave")
+                End Sub)
+        Next
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Coupons] c INNER JOIN [MELVAVEL.Buttons] b ON b.ButtonId = c.ButtonId INNER JOIN [MELVAVEL.Items.Prices] p ON p.ItemId = b.ItemId WHERE c.CouponType = @p0 AND p.ItemPrice = 25", CInt(Coupon.CouponTypes.PercentFixedMaxAmount)))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Coupons] c INNER JOIN [MELVAVEL.Buttons] b ON b.ButtonId = c.ButtonId WHERE c.CouponType = @p0", CInt(Coupon.CouponTypes.PrevailingValue)))
+    End Sub
+
 End Class
