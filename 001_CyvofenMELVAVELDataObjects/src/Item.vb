@@ -241,7 +241,6 @@ Public Class Item : Inherits DeployableObject
         SinglePrice
         LocallyManaged
         BYFLAG
-        CONCEPT_PRICE_TIER_GROUP
         GLOBAL_PRICE
         SITE_LEVEL_PRICE
         PRICE_TIER
@@ -274,6 +273,8 @@ Public Class Item : Inherits DeployableObject
         ManagedLocally = LocallyManaged
         Manage = LocallyManaged
         AllLocalPriceOptionsExceptNational = LocallyManaged
+        ' The item import's name: prices for each tier of the concept's price tier group.
+        CONCEPT_PRICE_TIER_GROUP = Tiered
     End Enum
 
 #Region " Class Variables "

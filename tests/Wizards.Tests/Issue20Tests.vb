@@ -65,4 +65,28 @@ Public Class Issue20Tests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Coupons] c INNER JOIN [MELVAVEL.Buttons] b ON b.ButtonId = c.ButtonId WHERE c.CouponType = @p0", CInt(Coupon.CouponTypes.PrevailingValue)))
     End Sub
 
+    <Fact>
+    Public Sub ImportedItemsPricesAreManagedOnTheTierPricesPage()
+        Dim root = WizardDriver.Start("WizardsImportedPrices")
+        Dim concept = WizardDriver.NewConcept(root, "Imported prices concept")
+        MoreFamilyTests.SaveTiers(concept)
+        concept.LoadPriceTierGroups(False)
+        Dim file As String = Path.Combine(Path.GetTempPath(), "WizardsImportedPrices.xml")
+        IO.File.WriteAllText(file, "<IndataDbf><MenuItem><ItemNumber>102</ItemNumber><Description>Fries</Description><MajorCategory>1</MajorCategory><MinorCategory>1</MinorCategory><Price1>2.50</Price1></MenuItem></IndataDbf>")
+        Dim import As New CyvoFen.MELVAVEL.Wizards.Deployment.ItemImport With {.Concept = concept, .Project = concept.Projects(0), .FileName = file}
+        Assert.True(import.Import() AndAlso import.Save())
+
+        WizardDriver.Run(New ItemWizardCommand("LaunchItemWizardModify", root),
+            Sub(w)
+                w.DoubleClick("dgvSearchResults", 0)
+                w.Click("cmdManagePrices")
+                Assert.IsType(Of ItemEnterPriceTierPrices)(w.Page)
+                w.Find(Of DataGridView)("dgvPrices").Rows(0).Cells("clmnPrice1").Value = 2.75D
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] p INNER JOIN [MELVAVEL.Items] i ON i.ItemId = p.ItemId WHERE i.ItemName = @p0 AND p.PriceLevelNumber = 1 AND p.ItemPrice = 2.75", "Fries"))
+    End Sub
+
 End Class
