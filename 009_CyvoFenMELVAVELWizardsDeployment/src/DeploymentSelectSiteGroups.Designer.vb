@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 <System.ComponentModel.ToolboxItem(False)> _
 Partial Class DeploymentSelectSiteGroups
     Inherits TorreTo.Shell.Wizard.SegoeUIWizardPage
