@@ -157,7 +157,7 @@ WHERE cp.ConceptId = @ConceptId AND cp.Disabled = 0
 
 SELECT s.SiteId, m.MenuId, m.MenuNumber, m.MenuName AS MenuTitle, ISNULL(am.MenuNumber, 0) AS AlternateMenu,
 	ISNULL(m.MenuCheckPrinter, 0) AS CheckPrinter, ISNULL(cm.MenuNumber, 0) AS ContinuationMenu, 0 AS DefaultHHTSendOption,
-	0 AS FastFoodOrderType, ISNULL(fc.CostCenterNumber, 0) AS FastOrderCostCenter, 'N' AS HandHeldMenu,
+	ISNULL((SELECT CASE pr.PropertyValue WHEN 'FastOrder' THEN 2 ELSE 1 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'FastFoodOrderType'), 1) AS FastFoodOrderType, ISNULL(fc.CostCenterNumber, 0) AS FastOrderCostCenter, 'N' AS HandHeldMenu,
 	CASE WHEN m.MenuJumpFirstOrderScreen = 1 THEN 'Y' ELSE 'N' END AS JumpToScreen1, ISNULL(tc.TaxCode, 0) AS TaxCode, ISNULL(mc.CostCenterNumber, 0) AS MiscTableCostCenter,
 	'N' AS MiscTablePrepHeld, 'N' AS NoAutoComboDetect, 'N' AS NoClubLookup, 'N' AS NoCompareParty, 'N' AS NoConditionalRouting,
 	'N' AS NoForcedSeatSelection, CASE WHEN m.MenuModifyFunction = 1 THEN 'N' ELSE 'Y' END AS NoModifyFunction, 'N' AS NoPointsOnCheck,
