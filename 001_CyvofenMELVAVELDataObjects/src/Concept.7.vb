@@ -639,10 +639,10 @@ Partial Public Class Concept
         SaveItems()
         SaveItemTagTypes()
 
-        SaveMenus()
         SaveButtons()
         SaveCoupons()
         SaveScreens()
+        SaveMenus()
 
         SaveSites()
         SaveGroups()
