@@ -14,7 +14,9 @@ Public Class ScreenTierGroupEnterScreenTiers
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Private m_Loading As Boolean = False
+    ' Mono's grid also removes rows while it is built and disposed, so the rows stand for the
+    ' group's tiers only while the page is shown.
+    Private m_Loading As Boolean = True
 
     Public Property Controller() As ScreenTierGroupWizardController
         Get
@@ -97,6 +99,7 @@ Public Class ScreenTierGroupEnterScreenTiers
 
     'To provide a way to identify which screen tiers in the grid are new.
     Private Sub Me_WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageLeave
+        m_Loading = True
 
         ' Grid rows are in the same order as the group's ScreenTiers: they are added in that order
         ' on page enter, and new rows only follow them. Rows with a blank or missing name are not
