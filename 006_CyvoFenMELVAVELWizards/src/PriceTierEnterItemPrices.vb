@@ -125,6 +125,14 @@ Public Class PriceTierEnterItemPrices
                 If e.RowIndex > -1 Then
 
                     Dim oItemPrices As ItemPrices = Nothing
+                    Dim itemId As Guid = dgvPriceTierLevel.Rows(e.RowIndex).Cells(dgvPriceTierLevel.Columns("ItemId").Index).Value
+
+                    ' A tier with no stored price for the item, such as a new tier, gets its entry first,
+                    ' as PriceTier.CreateDefaultsForItems adds one, so the edit is kept.
+                    If Not Me.PriceTier.ItemDictionary.ContainsKey(itemId) Then
+                        Me.PriceTier.ItemDictionary(itemId) = New ItemPrices(Me.PriceTier.ID, itemId)
+                        Me.PriceTier.Items.Add(Me.PriceTier.ItemDictionary(itemId))
+                    End If
 
                     ' Use the ItemDictionary instead of Items
                     If Me.PriceTier.ItemDictionary.TryGetValue(dgvPriceTierLevel.Rows(e.RowIndex).Cells(dgvPriceTierLevel.Columns("ItemId").Index).Value, oItemPrices) Then
@@ -140,8 +148,6 @@ Public Class PriceTierEnterItemPrices
                             oItemPrices.Prices.Add(oItemPrices.Prices.Count + 1, newPrice)
                             oItemPrices.IsDirty = True
                         End If
-                    Else
-                        Debug.Assert(False, "Unable to find the matching price")
                     End If
                 End If
 

@@ -26,4 +26,25 @@ Partial Public Class MoreFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ScreenTiers] WHERE ScreenTierName = @p0", "Early"))
     End Sub
 
+    <Fact>
+    Public Sub PricesTypedForANewPriceTierAreSaved()
+        Dim root = WizardDriver.Start("WizardsNewTierPrices")
+        Dim concept = WizardDriver.NewConcept(root, "New tier concept")
+        Dim item = WizardDriver.PricedItem(concept, "Burger", 100)
+        Dim uptown = item.PriceTierGroup.AppendPriceTier("Uptown")
+        uptown.Save(True)
+
+        WizardDriver.Run(New PriceTierCommands("PriceTiersWizardManage", root),
+            Sub(w)
+                w.Click(w.Find(Of Control)("flpPriceTier").Controls(0).Tag)
+                w.Click("cmdChangePrices")
+                w.Click(w.Find(Of Control)("flpPriceTier").Controls.Cast(Of Control)().First(Function(b) b.Text = "Uptown").Tag)
+                w.Edit("dgvPriceTierLevel", 0, w.Find(Of DataGridView)("dgvPriceTierLevel").Columns("PriceLevelNumber1").Index, 7.25D)
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] WHERE ItemId = @p0 AND PriceTierId = @p1 AND ItemPrice = 7.25", item.ID, uptown.ID))
+    End Sub
+
 End Class
