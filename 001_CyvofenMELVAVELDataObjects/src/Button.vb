@@ -37,7 +37,6 @@ Public Class Button
         AddItemToDraft
         BaseComp
         BlankButton
-        Button
         ChangeSecurity
         Combo
         Comp
@@ -60,7 +59,6 @@ Public Class Button
         ItemFunction
         ItemLookup
         Klose
-        LinkGroup
         Lucky7
         Menu
         Navigation
@@ -81,13 +79,11 @@ Public Class Button
         SavePages
         SetModifier
         SpecialFunction
-        Submenu
         Swipe
         Tax
         TelnoRioOneClick
         Tender
         Toggle
-        Toolbar
         Transaction
         VisualComp
         Yellow
@@ -109,6 +105,10 @@ Public Class Button
         FunctionModifiers = ModifierFunction
         FunctionModifier = ModifierFunction
         Modifier_Function = ModifierFunction
+        Button = MenuItem
+        Toolbar = Modifier
+        Submenu = ModifierFunction
+        LinkGroup = [Function]
     End Enum
 
     ''' <summary>

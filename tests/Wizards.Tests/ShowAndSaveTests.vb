@@ -47,4 +47,20 @@ Partial Public Class MoreFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] WHERE ItemId = @p0 AND PriceTierId = @p1 AND ItemPrice = 7.25", item.ID, uptown.ID))
     End Sub
 
+    <Fact>
+    Public Sub ManageAButtonListsTheConceptsButtons()
+        Dim root = WizardDriver.Start("WizardsManageButton")
+        Dim concept = WizardDriver.NewConcept(root, "Manage button concept")
+        SaveTiers(concept)
+        SaveButton(concept, "Burger")
+        For Each type In {Button.ButtonTypes.Modifier, Button.ButtonTypes.Function}
+            Dim other = concept.CreateButton(type.ToString())
+            other.ButtonType = type
+            other.Save(True)
+        Next
+
+        WizardDriver.Run(New ButtonWizardCommand("LaunchButtonWizardModify", root),
+            Sub(w) Assert.Equal(3, w.Find(Of DataGridView)("dgvSearchResults").Rows.Count))
+    End Sub
+
 End Class
