@@ -78,7 +78,6 @@ Public Class Button
         SaveClose
         SavePages
         SetModifier
-        SpecialFunction
         Swipe
         Tax
         TelnoRioOneClick
@@ -109,6 +108,7 @@ Public Class Button
         Toolbar = Modifier
         Submenu = ModifierFunction
         LinkGroup = [Function]
+        SpecialFunction = [Function]
     End Enum
 
     ''' <summary>

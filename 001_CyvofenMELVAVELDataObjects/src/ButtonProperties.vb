@@ -176,7 +176,6 @@ Public Class ButtonProperties
         AdjustmentSetIDAdd
         AdjustmentSetIDRemove
         BtnFun_AlternateMenu
-        BtnFun_AlternateScreen
         BtnFun_ChangeNbrInParty
         BtnFun_PLUEntry
         BtnFun_PaidOut
@@ -243,6 +242,7 @@ Public Class ButtonProperties
         Void
         ZeroTax
         [Finalize]
+        BtnFun_AlternateScreen = SelectOrderScreen
     End Enum
 #End Region
 

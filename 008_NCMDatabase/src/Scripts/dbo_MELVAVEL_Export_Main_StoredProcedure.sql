@@ -77,7 +77,7 @@ SELECT c.ExportScreenId,
 	c.CellName,
 	b.ButtonId,
 	cp.CouponId,
-	b.ButtonType AS CellType,
+	CASE WHEN b.ButtonType = 4 AND bp.ButtonFunctionType = 7 THEN 24 ELSE b.ButtonType END AS CellType,
 	ISNULL(b.BitmapNumber, 0) AS BitMapNumber,
 	CASE WHEN bp.ButtonIsOptionSet = 1 THEN 'Y' ELSE 'N' END AS Cell4IsAnOptionSet,
 	CASE WHEN bp.ButtonAllowModifiersOptionSet = 1 THEN 'Y' ELSE 'N' END AS Cell5Cell4CanBeSet,
@@ -198,7 +198,8 @@ WHERE e.ScreenNumber NOT IN (SELECT x.ScreenNumber FROM @Screens x WHERE x.SiteI
 
 SELECT DISTINCT CAST(CASE WHEN b.ButtonType = 5 THEN 1 ELSE 0 END AS bit) AS IsCoupon, b.ButtonId, cp.CouponId, i.ItemId,
 	ISNULL(i.ItemOverrideNumber, 0) AS ItemNumber, ISNULL(i.ItemDateUsageType, 0) AS ItemDateUsageType,
-	CAST(ISNULL((SELECT MAX(pr.ItemPrice) FROM [MELVAVEL.Items.Prices] pr WHERE pr.ItemId = i.ItemId AND pr.PriceLevelNumber = 1 AND (pr.PriceTierId = spt.PriceTierId OR spt.PriceTierId IS NULL)), 0) AS money) AS Price1,
+	CAST(CASE WHEN b.ButtonType = 4 THEN ISNULL((SELECT MAX(x.ScreenNumber) FROM @Screens x INNER JOIN [MELVAVEL.Properties] pp ON pp.PropertyValue = x.ScreenId WHERE pp.ObjectId = b.ButtonPropertyId AND pp.PropertyName = 'AlternateScreenId' AND x.SiteId = c.SiteId), 0)
+		ELSE ISNULL((SELECT MAX(pr.ItemPrice) FROM [MELVAVEL.Items.Prices] pr WHERE pr.ItemId = i.ItemId AND pr.PriceLevelNumber = 1 AND (pr.PriceTierId = spt.PriceTierId OR spt.PriceTierId IS NULL)), 0) END AS money) AS Price1,
 	CAST(ISNULL((SELECT MAX(pr.ItemPrice) FROM [MELVAVEL.Items.Prices] pr WHERE pr.ItemId = i.ItemId AND pr.PriceLevelNumber = 2 AND (pr.PriceTierId = spt.PriceTierId OR spt.PriceTierId IS NULL)), 0) AS money) AS Price2,
 	CAST(ISNULL((SELECT MAX(pr.ItemPrice) FROM [MELVAVEL.Items.Prices] pr WHERE pr.ItemId = i.ItemId AND pr.PriceLevelNumber = 3 AND (pr.PriceTierId = spt.PriceTierId OR spt.PriceTierId IS NULL)), 0) AS money) AS Price3,
 	CAST(ISNULL((SELECT MAX(pr.ItemPrice) FROM [MELVAVEL.Items.Prices] pr WHERE pr.ItemId = i.ItemId AND pr.PriceLevelNumber = 4 AND (pr.PriceTierId = spt.PriceTierId OR spt.PriceTierId IS NULL)), 0) AS money) AS Price4,
@@ -213,7 +214,8 @@ INNER JOIN [MELVAVEL.Buttons] b ON b.ButtonId = c.ButtonId
 LEFT OUTER JOIN [MELVAVEL.Coupons] cp ON cp.ButtonId = b.ButtonId
 LEFT OUTER JOIN [MELVAVEL.Items] i ON i.ItemId = b.ItemId
 LEFT OUTER JOIN [MELVAVEL.Sites.PriceTiers] spt ON spt.SiteId = c.SiteId AND spt.PriceTierGroupId = i.PriceTierGroupId
-WHERE b.ButtonType IN (0, 5, 6)
+LEFT OUTER JOIN [MELVAVEL.Buttons.Properties] bp ON bp.ButtonPropertyId = b.ButtonPropertyId
+WHERE b.ButtonType IN (0, 5, 6) OR (b.ButtonType = 4 AND bp.ButtonFunctionType = 7)
 
 DELETE FROM [MELVAVEL.Export.Screen] WHERE SiteId IN (SELECT SiteId FROM @Sites)
 INSERT INTO [MELVAVEL.Export.Screen] (SiteId, ScreenId, ScreenNumber) SELECT SiteId, ScreenId, ScreenNumber FROM @Screens
