@@ -392,7 +392,7 @@ Namespace DotNetBar
 
     End Class
 
-    ''' <summary>A drop-down list; Click is raised when the user picks an entry.</summary>
+    ''' <summary>A drop-down list; Click is raised when an entry is selected, by the user or by setting SelectedIndex or SelectedItem.</summary>
     Public Class ComboBoxItem
         Inherits BaseItem
 
@@ -400,7 +400,7 @@ Namespace DotNetBar
 
         Public Sub New()
             Combo.DropDownStyle = ComboBoxStyle.DropDownList
-            AddHandler Combo.ComboBox.SelectionChangeCommitted, Sub(s, e) OnClick(e)
+            AddHandler Combo.ComboBox.SelectedIndexChanged, Sub(s, e) If Combo.SelectedIndex >= 0 Then OnClick(e)
         End Sub
 
         Protected Overrides Function CreateStripItem() As ToolStripItem

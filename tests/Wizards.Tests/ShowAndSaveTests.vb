@@ -8,6 +8,23 @@ Imports Cyvofen.MELVAVEL.DataObjects
 Partial Public Class MoreFamilyTests
 
     <Fact>
+    Public Sub ScreenDesignerShowsTheSavedLayoutWhenOpened()
+        Dim root = WizardDriver.Start("WizardsReopenScreen")
+        Dim concept = WizardDriver.NewConcept(root, "Reopen concept")
+        SaveTiers(concept)
+        Dim lunch = concept.CreateScreen("Lunch", 1)
+        lunch.Description = "Lunch items"
+        lunch.ScreenTierGroup = concept.ScreenTierGroups(0)
+        lunch.Project = concept.Projects(0)
+        lunch.MasterScreenButtons.Add(New ScreenButton(SaveButton(concept, "Burger")))
+        lunch.Save(True)
+
+        WizardDriver.Run(Of Designers.ScreenDesigner)(
+            Sub() WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardDesign", root), Sub(w) w.DoubleClick("dgvSearchResults", 0)),
+            Sub(designer) Assert.Equal("Burger", WizardDriver.Find(Of Control)(designer, "screenLayout").Controls(0).Text))
+    End Sub
+
+    <Fact>
     Public Sub ScreenDesignerPlacesAFunctionButton()
         Dim root = WizardDriver.Start("WizardsFunctionCell")
         Dim concept = WizardDriver.NewConcept(root, "Function cell concept")

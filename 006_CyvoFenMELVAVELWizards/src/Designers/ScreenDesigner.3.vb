@@ -322,8 +322,8 @@ Partial Public Class ScreenDesigner
     End Sub
 
     Private Sub cmbRibbonScreenTiers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbRibbonScreenTiers.Click
-        ' This runs on Click, not on a change of selection. Reselecting the current tier skips the
-        ' layout reload.
+        ' Click is raised for each selection, also the one Load makes. Reselecting the current tier
+        ' skips the layout reload.
         If screenLayout.ScreenTier Is cmbRibbonScreenTiers.SelectedItem Then Exit Sub
 
         'Set the tier

@@ -327,8 +327,8 @@ Namespace Designers
       End If
     End Sub
     ''' <summary>
-    ''' Handled on Click rather than SelectedIndexChanged, so SelectedIndex changes made in
-    ''' SetPrepSequence do not write back to the button. Index 0 is "&lt;None&gt;", which clears
+    ''' Click is also raised when SetPrepSequence sets the selection, so the entry shown is written
+    ''' back to the button. Index 0 is "&lt;None&gt;", which clears
     ''' both the ID and the PrepSequence reference. A real selection sets only the ID.
     ''' </summary>
     Private Sub cmbPrepSequence_Click(sender As Object, e As System.EventArgs) Handles cmbPrepSequence.Click
