@@ -52,7 +52,7 @@ Public Class ConceptEnterPrepCategories
         If Me.Concept.PrepCategories.Count > 0 Then
             ' Uses the last category's number as the highest in use; numbers 1 through it start as
             ' free and are then marked True when a category holds them.
-            intLastCategoryNumber = Me.Concept.PrepCategories(Me.Concept.PrepCategories.Count - 1).Number
+            intLastCategoryNumber = Me.Concept.PrepCategories.Item(Me.Concept.PrepCategories.Count - 1).Number
 
             For intCategoryAvailable = 1 To intLastCategoryNumber
                 hshCategoryNumbers.Add(intCategoryAvailable, False)
@@ -134,7 +134,7 @@ Public Class ConceptEnterPrepCategories
             If Me.Concept IsNot Nothing Then
                 ' Grid row and category share an index; a row with no matching category throws and
                 ' the catch drops the value.
-                If Me.dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value IsNot Nothing Then Me.Concept.PrepCategories(e.RowIndex).Name = Me.dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value.ToString()
+                If Me.dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value IsNot Nothing Then Me.Concept.PrepCategories.Item(e.RowIndex).Name = Me.dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value.ToString()
             End If
         Catch
             ' Don't store any value.
@@ -161,7 +161,7 @@ Public Class ConceptEnterPrepCategories
                         If hshCategoryNumbers(intAvailableNumber) = False Then
                             ' e.Row is the fresh placeholder row, so the row the user just started
                             ' is at e.Row.Index - 1.
-                            objConcept.PrepCategories(e.Row.Index - 1).Number = intAvailableNumber
+                            objConcept.PrepCategories.Item(e.Row.Index - 1).Number = intAvailableNumber
                             Me.dgvPrepCategories.Rows(e.Row.Index - 1).Cells("PrepCategoryNumber").Value = intAvailableNumber
                             hshCategoryNumbers(intAvailableNumber) = True
 
@@ -178,13 +178,13 @@ Public Class ConceptEnterPrepCategories
                     ' table's key count.
                     If hshCategoryNumbers.ContainsKey(intAvailableNumber) Then intAvailableNumber = hshCategoryNumbers.Count + 1 ' Needed because of how the grid stores the Number values when removing items in a certain way.
 
-                    objConcept.PrepCategories(e.Row.Index - 1).Number = intAvailableNumber
+                    objConcept.PrepCategories.Item(e.Row.Index - 1).Number = intAvailableNumber
                     hshCategoryNumbers.Add(intAvailableNumber, True)
                     Me.dgvPrepCategories.Rows(e.Row.Index - 1).Cells("PrepCategoryNumber").Value = intAvailableNumber
                 End If
             Else
                 ' An empty table means no categories yet, so numbering starts at 1.
-                objConcept.PrepCategories(e.Row.Index - 1).Number = intAvailableNumber
+                objConcept.PrepCategories.Item(e.Row.Index - 1).Number = intAvailableNumber
                 hshCategoryNumbers.Add(intAvailableNumber, True)
                 Me.dgvPrepCategories.Rows(e.Row.Index - 1).Cells("PrepCategoryNumber").Value = intAvailableNumber
             End If
@@ -198,7 +198,7 @@ Public Class ConceptEnterPrepCategories
 
         With Me.Concept
             ' Frees the deleted category's number so the next added row can reuse it.
-            If Not hshCategoryNumbers Is Nothing Then hshCategoryNumbers(.PrepCategories(e.Row.Index).Number) = False
+            If Not hshCategoryNumbers Is Nothing Then hshCategoryNumbers(.PrepCategories.Item(e.Row.Index).Number) = False
 
             ' The placeholder row has no matching category, so only indices inside the list are
             ' removed.

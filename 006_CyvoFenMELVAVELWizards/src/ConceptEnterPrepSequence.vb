@@ -27,7 +27,7 @@ Public Class ConceptEnterPrepSequence
         With Concept
             If .PrepSequences.Count > 0 Then
                 ' Only numbers up to the number of the last list entry are tracked.
-                Dim lastPrepSequenceNumber As Integer = .PrepSequences(.PrepSequences.Count - 1).Number
+                Dim lastPrepSequenceNumber As Integer = .PrepSequences.Item(.PrepSequences.Count - 1).Number
                 For iNextPrepSequenceNumber = 1 To lastPrepSequenceNumber
                     hshPrepSequenceNumbersAvailable.Add(iNextPrepSequenceNumber, False)
                 Next
@@ -69,7 +69,7 @@ Public Class ConceptEnterPrepSequence
                 If dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceName").Value IsNot Nothing Then
                     ' Writes the edited name back to the concept item at the same index as the
                     ' grid row.
-                    Concept.PrepSequences(e.RowIndex).Name = dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceName").Value.ToString
+                    Concept.PrepSequences.Item(e.RowIndex).Name = dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceName").Value.ToString
                 End If
             End If
         Catch
@@ -90,7 +90,7 @@ Public Class ConceptEnterPrepSequence
                     ' the next added row number 2 again.
                     For intPrepSequenceNumberToUse = 1 To hshPrepSequenceNumbersAvailable.Count
                         If hshPrepSequenceNumbersAvailable(intPrepSequenceNumberToUse) = False Then
-                            currentConcept.PrepSequences(e.Row.Index - 1).Number = intPrepSequenceNumberToUse
+                            currentConcept.PrepSequences.Item(e.Row.Index - 1).Number = intPrepSequenceNumberToUse
                             dgvPrepSequences.Rows(e.Row.Index - 1).Cells("PrepSequenceNumber").Value = intPrepSequenceNumberToUse
                             hshPrepSequenceNumbersAvailable(intPrepSequenceNumberToUse) = True
                             Return
@@ -107,12 +107,12 @@ Public Class ConceptEnterPrepSequence
                         ' already taken.
                         intPrepSequenceNumberToUse = hshPrepSequenceNumbersAvailable.Count + 1
                     End If
-                    currentConcept.PrepSequences(e.Row.Index - 1).Number = intPrepSequenceNumberToUse
+                    currentConcept.PrepSequences.Item(e.Row.Index - 1).Number = intPrepSequenceNumberToUse
                     hshPrepSequenceNumbersAvailable.Add(intPrepSequenceNumberToUse, True)
                     dgvPrepSequences.Rows(e.Row.Index - 1).Cells("PrepSequenceNumber").Value = intPrepSequenceNumberToUse
                 End If
             Else
-                currentConcept.PrepSequences(e.Row.Index - 1).Number = intPrepSequenceNumberToUse
+                currentConcept.PrepSequences.Item(e.Row.Index - 1).Number = intPrepSequenceNumberToUse
                 hshPrepSequenceNumbersAvailable.Add(intPrepSequenceNumberToUse, True)
                 dgvPrepSequences.Rows(e.Row.Index - 1).Cells("PrepSequenceNumber").Value = intPrepSequenceNumberToUse
             End If
@@ -125,7 +125,7 @@ Public Class ConceptEnterPrepSequence
         Dim currentConcept As Cyvofen.MELVAVEL.DataObjects.Concept = Me.Concept
         If hshPrepSequenceNumbersAvailable IsNot Nothing Then
             ' Frees the number so the next added row can reuse it.
-            hshPrepSequenceNumbersAvailable(currentConcept.PrepSequences(e.Row.Index).Number) = False
+            hshPrepSequenceNumbersAvailable(currentConcept.PrepSequences.Item(e.Row.Index).Number) = False
         End If
         ' Removes the concept item only when the index is inside the list.
         If e.Row.Index < currentConcept.PrepSequences.Count Then
