@@ -145,7 +145,9 @@ Public Class ConceptEnterPrepCategories
                                                ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPrepCategories.UserAddedRow
         Dim objConcept As Concept = TryCast(Me.Frame.WizardSession("ConceptRef"), Concept)
 
-        If objConcept IsNot Nothing Then
+        ' Mono also raises this when the current cell enters the new row (e.Row), before anything
+        ' is typed; a row was added only when the row above e.Row has no category yet.
+        If objConcept IsNot Nothing AndAlso objConcept.PrepCategories.Count < e.Row.Index Then
             Dim hshCategoryNumbers As Hashtable = CType(Me.Frame.WizardSession("PrepCategoryNumbers"), Hashtable)
             Dim intAvailableNumber As Integer = 1
 

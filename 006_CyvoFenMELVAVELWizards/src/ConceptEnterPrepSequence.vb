@@ -78,7 +78,9 @@ Public Class ConceptEnterPrepSequence
 
     Private Sub dgvPrepSequences_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPrepSequences.UserAddedRow
         Dim currentConcept As Cyvofen.MELVAVEL.DataObjects.Concept = TryCast(Me.Frame.WizardSession("ConceptRef"), Cyvofen.MELVAVEL.DataObjects.Concept)
-        If currentConcept IsNot Nothing Then
+        ' Mono also raises this when the current cell enters the new row (e.Row), before anything
+        ' is typed; a row was added only when the row above e.Row has no sequence yet.
+        If currentConcept IsNot Nothing AndAlso currentConcept.PrepSequences.Count < e.Row.Index Then
             Dim hshPrepSequenceNumbersAvailable As Hashtable = DirectCast(Me.Frame.WizardSession("PrepSequenceNumbers"), Hashtable)
             Dim intPrepSequenceNumberToUse As Integer = 1
             ' e.Row is the fresh blank row, so the row the user just committed is at e.Row.Index -

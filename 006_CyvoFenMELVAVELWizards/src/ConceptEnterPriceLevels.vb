@@ -88,6 +88,9 @@ Public Class ConceptEnterPriceLevels
 
     Private Sub dgvPriceLevels_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPriceLevels.UserAddedRow
         Dim cntr As Integer = 1
+        ' Mono also raises this when the current cell enters the new row (e.Row), before anything
+        ' is typed; a row was added only when the row above e.Row has no level yet.
+        If Concept.PriceLevels.Count >= e.Row.Index Then Exit Sub
         'Bug #1380- Price level number has to be updated properly.
         Concept.PriceLevels.Add(New CyvoFen.MELVAVEL.DataObjects.PriceLevel)
 

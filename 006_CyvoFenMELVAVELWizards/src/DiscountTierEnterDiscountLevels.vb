@@ -144,6 +144,9 @@ Public Class DiscountTierEnterDiscountLevels
         Dim discountNumber As Int32 = 1
 
         Dim discountTier As DiscountTier = Frame.GetSession(Of DiscountTier)("DiscountTierRef")
+        ' Mono also raises this when the current cell enters the new row (e.Row), before anything
+        ' is typed; a row was added only when the row above e.Row has no level yet.
+        If discountTier.DiscountLevels.Count >= e.Row.Index Then Return
         discountTier.DiscountLevels.Add(New DiscountLevel)
 
         If Frame.GetSession(Of Dictionary(Of Integer, Boolean))("DiscountNumbers").Count > 0 Then

@@ -93,7 +93,9 @@ Public Class SiteEnterPrepCategories
     End Sub
 
     Private Sub dgvPrepCategories_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPrepCategories.UserAddedRow
-        If Not Me.Site Is Nothing Then
+        ' Mono also raises this when the current cell enters the new row (e.Row), before anything
+        ' is typed; a row was added only when the row above e.Row has no category yet.
+        If Not Me.Site Is Nothing AndAlso Me.Site.PrepCategories.Count < e.Row.Index Then
             With Me.Site.PrepCategories.Add(New SitePrepCategory(Guid.NewGuid))
                 ' Numbers continue from the highest existing one, so gaps are not refilled:
                 ' numbers 1, 2 and 5 give 6.

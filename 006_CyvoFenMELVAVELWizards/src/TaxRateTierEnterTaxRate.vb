@@ -131,7 +131,9 @@ Public Class TaxRateTierEnterTaxRate
     End Sub
 
     Private Sub dgvTaxRate_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvTaxRate.UserAddedRow
-        If TaxRateTier IsNot Nothing Then
+        ' Mono also raises this when the current cell enters the new row (e.Row), before anything
+        ' is typed; a row was added only when the row above e.Row has no rate yet.
+        If TaxRateTier IsNot Nothing AndAlso TaxRateTier.TaxRates.Count < e.Row.Index Then
             'First tax rate level
             Dim tLvl As Integer = 1
 

@@ -165,12 +165,13 @@ Public Class WizardDriver
         Raise(target, "OnCellEndEdit", New DataGridViewCellEventArgs(column, row))
     End Sub
 
-    ''' <summary>Adds a grid row as a user does, typing into the new row: the row is added, then its cell is edited.</summary>
+    ''' <summary>Adds a grid row as a user does, typing into the new row: the current cell moves into it, its edit begins and ends.</summary>
     Public Sub AddRow(ByVal grid As String, ByVal column As Integer, ByVal value As Object)
         Dim target As DataGridView = Find(Of DataGridView)(grid)
-        Dim index As Integer = target.Rows.Add()
-        Raise(target, "OnUserAddedRow", New DataGridViewRowEventArgs(target.Rows(index + 1)))
-        Edit(grid, index, column, value)
+        target.CurrentCell = target.Rows(target.NewRowIndex).Cells(column)
+        target.BeginEdit(True)
+        target.EditingControl.Text = CStr(value)
+        target.EndEdit()
     End Sub
 
     ''' <summary>Double-clicks a grid row (first visible cell), as a user picks a row.</summary>
