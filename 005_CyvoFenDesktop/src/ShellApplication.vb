@@ -28,6 +28,8 @@ Public Class ShellApplication
 
         ' Registered first so that failures during sign-in are also logged and reported.
         AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf HandleException
+        ' Errors in the message loop's event handlers (sign-in dialog and shell) go there too.
+        AddHandler Application.ThreadException, Sub(sender, e) HandleException(e.Exception)
 
         ' Log entries carry "Unknown" as the user until SetupLog4net sets the real name.
         log4net.GlobalContext.Properties("user") = "Unknown"

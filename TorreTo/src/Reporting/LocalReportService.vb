@@ -54,6 +54,8 @@ Namespace Reporting
                 Dim value As String = Nothing
                 If given Is Nothing OrElse Not given.TryGetValue(name, value) Then
                     value = InputBox(If(p.Element(ns + "Prompt")?.Value, name) & If(multiple, " (several values separated by ;)", ""), report.DisplayName)
+                    ' Cancel (or nothing entered) gives "": the report is not run.
+                    If value = "" Then Return
                 End If
                 values(name) = If(multiple, value.Split(";"c).Select(Function(v) v.Trim()).ToArray(), New String() {value})
             Next
