@@ -399,6 +399,10 @@ Namespace Data
             Name = If(SuppressCopyOf, SourceObject.Name, "Copy of " & SourceObject.Name)
         End Sub
 
+        Public Overrides Function ToString() As String
+            Return Name
+        End Function
+
     End Class
 
 End Namespace
