@@ -360,6 +360,20 @@ Namespace Data
             End Get
         End Property
 
+        ''' <summary>
+        ''' A saved object equals any instance of its class with its ID, so lists, dictionaries and
+        ''' combo boxes find it again after a reload; an unsaved one equals only itself.
+        ''' </summary>
+        Public Overrides Function Equals(ByVal obj As Object) As Boolean
+            Dim other As UniqueObject = TryCast(obj, UniqueObject)
+            Return other Is Me OrElse (other IsNot Nothing AndAlso other.GetType() Is Me.GetType() AndAlso m_ID <> Guid.Empty AndAlso other.m_ID = m_ID)
+        End Function
+
+        ''' <summary>By class only: an object gets its ID when first saved, maybe while a dictionary holds it.</summary>
+        Public Overrides Function GetHashCode() As Integer
+            Return Me.GetType().GetHashCode()
+        End Function
+
     End Class
 
     ''' <summary>
