@@ -24,8 +24,7 @@ Public Class Issue19Tests
                         f.Close()
                     ElseIf TypeOf f Is LoginDialog AndAlso Not sent Then
                         sent = True
-                        CType(f.AcceptButton, Control).Focus()
-                        SendKeys.Send(" ")
+                        f.BeginInvoke(New MethodInvoker(AddressOf f.AcceptButton.PerformClick))
                     ElseIf TypeOf f Is LoginDialog Then
                         f.Close()
                     End If

@@ -58,6 +58,10 @@ Namespace Shell
             Try
                 RememberUserLogin.SignIn(UserName, Password)
                 If ckRemember.Checked Then RememberUserLogin.Save(UserName, Password)
+            Catch ex As Exception
+                ' Mono lets an error of the Enter key's click escape the dialog's loop; .NET hands it to ThreadException.
+                Application.OnThreadException(ex)
+                Return
             Finally
                 Cursor = Cursors.Default
             End Try
