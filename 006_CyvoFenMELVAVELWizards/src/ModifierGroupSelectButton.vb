@@ -1,4 +1,4 @@
-Imports CyvoFen.MELVAVEL.Wizards.WizardUtilities
+﻿Imports CyvoFen.MELVAVEL.Wizards.WizardUtilities
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports CyvoFen.MELVAVEL.Wizards.Resources
 Imports TorreTo.Shell.Wizard
@@ -619,8 +619,11 @@ Public Class ModifierGroupSelectButton
 
     Private Sub UpdateLabelCounter()
         ' This commits every pending change in the table, including price writes, so all rows are
-        ' Unchanged afterwards.
-        CType(dgvSearchResults.DataSource, DataView).Table.AcceptChanges()
+        ' Unchanged afterwards. Row by row, the table raises no reset, which under Mono would rebuild
+        ' the grid's rows in the middle of the cell commit.
+        For Each row As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Select()
+            row.AcceptChanges()
+        Next
         ' This counts ticked rows, not distinct buttons, so it can differ from the count used by
         ' ValidateForm.
         Dim rows() As DataRow = CType(dgvSearchResults.DataSource, DataView).Table.Select("[Select] = 1")
