@@ -271,18 +271,16 @@ Public Class DiscountTierEnterDiscounts
                 ' binding waits until the table has been filled.
                 If DiscountDataTable.Rows.Count > 0 Then
                     ' Shows only the rows of the selected major. Edits still go to the shared
-                    ' table.
-                    Dim dv As New System.Data.DataView(DiscountDataTable, _
-                                                       String.Format("MajorId = '{0}'", _
-                                                       CType(cmbMajorCategory.SelectedItem, MajorCategory).Id), _
-                                                       "", _
-                                                       DataViewRowState.CurrentRows)
-                    dgvDiscountMinor.DataSource = dv
+                    ' table. The bound view is filtered rather than replaced: under Mono a new
+                    ' data source regenerates the columns and drops their check-box headers.
+                    CType(dgvDiscountMinor.DataSource, DataView).RowFilter = String.Format("MajorId = '{0}'", _
+                                                       CType(cmbMajorCategory.SelectedItem, MajorCategory).Id)
 
                     For Each l_column As DataGridViewColumn In dgvDiscountMinor.Columns
                         If l_column.Index > 3 Then
                             Dim l_Header As DataGridViewCheckBoxHeaderCell = l_column.HeaderCell
                             l_Header.UpdateState(dgvDiscountMinor, l_column.Index)
+                            RemoveHandler l_Header.CheckBoxClicked, AddressOf dgvCheckBoxHeader_CheckBoxClicked
                             AddHandler l_Header.CheckBoxClicked, AddressOf dgvCheckBoxHeader_CheckBoxClicked
                         End If
                     Next

@@ -9,9 +9,9 @@ Imports Cyvofen.MELVAVEL.DataObjects
 ''' </summary>
 Public Class MonoGridTests
 
-    ''' <summary>Makes a cell current, then clicks it with a left-button down and up message at its centre.</summary>
+    ''' <summary>Clicks a cell with a left-button down and up message at its centre, once the grid has laid out.</summary>
     Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
+        System.Windows.Forms.Application.DoEvents()
         Dim r As Drawing.Rectangle = grid.GetCellDisplayRectangle(column, row, False)
         Dim lParam As New IntPtr(((r.Y + r.Height \ 2) << 16) Or (r.X + r.Width \ 2))
         Dim wndProc As MethodInfo = GetType(DataGridView).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -39,8 +39,10 @@ Public Class MonoGridTests
                 w.Next()
                 w.Next()
                 Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
-                ClickCell(grid, 0, grid.Columns("Select").Index)
-                ClickCell(grid, 1, grid.Columns("Select").Index)
+                For Each row As Integer In {0, 1}
+                    grid.CurrentCell = grid.Rows(row).Cells("Select")
+                    ClickCell(grid, row, grid.Columns("Select").Index)
+                Next
                 Assert.Equal("You have selected 2 buttons.", w.Find(Of Control)("lblInformation").Text)
                 w.Next()
                 w.Next()
@@ -50,6 +52,34 @@ Public Class MonoGridTests
             End Sub)
 
         Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ModifierGroups.Buttons] b INNER JOIN [MELVAVEL.ModifierGroups] g ON g.ModifierGroupId = b.ModifierGroupId WHERE g.ModifierGroupName = @p0", "Toppings"))
+    End Sub
+
+    <Fact>
+    Public Sub DiscountTierTicksAreSavedAfterTheMajorCategoryIsChanged()
+        Dim root = WizardDriver.Start("MonoDiscountTier")
+        Dim concept = WizardDriver.NewConcept(root, "Discount concept")
+        Dim drinks = concept.CreateMajorCategory("Drinks", 2, 0, 0)
+        concept.MajorCategories.Add(drinks)
+        Dim soda = drinks.CreateMinorCategory("Soda", 2, 0, 0)
+        drinks.MinorCategories.Add(soda)
+        drinks.Save(True)
+        Dim tier = concept.CreateDiscountTier("Staff", True)
+        tier.Description = "Staff"
+        tier.Save(True)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"DiscountTierRef", tier}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}}
+
+        WizardDriver.Run(GetType(DiscountTierEnterDiscountLevels), session,
+            Sub(w)
+                w.Next()
+                w.Find(Of ComboBox)("cmbMajorCategory").SelectedIndex = 1
+                Dim grid = w.Find(Of DataGridView)("dgvDiscountMinor")
+                ClickCell(grid, 0, 4)
+                grid.EndEdit()
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.DiscountTiers.MinorCategory.Discounts] WHERE DiscountTierId = @p0 AND MinorCategoryId = @p1 AND DiscountNumber = 1 AND DiscountAllowed = 1", tier.ID, soda.ID))
     End Sub
 
 End Class
