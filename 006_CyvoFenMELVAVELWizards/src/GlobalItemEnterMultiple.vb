@@ -13,6 +13,8 @@ Public Class GlobalItemEnterMultiple
     Private m_MayProceedToNextPage As Boolean = True
     Private m_CurrentCellDefaultText As String = ""
     Private currentMouseOverRow As Integer
+    Private m_ViewCountOnNewRow As Integer = -1
+    Private m_BlankRows As New List(Of DataRow)
 #End Region 'Private Member Variables
 
 #Region "Private Properties"
@@ -195,6 +197,11 @@ Public Class GlobalItemEnterMultiple
         Dim isValid As Boolean = True
         Dim errorMessages As New StringBuilder
         Dim DeletedRows() As DataRow
+        ' Rows that Mono's grid committed blank by itself (see UserAddedRow) are dropped first.
+        For Each blank As DataRow In m_BlankRows
+            If blank.RowState = DataRowState.Added AndAlso blank.ItemArray.All(AddressOf IsDBNull) Then blank.Delete()
+        Next
+        m_BlankRows.Clear()
         ' ToTable copies only the rows visible under the current RowFilter, so a search narrows
         ' what gets validated.
         Dim DT As DataTable = CType(dgvGlobalItems.DataSource, DataView).ToTable
@@ -282,18 +289,19 @@ Public Class GlobalItemEnterMultiple
 
         Dim DVFiltered As DataView = CType(dgvGlobalItems.DataSource, DataView)
 
-        ' This replaces any search filter from ApplyFilter, and the reset below leaves the view
-        ' unfiltered afterwards. CellNumber has already passed Integer.TryParse, so the expression
-        ' is a plain integer comparison.
-        DVFiltered.RowFilter = String.Format("GlobalItemNumber = {0}", CellNumber)
-        Dim DT As DataTable = DVFiltered.ToTable
-        Dim rowsCount = DT.Rows.Count
+        ' All rows of the table are searched, whatever the search filter, plus the new row still
+        ' being typed, which the view holds whatever its number. Filtering the bound view for this
+        ' would reset the grid, which under Mono loses the cell being committed; a search filter is
+        ' still cleared below. CellNumber has already passed Integer.TryParse, so the expression is
+        ' a plain integer comparison.
+        Dim rowsCount = DVFiltered.Table.Select(String.Format("GlobalItemNumber = {0}", CellNumber)).Length + _
+            DVFiltered.Cast(Of DataRowView)().Count(Function(v) v.IsNew)
         ' Here the single match is taken to be the edited row itself, since the new value is
         ' already in the cell when CellValueChanged runs.
         If (rowsCount = 1 And IsNewRow) Then
             rowsCount = 0 'Reset rowsCount, it occurs when user deletes values in any textbox cell of new row.
         End If
-        DVFiltered.RowFilter = String.Empty
+        If DVFiltered.RowFilter <> String.Empty Then DVFiltered.RowFilter = String.Empty
         Return rowsCount > 0
     End Function
 
@@ -546,6 +554,36 @@ Public Class GlobalItemEnterMultiple
 
 
             End If
+        End If
+    End Sub
+
+    Private Sub dgvGlobalItems_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGlobalItems.RowEnter
+        ' The view's count as the user enters the new row, before a row is added to it for them.
+        If dgvGlobalItems.Rows(e.RowIndex).IsNewRow AndAlso dgvGlobalItems.Rows(e.RowIndex).DataBoundItem Is Nothing Then
+            m_ViewCountOnNewRow = CType(dgvGlobalItems.DataSource, DataView).Count
+        End If
+    End Sub
+
+    Private Sub dgvGlobalItems_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvGlobalItems.UserAddedRow
+        ' One row is added for the user. Mono's grid asks the view for a new row twice: the second
+        ' request commits the first one blank to the end of the table, and the second is committed
+        ' blank too if the user leaves it untouched. ValidateForm drops both while still blank;
+        ' deleting them here, in the middle of the grid's own work, confuses Mono's grid.
+        Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
+        If m_ViewCountOnNewRow >= 0 AndAlso view.Count > m_ViewCountOnNewRow + 1 Then
+            m_BlankRows.Add(view.Table.Rows(view.Table.Rows.Count - 1))
+            m_BlankRows.Add(view(view.Count - 1).Row)
+        End If
+        m_ViewCountOnNewRow = -1
+    End Sub
+
+    Private Sub dgvGlobalItems_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvGlobalItems.MouseDown
+        ' A click into the new row from higher up passes through the last row first: coming
+        ' straight from another row, Mono's grid loses the row it adds and its current cell.
+        ' Column 0 is the hidden GlobalItemId.
+        Dim hit As DataGridView.HitTestInfo = dgvGlobalItems.HitTest(e.X, e.Y)
+        If hit.RowIndex > 0 AndAlso hit.RowIndex = dgvGlobalItems.NewRowIndex AndAlso dgvGlobalItems.CurrentCell IsNot Nothing AndAlso dgvGlobalItems.CurrentCell.RowIndex < hit.RowIndex - 1 Then
+            dgvGlobalItems.CurrentCell = dgvGlobalItems.Rows(hit.RowIndex - 1).Cells(Math.Max(hit.ColumnIndex, 1))
         End If
     End Sub
 

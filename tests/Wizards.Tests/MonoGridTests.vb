@@ -82,4 +82,32 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.DiscountTiers.MinorCategory.Discounts] WHERE DiscountTierId = @p0 AND MinorCategoryId = @p1 AND DiscountNumber = 1 AND DiscountAllowed = 1", tier.ID, soda.ID))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemRowTypedIntoTheNewRowIsSaved()
+        Dim root = WizardDriver.Start("MonoGlobalItem")
+        Dim concept = WizardDriver.NewConcept(root, "Global concept")
+        concept.InventoryBreakpoint = 1000
+        For Each item In {New GlobalItem With {.Name = "Burger", .Description = "Burger", .Number = 100}, New GlobalItem With {.Name = "Fries", .Description = "Fries", .Number = 101}}
+            item.Save(True)
+        Next
+        Dim session As New Hashtable From {{"ConceptRef", concept}}
+
+        WizardDriver.Run(GetType(ItemSelectAction), session,
+            Sub(w)
+                w.Click("cmdManageGlobalItemList")
+                Dim grid = w.Find(Of DataGridView)("dgvGlobalItems")
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                For Each cell In {({"GlobalItemName", "Rings"}), ({"GlobalItemDescription", "Onion rings"}), ({"GlobalItemNumber", "102"}), ({"GlobalItemAlternateNumber", "5"})}
+                    grid.CurrentCell = grid.Rows(grid.CurrentCell.RowIndex).Cells(cell(0))
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = cell(1)
+                Next
+                grid.CurrentCell = grid.Rows(0).Cells("GlobalItemName")
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 102", "Rings"))
+    End Sub
+
 End Class
