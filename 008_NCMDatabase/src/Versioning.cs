@@ -229,6 +229,7 @@ namespace NCM.Database
                 success &= Version_UserDefinedFunction("dbo.GetOrderScreen.UserDefinedFunction");
                 success &= Version_UserDefinedFunction("dbo.GetPriceForShifts.UserDefinedFunction");
                 success &= Version_UserDefinedFunction("dbo.GetPricesList.UserDefinedFunction");
+                success &= Version_UserDefinedFunction("dbo.GetPropertyFlag.UserDefinedFunction");
                 success &= Version_UserDefinedFunction("dbo.GetSitePrepCategoryNumber.UserDefinedFunction");
                 success &= Version_UserDefinedFunction("dbo.GetSpecialTaxes.UserDefinedFunction");
                 success &= Version_UserDefinedFunction("dbo.GetTaxesThatApply.UserDefinedFunction");

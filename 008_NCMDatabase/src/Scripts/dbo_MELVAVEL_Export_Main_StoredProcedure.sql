@@ -156,21 +156,27 @@ LEFT OUTER JOIN [MELVAVEL.Screens] sc ON sc.ScreenId = cp.ScreenId
 WHERE cp.ConceptId = @ConceptId AND cp.Disabled = 0
 
 SELECT s.SiteId, m.MenuId, m.MenuNumber, m.MenuName AS MenuTitle, ISNULL(am.MenuNumber, 0) AS AlternateMenu,
-	ISNULL(m.MenuCheckPrinter, 0) AS CheckPrinter, ISNULL(cm.MenuNumber, 0) AS ContinuationMenu, 0 AS DefaultHHTSendOption,
-	ISNULL((SELECT CASE pr.PropertyValue WHEN 'FastOrder' THEN 2 ELSE 1 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'FastFoodOrderType'), 1) AS FastFoodOrderType, ISNULL(fc.CostCenterNumber, 0) AS FastOrderCostCenter, 'N' AS HandHeldMenu,
+	ISNULL(m.MenuCheckPrinter, 0) AS CheckPrinter, ISNULL(cm.MenuNumber, 0) AS ContinuationMenu,
+	ISNULL((SELECT CASE pr.PropertyValue WHEN 'IsNotAction' THEN 1 WHEN 'NotPlayWhenSent' THEN 2 WHEN 'Ask' THEN 3 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'HandHelSendOption'), 0) AS DefaultHHTSendOption,
+	ISNULL((SELECT CASE pr.PropertyValue WHEN 'FastOrder' THEN 2 ELSE 1 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'FastFoodOrderType'), 1) AS FastFoodOrderType, ISNULL(fc.CostCenterNumber, 0) AS FastOrderCostCenter, dbo.GetPropertyFlag(m.MenuId, 'IsHandHeldMenu') AS HandHeldMenu,
 	CASE WHEN m.MenuJumpFirstOrderScreen = 1 THEN 'Y' ELSE 'N' END AS JumpToScreen1, ISNULL(tc.TaxCode, 0) AS TaxCode, ISNULL(mc.CostCenterNumber, 0) AS MiscTableCostCenter,
-	'N' AS MiscTablePrepHeld, 'N' AS NoAutoComboDetect, 'N' AS NoClubLookup, 'N' AS NoCompareParty, 'N' AS NoConditionalRouting,
-	'N' AS NoForcedSeatSelection, CASE WHEN m.MenuModifyFunction = 1 THEN 'N' ELSE 'Y' END AS NoModifyFunction, 'N' AS NoPointsOnCheck,
-	'N' AS NoTent, 'N' AS NoTipLine, 'N' AS NoTipPoolContributions, ISNULL(m.MenuCheckCopies, 0) AS NumberOfCheckCopies,
+	dbo.GetPropertyFlag(m.MenuId, 'HoldPrepTicketUntilPaid') AS MiscTablePrepHeld, dbo.GetPropertyFlag(m.MenuId, 'DisableAutoComboDetect') AS NoAutoComboDetect,
+	dbo.GetPropertyFlag(m.MenuId, 'DisableClubLookup') AS NoClubLookup, dbo.GetPropertyFlag(m.MenuId, 'DisableCompareToNumberInPart') AS NoCompareParty,
+	dbo.GetPropertyFlag(m.MenuId, 'DisableConditionalRouting') AS NoConditionalRouting, dbo.GetPropertyFlag(m.MenuId, 'DisableForcedSeatSelection') AS NoForcedSeatSelection,
+	CASE WHEN m.MenuModifyFunction = 1 THEN 'N' ELSE 'Y' END AS NoModifyFunction, dbo.GetPropertyFlag(m.MenuId, 'DisableAssignPointsToCheck') AS NoPointsOnCheck,
+	dbo.GetPropertyFlag(m.MenuId, 'DisableTent') AS NoTent, dbo.GetPropertyFlag(m.MenuId, 'DisableTipLine') AS NoTipLine,
+	dbo.GetPropertyFlag(m.MenuId, 'DisableTipPoolContributions') AS NoTipPoolContributions, ISNULL(m.MenuCheckCopies, 0) AS NumberOfCheckCopies,
 	ISNULL(m.MenuAutoReprintCopies, 0) AS AutoReprintCopies,
 	ISNULL(CASE WHEN m.MenuUseShiftOverrides = 1
 		THEN (SELECT STRING_AGG(CAST(o.PriceLevelNumber AS nvarchar(10)), ',') FROM [MELVAVEL.Menus.Overrides.ShiftPrices] o WHERE o.MenuId = m.MenuId)
 		ELSE dbo.GetPriceForShifts(st.ShiftTierId) END, '') AS PriceForShifts,
-	ISNULL(m.MenuStationNumber, 0) AS StationNumber, 'N' AS SuperFastOrder,
+	ISNULL(m.MenuStationNumber, 0) AS StationNumber, dbo.GetPropertyFlag(m.MenuId, 'IsSuperFastOrder') AS SuperFastOrder,
 	ISNULL(CASE WHEN m.MenuUseTaxOverrides = 1
 		THEN (SELECT STRING_AGG(CASE WHEN o.MenuOverrideTax = 1 THEN 'Y' ELSE 'N' END, ',') FROM [MELVAVEL.Menus.Overrides.Taxes] o WHERE o.MenuId = m.MenuId)
 		ELSE dbo.GetTaxesThatApply(m.MenuId, st.TaxTierId) END, 'N,N,N,N') AS TaxesThatApply,
-	'N' AS UseAltTipLabel, 0 AS VDUBannerBackground, 0 AS VDUBannerForeground,
+	dbo.GetPropertyFlag(m.MenuId, 'UseAlternateTipLabel') AS UseAltTipLabel,
+	ISNULL((SELECT CAST(pr.PropertyValue AS int) FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'KitchenVideoMenuHeaderBackgroundColor'), 0) AS VDUBannerBackground,
+	ISNULL((SELECT CAST(pr.PropertyValue AS int) FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'KitchenVideoMenuHeaderFontColor'), 0) AS VDUBannerForeground,
 	CONCAT(',', (SELECT STRING_AGG(CAST(x.ScreenNumber AS nvarchar(10)), ',') FROM [MELVAVEL.Menus.Screens] ms
 		INNER JOIN @Screens x ON x.ScreenId = ms.ScreenId AND x.SiteId = s.SiteId WHERE ms.MenuId = m.MenuId)) AS OrderScreens,
 	CASE WHEN m.MenuSetRegularTableCostCenterFromMenu = 1 THEN 'Y' ELSE 'N' END AS SetRegularTableCostCenterFromMenu, ISNULL(rc.CostCenterNumber, 0) AS RegularTableCostCenter
