@@ -37,10 +37,11 @@ Public Class Menu
         IsNotAction
         NotPlayWhenSent
         Ask
-        SendMessage
-        SendPaySessionEnd
-        SendPrintSessionEnd
-        SendSessionEnd
+        ' The Menu wizard's names for the export's four send options (0 to 3).
+        SendPaySessionEnd = IsItemCourse
+        SendPrintSessionEnd = IsNotAction
+        SendSessionEnd = NotPlayWhenSent
+        SendMessage = Ask
     End Enum
 
 #Region "Member Variables"

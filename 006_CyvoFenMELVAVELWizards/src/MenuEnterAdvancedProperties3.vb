@@ -24,7 +24,7 @@ Public Class MenuEnterAdvancedProperties3
             Me.ckClubAccountLookup.Checked = .DisableClubLookup
             Me.ckHandHeldMenu.Checked = .IsHandHeldMenu
             ' LoadCombo must run first; SelectedValue can only match a Number from the bound view.
-            Me.cmbHTTSendOption.SelectedValue = .HandHeldSendOption
+            Me.cmbHTTSendOption.SelectedValue = CInt(.HandHeldSendOption)
             ' Set directly because ckHandHeldMenu_Click only fires on a user click, not when
             ' Checked is set in code above.
             Me.cmbHTTSendOption.Enabled = .IsHandHeldMenu

@@ -29,7 +29,7 @@ Public Class MenuEnterFastOrderMiscTableProperties
             ckSetRegularTableCostCenterFromMenu.Checked = Menu.SetRegularTableCostCenterFromMenu
             ' Runs after the hold checkbox is set, because setting the order type raises
             ' SelectedValueChanged, which clears that checkbox for any type other than misc table.
-            cmbFastOrderOrderType.SelectedValue = Menu.FastFoodOrderType
+            cmbFastOrderOrderType.SelectedValue = CInt(Menu.FastFoodOrderType)
         End With
 
         SetNextPage()

@@ -157,7 +157,7 @@ WHERE cp.ConceptId = @ConceptId AND cp.Disabled = 0
 
 SELECT s.SiteId, m.MenuId, m.MenuNumber, m.MenuName AS MenuTitle, ISNULL(am.MenuNumber, 0) AS AlternateMenu,
 	ISNULL(m.MenuCheckPrinter, 0) AS CheckPrinter, ISNULL(cm.MenuNumber, 0) AS ContinuationMenu,
-	ISNULL((SELECT CASE pr.PropertyValue WHEN 'IsNotAction' THEN 1 WHEN 'NotPlayWhenSent' THEN 2 WHEN 'Ask' THEN 3 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'HandHelSendOption'), 0) AS DefaultHHTSendOption,
+	ISNULL((SELECT CASE WHEN pr.PropertyValue IN ('IsNotAction', 'SendPrintSessionEnd') THEN 1 WHEN pr.PropertyValue IN ('NotPlayWhenSent', 'SendSessionEnd') THEN 2 WHEN pr.PropertyValue IN ('Ask', 'SendMessage') THEN 3 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'HandHelSendOption'), 0) AS DefaultHHTSendOption,
 	ISNULL((SELECT CASE pr.PropertyValue WHEN 'FastOrder' THEN 2 ELSE 1 END FROM [MELVAVEL.Properties] pr WHERE pr.ObjectId = m.MenuId AND pr.PropertyName = 'FastFoodOrderType'), 1) AS FastFoodOrderType, ISNULL(fc.CostCenterNumber, 0) AS FastOrderCostCenter, dbo.GetPropertyFlag(m.MenuId, 'IsHandHeldMenu') AS HandHeldMenu,
 	CASE WHEN m.MenuJumpFirstOrderScreen = 1 THEN 'Y' ELSE 'N' END AS JumpToScreen1, ISNULL(tc.TaxCode, 0) AS TaxCode, ISNULL(mc.CostCenterNumber, 0) AS MiscTableCostCenter,
 	dbo.GetPropertyFlag(m.MenuId, 'HoldPrepTicketUntilPaid') AS MiscTablePrepHeld, dbo.GetPropertyFlag(m.MenuId, 'DisableAutoComboDetect') AS NoAutoComboDetect,
