@@ -275,6 +275,12 @@ Public Class MoreFamilyTests
         Dim concept = WizardDriver.NewConcept(root, "Designer concept")
         SaveTiers(concept)
         Dim burger = SaveButton(concept, "Burger")
+        Dim lunch = PlaceOnNewScreen(root, concept, "cmdAddMenuItemButton")
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens.Layouts] WHERE ScreenId = @p0 AND ButtonId = @p1", lunch.ID, burger.ID))
+    End Sub
+
+    ''' <summary>Saves a screen "Lunch", opens it in the designer, adds the first button its add command lists and saves the layout.</summary>
+    Friend Shared Function PlaceOnNewScreen(ByVal root As TorreTo.CompositeUI.WorkItem, ByVal concept As Concept, ByVal addCommand As String) As Cyvofen.MELVAVEL.DataObjects.Screen
         Dim lunch = concept.CreateScreen("Lunch", 1)
         lunch.Description = "Lunch items"
         lunch.ScreenTierGroup = concept.ScreenTierGroups(0)
@@ -284,7 +290,7 @@ Public Class MoreFamilyTests
         WizardDriver.Run(Of Designers.ScreenDesigner)(
             Sub() WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardDesign", root), Sub(w) w.DoubleClick("dgvSearchResults", 0)),
             Sub(designer)
-                WizardDriver.Run(Sub() ClickItem(designer, "cmdAddMenuItemButton"),
+                WizardDriver.Run(Sub() ClickItem(designer, addCommand),
                     Sub(pick)
                         pick.Find(Of DataGridView)("dgvSearchResults").Rows(0).Selected = True
                         pick.Click("cmdAddButtonsToScreen")
@@ -292,9 +298,8 @@ Public Class MoreFamilyTests
                 ClickItem(designer, "cmdSaveLayout")
                 designer.Close()
             End Sub)
-
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens.Layouts] WHERE ScreenId = @p0 AND ButtonId = @p1", lunch.ID, burger.ID))
-    End Sub
+        Return lunch
+    End Function
 
     ''' <summary>Saves one active tier of each kind a site must point at, and a project.</summary>
     Friend Shared Sub SaveTiers(ByVal concept As Concept)

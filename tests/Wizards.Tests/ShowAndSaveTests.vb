@@ -32,24 +32,7 @@ Partial Public Class MoreFamilyTests
         Dim drinks = SaveButton(concept, "Drinks")
         drinks.ButtonType = Button.ButtonTypes.Function
         drinks.Save(True)
-        Dim lunch = concept.CreateScreen("Lunch", 1)
-        lunch.Description = "Lunch items"
-        lunch.ScreenTierGroup = concept.ScreenTierGroups(0)
-        lunch.Project = concept.Projects(0)
-        lunch.Save(True)
-
-        WizardDriver.Run(Of Designers.ScreenDesigner)(
-            Sub() WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardDesign", root), Sub(w) w.DoubleClick("dgvSearchResults", 0)),
-            Sub(designer)
-                WizardDriver.Run(Sub() ClickItem(designer, "cmdAddFunctionButton"),
-                    Sub(pick)
-                        pick.Find(Of DataGridView)("dgvSearchResults").Rows(0).Selected = True
-                        pick.Click("cmdAddButtonsToScreen")
-                    End Sub)
-                ClickItem(designer, "cmdSaveLayout")
-                designer.Close()
-            End Sub)
-
+        Dim lunch = PlaceOnNewScreen(root, concept, "cmdAddFunctionButton")
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens.Layouts] WHERE ScreenId = @p0 AND ButtonId = @p1", lunch.ID, drinks.ID))
     End Sub
 
