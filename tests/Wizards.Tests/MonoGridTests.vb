@@ -45,6 +45,8 @@ Public Class MonoGridTests
                 Next
                 Assert.Equal("You have selected 2 buttons.", w.Find(Of Control)("lblInformation").Text)
                 w.Next()
+                Assert.IsType(Of ModifierGroupDesignModifierScreen)(w.Page)
+                Assert.Equal({"Bacon", "Extra cheese"}, w.Find(Of Control)("flpModifierScreen").Controls.Cast(Of Control)().Select(Function(c) c.Text).OrderBy(Function(t) t).ToArray())
                 w.Next()
                 w.Next()
                 w.Next()

@@ -8,45 +8,6 @@ Imports CyvoFen.MELVAVEL.Wizards
 Public Class NewRowTests
 
     <Fact>
-    Public Sub ConceptWizardSavesNumberedLevelsPrepCategoriesAndSequences()
-        Dim root = WizardDriver.Start("NewRowConcept")
-
-        WizardDriver.Run(New ConceptCommands("Concepts.Add", root),
-            Sub(w)
-                w.Click("cmdCreateConceptFromScratch")
-                w.Type("txtConceptName", "Grill")
-                w.Type("txtConceptDescription", "Grill house")
-                w.Next()
-                w.Next()
-                w.Edit("dgvMajorCategories", 0, 1, "Food")
-                w.Next()
-                w.Edit("dgvMinorCategories", 0, 1, "Entrees")
-                w.Next()
-                w.Click("cmdNoEnforceMajorRanges")
-                For Each name In {"Regular", "Happy Hour", "Late Night"}
-                    w.AddRow("dgvPriceLevels", 1, name)
-                Next
-                w.Next()
-                w.Find(Of DataGridView)("dgvCostCenters").Rows.Add(Nothing, "Kitchen")
-                w.Next()
-                w.Click("cmdYesPrepCategories")
-                w.AddRow("dgvPrepCategories", 1, "Hot line")
-                w.AddRow("dgvPrepCategories", 1, "Cold line")
-                w.Next()
-                w.Click("cmdYesPrepSequences")
-                w.AddRow("dgvPrepSequences", 1, "Apps")
-                w.AddRow("dgvPrepSequences", 1, "Mains")
-                w.Next()
-                w.Next()
-                w.Click("cmdSave")
-            End Sub)
-
-        Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PriceLevels] WHERE PriceLevelNumber = CASE PriceLevelName WHEN @p0 THEN 1 WHEN @p1 THEN 2 WHEN @p2 THEN 3 END", "Regular", "Happy Hour", "Late Night"))
-        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PrepCategories] WHERE PrepCategoryNumber = CASE PrepCategoryName WHEN @p0 THEN 1 WHEN @p1 THEN 2 END", "Hot line", "Cold line"))
-        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PrepSequences] WHERE PrepSequenceNumber = CASE PrepSequenceName WHEN @p0 THEN 1 WHEN @p1 THEN 2 END", "Apps", "Mains"))
-    End Sub
-
-    <Fact>
     Public Sub ManageSiteSavesNumberedPrepCategories()
         Dim root = WizardDriver.Start("NewRowSite")
         Dim concept = WizardDriver.NewConcept(root, "Prep concept")

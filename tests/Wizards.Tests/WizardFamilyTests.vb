@@ -7,7 +7,7 @@ Imports CyvoFen.MELVAVEL.Wizards
 Public Class WizardFamilyTests
 
     <Fact>
-    Public Sub ConceptWizardSavesBreakpointAndCostCentersRefusingANegativeBreakpoint()
+    Public Sub ConceptWizardSavesBreakpointLevelsCostCentersAndPrepRefusingANegativeBreakpoint()
         Dim root = WizardDriver.Start("WizardsConcept")
 
         WizardDriver.Run(New ConceptCommands("Concepts.Add", root),
@@ -26,19 +26,30 @@ Public Class WizardFamilyTests
                 w.Edit("dgvMinorCategories", 0, 1, "Entrees")
                 w.Next()
                 w.Click("cmdNoEnforceMajorRanges")
-                w.AddRow("dgvPriceLevels", 1, "Regular")
+                For Each name In {"Regular", "Happy Hour", "Late Night"}
+                    w.AddRow("dgvPriceLevels", 1, name)
+                Next
                 w.Next()
                 Assert.IsType(Of ConceptEnterCostCenters)(w.Page)
                 w.Find(Of DataGridView)("dgvCostCenters").Rows.Add(Nothing, "Kitchen")
                 w.Next()
-                w.Click("cmdNoPrepCategories")
-                w.Click("cmdNoPrepSequences")
+                w.Click("cmdYesPrepCategories")
+                w.AddRow("dgvPrepCategories", 1, "Hot line")
+                w.AddRow("dgvPrepCategories", 1, "Cold line")
+                w.Next()
+                w.Click("cmdYesPrepSequences")
+                w.AddRow("dgvPrepSequences", 1, "Apps")
+                w.AddRow("dgvPrepSequences", 1, "Mains")
+                w.Next()
                 w.Next()
                 w.Click("cmdSave")
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Concepts] WHERE ConceptName = @p0 AND ConceptInventoryBreakpoint = 500", "Diner"))
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.CostCenters] WHERE CostCenterName = @p0 AND CostCenterNumber = 1", "Kitchen"))
+        Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PriceLevels] WHERE PriceLevelNumber = CASE PriceLevelName WHEN @p0 THEN 1 WHEN @p1 THEN 2 WHEN @p2 THEN 3 END", "Regular", "Happy Hour", "Late Night"))
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PrepCategories] WHERE PrepCategoryNumber = CASE PrepCategoryName WHEN @p0 THEN 1 WHEN @p1 THEN 2 END", "Hot line", "Cold line"))
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PrepSequences] WHERE PrepSequenceNumber = CASE PrepSequenceName WHEN @p0 THEN 1 WHEN @p1 THEN 2 END", "Apps", "Mains"))
     End Sub
 
     <Fact>
@@ -393,34 +404,6 @@ Public Class WizardFamilyTests
             End Sub)
 
         Assert.Equal({1, 2, 3}, coupon.Qualifiers.Select(Function(q) q.SequenceNumber).ToArray())
-    End Sub
-
-    <Fact>
-    Public Sub ModifierGroupWizardSavesGroupWithItsButton()
-        Dim root = WizardDriver.Start("WizardsModifierGroup")
-        Dim concept = WizardDriver.NewConcept(root, "Modifier concept")
-        Dim cheese = concept.CreateButton("Extra cheese")
-        cheese.ButtonType = Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.Modifier
-        cheese.Save(True)
-
-        WizardDriver.Run(New ModifierGroupWizardCommand("LaunchModifierGroupWizardAdd", root),
-            Sub(w)
-                w.Click("cmdCreateBlank")
-                w.Type("txtName", "Toppings")
-                w.Type("txtDescription", "Burger toppings")
-                w.Next()
-                w.Next()
-                w.Find(Of DataGridView)("dgvSearchResults").Rows(0).Cells("Select").Value = True
-                w.Next()
-                Assert.IsType(Of ModifierGroupDesignModifierScreen)(w.Page)
-                Assert.Equal("Extra cheese", w.Find(Of Control)("flpModifierScreen").Controls(0).Text)
-                w.Next()
-                w.Next()
-                w.Next()
-                w.Click("cmdSave")
-            End Sub)
-
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ModifierGroups.Buttons] b INNER JOIN [MELVAVEL.ModifierGroups] g ON g.ModifierGroupId = b.ModifierGroupId WHERE g.ModifierGroupName = @p0 AND b.ButtonId = @p1", "Toppings", cheese.ID))
     End Sub
 
     <Fact>
