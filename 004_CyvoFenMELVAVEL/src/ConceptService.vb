@@ -51,9 +51,9 @@ Public Class ConceptService
                     Return Nothing
                 End If
             ElseIf Concepts.Count > 0 Then
-                ' Reading with no valid position selects the first concept through the setter,
-                ' which saves it and raises ConceptChanged.
-                CurrentConcept = Concept.Concepts.Item(0)
+                ' Reading with no valid position selects the first concept, so later reads give
+                ' that same instance instead of reloading the list each time.
+                m_CurrentConceptId = 0
                 Return Concept.Concepts.Item(0)
             Else
                 Return Nothing

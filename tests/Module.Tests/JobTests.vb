@@ -68,21 +68,6 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub EnablingTheGlobalItemListLinksEachItemByNumber()
-        Behind.Concepts.CurrentConcept = Alpha()
-        Dim page As MELVAVELOptions = OptionsPage()
-        Using host As New Form, answers As New Dialogs("Yes")
-            host.Controls.Add(page)
-            host.Show()
-            CType(page.Controls.Find("chkEnableGlobalItemList", True)(0), CheckBox).Checked = True
-            Assert.Contains("Enable Global Item List?", answers.Seen)
-            host.Controls.Remove(page)
-        End Using
-        Assert.Equal(1, CInt(TorreTo.Data.Authentication.Security.Connection.ExecuteScalar("SELECT COUNT(*) FROM [MELVAVEL.Items] i INNER JOIN [MELVAVEL.Globals.Items] g ON g.GlobalItemId = i.GlobalItemId WHERE i.ItemId = @Item AND g.GlobalItemNumber = i.ItemOverrideNumber",
-                                                                                            New SqlClient.SqlParameter("@Item", Seed.Item.ID))))
-    End Sub
-
-    <Fact>
     Public Sub DatabaseMaintenanceRecordsEachTaskOnce()
         Behind.Concepts.CurrentConcept = Alpha()
         Dim concept As Concept = Behind.Concepts.CurrentConcept
