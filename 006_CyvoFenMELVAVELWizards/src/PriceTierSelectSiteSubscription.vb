@@ -192,6 +192,11 @@ Public Class PriceTierSelectSiteSubscription
                 ' cboPriceTiers combo writes it, so the Id is read late-bound in that case.
                 If TypeOf Me.dgvSites.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is System.Guid Then
                     tier = Me.PriceTierGroup.PriceTiers.Item(DirectCast(Me.dgvSites.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, System.Guid))
+                ElseIf TypeOf Me.dgvSites.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is String Then
+                    ' Mono's combo cell keeps the picked entry's text, the tier's name, not its Id;
+                    ' the empty text LoadDataGrid gives a site with no tier names none.
+                    tier = Me.PriceTierGroup.PriceTiers.Item(CStr(Me.dgvSites.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
+                    If tier Is Nothing Then Exit Sub
                 Else
                     tier = Me.PriceTierGroup.PriceTiers.Item(DirectCast(Me.dgvSites.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.Id, System.Guid))
                 End If
