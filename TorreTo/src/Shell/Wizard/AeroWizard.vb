@@ -81,13 +81,20 @@ Namespace Shell.Wizard
             m_Next.Text = If(page IsNot Nothing AndAlso page.NextPage Is Nothing, "Finish", "Next")
         End Sub
 
+        ''' <summary>
+        ''' Back and Next take the focus first, as a click gives it on .NET: Mono's grid commits its
+        ''' pending edit as the focus leaves it and hides its editing control, and the form then kept
+        ''' no focus, so the next page's first click took none.
+        ''' </summary>
         Private Sub Back_Click(ByVal sender As Object, ByVal e As EventArgs)
+            m_Back.Focus()
             Dim args As New CancelEventArgs()
             RaiseEvent BackButtonClicked(Me, args)
             If Not args.Cancel Then m_Frame.GoBack()
         End Sub
 
         Private Sub Next_Click(ByVal sender As Object, ByVal e As EventArgs)
+            m_Next.Focus()
             Dim page As WizardPage = m_Frame.CurrentPage
             If page Is Nothing Then Return
             If page.MustValidateForm AndAlso Not page.ValidateForm() Then Return
