@@ -38,4 +38,22 @@ Public Class WizardFocusAndKeyTests
         Assert.Equal("Happy hour", concept.PriceLevels(1).Name)
     End Sub
 
+    <Fact>
+    Public Sub EscapeInAnOpenComboBoxListLeavesTheWizardOpen()
+        Dim root = WizardDriver.Start("EscapeCombo")
+        Dim concept = WizardDriver.NewConcept(root, "Escape concept")
+
+        WizardDriver.Run(GetType(ConceptEnterMinorCategories), New Hashtable From {{"ConceptRef", concept}},
+            Sub(w)
+                Dim majors = w.Find(Of ComboBox)("cmbMajorCategory")
+                majors.Focus()
+                majors.DroppedDown = True
+                ' The message loop hands the key to the control when its pre-processing leaves it.
+                Dim escape = System.Windows.Forms.Message.Create(majors.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero)
+                If Not majors.PreProcessMessage(escape) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(majors, New Object() {escape})
+                Assert.False(majors.DroppedDown)
+                Assert.Equal(DialogResult.None, w.Wizard.DialogResult)
+            End Sub)
+    End Sub
+
 End Class

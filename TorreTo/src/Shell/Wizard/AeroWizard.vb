@@ -69,6 +69,19 @@ Namespace Shell.Wizard
             End Set
         End Property
 
+        ''' <summary>
+        ''' Escape in an open drop-down list goes on to the combo box, which closes the list, as on
+        ''' .NET; Mono's ComboBox leaves it to the form, whose Cancel button closed the wizard.
+        ''' </summary>
+        Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+            Dim active As Control = ActiveControl
+            Do While TypeOf active Is ContainerControl
+                active = DirectCast(active, ContainerControl).ActiveControl
+            Loop
+            If keyData = Keys.Escape AndAlso TypeOf active Is ComboBox AndAlso DirectCast(active, ComboBox).DroppedDown Then Return False
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
+
         Private Sub Frame_PageChanged(ByVal sender As Object, ByVal e As EventArgs)
             UpdateHeader()
         End Sub
