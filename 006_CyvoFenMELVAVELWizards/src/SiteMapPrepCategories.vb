@@ -220,9 +220,9 @@ Public Class SiteMapPrepCategories
                 End If
             Next
 
-            ' Values follow the column order Id, Number, Name, combo. Unmapped rows get
-            ' Guid.Empty, and the hidden column is filled below.
-            dgvPrepCategories.Rows.Add(prepCategory.ID, prepCategory.Number, prepCategory.Name, linkedSiteId)
+            ' Values follow the column order Id, Number, Name, combo. Mono's combo shows and commits
+            ' an item's text, parsed by the held value's converter, so it holds the mapped name.
+            dgvPrepCategories.Rows.Add(prepCategory.ID, prepCategory.Number, prepCategory.Name, Site.PrepCategories.Item(linkedSiteId)?.Name)
         Next
 
         'Set the hidden column. This will make sort work correctly
@@ -245,7 +245,7 @@ Public Class SiteMapPrepCategories
     Private Sub LoadSitePrepCategoryDropdown()
         cmbSitePrepCategories.Items.Clear()
         cmbSitePrepCategories.Items.Add("None")
-        cmbSitePrepCategories.Items.AddRange((From s As SitePrepCategory In Site.PrepCategories Order By s.Number).ToArray)
+        cmbSitePrepCategories.Items.AddRange((From s As SitePrepCategory In Site.PrepCategories Order By s.Number Select s.Name).ToArray)
         cmbSitePrepCategories.ValueMember = "ID"
         cmbSitePrepCategories.DisplayMember = "NumberName"
     End Sub
