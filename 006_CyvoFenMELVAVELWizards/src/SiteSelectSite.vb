@@ -417,13 +417,6 @@ Public Class SiteSelectSite
         dvSites.Sort = "SiteName ASC"
 
         Me.dgvSearchResults.DataSource = dvSites
-    End Sub
-
-    ''' <summary>
-    ''' Mono makes the bound columns again once the grid's handle is made, after this page is
-    ''' entered when a wizard opens on it, so they are set up after every binding.
-    ''' </summary>
-    Private Sub dgvSearchResults_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvSearchResults.DataBindingComplete
         ' Only associate mode makes the grid editable, so the checkbox column can be ticked. Every
         ' other visible column is set read-only on its own.
         Me.dgvSearchResults.ReadOnly = Not Me.AssociateSiteMode

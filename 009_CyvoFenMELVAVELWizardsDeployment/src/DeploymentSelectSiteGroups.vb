@@ -102,13 +102,6 @@ Public Class DeploymentSelectSiteGroups
         Dim dv As New DataView(dt)
 
         dgvSearchResults.DataSource = dv
-    End Sub
-
-    ''' <summary>
-    ''' Mono makes the bound columns again once the grid's handle is made, after this page is
-    ''' entered when a wizard opens on it, so they are set up after every binding.
-    ''' </summary>
-    Private Sub dgvSearchResults_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvSearchResults.DataBindingComplete
 
         With dgvSearchResults
             .Columns("GroupEnabledImage").HeaderText = String.Empty

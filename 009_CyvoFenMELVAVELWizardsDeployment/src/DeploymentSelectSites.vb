@@ -92,13 +92,6 @@ Public Class DeploymentSelectSites
 
         Dim dvSearchResults As New DataView(dt)
         dgvSearchResults.DataSource = dvSearchResults
-    End Sub
-
-    ''' <summary>
-    ''' Mono makes the bound columns again once the grid's handle is made, after this page is
-    ''' entered when a wizard opens on it, so they are set up after every binding.
-    ''' </summary>
-    Private Sub dgvSearchResults_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvSearchResults.DataBindingComplete
 
         ' Select is the only column left editable.
         With dgvSearchResults

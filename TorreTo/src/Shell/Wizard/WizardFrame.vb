@@ -147,6 +147,7 @@ Namespace Shell.Wizard
             If page IsNot CurrentPage Then Return
             page.Visible = True
             page.BringToFront()
+            If Not page.IsHandleCreated Then page.CreateHandles()
             Enter(page)
         End Sub
 

@@ -118,6 +118,24 @@ Namespace Shell.Wizard
             If Not IsLoaded Then MyBase.OnCreateControl()
         End Sub
 
+        ''' <summary>
+        ''' Gives the page and its controls their handles (and the grids their new rows back, as
+        ''' OnCreateControl does) before a wizard that is not shown yet enters it, as showing it in a
+        ''' shown wizard does: Mono's DataGridView binds again when its handle is made and makes its
+        ''' columns anew, losing the headers and hidden columns that the page set up on enter.
+        ''' </summary>
+        Friend Sub CreateHandles()
+            CreateHandles(Me)
+            OnCreateControl()
+        End Sub
+
+        Private Shared Sub CreateHandles(ByVal parent As Control)
+            Dim handle As IntPtr = parent.Handle
+            For Each c As Control In parent.Controls
+                CreateHandles(c)
+            Next
+        End Sub
+
         Friend Sub RaiseEnter()
             RaiseEvent WizardPageEnter(Me, New PageEventArgs())
         End Sub
