@@ -1,4 +1,4 @@
-﻿Imports CyvoFen.MELVAVEL.Wizards.WizardUtilities
+Imports CyvoFen.MELVAVEL.Wizards.WizardUtilities
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports CyvoFen.MELVAVEL.Wizards.Resources
 Imports TorreTo.Shell.Wizard

@@ -135,7 +135,7 @@ Public Class PriceTierEnterItemPrices
                     End If
 
                     ' Use the ItemDictionary instead of Items
-                    If Me.PriceTier.ItemDictionary.TryGetValue(dgvPriceTierLevel.Rows(e.RowIndex).Cells(dgvPriceTierLevel.Columns("ItemId").Index).Value, oItemPrices) Then
+                    If Me.PriceTier.ItemDictionary.TryGetValue(itemId, oItemPrices) Then
 
                         ' Check to see if the price level exists.  If so, update the price.  Otherwise, create the price.
                         If oItemPrices.Prices.Keys.Contains(e.ColumnIndex - 8) Then
