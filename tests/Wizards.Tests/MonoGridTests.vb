@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CyvoFen.MELVAVEL
 Imports CyvoFen.MELVAVEL.Wizards
 Imports Cyvofen.MELVAVEL.DataObjects
@@ -12,13 +11,7 @@ Public Class MonoGridTests
     ''' <summary>Clicks a cell with a left-button down and up message at its centre, once the grid has laid out.</summary>
     Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer)
         System.Windows.Forms.Application.DoEvents()
-        Dim r As Drawing.Rectangle = grid.GetCellDisplayRectangle(column, row, False)
-        Dim lParam As New IntPtr(((r.Y + r.Height \ 2) << 16) Or (r.X + r.Width \ 2))
-        Dim wndProc As MethodInfo = GetType(DataGridView).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
-        For Each message As Integer In {&H201, &H202}
-            wndProc.Invoke(grid, New Object() {System.Windows.Forms.Message.Create(grid.Handle, message, New IntPtr(If(message = &H201, 1, 0)), lParam)})
-            System.Windows.Forms.Application.DoEvents()
-        Next
+        WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(column, row, False))
     End Sub
 
     <Fact>

@@ -6,17 +6,6 @@ Imports CyvoFen.MELVAVEL.Wizards
 ''' </summary>
 Public Class WizardFocusAndKeyTests
 
-    ''' <summary>Clicks the centre of an area of a control with a left-button down and up message.</summary>
-    Private Shared Sub MouseClick(ByVal target As Control, ByVal area As Drawing.Rectangle)
-        System.Windows.Forms.Application.DoEvents()
-        Dim lParam As New IntPtr(((area.Y + area.Height \ 2) << 16) Or (area.X + area.Width \ 2))
-        For Each message As Integer In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target,
-                New Object() {System.Windows.Forms.Message.Create(target.Handle, message, New IntPtr(If(message = &H201, 1, 0)), lParam)})
-            System.Windows.Forms.Application.DoEvents()
-        Next
-    End Sub
-
     <Fact>
     Public Sub NextWithAPendingGridEditKeepsItAndTheNextGridTakesTheFirstClick()
         Dim root = WizardDriver.Start("FocusNext")
@@ -29,9 +18,9 @@ Public Class WizardFocusAndKeyTests
                 levels.BeginEdit(True)
                 levels.EditingControl.Text = "Happy hour"
                 Dim nextButton = w.Wizard.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = "Next")
-                MouseClick(nextButton, nextButton.ClientRectangle)
+                WizardDriver.MouseClick(nextButton, nextButton.ClientRectangle)
                 Dim costCenters = w.Find(Of DataGridView)("dgvCostCenters")
-                MouseClick(costCenters, costCenters.GetCellDisplayRectangle(1, 0, False))
+                WizardDriver.MouseClick(costCenters, costCenters.GetCellDisplayRectangle(1, 0, False))
                 Assert.True(costCenters.Focused)
             End Sub)
 
