@@ -408,7 +408,11 @@ Public Class ButtonSelectPrepCategory
             ' Values go in designer column order: number, name, description, group ids, group
             ' names, cboPrepCategory, PrepCategoryHidden, CategoryNumber, SitePrepCategoryName.
             ' PrepCategoryHidden holds the Guid only until the next loop replaces it with text.
-            dgvPrepOverride.Rows.Add(site.SiteNumber, site.Name, site.Description, Me.GetSiteGroupIds(site), GetSiteGroupNames(site), sitePrepCategoryGuid, sitePrepCategoryGuid, categoryNumberText, siteCategoryName)
+            ' The row holds its values before it is added, as the grid's handlers of its adding
+            ' (Mono makes it the current cell then) read its site name.
+            Dim siteRow As New DataGridViewRow
+            siteRow.CreateCells(dgvPrepOverride, site.SiteNumber, site.Name, site.Description, Me.GetSiteGroupIds(site), GetSiteGroupNames(site), sitePrepCategoryGuid, sitePrepCategoryGuid, categoryNumberText, siteCategoryName)
+            dgvPrepOverride.Rows.Add(siteRow)
         Next
 
         'Required to set the PrepCategoryHidden Value for each row initially.  Easier to Loop again than track with index.

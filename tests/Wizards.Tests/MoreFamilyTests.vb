@@ -154,10 +154,7 @@ Public Class MoreFamilyTests
 
         WizardDriver.Run(New ButtonWizardCommand("LaunchButtonWizard", root),
             Sub(w)
-                w.Click("cmdAddButton")
-                w.Click("cmdCreateButtonFromScratch")
-                w.Click("cmdSellButton")
-                w.Find(Of DataGridView)("dgvSearchResults").Rows(0).Selected = True
+                PickFirstItem(w, "cmdSellButton")
                 w.Next()
                 w.Type("txtBitmapNumber", "")
                 w.Next()
@@ -168,6 +165,32 @@ Public Class MoreFamilyTests
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] WHERE ItemId = @p0 AND ButtonName = @p1", burger.ID, "Burger"))
+    End Sub
+
+    <Fact>
+    Public Sub ModifierButtonIsSavedInAConceptWithSitePrepCategories()
+        Dim root = WizardDriver.Start("WizardsButtonSitePrep")
+        Dim concept = WizardDriver.NewConcept(root, "Site prep concept")
+        SaveTiers(concept)
+        concept.UseSitePrepCategories = True
+        concept.PrepCategories.Add(concept.CreatePrepCategory("Fryer", 1))
+        concept.Save(True)
+        WizardDriver.NewSite(concept)
+        Dim bacon = SaveItem(concept, "Bacon")
+
+        WizardDriver.Run(New ButtonWizardCommand("LaunchButtonWizard", root),
+            Sub(w)
+                PickFirstItem(w, "cmdModifyButton")
+                For Each page In {"color", "modifier type", "routing", "prep category"}
+                    w.Next()
+                Next
+                Assert.Equal("Main street", w.Find(Of TorreTo.Shell.CommandButton)("cmdManagePrepCategories").Description)
+                w.Next()
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] WHERE ItemId = @p0 AND ButtonType = @p1", bacon.ID, CInt(Button.ButtonTypes.Modifier)))
     End Sub
 
     <Fact>
@@ -327,6 +350,14 @@ Public Class MoreFamilyTests
         item.Save(True)
         Return item
     End Function
+
+    ''' <summary>From the button wizard's action page, starts a new button of a type from scratch and picks the first item.</summary>
+    Private Shared Sub PickFirstItem(ByVal w As WizardDriver, ByVal buttonType As String)
+        w.Click("cmdAddButton")
+        w.Click("cmdCreateButtonFromScratch")
+        w.Click(buttonType)
+        w.Find(Of DataGridView)("dgvSearchResults").Rows(0).Selected = True
+    End Sub
 
     ''' <summary>Saves a sales button for a new item of that name.</summary>
     Private Shared Function SaveButton(ByVal concept As Concept, ByVal name As String) As Button
