@@ -80,6 +80,8 @@ Public Class ItemMaintenance
                         .DefaultCellStyle.BackColor = Color.Gainsboro
                     Case "Number"
                         .DisplayIndex = 3
+                        ' Mono binds a list that is no IBindingList with every column read-only.
+                        .ReadOnly = False
                     Case "Get Next Available Inventory Number"
                         .ToolTipText = "Get Next Available Inventory Number"
                         .Width = 60

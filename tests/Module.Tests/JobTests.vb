@@ -82,21 +82,35 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub ItemMaintenanceSavesTheEditedNumber()
-        Behind.Concepts.CurrentConcept = Alpha()
+    Public Sub ItemMaintenanceSavesATypedNumberRefusingADuplicate()
+        Dim beta As Concept = Behind.Concepts.Concepts.Single(Function(c) c.Name = "Beta")
+        For Each number As Integer In {301, 302}
+            Dim item As Item = beta.CreateItem("Item " & number)
+            item.Name = "Item " & number
+            item.Number = number
+            item.Save(True)
+        Next
+        Behind.Concepts.CurrentConcept = beta
+        Dim refused As String = Nothing
         Dim edit As Func(Of Form, Boolean) =
             Function(f)
-                CType(f.Controls.Find("dgvItems", True)(0), DataGridView).Rows(0).Cells("Number").Value = 202
-                Dialogs.FindButton(f, "OK").PerformClick()
+                Dim grid As DataGridView = CType(f.Controls.Find("dgvItems", True)(0), DataGridView)
+                For Each number As String In {"301", "303"}
+                    grid.CurrentCell = grid.Rows(1).Cells("Number")
+                    Assert.True(grid.BeginEdit(True))
+                    grid.EditingControl.Text = number
+                    grid.EndEdit()
+                    Dialogs.FindButton(f, "OK").PerformClick()
+                    If refused Is Nothing Then refused = f.Controls.Find("lblErrorMessage", True)(0).Text
+                Next
                 Return True
             End Function
         Using answers As New Dialogs(edit)
             Behind.Menu("Item Maintenance").PerformClick()
-            Assert.Contains("Item Maintenance", answers.Seen)
         End Using
-        Dim concept As Concept = Behind.Concepts.CurrentConcept
-        concept.LoadItems(False)
-        Assert.Equal(202, concept.Items.Single().Number)
+        Assert.Equal("Validation failed: duplicate inventory numbers exist.", refused)
+        beta.LoadItems(False)
+        Assert.Equal({301, 303}, beta.Items.Select(Function(i) i.Number).OrderBy(Function(n) n))
     End Sub
 
     <Fact>
