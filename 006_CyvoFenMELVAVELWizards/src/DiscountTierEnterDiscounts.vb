@@ -194,13 +194,15 @@ Public Class DiscountTierEnterDiscounts
 
         ' Every tier column is reset to DiscountTierN first, so a column left over from a level
         ' that was removed or renamed does not keep the old name. Level names must then be unique
-        ' within the table, or the rename throws.
+        ' within the table, or the rename throws. The grid column takes the level name too, for
+        ' its header shows that name: Mono's grid keeps the columns it made before the rename.
         l_count = 0
         For l_columncount As Integer = 4 To 18
             DiscountDataTable.Columns(l_columncount).ColumnName = String.Format("DiscountTier{0}", l_columncount - 3)
         Next
         For Each DiscountLevelMeasure As DiscountLevel In DiscountTier.DiscountLevels
             DiscountDataTable.Columns(l_count + 4).ColumnName = DiscountLevelMeasure.Name
+            dgvDiscountMinor.Columns(l_count + 4).Name = DiscountLevelMeasure.Name
             l_count = l_count + 1
         Next
 

@@ -172,6 +172,7 @@ Public Class WizardFamilyTests
                 w.AddRow("dgvDiscountType", 1, "Employee")
                 w.Next()
                 Assert.IsType(Of DiscountTierEnterDiscounts)(w.Page)
+                Assert.Equal("Employee", w.Find(Of DataGridView)("dgvDiscountMinor").Columns(4).HeaderText)
                 w.Next()
                 w.Click("cmdSaveChangesYes")
             End Sub)
