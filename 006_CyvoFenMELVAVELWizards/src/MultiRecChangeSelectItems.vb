@@ -125,9 +125,11 @@ Public Class MultiRecChangeSelectItems
 
         If cmbPriceTiers.Items.Count > 0 Then
             ' The field is set directly because the change handler is suppressed while FormLoading
-            ' is True.
+            ' is True, and the prices are filled for this tier here: LoadData filled them before
+            ' any tier was known.
             m_CurrentPriceTierId = CType(cmbPriceTiers.Items(0), DataObjects.PriceTier).ID
             cmbPriceTiers.SelectedIndex = 0
+            PopulatePrices()
         End If
         ApplyFilter()
         Me.Cursor = Cursors.Default

@@ -269,6 +269,29 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
+    Public Sub MultipleRecordChangeListsThePricesOfTheShownTierOrElseOfTheFirstTier()
+        Dim root = WizardDriver.Start("WizardsMultiPrices")
+        Dim concept = WizardDriver.NewConcept(root, "Multi price concept")
+        WizardDriver.PricedItem(concept, "Fries", 101)
+        Dim group = concept.PriceTierGroups("Main")
+        Dim airport = group.AppendPriceTier("Airport")
+        group.Save(True)
+        Dim burger = WizardDriver.NewItem(concept, "Burger", 100)
+        burger.PriceTierGroup = group
+        burger.Prices.Add(New Price(1, 6.25D, airport.ID))
+        burger.Save(True)
+        concept.LoadPriceTierGroups(False)
+
+        WizardDriver.Run(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardItems", root),
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                WizardDriver.WaitFor(Function() grid.Rows.Count = 2)
+                Assert.Equal("Airport", w.Find(Of ComboBox)("cmbPriceTiers").Text)
+                Assert.Equal({"6.25", "5.50"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("ItemPrice").FormattedValue).ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MultipleRecordChangeSavesTheButtonsColor()
         Dim root = WizardDriver.Start("WizardsMultiButtons")
         Dim concept = WizardDriver.NewConcept(root, "Multi button concept")
