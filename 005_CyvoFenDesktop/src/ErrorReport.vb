@@ -71,9 +71,14 @@ Public Class ErrorReport
                     ' Attribute mapping writes these values as XML attributes on the row element,
                     ' not as child elements.
                     .Columns.Add("ProcessName").ColumnMapping = MappingType.Attribute
-                    ' One row per running process, holding its name only.
+                    ' One row per running process, holding its name only. Mono reads a name only when it
+                    ' is asked for and throws for a process that has ended since the list was taken: that
+                    ' process is no longer running and gets no row.
                     For Each Process As System.Diagnostics.Process In System.Diagnostics.Process.GetProcesses
-                        .Rows.Add(New Object() {Process.ProcessName})
+                        Try
+                            .Rows.Add(New Object() {Process.ProcessName})
+                        Catch ex As InvalidOperationException
+                        End Try
                     Next
                 End With
 

@@ -80,6 +80,8 @@ Public Class ShellJobsTests
         If Directory.Exists(received) Then Directory.Delete(received, True)
         Dim service As New ErrorReporting.ErrorReportingService(18731, received)
         service.Start()
+        ' Other processes start and end while the report lists the running ones.
+        Dim others As Process = Process.Start("bash", "-c ""while :; do sleep 0.2 & sleep 0.01; done""")
         Try
             Dim folder As String = Path.GetDirectoryName(GetType(ShellJobsTests).Assembly.Location)
             Array.ForEach(Directory.GetFiles(folder, "ErrorReport?.*"), AddressOf File.Delete)
@@ -95,6 +97,7 @@ Public Class ShellJobsTests
             Assert.Contains("Error report test", File.ReadAllText(Path.Combine(received, "Report0.xml")))
             Assert.True(New FileInfo(Path.Combine(received, "Report0.jpg")).Length > 0)
         Finally
+            others.Kill()
             service.Stop()
         End Try
     End Sub
