@@ -10,6 +10,7 @@ Imports TorreTo.Shell.Wizard
 ''' and the AeroWizard it opens, driven page by page from a timer inside the dialog's loop.
 ''' </summary>
 Public Class WizardDriver
+    Inherits UserInput
 
     Public ReadOnly Wizard As AeroWizard
 
@@ -172,17 +173,6 @@ Public Class WizardDriver
         target.BeginEdit(True)
         target.EditingControl.Text = CStr(value)
         target.EndEdit()
-    End Sub
-
-    ''' <summary>Clicks the centre of an area of a control with a left-button down and up message, as Mono delivers a user's click.</summary>
-    Public Shared Sub MouseClick(ByVal target As Control, ByVal area As Drawing.Rectangle)
-        System.Windows.Forms.Application.DoEvents()
-        Dim lParam As New IntPtr(((area.Y + area.Height \ 2) << 16) Or (area.X + area.Width \ 2))
-        For Each message As Integer In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target,
-                New Object() {System.Windows.Forms.Message.Create(target.Handle, message, New IntPtr(If(message = &H201, 1, 0)), lParam)})
-            System.Windows.Forms.Application.DoEvents()
-        Next
     End Sub
 
     ''' <summary>Double-clicks a grid row (first visible cell), as a user picks a row.</summary>
