@@ -29,6 +29,7 @@ Public Class ErrorReportDialog
   Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
     If ckRestartApplication.Checked Then
       Application.Restart()
+      EndAfterRestart()
     Else
       Me.DialogResult = Windows.Forms.DialogResult.Cancel
       Me.Close()
@@ -43,10 +44,23 @@ Public Class ErrorReportDialog
     ' Runs on the UI thread once the send has finished, whether it worked or failed.
     If ckRestartApplication.Checked Then
       Application.Restart()
+      EndAfterRestart()
     Else
       Me.DialogResult = Windows.Forms.DialogResult.OK
       Me.Close()
     End If
+  End Sub
+
+  ''' <summary>
+  ''' Ends this instance once Restart has started the new one, forgetting the remembered login first
+  ''' as Main does when the application ends. Under Mono, the Application.Exit that Restart calls
+  ''' ends only the innermost message loop and disposes the forms of the outer ones, so after a
+  ''' report shown from a handler the old instance stayed in its main loop, and a dialog that was
+  ''' being shown raised a second error.
+  ''' </summary>
+  Private Shared Sub EndAfterRestart()
+    If ShellApplication.DisableAutoLogon = True Then TorreTo.Shell.RememberUserLogin.Reset()
+    Environment.Exit(0)
   End Sub
 
   Private Sub ErrorReportDialog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

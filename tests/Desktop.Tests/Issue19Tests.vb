@@ -5,8 +5,8 @@ Imports TorreTo.Shell
 ''' <summary>An error in the sign-in dialog's handler reaches the error report; Cancel on a report prompt runs nothing.</summary>
 Public Class Issue19Tests
 
-    <Fact>
-    Public Sub ErrorInTheLoginDialogOpensTheErrorReport()
+    ''' <summary>Points the settings file at a server that is not there and forgets the remembered login, so signing in fails.</summary>
+    Friend Shared Sub UseNoServer()
         Dim db As New DataTable("Connection")
         For Each column As String In New String() {"Server", "Database", "UserID", "Password"}
             db.Columns.Add(column)
@@ -14,6 +14,11 @@ Public Class Issue19Tests
         db.Rows.Add("127.0.0.1,1", "NCM", "sa", "sa")
         TorreTo.Shell.Common.Settings.Save("Connection", db)
         RememberUserLogin.Reset()
+    End Sub
+
+    <Fact>
+    Public Sub ErrorInTheLoginDialogOpensTheErrorReport()
+        UseNoServer()
         Dim report As String = Nothing, sent As Boolean
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,

@@ -124,7 +124,8 @@ End Class
 
 ''' <summary>
 ''' Run as a program: fills a login dialog from its own command line the way the desktop does
-''' and prints the values, or (argument "errorreport") reports an error as the desktop does.
+''' and prints the values, or (argument "errorreport") reports an error as the desktop does, or (argument
+''' "restart") restarts from an error report.
 ''' </summary>
 Public Class CommandLineProbe
     Inherits ShellApplication
@@ -132,6 +133,10 @@ Public Class CommandLineProbe
     Public Shared Shadows Sub Main(ByVal args As String())
         If args.Length > 0 AndAlso args(0) = "errorreport" Then
             Console.WriteLine(ErrorReport.ReportException(New InvalidOperationException("Error report test")))
+            Return
+        End If
+        If args.Length > 0 AndAlso args(0) = "restart" Then
+            Issue24Tests.SignInFailsThenRestart()
             Return
         End If
         Using dialog As New LoginDialog
