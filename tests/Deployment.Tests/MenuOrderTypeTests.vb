@@ -16,4 +16,19 @@ Partial Public Class DeploymentTests
             Assert.Contains(tag, xml)
         Next
     End Sub
+
+    ''' <summary>A menu with "Override the modify function" ticked exports NoModifyFunction Y, one left unticked N (left out of Screens.xml).</summary>
+    <Fact>
+    Public Sub MenuExportsNoModifyFunctionAsItsBox()
+        Dim c As Concept = NewConcept("Modify function", "0111")
+        c.Menus(0).DisableModifyFunction = True
+        Dim dinner As Menu = c.Menus.Add(c.CreateMenu("Dinner"))
+        dinner.Number = 2
+        dinner.Project = c.Projects(0)
+        Assert.True(c.Save(True))
+        Dim folder As String = TempFolder()
+        Deploy(c, c.Sites(0), "DeployAll", "ExportToPath", True, "DataFolder", folder)
+        Dim flagged = XDocument.Load(IO.Path.Combine(folder, "0111", "Screens.xml")).Descendants("Menu").Where(Function(m) CStr(m.Element("NoModifyFunction")) = "Y")
+        Assert.Equal({"Lunch"}, flagged.Select(Function(m) m.Element("MenuTitle").Value))
+    End Sub
 End Class

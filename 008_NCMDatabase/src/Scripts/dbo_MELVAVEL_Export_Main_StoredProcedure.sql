@@ -163,7 +163,7 @@ SELECT s.SiteId, m.MenuId, m.MenuNumber, m.MenuName AS MenuTitle, ISNULL(am.Menu
 	dbo.GetPropertyFlag(m.MenuId, 'HoldPrepTicketUntilPaid') AS MiscTablePrepHeld, dbo.GetPropertyFlag(m.MenuId, 'DisableAutoComboDetect') AS NoAutoComboDetect,
 	dbo.GetPropertyFlag(m.MenuId, 'DisableClubLookup') AS NoClubLookup, dbo.GetPropertyFlag(m.MenuId, 'DisableCompareToNumberInPart') AS NoCompareParty,
 	dbo.GetPropertyFlag(m.MenuId, 'DisableConditionalRouting') AS NoConditionalRouting, dbo.GetPropertyFlag(m.MenuId, 'DisableForcedSeatSelection') AS NoForcedSeatSelection,
-	CASE WHEN m.MenuModifyFunction = 1 THEN 'N' ELSE 'Y' END AS NoModifyFunction, dbo.GetPropertyFlag(m.MenuId, 'DisableAssignPointsToCheck') AS NoPointsOnCheck,
+	CASE WHEN m.MenuModifyFunction = 1 THEN 'Y' ELSE 'N' END AS NoModifyFunction, dbo.GetPropertyFlag(m.MenuId, 'DisableAssignPointsToCheck') AS NoPointsOnCheck,
 	dbo.GetPropertyFlag(m.MenuId, 'DisableTent') AS NoTent, dbo.GetPropertyFlag(m.MenuId, 'DisableTipLine') AS NoTipLine,
 	dbo.GetPropertyFlag(m.MenuId, 'DisableTipPoolContributions') AS NoTipPoolContributions, ISNULL(m.MenuCheckCopies, 0) AS NumberOfCheckCopies,
 	ISNULL(m.MenuAutoReprintCopies, 0) AS AutoReprintCopies,
