@@ -144,7 +144,7 @@ Public Class ButtonSelectPrepCategory
                 End If
 
                 Dim site As Site = Concept.Sites.Item(row.Cells("SiteName").Value)
-                Dim sitePrepCategoryGuid As Guid = row.Cells("cboPrepCategory").Value
+                Dim sitePrepCategoryGuid As Guid = GetPrepCategoryId(row.Cells("cboPrepCategory").Value)
                 Dim selectedSitePrepCategoryWithoutDefault As String = site.GetPrepCategoryName(prepCategoryId, sitePrepCategoryGuid)
                 row.Cells("SitePrepCategoryName").Value = selectedSitePrepCategoryWithoutDefault
             Next
@@ -166,7 +166,7 @@ Public Class ButtonSelectPrepCategory
     Private Sub dgvPrepOverride_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPrepOverride.CellValueChanged
         If e.RowIndex > -1 Then
             Dim site As Site = Concept.Sites.Item(dgvPrepOverride.Rows(e.RowIndex).Cells("SiteName").Value)
-            Dim prepCategoryId As Guid = CType(dgvPrepOverride.Rows(e.RowIndex).Cells("cboPrepCategory").Value, Guid)
+            Dim prepCategoryId As Guid = GetPrepCategoryId(dgvPrepOverride.Rows(e.RowIndex).Cells("cboPrepCategory").Value)
             Dim updatingExistingPrepCategoryOverride As Boolean = False
 
             If ButtonProperties.PrepCategoryOverride IsNot Nothing And _
@@ -228,8 +228,8 @@ Public Class ButtonSelectPrepCategory
 
         'Sort grid
         If e.ColumnIndex = dgvPrepOverride.Columns("cboPrepCategory").Index Then
-            ' The combo column holds Guids, so its header sorts the hidden column instead, which
-            ' holds the name text after the dash.
+            ' The combo column holds "number - name" texts, so its header sorts the hidden column
+            ' instead, which holds the name text after the dash.
             dgvPrepOverride.Sort(categoryNumberColumn, sortDirection)
         Else
             dgvPrepOverride.Sort(newColumn, sortDirection)
@@ -270,7 +270,7 @@ Public Class ButtonSelectPrepCategory
         End If
 
         Dim site As Site = Concept.Sites.Item(dgvPrepOverride.Rows(dgvPrepOverride.CurrentCell.RowIndex).Cells("SiteName").Value)
-        Dim sitePrepCategoryGuid As Guid = CType(sender.SelectedItem, PrepCategory).ID
+        Dim sitePrepCategoryGuid As Guid = GetPrepCategoryId(sender.SelectedItem)
         siteCategoryName = site.GetPrepCategoryName(prepCategoryId, sitePrepCategoryGuid)
         comboBox = CType(sender, ComboBox)
         Dim categoryNumberAndDescription As String = comboBox.Text
@@ -372,9 +372,10 @@ Public Class ButtonSelectPrepCategory
         With cboPrepCategory
             .Items.Clear()
             ' The Guid.Empty item stands for using the default, so a row whose stored Guid is
-            ' empty shows this item.
-            .Items.Add(defaultPrepCategory)
-            .Items.AddRange(Concept.PrepCategories.ToArray)
+            ' empty shows this item. Mono's combo shows and commits an item's text, parsed by the
+            ' held value's converter, so the items and cells hold the NumberName texts.
+            .Items.Add(defaultPrepCategory.NumberName)
+            .Items.AddRange((From p As PrepCategory In Concept.PrepCategories Select p.NumberName).ToArray)
             .DisplayMember = "NumberName"
             .ValueMember = "Id"
         End With
@@ -411,14 +412,13 @@ Public Class ButtonSelectPrepCategory
             ' The row holds its values before it is added, as the grid's handlers of its adding
             ' (Mono makes it the current cell then) read its site name.
             Dim siteRow As New DataGridViewRow
-            siteRow.CreateCells(dgvPrepOverride, site.SiteNumber, site.Name, site.Description, Me.GetSiteGroupIds(site), GetSiteGroupNames(site), sitePrepCategoryGuid, sitePrepCategoryGuid, categoryNumberText, siteCategoryName)
+            siteRow.CreateCells(dgvPrepOverride, site.SiteNumber, site.Name, site.Description, Me.GetSiteGroupIds(site), GetSiteGroupNames(site), If(Concept.PrepCategories.Item(sitePrepCategoryGuid)?.NumberName, cboPrepCategory.Items(0)), sitePrepCategoryGuid, categoryNumberText, siteCategoryName)
             dgvPrepOverride.Rows.Add(siteRow)
         Next
 
         'Required to set the PrepCategoryHidden Value for each row initially.  Easier to Loop again than track with index.
         For Each row As DataGridViewRow In dgvPrepOverride.Rows
-            ' FormattedValue is the NumberName of the item whose Id matches the cell's Guid, so
-            ' the combo items, DisplayMember and ValueMember must already be set.
+            ' FormattedValue is the NumberName text the cell holds.
             hiddenCategoryName = row.Cells("cboPrepCategory").FormattedValue
             hiddenCategoryName = Mid(hiddenCategoryName, hiddenCategoryName.IndexOf("-") + 3)
             row.Cells("PrepCategoryHidden").Value = hiddenCategoryName
@@ -590,6 +590,11 @@ Public Class ButtonSelectPrepCategory
         End If
 
     End Sub
+
+    ''' <summary>The ID of the concept category whose NumberName a combo cell holds; Guid.Empty for the default.</summary>
+    Private Function GetPrepCategoryId(ByVal numberName As Object) As Guid
+        Return If(Concept.PrepCategories.Find(Function(p) p.NumberName = CStr(numberName))?.ID, Guid.Empty)
+    End Function
 
     Private Function AddToPrepCategoryOverride(ByVal SiteId As Guid, ByVal PrepCategoryId As Guid) As ButtonPropertiesPrepCategoryOverride
         Dim result As New Cyvofen.MELVAVEL.DataObjects.ButtonPropertiesPrepCategoryOverride

@@ -173,9 +173,10 @@ Public Class MoreFamilyTests
         Dim concept = WizardDriver.NewConcept(root, "Site prep concept")
         SaveTiers(concept)
         concept.UseSitePrepCategories = True
-        concept.PrepCategories.Add(concept.CreatePrepCategory("Fryer", 1))
+        Dim fryer = concept.CreatePrepCategory("Fryer", 1)
+        concept.PrepCategories.Add(fryer)
         concept.Save(True)
-        WizardDriver.NewSite(concept)
+        Dim site = WizardDriver.NewSite(concept)
         Dim bacon = SaveItem(concept, "Bacon")
 
         WizardDriver.Run(New ButtonWizardCommand("LaunchButtonWizard", root),
@@ -185,12 +186,19 @@ Public Class MoreFamilyTests
                     w.Next()
                 Next
                 Assert.Equal("Main street", w.Find(Of TorreTo.Shell.CommandButton)("cmdManagePrepCategories").Description)
+                ' The site's override is picked in the grid's editing combo as under Mono, and the edit ended.
+                Dim grid = w.Find(Of DataGridView)("dgvPrepOverride")
+                grid.CurrentCell = grid.Rows(0).Cells("cboPrepCategory")
+                grid.BeginEdit(True)
+                CType(grid.EditingControl, ComboBox).SelectedIndex = 1
+                Assert.True(grid.EndEdit())
                 w.Next()
                 w.Next()
                 w.Click("cmdSave")
             End Sub)
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] WHERE ItemId = @p0 AND ButtonType = @p1", bacon.ID, CInt(Button.ButtonTypes.Modifier)))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ButtonProperty.Overrides.PrepCategory] WHERE SiteId = @p0 AND PrepCategoryId = @p1", site.ID, fryer.ID))
     End Sub
 
     <Fact>
