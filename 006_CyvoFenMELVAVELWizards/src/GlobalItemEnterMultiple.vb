@@ -197,11 +197,19 @@ Public Class GlobalItemEnterMultiple
         Dim isValid As Boolean = True
         Dim errorMessages As New StringBuilder
         Dim DeletedRows() As DataRow
-        ' Rows that Mono's grid committed blank by itself (see UserAddedRow) are dropped first.
+        ' Rows that Mono's grid committed blank by itself (see UserAddedRow) are dropped first. A row
+        ' still being added is ended before, as Mono's DataView drops it with any row deleted, and the
+        ' grid's new row is set aside meanwhile, as Mono's grid follows a deletion with its current
+        ' cell and would start another row as that cell left its new row.
+        If m_BlankRows.Count > 0 Then
+            dgvGlobalItems.AllowUserToAddRows = False
+            EndAddedRow(Nothing)
+        End If
         For Each blank As DataRow In m_BlankRows
             If blank.RowState = DataRowState.Added AndAlso blank.ItemArray.All(AddressOf IsDBNull) Then blank.Delete()
         Next
         m_BlankRows.Clear()
+        dgvGlobalItems.AllowUserToAddRows = True
         ' ToTable copies only the rows visible under the current RowFilter, so a search narrows
         ' what gets validated.
         Dim DT As DataTable = CType(dgvGlobalItems.DataSource, DataView).ToTable
@@ -558,10 +566,48 @@ Public Class GlobalItemEnterMultiple
     End Sub
 
     Private Sub dgvGlobalItems_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGlobalItems.RowEnter
+        Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
+        Dim row As DataGridViewRow = dgvGlobalItems.Rows(e.RowIndex)
         ' The view's count as the user enters the new row, before a row is added to it for them.
-        If dgvGlobalItems.Rows(e.RowIndex).IsNewRow AndAlso dgvGlobalItems.Rows(e.RowIndex).DataBoundItem Is Nothing Then
-            m_ViewCountOnNewRow = CType(dgvGlobalItems.DataSource, DataView).Count
+        If row.IsNewRow AndAlso row.DataBoundItem Is Nothing Then
+            m_ViewCountOnNewRow = view.Count
+            ' Mono's grid keeps one row past the view's rows once it has added one; a new row it puts
+            ' below that row is entered from it, for taking the new row away with the current cell in
+            ' it, Mono's grid ends the adding it has just begun and starts a second row.
+            If e.RowIndex > view.Count Then dgvGlobalItems.CurrentCell = dgvGlobalItems.Rows(e.RowIndex - 1).Cells(dgvGlobalItems.CurrentCell.ColumnIndex)
         End If
+        If dgvGlobalItems.Rows.Count > view.Count + 1 OrElse view.Cast(Of DataRowView)().Any(Function(v) v.IsNew AndAlso v IsNot row.DataBoundItem) Then
+            dgvGlobalItems.BeginInvoke(New MethodInvoker(AddressOf EndLeftRow))
+        End If
+    End Sub
+
+    Private Sub EndLeftRow()
+        ' Mono's grid does not end the row it added to the view when the user goes on to another row,
+        ' as .NET's grid does, but cancels it once its new row is left; for each added row that is
+        ' ended it shows one grid row more. Once the grid's own work is done, the row left is ended, an
+        ' empty row Mono's grid ended itself is deleted, the extra grid row is taken off and the
+        ' current cell put back.
+        Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
+        Dim current As DataGridViewCell = dgvGlobalItems.CurrentCell
+        EndAddedRow(current.OwningRow.DataBoundItem)
+        If dgvGlobalItems.Rows.Count > view.Count + 1 Then
+            If view(view.Count - 1).Row.ItemArray.All(AddressOf IsDBNull) Then view(view.Count - 1).Row.Delete()
+            dgvGlobalItems.AllowUserToAddRows = False
+            dgvGlobalItems.Rows.RemoveAt(dgvGlobalItems.Rows.Count - 1)
+            dgvGlobalItems.AllowUserToAddRows = True
+        End If
+        dgvGlobalItems.CurrentCell = current
+    End Sub
+
+    ' Ends the row being added to the view, unless it is the one to keep; with nothing typed in it,
+    ' the row is cancelled.
+    Private Sub EndAddedRow(ByVal keep As Object)
+        For Each added As DataRowView In CType(dgvGlobalItems.DataSource, DataView)
+            If added.IsNew AndAlso added IsNot keep Then
+                If added.Row.ItemArray.All(AddressOf IsDBNull) Then added.CancelEdit() Else added.EndEdit()
+                Exit For
+            End If
+        Next
     End Sub
 
     Private Sub dgvGlobalItems_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvGlobalItems.UserAddedRow

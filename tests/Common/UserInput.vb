@@ -11,4 +11,11 @@ Public Class UserInput
             System.Windows.Forms.Application.DoEvents()
         Next
     End Sub
+
+    ''' <summary>Presses a key on a control as the message loop hands it over: to its pre-processing first, else to the control.</summary>
+    Public Shared Sub Key(ByVal target As System.Windows.Forms.Control, ByVal key As System.Windows.Forms.Keys)
+        Dim down = System.Windows.Forms.Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+        If Not target.PreProcessMessage(down) Then GetType(System.Windows.Forms.Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {down})
+        System.Windows.Forms.Application.DoEvents()
+    End Sub
 End Class

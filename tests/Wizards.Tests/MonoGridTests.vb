@@ -78,31 +78,36 @@ Public Class MonoGridTests
     End Sub
 
     <Fact>
-    Public Sub GlobalItemRowTypedIntoTheNewRowIsSaved()
+    Public Sub GlobalItemRowsTypedWithEnterAreSavedOnceADuplicateNumberIsCorrected()
         Dim root = WizardDriver.Start("MonoGlobalItem")
         Dim concept = WizardDriver.NewConcept(root, "Global concept")
         concept.InventoryBreakpoint = 1000
-        For Each item In {New GlobalItem With {.Name = "Burger", .Description = "Burger", .Number = 100}, New GlobalItem With {.Name = "Fries", .Description = "Fries", .Number = 101}}
-            item.Save(True)
-        Next
         Dim session As New Hashtable From {{"ConceptRef", concept}}
 
         WizardDriver.Run(GetType(ItemSelectAction), session,
             Sub(w)
                 w.Click("cmdManageGlobalItemList")
                 Dim grid = w.Find(Of DataGridView)("dgvGlobalItems")
-                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
-                For Each cell In {({"GlobalItemName", "Rings"}), ({"GlobalItemDescription", "Onion rings"}), ({"GlobalItemNumber", "102"}), ({"GlobalItemAlternateNumber", "5"})}
-                    grid.CurrentCell = grid.Rows(grid.CurrentCell.RowIndex).Cells(cell(0))
-                    grid.BeginEdit(True)
-                    grid.EditingControl.Text = cell(1)
+                For Each item In {({"Ribeye", "12oz ribeye steak", "301", "31"}), ({"Sirloin", "10oz sirloin", "301", "32"})}
+                    ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                    For Each value In item
+                        TypeInCell(grid, value, If(value Is item.Last, Keys.Enter, Keys.Tab))
+                    Next
                 Next
-                grid.CurrentCell = grid.Rows(0).Cells("GlobalItemName")
+                ClickCell(grid, grid.NewRowIndex - 1, grid.Columns("GlobalItemNumber").Index)
+                TypeInCell(grid, "302", Keys.Enter)
                 w.Next()
                 w.Click("cmdSave")
             End Sub)
 
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 102", "Rings"))
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE (GlobalItemName = @p0 AND GlobalItemNumber = 301) OR (GlobalItemName = @p1 AND GlobalItemNumber = 302)", "Ribeye", "Sirloin"))
+    End Sub
+
+    ''' <summary>Types a value into the current cell's editing control, as a key press starts its edit, and ends it with a key.</summary>
+    Private Shared Sub TypeInCell(ByVal grid As DataGridView, ByVal value As String, ByVal key As Keys)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = value
+        WizardDriver.Key(grid.EditingControl, key)
     End Sub
 
 End Class

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CyvoFen.MELVAVEL.Wizards
 
 ''' <summary>
@@ -37,9 +36,7 @@ Public Class WizardFocusAndKeyTests
                 Dim majors = w.Find(Of ComboBox)("cmbMajorCategory")
                 majors.Focus()
                 majors.DroppedDown = True
-                ' The message loop hands the key to the control when its pre-processing leaves it.
-                Dim escape = System.Windows.Forms.Message.Create(majors.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero)
-                If Not majors.PreProcessMessage(escape) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(majors, New Object() {escape})
+                WizardDriver.Key(majors, Keys.Escape)
                 Assert.False(majors.DroppedDown)
                 Assert.Equal(DialogResult.None, w.Wizard.DialogResult)
             End Sub)
