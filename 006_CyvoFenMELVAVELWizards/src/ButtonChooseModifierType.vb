@@ -109,11 +109,11 @@ Public Class ButtonChooseModifierType
                 End If
                 Dim ModifierType As Integer
                 Try
+                    ' The cell holds its entry's text, whose index in the grid's list is its key.
                     ' Grid keys run 0 to 3 because that list includes "Use Default", so
                     ' subtracting 1 maps them onto the same index-based values as the default
-                    ' combo: "Use Default" (0) is stored as -1 and "Main Item" (2) as 1. If the
-                    ' conversion fails, ModifierType stays 0.
-                    ModifierType = CInt(dgvModifierTypeOverride.Rows(e.RowIndex).Cells(e.ColumnIndex).Value - 1)
+                    ' combo: "Use Default" (0) is stored as -1 and "Main Item" (2) as 1.
+                    ModifierType = Me.cboModifierType.Items.IndexOf(dgvModifierTypeOverride.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) - 1
                 Catch ex As Exception
                 End Try
 
@@ -152,8 +152,11 @@ Public Class ButtonChooseModifierType
         End With
 
         ' ctl is late-bound so the same list can feed both the ComboBox and the grid's
-        ' DataGridViewComboBoxColumn, which both expose DataSource, ValueMember and DisplayMember.
-        ctl.datasource = ComboList
+        ' DataGridViewComboBoxColumn, which both expose Items, ValueMember and DisplayMember.
+        ' Mono's combo cell shows and commits an entry's text, parsed by the held value's
+        ' converter, so the lists hold the texts and the grid's cells hold them too.
+        ctl.Items.Clear()
+        ctl.Items.AddRange((From entry In ComboList Select entry.Value).ToArray)
         ctl.ValueMember = "Key"
         ctl.DisplayMember = "Value"
 
@@ -169,7 +172,7 @@ Public Class ButtonChooseModifierType
                                                 Site.Description, _
                                                 GetSiteGroupIds(Site), _
                                                 GetSiteGroupNames(Site), _
-                                                ButtonProperties.GetSiteModifierType(Site))
+                                                Me.cboModifierType.Items(ButtonProperties.GetSiteModifierType(Site)))
         Next
         ' sort list.
         Me.dgvModifierTypeOverride.Sort(Me.dgvModifierTypeOverride.Columns("SiteName"), System.ComponentModel.ListSortDirection.Ascending)

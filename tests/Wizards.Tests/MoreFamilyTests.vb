@@ -168,7 +168,7 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
-    Public Sub ModifierButtonIsSavedInAConceptWithSitePrepCategories()
+    Public Sub ModifierButtonIsSavedWithItsSiteModifierTypeAndPrepCategory()
         Dim root = WizardDriver.Start("WizardsButtonSitePrep")
         Dim concept = WizardDriver.NewConcept(root, "Site prep concept")
         SaveTiers(concept)
@@ -182,16 +182,15 @@ Public Class MoreFamilyTests
         WizardDriver.Run(New ButtonWizardCommand("LaunchButtonWizard", root),
             Sub(w)
                 PickFirstItem(w, "cmdModifyButton")
-                For Each page In {"color", "modifier type", "routing", "prep category"}
+                For Each page In {"color", "modifier type"}
+                    w.Next()
+                Next
+                w.Pick("dgvModifierTypeOverride", "cboModifierType", 2)
+                For Each page In {"routing", "prep category"}
                     w.Next()
                 Next
                 Assert.Equal("Main street", w.Find(Of TorreTo.Shell.CommandButton)("cmdManagePrepCategories").Description)
-                ' The site's override is picked in the grid's editing combo as under Mono, and the edit ended.
-                Dim grid = w.Find(Of DataGridView)("dgvPrepOverride")
-                grid.CurrentCell = grid.Rows(0).Cells("cboPrepCategory")
-                grid.BeginEdit(True)
-                CType(grid.EditingControl, ComboBox).SelectedIndex = 1
-                Assert.True(grid.EndEdit())
+                w.Pick("dgvPrepOverride", "cboPrepCategory", 1)
                 w.Next()
                 w.Next()
                 w.Click("cmdSave")
@@ -199,6 +198,7 @@ Public Class MoreFamilyTests
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] WHERE ItemId = @p0 AND ButtonType = @p1", bacon.ID, CInt(Button.ButtonTypes.Modifier)))
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ButtonProperty.Overrides.PrepCategory] WHERE SiteId = @p0 AND PrepCategoryId = @p1", site.ID, fryer.ID))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ButtonProperty.Overrides.ButtonModifierType] WHERE SiteId = @p0 AND ButtonModifierType = @p1", site.ID, CInt(ButtonProperties.ModifierButtonTypes.MainItem)))
     End Sub
 
     <Fact>

@@ -175,6 +175,15 @@ Public Class WizardDriver
         target.EndEdit()
     End Sub
 
+    ''' <summary>Picks an entry in a grid's first-row combo cell as under Mono: the cell's edit begins, the entry is picked in its editing combo box, and the edit ends.</summary>
+    Public Sub Pick(ByVal grid As String, ByVal column As String, ByVal index As Integer)
+        Dim target As DataGridView = Find(Of DataGridView)(grid)
+        target.CurrentCell = target.Rows(0).Cells(column)
+        target.BeginEdit(True)
+        CType(target.EditingControl, ComboBox).SelectedIndex = index
+        Assert.True(target.EndEdit())
+    End Sub
+
     ''' <summary>Double-clicks a grid row (first visible cell), as a user picks a row.</summary>
     Public Sub DoubleClick(ByVal grid As String, ByVal row As Integer)
         Dim target As DataGridView = Find(Of DataGridView)(grid)
