@@ -65,7 +65,8 @@ Public Class ConceptEnterCostCenters
         End With
     End Sub
 
-    Private Sub dgvCostCenters_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCostCenters.RowsAdded, dgvCostCenters.UserDeletedRow
+    ' UserAddedRow too: Mono adds the new row after a typed row without RowsAdded.
+    Private Sub dgvCostCenters_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvCostCenters.RowsAdded, dgvCostCenters.UserDeletedRow, dgvCostCenters.UserAddedRow
         WizardUtilities.NumberRows(dgvCostCenters, "CostCenterNumber")
     End Sub
 

@@ -31,7 +31,8 @@ Public Class WizardFamilyTests
                 Next
                 w.Next()
                 Assert.IsType(Of ConceptEnterCostCenters)(w.Page)
-                w.Find(Of DataGridView)("dgvCostCenters").Rows.Add(Nothing, "Kitchen")
+                w.AddRow("dgvCostCenters", 1, "Kitchen")
+                Assert.Equal(1, w.Find(Of DataGridView)("dgvCostCenters").Rows(0).Cells("CostCenterNumber").Value)
                 w.Next()
                 w.Click("cmdYesPrepCategories")
                 w.AddRow("dgvPrepCategories", 1, "Hot line")
