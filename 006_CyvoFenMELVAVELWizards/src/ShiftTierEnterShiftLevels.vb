@@ -56,7 +56,8 @@ Public Class ShiftTierEnterShiftLevels
         End With
     End Sub
 
-    Private Sub dgvShiftLevels_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvShiftLevels.RowsAdded, dgvShiftLevels.UserDeletedRow
+    ' UserAddedRow too: Mono adds the new row after a typed row without RowsAdded.
+    Private Sub dgvShiftLevels_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvShiftLevels.RowsAdded, dgvShiftLevels.UserDeletedRow, dgvShiftLevels.UserAddedRow
         WizardUtilities.NumberRows(dgvShiftLevels, "ShiftNumber")
     End Sub
 

@@ -69,10 +69,10 @@ Public Class WizardFamilyTests
                 Assert.IsType(Of ShiftTierEnterName)(w.Page)
                 w.Type("txtShiftTierDescription", "Lunch and dinner")
                 w.Next()
-                With w.Find(Of DataGridView)("dgvShiftLevels").Rows
-                    .Add(Nothing, "Lunch")
-                    .Add(Nothing, "Dinner")
-                End With
+                For Each name In {"Lunch", "Dinner"}
+                    w.AddRow("dgvShiftLevels", 1, name)
+                Next
+                Assert.Equal(2, w.Find(Of DataGridView)("dgvShiftLevels").Rows(1).Cells("ShiftNumber").Value)
                 w.Next()
                 Assert.IsType(Of ShiftTierEnterPriceLevels)(w.Page)
                 w.Find(Of ComboBox)("cmbShiftMapToPrice1").SelectedIndex = 0
