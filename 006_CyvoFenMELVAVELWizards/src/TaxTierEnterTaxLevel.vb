@@ -57,7 +57,8 @@ Public Class TaxTierEnterTaxLevel
         End With
     End Sub
 
-    Private Sub dgvTaxLevels_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvTaxLevels.RowsAdded, dgvTaxLevels.UserDeletedRow
+    ' UserAddedRow too: Mono adds the new row after a typed row without RowsAdded.
+    Private Sub dgvTaxLevels_RowsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvTaxLevels.RowsAdded, dgvTaxLevels.UserDeletedRow, dgvTaxLevels.UserAddedRow
         WizardUtilities.NumberRows(dgvTaxLevels, "TaxNumber")
     End Sub
 

@@ -119,7 +119,10 @@ Public Class WizardFamilyTests
                 w.Type("txtTaxTierDescription", "State taxes")
                 w.Next()
                 Assert.IsType(Of TaxTierEnterTaxLevel)(w.Page)
-                w.Find(Of DataGridView)("dgvTaxLevels").Rows.Add(Nothing, "Sales tax")
+                For Each name In {"Sales tax", "Liquor tax"}
+                    w.AddRow("dgvTaxLevels", 1, name)
+                Next
+                Assert.Equal(2, w.Find(Of DataGridView)("dgvTaxLevels").Rows(1).Cells("TaxNumber").Value)
                 w.Next()
                 Assert.IsType(Of TaxTierEnterMinorCategoryTaxes)(w.Page)
                 w.Next()
@@ -135,7 +138,7 @@ Public Class WizardFamilyTests
                 w.Click("cmdSaveChangesYes")
             End Sub)
 
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.TaxLevels] l INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = l.TaxTierId WHERE t.TaxTierName = @p0", "State"))
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.TaxLevels] l INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = l.TaxTierId WHERE t.TaxTierName = @p0", "State"))
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.Menu.TaxeCode] c INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = c.TaxTierId WHERE t.TaxTierName = @p0 AND c.MenuId = @p1 AND c.TaxCode = 3", "State", menu.ID))
     End Sub
 
