@@ -207,8 +207,10 @@ Public Class TaxTierEnterMinorCategoryTaxes
             Dim iDelta As Integer = 0
             For Each tl As TaxLevel In .TaxLevels
                 ' The tax columns are renamed to the level names so the grid headers show them;
-                ' code after this point reaches them by index, not by the TaxTier names.
+                ' code after this point reaches them by index, not by the TaxTier names. The grid
+                ' column takes the name too: Mono's grid keeps the columns it made before the rename.
                 Me.TaxTable.Columns.Item(iDelta + 4).ColumnName = tl.Name
+                Me.dgvTaxMinor.Columns.Item(iDelta + 4).Name = tl.Name
                 iDelta += 1
             Next
 

@@ -125,6 +125,7 @@ Public Class WizardFamilyTests
                 Assert.Equal(2, w.Find(Of DataGridView)("dgvTaxLevels").Rows(1).Cells("TaxNumber").Value)
                 w.Next()
                 Assert.IsType(Of TaxTierEnterMinorCategoryTaxes)(w.Page)
+                Assert.Equal("Liquor tax", w.Find(Of DataGridView)("dgvTaxMinor").Columns(5).HeaderText)
                 w.Next()
                 w.Next()
                 w.Next()
