@@ -70,8 +70,8 @@ Public Class TaxTierEnterSalesButtonItemType
                 ' The combo column is named "SalesButtonItemType", not SalesButtonType, so cells
                 ' are read by that name. The choice goes to the tier, found by major Number and
                 ' the row's MinorNumber, and to the shared table, so LoadData shows it again after
-                ' the major category changes.
-                TaxTier.MajorCategories(DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).Number).MinorCategories(dgvTaxMinor.Rows(e.RowIndex).Cells("MinorNumber").Value).SalesButtonItemType = dgvTaxMinor.Rows(e.RowIndex).Cells("SalesButtonItemType").Value
+                ' the major category changes. The cell holds the type's name, stored as its number.
+                TaxTier.MajorCategories(DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).Number).MinorCategories(dgvTaxMinor.Rows(e.RowIndex).Cells("MinorNumber").Value).SalesButtonItemType = SalesType("Name", dgvTaxMinor.Rows(e.RowIndex).Cells("SalesButtonItemType").Value)("SalesButtonItemType")
                 For x = 0 To Me.TaxTable.Rows.Count - 1
                     tMajorID = TaxTable.Rows(x)("MajorId")
                     ' A row must match major, minor ID and minor number. Every matching row gets
@@ -79,7 +79,7 @@ Public Class TaxTierEnterSalesButtonItemType
                     If tMajorID = DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).ID _
                         And TaxTable.Rows(x)("MinorId") = dgvTaxMinor.Rows(e.RowIndex).Cells("MinorId").Value _
                         And TaxTable.Rows(x)("MinorNumber") = dgvTaxMinor.Rows(e.RowIndex).Cells("MinorNumber").Value Then _
-                        TaxTable.Rows(x)("SalesButtonItemType") = dgvTaxMinor.Rows(e.RowIndex).Cells("SalesButtonItemType").Value
+                        TaxTable.Rows(x)("SalesButtonItemType") = SalesType("Name", dgvTaxMinor.Rows(e.RowIndex).Cells("SalesButtonItemType").Value)("SalesButtonItemType")
                 Next
             End If
         Catch
@@ -102,7 +102,7 @@ Public Class TaxTierEnterSalesButtonItemType
                     Me.TaxTable.Rows(x)("MinorId"), _
                     Me.TaxTable.Rows(x)("MinorNumber"), _
                     Me.TaxTable.Rows(x)("MinorName"), _
-                    Me.TaxTable.Rows(x)("SalesButtonItemType"))
+                    SalesType("SalesButtonItemType", Me.TaxTable.Rows(x)("SalesButtonItemType"))?.Item("Name"))
         Next
     End Sub
     Private Sub PopulateMajorCombo()
@@ -128,12 +128,22 @@ Public Class TaxTierEnterSalesButtonItemType
             .Rows.Add("Tax Included", 6)
             .Rows.Add("Not Taxed", 7)
         End With
+        ' Mono's combo cell shows the held value, parses a pick with that value's converter and
+        ' selects the held value in its drop-down only among Items, so the column lists the types'
+        ' names and the cells hold the picked name, stored as its number through this table.
+        m_SalesTypes = dt
         With SalesButtonType
-            .DataSource = dt
+            .Items.Clear()
+            .Items.AddRange((From entry As DataRow In dt.Rows Select entry("Name")).ToArray)
             .DisplayMember = "Name"
             .ValueMember = "SalesButtonItemType"
         End With
     End Sub
+    Private m_SalesTypes As DataTable
+    ''' <summary>The sales type whose column holds the value; Nothing if none or no list yet.</summary>
+    Private Function SalesType(ByVal column As String, ByVal value As Object) As DataRow
+        Return m_SalesTypes?.Rows.Cast(Of DataRow).FirstOrDefault(Function(entry) entry(column).Equals(value))
+    End Function
     Private Sub SetNextPage()
         Me.NextPage = GetType(TaxTierEnterMenuTaxes)
     End Sub

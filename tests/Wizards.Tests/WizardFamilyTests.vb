@@ -104,7 +104,7 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
-    Public Sub TaxTierWizardSavesTaxesAndMenuCodesRefusingABadCode()
+    Public Sub TaxTierWizardSavesTaxesSalesButtonTypeAndMenuCodesRefusingABadCode()
         Dim root = WizardDriver.Start("WizardsTaxTier")
         Dim concept = WizardDriver.NewConcept(root, "Tax concept")
         Dim menu = concept.CreateMenu("Dinner")
@@ -128,6 +128,8 @@ Public Class WizardFamilyTests
                 Assert.Equal("Liquor tax", w.Find(Of DataGridView)("dgvTaxMinor").Columns(5).HeaderText)
                 w.Next()
                 w.Next()
+                Assert.IsType(Of TaxTierEnterSalesButtonItemType)(w.Page)
+                w.Pick("dgvTaxMinor", "SalesButtonItemType", 1)
                 w.Next()
                 w.Next()
                 Assert.IsType(Of TaxTierEnterMenuTaxCodes)(w.Page)
@@ -140,6 +142,7 @@ Public Class WizardFamilyTests
             End Sub)
 
         Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.TaxLevels] l INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = l.TaxTierId WHERE t.TaxTierName = @p0", "State"))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.MinorCategories] m INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = m.TaxTierId WHERE t.TaxTierName = @p0 AND m.SalesButtonItemType = 1", "State"))
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.TaxTiers.Menu.TaxeCode] c INNER JOIN [MELVAVEL.TaxTiers] t ON t.TaxTierId = c.TaxTierId WHERE t.TaxTierName = @p0 AND c.MenuId = @p1 AND c.TaxCode = 3", "State", menu.ID))
     End Sub
 
