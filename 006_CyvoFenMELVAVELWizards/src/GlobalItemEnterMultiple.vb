@@ -13,8 +13,8 @@ Public Class GlobalItemEnterMultiple
     Private m_MayProceedToNextPage As Boolean = True
     Private m_CurrentCellDefaultText As String = ""
     Private currentMouseOverRow As Integer
-    Private m_ViewCountOnNewRow As Integer = -1
-    Private m_BlankRows As New List(Of DataRow)
+    Private m_NewRowColumn As Integer = -1
+    Private m_EndingRows As Boolean
 #End Region 'Private Member Variables
 
 #Region "Private Properties"
@@ -197,19 +197,9 @@ Public Class GlobalItemEnterMultiple
         Dim isValid As Boolean = True
         Dim errorMessages As New StringBuilder
         Dim DeletedRows() As DataRow
-        ' Rows that Mono's grid committed blank by itself (see UserAddedRow) are dropped first. A row
-        ' still being added is ended before, as Mono's DataView drops it with any row deleted, and the
-        ' grid's new row is set aside meanwhile, as Mono's grid follows a deletion with its current
-        ' cell and would start another row as that cell left its new row.
-        If m_BlankRows.Count > 0 Then
-            dgvGlobalItems.AllowUserToAddRows = False
-            EndAddedRow(Nothing)
-        End If
-        For Each blank As DataRow In m_BlankRows
-            If blank.RowState = DataRowState.Added AndAlso blank.ItemArray.All(AddressOf IsDBNull) Then blank.Delete()
-        Next
-        m_BlankRows.Clear()
-        dgvGlobalItems.AllowUserToAddRows = True
+        ' Under Mono the grid shows its new row below all the view's rows (see RowEnter): the row being
+        ' added is ended and the rows left blank are dropped first.
+        If dgvGlobalItems.Rows.Count > CType(dgvGlobalItems.DataSource, DataView).Count Then EndAddedRows(Nothing, False)
         ' ToTable copies only the rows visible under the current RowFilter, so a search narrows
         ' what gets validated.
         Dim DT As DataTable = CType(dgvGlobalItems.DataSource, DataView).ToTable
@@ -300,8 +290,8 @@ Public Class GlobalItemEnterMultiple
         ' All rows of the table are searched, whatever the search filter, plus the new row still
         ' being typed, which the view holds whatever its number. Filtering the bound view for this
         ' would reset the grid, which under Mono loses the cell being committed; a search filter is
-        ' still cleared below. CellNumber has already passed Integer.TryParse, so the expression is
-        ' a plain integer comparison.
+        ' still cleared below, once the grid has committed the cell. CellNumber has already passed
+        ' Integer.TryParse, so the expression is a plain integer comparison.
         Dim rowsCount = DVFiltered.Table.Select(String.Format("GlobalItemNumber = {0}", CellNumber)).Length + _
             DVFiltered.Cast(Of DataRowView)().Count(Function(v) v.IsNew)
         ' Here the single match is taken to be the edited row itself, since the new value is
@@ -309,7 +299,7 @@ Public Class GlobalItemEnterMultiple
         If (rowsCount = 1 And IsNewRow) Then
             rowsCount = 0 'Reset rowsCount, it occurs when user deletes values in any textbox cell of new row.
         End If
-        If DVFiltered.RowFilter <> String.Empty Then DVFiltered.RowFilter = String.Empty
+        If DVFiltered.RowFilter <> String.Empty Then dgvGlobalItems.BeginInvoke(New MethodInvoker(Sub() LineUpRows(True)))
         Return rowsCount > 0
     End Function
 
@@ -566,61 +556,61 @@ Public Class GlobalItemEnterMultiple
     End Sub
 
     Private Sub dgvGlobalItems_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGlobalItems.RowEnter
+        ' .NET's grid adds a row to the view as its new row is entered. Mono's grid does so only the
+        ' first time: its new row then has no row of the view behind it, so what is typed there is
+        ' not taken and Tab and Enter do nothing; it also shows one grid row more for each row the
+        ' view ends. Once the grid's own work is done, LineUpRows sets the rows in line.
         Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
-        Dim row As DataGridViewRow = dgvGlobalItems.Rows(e.RowIndex)
-        ' The view's count as the user enters the new row, before a row is added to it for them.
-        If row.IsNewRow AndAlso row.DataBoundItem Is Nothing Then
-            m_ViewCountOnNewRow = view.Count
-            ' Mono's grid keeps one row past the view's rows once it has added one; a new row it puts
-            ' below that row is entered from it, for taking the new row away with the current cell in
-            ' it, Mono's grid ends the adding it has just begun and starts a second row.
-            If e.RowIndex > view.Count Then dgvGlobalItems.CurrentCell = dgvGlobalItems.Rows(e.RowIndex - 1).Cells(dgvGlobalItems.CurrentCell.ColumnIndex)
-        End If
-        If dgvGlobalItems.Rows.Count > view.Count + 1 OrElse view.Cast(Of DataRowView)().Any(Function(v) v.IsNew AndAlso v IsNot row.DataBoundItem) Then
-            dgvGlobalItems.BeginInvoke(New MethodInvoker(AddressOf EndLeftRow))
+        If e.RowIndex >= view.Count AndAlso Not m_EndingRows Then m_NewRowColumn = e.ColumnIndex
+        If dgvGlobalItems.Rows.Count <> view.Count + 1 OrElse m_NewRowColumn >= 0 Then
+            dgvGlobalItems.BeginInvoke(New MethodInvoker(Sub() LineUpRows(False)))
         End If
     End Sub
 
-    Private Sub EndLeftRow()
-        ' Mono's grid does not end the row it added to the view when the user goes on to another row,
-        ' as .NET's grid does, but cancels it once its new row is left; for each added row that is
-        ' ended it shows one grid row more. Once the grid's own work is done, the row left is ended, an
-        ' empty row Mono's grid ended itself is deleted, the extra grid row is taken off and the
-        ' current cell put back.
+    ' Adds a row to the view for a user who went to the grid's new row, clears the search filter
+    ' where asked, ends the other rows being added and puts the current cell back on the user's
+    ' row, which Mono's grid leaves where the view's position puts it.
+    Private Sub LineUpRows(ByVal clearFilter As Boolean)
         Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
         Dim current As DataGridViewCell = dgvGlobalItems.CurrentCell
-        EndAddedRow(current.OwningRow.DataBoundItem)
-        If dgvGlobalItems.Rows.Count > view.Count + 1 Then
-            If view(view.Count - 1).Row.ItemArray.All(AddressOf IsDBNull) Then view(view.Count - 1).Row.Delete()
-            dgvGlobalItems.AllowUserToAddRows = False
-            dgvGlobalItems.Rows.RemoveAt(dgvGlobalItems.Rows.Count - 1)
-            dgvGlobalItems.AllowUserToAddRows = True
+        Dim column As Integer = m_NewRowColumn
+        Dim keep As DataRowView = Nothing
+        If m_NewRowColumn >= 0 Then
+            keep = view.AddNew()
+        ElseIf current IsNot Nothing AndAlso current.RowIndex < view.Count Then
+            keep = view(current.RowIndex)
+            column = current.ColumnIndex
         End If
-        dgvGlobalItems.CurrentCell = current
-    End Sub
-
-    ' Ends the row being added to the view, unless it is the one to keep; with nothing typed in it,
-    ' the row is cancelled.
-    Private Sub EndAddedRow(ByVal keep As Object)
-        For Each added As DataRowView In CType(dgvGlobalItems.DataSource, DataView)
-            If added.IsNew AndAlso added IsNot keep Then
-                If added.Row.ItemArray.All(AddressOf IsDBNull) Then added.CancelEdit() Else added.EndEdit()
-                Exit For
+        m_NewRowColumn = -1
+        If keep Is Nothing Then Exit Sub
+        EndAddedRows(keep, clearFilter)
+        For row As Integer = 0 To view.Count - 1
+            If view(row) Is keep Then
+                BindingContext(view).Position = row
+                dgvGlobalItems.CurrentCell = dgvGlobalItems.Rows(row).Cells(column)
             End If
         Next
     End Sub
 
-    Private Sub dgvGlobalItems_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvGlobalItems.UserAddedRow
-        ' One row is added for the user. Mono's grid asks the view for a new row twice: the second
-        ' request commits the first one blank to the end of the table, and the second is committed
-        ' blank too if the user leaves it untouched. ValidateForm drops both while still blank;
-        ' deleting them here, in the middle of the grid's own work, confuses Mono's grid.
+    ' Ends the rows being added but the one to keep, drops the rows left blank and takes off the
+    ' grid rows past the view's rows and the new row. The row kept is ended first where the view
+    ' holds only blank rows besides it, as the view drops a row being added once it has no others.
+    Private Sub EndAddedRows(ByVal keep As DataRowView, ByVal clearFilter As Boolean)
         Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
-        If m_ViewCountOnNewRow >= 0 AndAlso view.Count > m_ViewCountOnNewRow + 1 Then
-            m_BlankRows.Add(view.Table.Rows(view.Table.Rows.Count - 1))
-            m_BlankRows.Add(view(view.Count - 1).Row)
-        End If
-        m_ViewCountOnNewRow = -1
+        m_EndingRows = True
+        If clearFilter Then view.RowFilter = String.Empty
+        For Each added As DataRowView In view
+            If added.IsNew AndAlso added IsNot keep Then added.EndEdit()
+        Next
+        Dim blanks() As DataRow = view.Table.Select("", "", DataViewRowState.Added).Where(Function(r) (keep Is Nothing OrElse r IsNot keep.Row) AndAlso r.ItemArray.All(AddressOf IsDBNull)).ToArray()
+        If keep IsNot Nothing AndAlso keep.IsNew AndAlso blanks.Length > 0 AndAlso view.Cast(Of DataRowView)().All(Function(v) v Is keep OrElse blanks.Contains(v.Row)) Then keep.EndEdit()
+        For Each blank As DataRow In blanks
+            blank.Delete()
+        Next
+        Do While dgvGlobalItems.Rows.Count > view.Count + 1
+            dgvGlobalItems.Rows.RemoveAt(view.Count)
+        Loop
+        m_EndingRows = False
     End Sub
 
     Private Sub dgvGlobalItems_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvGlobalItems.MouseDown

@@ -79,28 +79,73 @@ Public Class MonoGridTests
 
     <Fact>
     Public Sub GlobalItemRowsTypedWithEnterAreSavedOnceADuplicateNumberIsCorrected()
-        Dim root = WizardDriver.Start("MonoGlobalItem")
-        Dim concept = WizardDriver.NewConcept(root, "Global concept")
-        concept.InventoryBreakpoint = 1000
-        Dim session As New Hashtable From {{"ConceptRef", concept}}
-
-        WizardDriver.Run(GetType(ItemSelectAction), session,
-            Sub(w)
-                w.Click("cmdManageGlobalItemList")
-                Dim grid = w.Find(Of DataGridView)("dgvGlobalItems")
+        RunGlobalItemList("MonoGlobalItem",
+            Sub(grid)
                 For Each item In {({"Ribeye", "12oz ribeye steak", "301", "31"}), ({"Sirloin", "10oz sirloin", "301", "32"})}
                     ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
                     For Each value In item
                         TypeInCell(grid, value, If(value Is item.Last, Keys.Enter, Keys.Tab))
                     Next
                 Next
-                ClickCell(grid, grid.NewRowIndex - 1, grid.Columns("GlobalItemNumber").Index)
+                ClickCell(grid, grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "Sirloin".Equals(r.Cells("GlobalItemName").Value)).Index, grid.Columns("GlobalItemNumber").Index)
                 TypeInCell(grid, "302", Keys.Enter)
-                w.Next()
-                w.Click("cmdSave")
             End Sub)
 
         Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE (GlobalItemName = @p0 AND GlobalItemNumber = 301) OR (GlobalItemName = @p1 AND GlobalItemNumber = 302)", "Ribeye", "Sirloin"))
+    End Sub
+
+    <Fact>
+    Public Sub GlobalItemsTypedIntoTheNewRowAfterEnterAndAfterClickingAnotherRowAreSaved()
+        RunGlobalItemList("MonoGlobalItemNewRow",
+            Sub(grid)
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                For Each item In {({"Ribeye", "12oz ribeye steak", "301"}), ({"Sirloin", "10oz sirloin", "302"})}
+                    TypeInCell(grid, item(0), Keys.Tab)
+                    TypeInCell(grid, item(1), Keys.Tab)
+                    TypeInCell(grid, item(2), Keys.Enter)
+                    WizardDriver.Key(grid, Keys.Home)
+                Next
+                ClickCell(grid, 0, grid.Columns("GlobalItemNumber").Index)
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                For Each value In {"Tbone", "16oz t-bone", "303"}
+                    TypeInCell(grid, value, Keys.Tab)
+                Next
+            End Sub)
+
+        Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (301, 302, 303)"))
+    End Sub
+
+    <Fact>
+    Public Sub GlobalItemNumberTypedAfterASearchIsSavedWithTheNextCell()
+        RunGlobalItemList("MonoGlobalItemSearch",
+            Sub(grid)
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                For Each value In {"Ribeye", "12oz ribeye steak", "301"}
+                    TypeInCell(grid, value, Keys.Tab)
+                Next
+                Dim search = WizardDriver.Find(Of TextBox)(grid.Parent, "txtSearchWords")
+                search.Text = "Rib"
+                search.Text = ""
+                ClickCell(grid, 0, grid.Columns("GlobalItemNumber").Index)
+                TypeInCell(grid, "305", Keys.Tab)
+                TypeInCell(grid, "31", Keys.Enter)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 305 AND GlobalItemAlternateNumber = 31"))
+    End Sub
+
+    ''' <summary>Opens the global item list of a new concept from the item wizard, runs the steps on its grid, then goes on and saves.</summary>
+    Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal steps As Action(Of DataGridView))
+        Dim root = WizardDriver.Start(database)
+        Dim concept = WizardDriver.NewConcept(root, "Global concept")
+        concept.InventoryBreakpoint = 1000
+        WizardDriver.Run(GetType(ItemSelectAction), New Hashtable From {{"ConceptRef", concept}},
+            Sub(w)
+                w.Click("cmdManageGlobalItemList")
+                steps(w.Find(Of DataGridView)("dgvGlobalItems"))
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
     End Sub
 
     ''' <summary>Types a value into the current cell's editing control, as a key press starts its edit, and ends it with a key.</summary>
