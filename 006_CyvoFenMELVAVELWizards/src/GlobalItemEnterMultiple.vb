@@ -497,9 +497,11 @@ Public Class GlobalItemEnterMultiple
 
             Dim ItemHasRelationships As Boolean = False
             ' Cell 0 is GlobalItemId and cell 1 is the name, read by position. An empty id marks a
-            ' row that was never stored, so it is removed without confirmation.
+            ' row that was never stored, so it is removed without confirmation. A row is removed by
+            ' deleting its row of the view, as .NET's grid does for a bound row; Mono's grid would take
+            ' off only its own row and keep the item.
             If dgvGlobalItems.Rows(currentMouseOverRow).Cells(0).Value.ToString = "" Then
-                dgvGlobalItems.Rows.RemoveAt(currentMouseOverRow)
+                CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()
             Else
                 result = MsgBox("Are you sure you want to delete " & dgvGlobalItems.Rows(currentMouseOverRow).Cells(1).Value.ToString & "?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Delete Item")
                 If result = MsgBoxResult.Yes Then
@@ -546,7 +548,7 @@ Public Class GlobalItemEnterMultiple
                     ' longer see the deleted item.
                     Concept.LoadGlobalItems()
                     Me.Cursor = Cursors.Default
-                    dgvGlobalItems.Rows.RemoveAt(currentMouseOverRow)
+                    CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()
                     MsgBox("Item Deleted", MsgBoxStyle.Information, "Item Deleted")
                 End If
 

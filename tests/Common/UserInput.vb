@@ -1,13 +1,14 @@
 ''' <summary>Input to a control as Mono delivers a user's.</summary>
 Public Class UserInput
 
-    ''' <summary>Clicks the centre of an area of a control with a left-button down and up message, as Mono delivers a user's click.</summary>
-    Public Shared Sub MouseClick(ByVal target As System.Windows.Forms.Control, ByVal area As Drawing.Rectangle)
+    ''' <summary>Clicks the centre of an area of a control with a left-button (or right-button) down and up message, as Mono delivers a user's click.</summary>
+    Public Shared Sub MouseClick(ByVal target As System.Windows.Forms.Control, ByVal area As Drawing.Rectangle, Optional ByVal right As Boolean = False)
         System.Windows.Forms.Application.DoEvents()
         Dim lParam As New IntPtr(((area.Y + area.Height \ 2) << 16) Or (area.X + area.Width \ 2))
-        For Each message As Integer In {&H201, &H202}
+        Dim down As Integer = If(right, &H204, &H201)
+        For Each message As Integer In {down, down + 1}
             GetType(System.Windows.Forms.Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target,
-                New Object() {System.Windows.Forms.Message.Create(target.Handle, message, New IntPtr(If(message = &H201, 1, 0)), lParam)})
+                New Object() {System.Windows.Forms.Message.Create(target.Handle, message, New IntPtr(If(message = down, If(right, 2, 1), 0)), lParam)})
             System.Windows.Forms.Application.DoEvents()
         Next
     End Sub

@@ -134,6 +134,30 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 305 AND GlobalItemAlternateNumber = 31"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemRowDeletedFromItsContextMenuIsNotSaved()
+        RunGlobalItemList("MonoGlobalItemDelete",
+            Sub(grid)
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                For Each value In {"Ribeye", "12oz ribeye steak", "301", "Sirloin", "10oz sirloin", "302"}
+                    TypeInCell(grid, value, If(value = "301", Keys.Enter, Keys.Tab))
+                    If value = "301" Then WizardDriver.Key(grid, Keys.Home)
+                Next
+                Using menu As New Timer With {.Interval = 50}
+                    ' The context menu runs a message loop of its own; its Delete item is picked with keys.
+                    AddHandler menu.Tick, Sub()
+                                              menu.Stop()
+                                              WizardDriver.Key(grid, Keys.Down)
+                                              WizardDriver.Key(grid, Keys.Enter)
+                                          End Sub
+                    menu.Start()
+                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("GlobalItemName").Index, 1, False), True)
+                End Using
+            End Sub)
+
+        Assert.Equal(0, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 302"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard, runs the steps on its grid, then goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal steps As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
