@@ -634,6 +634,13 @@ Public Class GlobalItemEnterMultiple
 
     End Sub
 
+    Private Sub dgvGlobalItems_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvGlobalItems.Disposed
+        ' .NET's grid lets go of the view it is bound to as it is disposed. Mono's grid goes on
+        ' listening to the concept's cached view with its rows cleared, fails on the next row deleted
+        ' from it, and the grid of the next visit, listening after it, never hears of that row.
+        dgvGlobalItems.DataSource = Nothing
+    End Sub
+
 #End Region 'DataGridView Events
 
     'Event for the import CSV files link.

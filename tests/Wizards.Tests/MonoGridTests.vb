@@ -158,18 +158,39 @@ Public Class MonoGridTests
         Assert.Equal(0, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 302"))
     End Sub
 
-    ''' <summary>Opens the global item list of a new concept from the item wizard, runs the steps on its grid, then goes on and saves.</summary>
-    Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal steps As Action(Of DataGridView))
+    <Fact>
+    Public Sub GlobalItemRowTypedInACancelledVisitIsSavedOnceItsNumberIsTypedOnTheNextVisit()
+        RunGlobalItemList("MonoGlobalItemReopen",
+            Sub(grid)
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                For Each value In {"Ribeye", "12oz ribeye steak", "301", "Flat", "8oz flat iron"}
+                    TypeInCell(grid, value, If(value = "301", Keys.Enter, Keys.Tab))
+                    If value = "301" Then WizardDriver.Key(grid, Keys.Home)
+                Next
+            End Sub,
+            Sub(grid)
+                ClickCell(grid, 1, grid.Columns("GlobalItemNumber").Index)
+                TypeInCell(grid, "330", Keys.Enter)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 330", "Flat"))
+    End Sub
+
+    ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
+    Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
         Dim concept = WizardDriver.NewConcept(root, "Global concept")
         concept.InventoryBreakpoint = 1000
-        WizardDriver.Run(GetType(ItemSelectAction), New Hashtable From {{"ConceptRef", concept}},
-            Sub(w)
-                w.Click("cmdManageGlobalItemList")
-                steps(w.Find(Of DataGridView)("dgvGlobalItems"))
-                w.Next()
-                w.Click("cmdSave")
-            End Sub)
+        For Each steps In visits
+            WizardDriver.Run(GetType(ItemSelectAction), New Hashtable From {{"ConceptRef", concept}},
+                Sub(w)
+                    w.Click("cmdManageGlobalItemList")
+                    steps(w.Find(Of DataGridView)("dgvGlobalItems"))
+                    If steps IsNot visits.Last Then Return
+                    w.Next()
+                    w.Click("cmdSave")
+                End Sub)
+        Next
     End Sub
 
     ''' <summary>Types a value into the current cell's editing control, as a key press starts its edit, and ends it with a key.</summary>
