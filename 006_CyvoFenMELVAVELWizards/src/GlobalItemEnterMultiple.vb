@@ -562,8 +562,13 @@ Public Class GlobalItemEnterMultiple
         ' first time: its new row then has no row of the view behind it, so what is typed there is
         ' not taken and Tab and Enter do nothing; it also shows one grid row more for each row the
         ' view ends. Once the grid's own work is done, LineUpRows sets the rows in line.
+        ' .NET's grid ends the edit of the row left as it adds a row for its new row; Mono's grid
+        ' cancels it as it starts its own row there, which lost what was typed into the row left.
         Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
-        If e.RowIndex >= view.Count AndAlso Not m_EndingRows Then m_NewRowColumn = e.ColumnIndex
+        If e.RowIndex >= view.Count AndAlso Not m_EndingRows Then
+            m_NewRowColumn = e.ColumnIndex
+            BindingContext(view).EndCurrentEdit()
+        End If
         If dgvGlobalItems.Rows.Count <> view.Count + 1 OrElse m_NewRowColumn >= 0 Then
             dgvGlobalItems.BeginInvoke(New MethodInvoker(Sub() LineUpRows(False)))
         End If

@@ -176,6 +176,18 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 330", "Flat"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemFirstRowEditedOnTheNextVisitIsSavedOnceEnterGoesIntoTheNewRow()
+        RunGlobalItemList("MonoGlobalItemFirstRow",
+            Sub(grid) TypeRows(grid, "Ribeye", "12oz ribeye steak", "301"),
+            Sub(grid)
+                ClickCell(grid, 0, grid.Columns("GlobalItemDescription").Index)
+                TypeInCell(grid, "14oz ribeye steak", Keys.Enter)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemDescription = @p0", "14oz ribeye steak"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
@@ -190,6 +202,15 @@ Public Class MonoGridTests
                     w.Next()
                     w.Click("cmdSave")
                 End Sub)
+        Next
+    End Sub
+
+    ''' <summary>Clicks the new row and types rows of name, description and number: Tab after each cell, Enter and Home after each row.</summary>
+    Private Shared Sub TypeRows(ByVal grid As DataGridView, ByVal ParamArray values() As String)
+        ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+        For i As Integer = 0 To values.Length - 1
+            TypeInCell(grid, values(i), If(i Mod 3 = 2, Keys.Enter, Keys.Tab))
+            If i Mod 3 = 2 Then WizardDriver.Key(grid, Keys.Home)
         Next
     End Sub
 
