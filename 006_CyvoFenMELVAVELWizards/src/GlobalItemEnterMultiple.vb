@@ -562,9 +562,15 @@ Public Class GlobalItemEnterMultiple
         ' first time: its new row then has no row of the view behind it, so what is typed there is
         ' not taken and Tab and Enter do nothing; it also shows one grid row more for each row the
         ' view ends. Once the grid's own work is done, LineUpRows sets the rows in line.
+        ' .NET's currency manager puts each row it moves to in edit, so that what is typed there stays
+        ' proposed until the row is left and the number check does not find the row's own new number;
+        ' Mono's does so only for the first row as the grid is bound. The view's last row is left out
+        ' as the row being added (see CellValueChanged): a search still finds what is typed there, as
+        ' it finds .NET's row being added.
         ' .NET's grid ends the edit of the row left as it adds a row for its new row; Mono's grid
         ' cancels it as it starts its own row there, which lost what was typed into the row left.
         Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
+        If e.RowIndex < view.Count - 1 Then view(e.RowIndex).BeginEdit()
         If e.RowIndex >= view.Count AndAlso Not m_EndingRows Then
             m_NewRowColumn = e.ColumnIndex
             BindingContext(view).EndCurrentEdit()

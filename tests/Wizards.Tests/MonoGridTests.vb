@@ -188,6 +188,18 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemDescription = @p0", "14oz ribeye steak"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemNumberOfARowAboveTheLastIsChanged()
+        RunGlobalItemList("MonoGlobalItemRenumber",
+            Sub(grid)
+                TypeRows(grid, "Ribeye", "12oz ribeye steak", "301", "Sirloin", "10oz sirloin", "302")
+                ClickCell(grid, 0, grid.Columns("GlobalItemNumber").Index)
+                TypeInCell(grid, "311", Keys.Enter)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 311", "Ribeye"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
