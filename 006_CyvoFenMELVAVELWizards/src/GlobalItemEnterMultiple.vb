@@ -501,6 +501,7 @@ Public Class GlobalItemEnterMultiple
             ' deleting its row of the view, as .NET's grid does for a bound row; Mono's grid would take
             ' off only its own row and keep the item.
             If dgvGlobalItems.Rows(currentMouseOverRow).Cells(0).Value.ToString = "" Then
+                LeaveDeletedRow(CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Row)
                 CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()
             Else
                 result = MsgBox("Are you sure you want to delete " & dgvGlobalItems.Rows(currentMouseOverRow).Cells(1).Value.ToString & "?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Delete Item")
@@ -548,6 +549,7 @@ Public Class GlobalItemEnterMultiple
                     ' longer see the deleted item.
                     Concept.LoadGlobalItems()
                     Me.Cursor = Cursors.Default
+                    LeaveDeletedRow(CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Row)
                     CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()
                     MsgBox("Item Deleted", MsgBoxStyle.Information, "Item Deleted")
                 End If
@@ -624,6 +626,18 @@ Public Class GlobalItemEnterMultiple
             dgvGlobalItems.Rows.RemoveAt(view.Count)
         Loop
         m_EndingRows = False
+    End Sub
+
+    ' .NET's grid moves a current cell off the last row it deletes to the row above. Mono's grid moves
+    ' it into its new row as into a row the user adds, in the middle of the deletion: it adds a row to
+    ' the view there and leaves its current cell on the row taken off, so that Next failed. The
+    ' current cell is moved up before such a row is deleted.
+    Private Sub LeaveDeletedRow(ByVal row As DataRow)
+        Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
+        Dim current As DataGridViewCell = dgvGlobalItems.CurrentCell
+        If current IsNot Nothing AndAlso current.RowIndex > 0 AndAlso current.RowIndex = view.Count - 1 AndAlso view(current.RowIndex).Row Is row Then
+            dgvGlobalItems.CurrentCell = dgvGlobalItems.Rows(current.RowIndex - 1).Cells(current.ColumnIndex)
+        End If
     End Sub
 
     Private Sub dgvGlobalItems_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvGlobalItems.MouseDown

@@ -143,16 +143,7 @@ Public Class MonoGridTests
                     TypeInCell(grid, value, If(value = "301", Keys.Enter, Keys.Tab))
                     If value = "301" Then WizardDriver.Key(grid, Keys.Home)
                 Next
-                Using menu As New Timer With {.Interval = 50}
-                    ' The context menu runs a message loop of its own; its Delete item is picked with keys.
-                    AddHandler menu.Tick, Sub()
-                                              menu.Stop()
-                                              WizardDriver.Key(grid, Keys.Down)
-                                              WizardDriver.Key(grid, Keys.Enter)
-                                          End Sub
-                    menu.Start()
-                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("GlobalItemName").Index, 1, False), True)
-                End Using
+                DeleteFromContextMenu(grid, 1)
             End Sub)
 
         Assert.Equal(0, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 302"))
@@ -200,6 +191,15 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 311", "Ribeye"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemLastRowDeletedFromItsContextMenuOnTheNextVisitIsNotSaved()
+        RunGlobalItemList("MonoGlobalItemDeleteLast",
+            Sub(grid) TypeRows(grid, "Ribeye", "12oz ribeye steak", "301", "Sirloin", "10oz sirloin", "302"),
+            Sub(grid) DeleteFromContextMenu(grid, 1))
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (301, 302)"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
@@ -224,6 +224,19 @@ Public Class MonoGridTests
             TypeInCell(grid, values(i), If(i Mod 3 = 2, Keys.Enter, Keys.Tab))
             If i Mod 3 = 2 Then WizardDriver.Key(grid, Keys.Home)
         Next
+    End Sub
+
+    ''' <summary>Right-clicks a row and picks Delete on its context menu, with the keys in the menu's own message loop.</summary>
+    Private Shared Sub DeleteFromContextMenu(ByVal grid As DataGridView, ByVal row As Integer)
+        Using menu As New Timer With {.Interval = 50}
+            AddHandler menu.Tick, Sub()
+                                      menu.Stop()
+                                      WizardDriver.Key(grid, Keys.Down)
+                                      WizardDriver.Key(grid, Keys.Enter)
+                                  End Sub
+            menu.Start()
+            WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("GlobalItemName").Index, row, False), True)
+        End Using
     End Sub
 
     ''' <summary>Types a value into the current cell's editing control, as a key press starts its edit, and ends it with a key.</summary>
