@@ -620,6 +620,7 @@ Public Class GlobalItemEnterMultiple
         Dim blanks() As DataRow = view.Table.Select("", "", DataViewRowState.Added).Where(Function(r) (keep Is Nothing OrElse r IsNot keep.Row) AndAlso r.ItemArray.All(AddressOf IsDBNull)).ToArray()
         If keep IsNot Nothing AndAlso keep.IsNew AndAlso blanks.Length > 0 AndAlso view.Cast(Of DataRowView)().All(Function(v) v Is keep OrElse blanks.Contains(v.Row)) Then keep.EndEdit()
         For Each blank As DataRow In blanks
+            LeaveDeletedRow(blank)
             blank.Delete()
         Next
         Do While dgvGlobalItems.Rows.Count > view.Count + 1
@@ -630,8 +631,9 @@ Public Class GlobalItemEnterMultiple
 
     ' .NET's grid moves a current cell off the last row it deletes to the row above. Mono's grid moves
     ' it into its new row as into a row the user adds, in the middle of the deletion: it adds a row to
-    ' the view there and leaves its current cell on the row taken off, so that Next failed. The
-    ' current cell is moved up before such a row is deleted.
+    ' the view there and leaves its current cell on the row taken off, so that Next failed, or, adding
+    ' a row already, takes the next click back into its new row. The current cell is moved up before
+    ' such a row is deleted.
     Private Sub LeaveDeletedRow(ByVal row As DataRow)
         Dim view As DataView = CType(dgvGlobalItems.DataSource, DataView)
         Dim current As DataGridViewCell = dgvGlobalItems.CurrentCell

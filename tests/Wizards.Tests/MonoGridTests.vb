@@ -200,6 +200,23 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (301, 302)"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemRowCompletedAfterAFailedNextIsSaved()
+        RunGlobalItemList("MonoGlobalItemFailedNext",
+            Sub(grid)
+                ClickCell(grid, grid.NewRowIndex, grid.Columns("GlobalItemName").Index)
+                TypeInCell(grid, "Ribeye", Keys.Tab)
+                WizardDriver.Key(grid, Keys.Tab)
+                TypeInCell(grid, "301", Keys.Enter)
+                Dim [next] = grid.FindForm().Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "Next")
+                WizardDriver.MouseClick([next], [next].ClientRectangle)
+                ClickCell(grid, 0, grid.Columns("GlobalItemDescription").Index)
+                TypeInCell(grid, "12oz ribeye steak", Keys.Enter)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemDescription = @p1", "Ribeye", "12oz ribeye steak"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
