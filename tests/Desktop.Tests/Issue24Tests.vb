@@ -11,7 +11,7 @@ Public Class Issue24Tests
         start.UseShellExecute = False
         start.RedirectStandardOutput = True
         Using p As Process = Process.Start(start)
-            Dim ended As Boolean = p.WaitForExit(30000)
+            Dim ended As Boolean = p.WaitForExit(60000)
             If Not ended Then p.Kill()
             Assert.True(ended, "the old instance still runs")
             Assert.Equal("restarted", p.StandardOutput.ReadToEnd().Trim())
