@@ -38,13 +38,13 @@ Partial Class ButtonSelectPrepSequence
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteDescription = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteGroupNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteGroupName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.cboPrepSequence = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.cboPrepSequence = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         CType(Me.dgvPrepOverride, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

@@ -30,7 +30,7 @@ Partial Class DiscountTierSiteSubscription
         Me.lblDescriptionInformation = New System.Windows.Forms.Label
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.cboDiscountTier = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.cboDiscountTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

@@ -24,7 +24,7 @@ Partial Class ItemSelectPriceTierGroup
     Private Sub InitializeComponent()
         Me.dgvPriceTierGroupAssignments = New System.Windows.Forms.DataGridView
         Me.clmnNewPriceTier = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.clmnSourcePriceTier = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.clmnSourcePriceTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         Me.cmbPriceTierGroups = New System.Windows.Forms.ComboBox
         Me.lblPriceTierGroupName = New System.Windows.Forms.Label
         CType(Me.dgvPriceTierGroupAssignments, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -28,7 +28,7 @@ Partial Class LanguagesSiteSubscription
         Me.dgvSites = New System.Windows.Forms.DataGridView()
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.cboLanguageTier = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.cboLanguageTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

@@ -104,7 +104,7 @@ Public Class MenuSetScreenNumbers
         dgvScreens.Controls.Clear()
         'Here we need to create a new table using the Screen Name and Screen Number columns.
         Dim screensTable As DataTable
-        Dim newColumn As New DataGridViewComboBoxColumn
+        Dim newColumn As New TorreTo.Shell.Wizard.WizardComboBoxColumn
 
 
         If Not Frame.WizardSession.Contains("MenuScreensRef") Then

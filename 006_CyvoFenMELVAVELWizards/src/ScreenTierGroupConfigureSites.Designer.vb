@@ -28,7 +28,7 @@ Partial Class ScreenTierGroupConfigureSites
         Me.lblScreenTier = New System.Windows.Forms.Label()
         Me.dgvSites = New System.Windows.Forms.DataGridView()
         Me.clmnName = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.cboScreenTiers = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.cboScreenTiers = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
         Me.clmnId = New System.Windows.Forms.DataGridViewTextBoxColumn()
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()

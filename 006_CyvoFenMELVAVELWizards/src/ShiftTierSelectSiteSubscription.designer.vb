@@ -28,7 +28,7 @@ Partial Class ShiftTierSelectSiteSubscription
         Me.lblDescriptionInformation = New System.Windows.Forms.Label
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.cboShiftTier = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.cboShiftTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

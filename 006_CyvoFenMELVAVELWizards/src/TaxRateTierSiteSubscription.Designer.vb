@@ -30,7 +30,7 @@ Partial Class TaxRateTierSiteSubscription
         Me.SiteID = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.cboTaxRateTier = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.cboTaxRateTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

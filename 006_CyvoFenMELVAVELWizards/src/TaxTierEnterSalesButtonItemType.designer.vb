@@ -32,7 +32,7 @@ Partial Class TaxTierEnterSalesButtonItemType
         Me.MinorId = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.MinorNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.MinorName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.SalesButtonType = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.SalesButtonType = New TorreTo.Shell.Wizard.WizardComboBoxColumn
         CType(Me.dgvTaxMinor, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

@@ -27,7 +27,7 @@ Partial Class TaxTierSiteSubscription
         Me.dgvSites = New System.Windows.Forms.DataGridView()
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.cboTaxTier = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.cboTaxTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
         Me.lblDescriptionInformation = New System.Windows.Forms.Label()
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()

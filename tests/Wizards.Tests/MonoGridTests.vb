@@ -263,4 +263,33 @@ Public Class MonoGridTests
         WizardDriver.Key(grid.EditingControl, key)
     End Sub
 
+    <Fact>
+    Public Sub DiscountTierPickedInASiteCellByMouseIsSavedAndAnEditWithoutAPickKeepsTheTier()
+        Dim root = WizardDriver.Start("ComboDiscountTier")
+        Dim concept = WizardDriver.NewConcept(root, "Combo concept")
+        Dim tiers = {"Staff", "Managers"}.Select(Function(name) concept.CreateDiscountTier(name, True)).ToArray()
+        For Each tier As DiscountTier In tiers
+            tier.Save(True)
+        Next
+        Dim site = WizardDriver.NewSite(concept)
+        site.DiscountTierID = tiers(0).ID
+        site.Save(True)
+        concept.LoadDiscountTiers(False)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"DiscountTierRef", concept.DiscountTiers(tiers(0).ID)}, {"ViewSubscriptionPage", True}}
+
+        WizardDriver.Run(GetType(DiscountTierSiteSubscription), session,
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSites")
+                Assert.Equal("Staff", grid.Rows(0).Cells("cboDiscountTier").FormattedValue)
+                w.Pick("dgvSites", "cboDiscountTier", -1)
+                Assert.Equal(tiers(0).ID, grid.Rows(0).Cells("cboDiscountTier").Value)
+                w.Pick("dgvSites", "cboDiscountTier", CType(grid.Columns("cboDiscountTier"), DataGridViewComboBoxColumn).Items.Cast(Of DiscountTier)().ToList().FindIndex(Function(t) t.Name = "Managers"))
+                Assert.Equal(tiers(1).ID, grid.Rows(0).Cells("cboDiscountTier").Value)
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Sites] WHERE SiteId = @p0 AND DiscountTierId = @p1", site.ID, tiers(1).ID))
+    End Sub
+
 End Class

@@ -175,13 +175,18 @@ Public Class WizardDriver
         target.EndEdit()
     End Sub
 
-    ''' <summary>Picks an entry in a grid's first-row combo cell as under Mono: the cell's edit begins, the entry is picked in its editing combo box, and the edit ends.</summary>
-    Public Sub Pick(ByVal grid As String, ByVal column As String, ByVal index As Integer)
+    ''' <summary>Picks an entry in a grid's combo cell as a user does under Mono: the cell is clicked, then its arrow, the entry is picked in the list that opens (none for -1), and a click on another cell of the row ends the edit.</summary>
+    Public Sub Pick(ByVal grid As String, ByVal column As String, ByVal index As Integer, Optional ByVal row As Integer = 0)
         Dim target As DataGridView = Find(Of DataGridView)(grid)
-        target.CurrentCell = target.Rows(0).Cells(column)
-        target.BeginEdit(True)
-        CType(target.EditingControl, ComboBox).SelectedIndex = index
-        Assert.True(target.EndEdit())
+        Dim area As Drawing.Rectangle = target.GetCellDisplayRectangle(target.Columns(column).Index, row, False)
+        MouseClick(target, area)
+        MouseClick(target, New Drawing.Rectangle(area.Right - 10, area.Y, 4, area.Height))
+        Dim combo As ComboBox = CType(target.EditingControl, ComboBox)
+        Assert.True(combo.DroppedDown)
+        If index >= 0 Then combo.SelectedIndex = index
+        combo.DroppedDown = False
+        MouseClick(target, target.GetCellDisplayRectangle(target.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible AndAlso c.Name <> column).Index, row, False))
+        Assert.False(target.IsCurrentCellInEditMode)
     End Sub
 
     ''' <summary>Double-clicks a grid row (first visible cell), as a user picks a row.</summary>
