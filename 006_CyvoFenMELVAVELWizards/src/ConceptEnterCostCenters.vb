@@ -75,7 +75,8 @@ Public Class ConceptEnterCostCenters
     End Sub
 
     Public Overrides Function ValidateForm() As Boolean
-        lblErrorMessage.Text = WizardUtilities.CheckNames(WizardUtilities.GridNames(dgvCostCenters, "CostCenterName"), "cost center")
+        Dim names As List(Of String) = WizardUtilities.GridNames(dgvCostCenters, "CostCenterName")
+        lblErrorMessage.Text = If(names.Count < 1, "* At least one cost center must be entered.", WizardUtilities.CheckNames(names, "cost center"))
         lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0
         Return lblErrorMessage.Text.Length = 0
     End Function

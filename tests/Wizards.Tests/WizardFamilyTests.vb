@@ -54,6 +54,17 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ConceptCostCenterPageRefusesNextWithNoCostCenter()
+        WizardDriver.Run(GetType(ConceptEnterCostCenters), New Hashtable From {{"ConceptRef", New DataObjects.Concept With {.Name = "No centers"}}},
+            Sub(w)
+                Dim nextButton = w.Wizard.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = "Next")
+                WizardDriver.MouseClick(nextButton, nextButton.ClientRectangle)
+                Assert.IsType(Of ConceptEnterCostCenters)(w.Page)
+                Assert.Equal("* At least one cost center must be entered.", w.Find(Of Label)("lblErrorMessage").Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ShiftTierWizardSavesTierAndShiftsRefusingAnEmptyDescription()
         Dim root = WizardDriver.Start("WizardsShiftTier")
         WizardDriver.NewConcept(root, "Shift concept")
