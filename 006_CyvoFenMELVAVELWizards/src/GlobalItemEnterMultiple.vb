@@ -499,7 +499,9 @@ Public Class GlobalItemEnterMultiple
             ' Cell 0 is GlobalItemId and cell 1 is the name, read by position. An empty id marks a
             ' row that was never stored, so it is removed without confirmation. A row is removed by
             ' deleting its row of the view, as .NET's grid does for a bound row; Mono's grid would take
-            ' off only its own row and keep the item.
+            ' off only its own row and keep the item. Mono's grid also opens the current cell for editing
+            ' as it is right-clicked; that edit is cancelled first, or its text went into the row moving up.
+            dgvGlobalItems.CancelEdit()
             If dgvGlobalItems.Rows(currentMouseOverRow).Cells(0).Value.ToString = "" Then
                 LeaveDeletedRow(CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Row)
                 CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()

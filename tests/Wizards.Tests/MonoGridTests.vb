@@ -217,6 +217,19 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemDescription = @p1", "Ribeye", "12oz ribeye steak"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemCurrentCellDeletedFromItsContextMenuLeavesTheRowMovingUpAsTyped()
+        RunGlobalItemList("MonoGlobalItemDeleteCurrent",
+            Sub(grid)
+                TypeRows(grid, "Ribeye", "12oz ribeye steak", "301", "Sirloin", "10oz sirloin", "302")
+                ClickCell(grid, 0, grid.Columns("GlobalItemName").Index)
+                DeleteFromContextMenu(grid, 0)
+                ClickCell(grid, 0, grid.Columns("GlobalItemDescription").Index)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 301 OR (GlobalItemName = @p0 AND GlobalItemNumber = 302)", "Sirloin"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
