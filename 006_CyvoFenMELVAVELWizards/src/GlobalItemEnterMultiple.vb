@@ -13,6 +13,7 @@ Public Class GlobalItemEnterMultiple
     Private m_MayProceedToNextPage As Boolean = True
     Private m_CurrentCellDefaultText As String = ""
     Private currentMouseOverRow As Integer
+    Private m_RightDownRow As Integer
     Private m_NewRowColumn As Integer = -1
     Private m_EndingRows As Boolean
 #End Region 'Private Member Variables
@@ -469,9 +470,9 @@ Public Class GlobalItemEnterMultiple
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim ccm As New ContextMenu
-            ' HitTest gives -1 for headers and for the area below the rows, so no menu opens
-            ' there.
-            currentMouseOverRow = dgvGlobalItems.HitTest(e.X, e.Y).RowIndex
+            ' The row is the one hit as the button went down (see MouseDown): -1 for headers and for
+            ' the area below the rows, so no menu opens there.
+            currentMouseOverRow = m_RightDownRow
             If currentMouseOverRow >= 0 Then
 
                 Dim mi As New MenuItem
@@ -647,8 +648,10 @@ Public Class GlobalItemEnterMultiple
     Private Sub dgvGlobalItems_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvGlobalItems.MouseDown
         ' A click into the new row from higher up passes through the last row first: coming
         ' straight from another row, Mono's grid loses the row it adds and its current cell.
-        ' Column 0 is the hidden GlobalItemId.
+        ' Column 0 is the hidden GlobalItemId. The row under a right button is kept for the context
+        ' menu before Mono's grid scrolls a half-visible row into view, which puts the next row there.
         Dim hit As DataGridView.HitTestInfo = dgvGlobalItems.HitTest(e.X, e.Y)
+        If e.Button = Windows.Forms.MouseButtons.Right Then m_RightDownRow = hit.RowIndex
         If hit.RowIndex > 0 AndAlso hit.RowIndex = dgvGlobalItems.NewRowIndex AndAlso dgvGlobalItems.CurrentCell IsNot Nothing AndAlso dgvGlobalItems.CurrentCell.RowIndex < hit.RowIndex - 1 Then
             dgvGlobalItems.CurrentCell = dgvGlobalItems.Rows(hit.RowIndex - 1).Cells(Math.Max(hit.ColumnIndex, 1))
         End If

@@ -230,6 +230,20 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber = 301 OR (GlobalItemName = @p0 AND GlobalItemNumber = 302)", "Sirloin"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemHalfVisibleBottomRowIsTheOneDeletedFromItsContextMenu()
+        Dim bottom As Integer
+        RunGlobalItemList("MonoGlobalItemDeleteBottom",
+            Sub(grid)
+                TypeRows(grid, Enumerable.Range(301, 11).SelectMany(Function(n) {"Item" & n, "Item " & n, CStr(n)}).ToArray())
+                WizardDriver.Key(grid, Keys.Control Or Keys.Home)
+                bottom = grid.DisplayedRowCount(True) - 1
+                DeleteFromContextMenu(grid, bottom)
+            End Sub)
+
+        Assert.Equal(Enumerable.Range(301, 11).Sum() - (301 + bottom), WizardDriver.Count("SELECT SUM(GlobalItemNumber) FROM [MELVAVEL.Globals.Items]"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         Dim root = WizardDriver.Start(database)
