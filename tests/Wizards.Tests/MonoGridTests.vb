@@ -319,4 +319,36 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Sites] WHERE SiteId = @p0 AND DiscountTierId = @p1", site.ID, tiers(1).ID))
     End Sub
 
+    <Fact>
+    Public Sub SourceTierPickedByMouseAfterAnEmptyCellIsLeftWithoutAPickMovesTheItemsPrices()
+        Dim root = WizardDriver.Start("ComboMoveItems")
+        Dim concept = WizardDriver.NewConcept(root, "Move concept")
+        Dim item = WizardDriver.PricedItem(concept, "Burger", 101)
+        Dim target = concept.CreatePriceTierGroup("Target")
+        target.Save(True)
+        Dim uptown = target.AppendPriceTier("Uptown")
+        target.Save(True)
+        concept.LoadPriceTierGroups(False)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"PriceTierGroupRef", concept.PriceTierGroups(target.ID)}}
+
+        WizardDriver.Run(GetType(PriceTierChangeItemPriceTierGroup), session,
+            Sub(w)
+                w.Find(Of ComboBox)("cmbMinorCategory").SelectedIndex = 0
+                w.Pick("dgvPriceTierGroupAssignments", "clmnSourcePriceTier", -1)
+                Assert.Equal(DBNull.Value, w.Find(Of DataGridView)("dgvPriceTierGroupAssignments").Rows(0).Cells(1).Value)
+                w.Pick("dgvPriceTierGroupAssignments", "clmnSourcePriceTier", 0)
+                Using confirm As New Timer With {.Interval = 50}
+                    AddHandler confirm.Tick, Sub()
+                                                 Dim yes = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Last().Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text = "Yes")
+                                                 If yes IsNot Nothing Then confirm.Stop() : WizardDriver.MouseClick(yes, yes.ClientRectangle)
+                                             End Sub
+                    confirm.Start()
+                    w.Click("cmdSaveChangesYes")
+                End Using
+                WizardDriver.WaitFor(Function() w.Wizard.DialogResult = DialogResult.OK)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] WHERE ItemId = @p0 AND PriceTierId = @p1 AND ItemPrice = 5.5", item.ID, uptown.ID))
+    End Sub
+
 End Class

@@ -17,9 +17,10 @@ Namespace Shell.Wizard
 
     ''' <summary>
     ''' A combo cell that shows the DisplayMember of the item whose ValueMember is the cell's value,
-    ''' commits the ValueMember of the item picked, and opens its list on a click on its arrow, as
-    ''' .NET's combo cell does. Mono's shows the value itself, parses the picked text with the
-    ''' value's converter, opens blank and only on a key.
+    ''' commits the ValueMember of the item picked (the null value when none is), and opens its list
+    ''' on a click on its arrow, as .NET's combo cell does. Mono's shows the value itself, parses the
+    ''' picked text, or an empty cell's empty text, with the value's converter, opens blank and only
+    ''' on a key.
     ''' </summary>
     Public Class WizardComboBoxCell
         Inherits DataGridViewComboBoxCell
@@ -41,6 +42,7 @@ Namespace Shell.Wizard
             For Each item As Object In Items
                 If Object.Equals(Convert.ToString(Member(item, DisplayMember)), formattedValue) Then Return Member(item, ValueMember)
             Next
+            If Object.Equals(cellStyle.NullValue, formattedValue) Then Return cellStyle.DataSourceNullValue
             Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
         End Function
 
