@@ -53,6 +53,10 @@ Namespace Shell.Wizard
             combo.SelectedIndex = combo.FindStringExact(Convert.ToString(initialFormattedValue))
         End Sub
 
+        ''' <summary>Not handed to the combo as Mono does: on a cell already in edit (EditOnEnter) it dropped the list at the click on the cell, so the click on the arrow closed it. The list drops on a click on the arrow alone.</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As DataGridViewCellMouseEventArgs)
+        End Sub
+
         Protected Overrides Sub OnMouseClick(ByVal e As DataGridViewCellMouseEventArgs)
             MyBase.OnMouseClick(e)
             If e.Button <> MouseButtons.Left OrElse Me.ReadOnly OrElse e.X < DataGridView.GetCellDisplayRectangle(ColumnIndex, e.RowIndex, False).Width - 18 Then Return
