@@ -78,6 +78,28 @@ Public Class MonoGridTests
     End Sub
 
     <Fact>
+    Public Sub DiscountLevelSelectedByItsRowHeaderAndDeletedWithTheDeleteKeyIsNotSaved()
+        Dim root = WizardDriver.Start("MonoDeleteKey")
+        Dim concept = WizardDriver.NewConcept(root, "Delete key concept")
+
+        WizardDriver.Run(GetType(DiscountTierEnterDiscountLevels), New Hashtable From {{"ConceptRef", concept}, {"DiscountTierRef", concept.CreateDiscountTier("Staff", True)}},
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvDiscountType")
+                For Each name In {"Employee", "Manager"}
+                    ClickCell(grid, grid.NewRowIndex, 1)
+                    TypeInCell(grid, name, Keys.Enter)
+                Next
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(-1, 0, False))
+                WizardDriver.Key(grid, Keys.Delete)
+                w.Next()
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal({0, 1}, {"Employee", "Manager"}.Select(Function(name) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.DiscountTiers.DiscountLevels] l INNER JOIN [MELVAVEL.DiscountTiers] t ON t.DiscountTierId = l.DiscountTierId WHERE t.DiscountTierName = @p0 AND l.DiscountLevelName = @p1", "Staff", name)))
+    End Sub
+
+    <Fact>
     Public Sub GlobalItemRowsTypedWithEnterAreSavedOnceADuplicateNumberIsCorrected()
         RunGlobalItemList("MonoGlobalItem",
             Sub(grid)
@@ -242,6 +264,30 @@ Public Class MonoGridTests
             End Sub)
 
         Assert.Equal(Enumerable.Range(301, 11).Sum() - (301 + bottom), WizardDriver.Count("SELECT SUM(GlobalItemNumber) FROM [MELVAVEL.Globals.Items]"))
+    End Sub
+
+    <Fact>
+    Public Sub GlobalItemRowsDeletedWithTheDeleteKeyKeepAStoredItemAndDropATypedOne()
+        Dim root = WizardDriver.Start("MonoGlobalItemDeleteKey")
+        Dim concept = WizardDriver.NewConcept(root, "Global concept")
+        concept.InventoryBreakpoint = 1000
+        Dim burger As New GlobalItem With {.Name = "Burger", .Description = "Burger", .Number = 100}
+        burger.Save(True)
+
+        WizardDriver.Run(GetType(ItemSelectAction), New Hashtable From {{"ConceptRef", concept}},
+            Sub(w)
+                w.Click("cmdManageGlobalItemList")
+                Dim grid = w.Find(Of DataGridView)("dgvGlobalItems")
+                TypeRows(grid, "Fries", "French fries", "301")
+                For Each row In {0, 1}
+                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(-1, row, False))
+                    WizardDriver.Key(grid, Keys.Delete)
+                Next
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal({1, 0}, {"Burger", "Fries"}.Select(Function(name) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0", name)))
     End Sub
 
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>

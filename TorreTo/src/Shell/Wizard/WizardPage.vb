@@ -136,6 +136,33 @@ Namespace Shell.Wizard
             Next
         End Sub
 
+        ''' <summary>
+        ''' Mono's DataGridView takes the selected rows off on the Delete key without raising
+        ''' UserDeletingRow and UserDeletedRow, in which the pages keep their objects in step. The
+        ''' page takes the key before its grid does and deletes the rows as .NET's grid does: each
+        ''' selected row gets UserDeletingRow, which may cancel it, is removed, and gets UserDeletedRow.
+        ''' The current cell is put on the row first, where .NET's grid puts it on a click on the row's
+        ''' header (Mono's leaves it, and a bound row deleted above a row being added lost it).
+        ''' </summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            Dim grid As DataGridView = TryCast(FromHandle(msg.HWnd), DataGridView)
+            If (keyData And Keys.KeyCode) <> Keys.Delete OrElse grid Is Nothing OrElse Not grid.AllowUserToDeleteRows OrElse grid.SelectedRows.Count = 0 Then Return MyBase.ProcessCmdKey(msg, keyData)
+            For Each row As DataGridViewRow In grid.SelectedRows.Cast(Of DataGridViewRow)().ToArray()
+                If row.IsNewRow Then Continue For
+                If grid.CurrentCell IsNot Nothing Then grid.CurrentCell = row.Cells(grid.CurrentCell.ColumnIndex)
+                Dim deleting As New DataGridViewRowCancelEventArgs(row)
+                RaiseGridEvent(grid, "OnUserDeletingRow", deleting)
+                If deleting.Cancel Then Continue For
+                If grid.DataSource Is Nothing Then grid.Rows.Remove(row) Else grid.BindingContext(grid.DataSource, grid.DataMember).RemoveAt(row.Index)
+                RaiseGridEvent(grid, "OnUserDeletedRow", New DataGridViewRowEventArgs(row))
+            Next
+            Return True
+        End Function
+
+        Private Shared Sub RaiseGridEvent(ByVal grid As DataGridView, ByVal method As String, ByVal e As EventArgs)
+            GetType(DataGridView).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {e})
+        End Sub
+
         Friend Sub RaiseEnter()
             RaiseEvent WizardPageEnter(Me, New PageEventArgs())
         End Sub
