@@ -338,26 +338,18 @@ Public Class MonoGridTests
 
     <Fact>
     Public Sub DiscountTierPickedInASiteCellByMouseIsSavedAndAnEditWithoutAPickKeepsTheTier()
-        Dim root = WizardDriver.Start("ComboDiscountTier")
-        Dim concept = WizardDriver.NewConcept(root, "Combo concept")
-        Dim tiers = {"Staff", "Managers"}.Select(Function(name) concept.CreateDiscountTier(name, True)).ToArray()
-        For Each tier As DiscountTier In tiers
-            tier.Save(True)
-        Next
-        Dim site = WizardDriver.NewSite(concept)
-        site.DiscountTierID = tiers(0).ID
-        site.Save(True)
+        Dim concept As Concept = Nothing, site As Site = Nothing
+        Dim tiers = TwoTiersAndASite("ComboDiscountTier", Function(c, name) c.CreateDiscountTier(name, True), Sub(s, t) s.DiscountTierID = t.ID, concept, site)
         concept.LoadDiscountTiers(False)
         Dim session As New Hashtable From {{"ConceptRef", concept}, {"DiscountTierRef", concept.DiscountTiers(tiers(0).ID)}, {"ViewSubscriptionPage", True}}
 
         WizardDriver.Run(GetType(DiscountTierSiteSubscription), session,
             Sub(w)
                 Dim grid = w.Find(Of DataGridView)("dgvSites")
-                Assert.Equal("Staff", grid.Rows(0).Cells("cboDiscountTier").FormattedValue)
+                Assert.Equal("First", grid.Rows(0).Cells("cboDiscountTier").FormattedValue)
                 w.Pick("dgvSites", "cboDiscountTier", -1)
                 Assert.Equal(tiers(0).ID, grid.Rows(0).Cells("cboDiscountTier").Value)
-                w.Pick("dgvSites", "cboDiscountTier", CType(grid.Columns("cboDiscountTier"), DataGridViewComboBoxColumn).Items.Cast(Of DiscountTier)().ToList().FindIndex(Function(t) t.Name = "Managers"))
-                Assert.Equal(tiers(1).ID, grid.Rows(0).Cells("cboDiscountTier").Value)
+                w.Pick("dgvSites", "cboDiscountTier", EntryIndex(grid, "cboDiscountTier", "Second"))
                 w.Next()
                 w.Click("cmdSaveChangesYes")
             End Sub)
@@ -396,5 +388,38 @@ Public Class MonoGridTests
 
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items.Prices] WHERE ItemId = @p0 AND PriceTierId = @p1 AND ItemPrice = 5.5", item.ID, uptown.ID))
     End Sub
+
+    <Fact>
+    Public Sub TaxRateTierPickedByMouseInASiteCellThatEditsOnEnterIsTaken()
+        Dim concept As Concept = Nothing, site As Site = Nothing
+        Dim tiers = TwoTiersAndASite("ComboTaxRateTier", Function(c, name) c.CreateTaxRateTier(name, True), Sub(s, t) s.TaxRateTierID = t.ID, concept, site)
+        concept.LoadTaxRateTiers(False)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", True}}
+
+        WizardDriver.Run(GetType(TaxRateTierSiteSubscription), session,
+            Sub(w) w.Pick("dgvSites", "cboTaxRateTier", EntryIndex(w.Find(Of DataGridView)("dgvSites"), "cboTaxRateTier", "Second")))
+
+        Assert.Equal(tiers(1).ID, concept.Sites(site.ID).TaxRateTierID)
+    End Sub
+
+    ''' <summary>A new concept with two saved tiers, First and Second, made by create, and a saved site that subscribe puts on the first; the concept's sites are read again.</summary>
+    Private Shared Function TwoTiersAndASite(Of TTier)(ByVal database As String, ByVal create As Func(Of Concept, String, TTier), ByVal subscribe As Action(Of Site, TTier), ByRef concept As Concept, ByRef site As Site) As TTier()
+        Dim owner = WizardDriver.NewConcept(WizardDriver.Start(database), "Combo concept")
+        Dim tiers = {"First", "Second"}.Select(Function(name) create(owner, name)).ToArray()
+        For Each tier As Object In tiers
+            tier.Save(True)
+        Next
+        site = WizardDriver.NewSite(owner)
+        subscribe(site, tiers(0))
+        site.Save(True)
+        owner.LoadSites(False)
+        concept = owner
+        Return tiers
+    End Function
+
+    ''' <summary>The index of the entry named in a grid's combo column.</summary>
+    Private Shared Function EntryIndex(ByVal grid As DataGridView, ByVal column As String, ByVal name As String) As Integer
+        Return CType(grid.Columns(column), DataGridViewComboBoxColumn).Items.Cast(Of Object)().ToList().FindIndex(Function(entry) entry.Name = name)
+    End Function
 
 End Class

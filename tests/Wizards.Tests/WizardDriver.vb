@@ -175,11 +175,12 @@ Public Class WizardDriver
         target.EndEdit()
     End Sub
 
-    ''' <summary>Picks an entry in a grid's combo cell as a user does under Mono: the cell is clicked, then its arrow, the entry is picked in the list that opens (none for -1), and a click on another cell of the row ends the edit.</summary>
+    ''' <summary>Picks an entry in a grid's combo cell as a user does under Mono: the cell is clicked (its list stays shut, also where the click begins the edit), then its arrow, the entry is picked in the list that opens (none for -1), and a click on another cell of the row ends the edit.</summary>
     Public Sub Pick(ByVal grid As String, ByVal column As String, ByVal index As Integer, Optional ByVal row As Integer = 0)
         Dim target As DataGridView = Find(Of DataGridView)(grid)
         Dim area As Drawing.Rectangle = target.GetCellDisplayRectangle(target.Columns(column).Index, row, False)
         MouseClick(target, area)
+        If target.EditingControl IsNot Nothing Then Assert.False(CType(target.EditingControl, ComboBox).DroppedDown)
         MouseClick(target, New Drawing.Rectangle(area.Right - 10, area.Y, 4, area.Height))
         Dim combo As ComboBox = CType(target.EditingControl, ComboBox)
         Assert.True(combo.DroppedDown)
