@@ -39,7 +39,7 @@ Partial Class ButtonChooseModifierType
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SiteDescription = New System.Windows.Forms.DataGridViewTextBoxColumn()

@@ -27,7 +27,7 @@ Partial Class CouponChooseCouponReportingDiscount
         Me.pnlDiscountTiers = New System.Windows.Forms.FlowLayoutPanel
         Me.Label1 = New System.Windows.Forms.Label
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn
         Me.SuspendLayout()
         '
         'lblErrorMessage

@@ -33,7 +33,7 @@ Partial Class PriceTierChangeItemPriceTierGroup
         Me.clmnNewPriceTier = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.clmnSourcePriceTier = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.pgUpdatingItems = New System.Windows.Forms.ProgressBar()
         Me.bwMakeChanges = New System.ComponentModel.BackgroundWorker()
         CType(Me.dgvPriceTierGroupAssignments, System.ComponentModel.ISupportInitialize).BeginInit()

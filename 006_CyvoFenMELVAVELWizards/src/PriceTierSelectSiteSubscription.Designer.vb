@@ -33,7 +33,7 @@ Partial Class PriceTierSelectSiteSubscription
         Me.cboPriceTiers = New System.Windows.Forms.ComboBox()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SiteNumber = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.SiteName = New System.Windows.Forms.DataGridViewTextBoxColumn()

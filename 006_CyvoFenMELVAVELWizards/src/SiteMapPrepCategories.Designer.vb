@@ -31,7 +31,7 @@ Partial Class SiteMapPrepCategories
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PrepCategoryId = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.PrepCategoryNumber = New System.Windows.Forms.DataGridViewTextBoxColumn()

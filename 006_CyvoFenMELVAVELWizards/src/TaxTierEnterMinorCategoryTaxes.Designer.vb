@@ -28,7 +28,7 @@ Partial Class TaxTierEnterMinorCategoryTaxes
         Me.lblDescription = New System.Windows.Forms.Label()
         Me.lblNote = New System.Windows.Forms.Label()
         Me.cmbMajorCategory = New System.Windows.Forms.ComboBox()
-        Me.cboSalesButtonType = New TorreTo.Shell.Wizard.WizardComboBoxColumn()
+        Me.cboSalesButtonType = New System.Windows.Forms.DataGridViewComboBoxColumn()
         CType(Me.dgvTaxMinor, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '

@@ -28,7 +28,7 @@ Partial Class ViewSitePrepCategoryMapping
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.DataGridViewComboBoxColumn1 = New TorreTo.Shell.Wizard.WizardComboBoxColumn
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn
         Me.PrepCategoryNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.PrepCategoryName = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SitePrepCategoryNumber = New System.Windows.Forms.DataGridViewTextBoxColumn
