@@ -268,23 +268,17 @@ Public Class MonoGridTests
 
     <Fact>
     Public Sub GlobalItemRowsDeletedWithTheDeleteKeyKeepAStoredItemAndDropATypedOne()
-        Dim root = WizardDriver.Start("MonoGlobalItemDeleteKey")
-        Dim concept = WizardDriver.NewConcept(root, "Global concept")
-        concept.InventoryBreakpoint = 1000
+        Dim concept = GlobalItemConcept("MonoGlobalItemDeleteKey")
         Dim burger As New GlobalItem With {.Name = "Burger", .Description = "Burger", .Number = 100}
         burger.Save(True)
 
-        WizardDriver.Run(GetType(ItemSelectAction), New Hashtable From {{"ConceptRef", concept}},
-            Sub(w)
-                w.Click("cmdManageGlobalItemList")
-                Dim grid = w.Find(Of DataGridView)("dgvGlobalItems")
+        RunGlobalItemList(concept,
+            Sub(grid)
                 TypeRows(grid, "Fries", "French fries", "301")
                 For Each row In {0, 1}
                     WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(-1, row, False))
                     WizardDriver.Key(grid, Keys.Delete)
                 Next
-                w.Next()
-                w.Click("cmdSave")
             End Sub)
 
         Assert.Equal({1, 0}, {"Burger", "Fries"}.Select(Function(name) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0", name)))
@@ -292,9 +286,18 @@ Public Class MonoGridTests
 
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
-        Dim root = WizardDriver.Start(database)
-        Dim concept = WizardDriver.NewConcept(root, "Global concept")
+        RunGlobalItemList(GlobalItemConcept(database), visits)
+    End Sub
+
+    ''' <summary>A new concept, in a new database, whose global item numbers may go up to 1000.</summary>
+    Private Shared Function GlobalItemConcept(ByVal database As String) As Concept
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start(database), "Global concept")
         concept.InventoryBreakpoint = 1000
+        Return concept
+    End Function
+
+    ''' <summary>Opens the concept's global item list from the item wizard once for each visit, as the overload above does.</summary>
+    Private Shared Sub RunGlobalItemList(ByVal concept As Concept, ByVal ParamArray visits() As Action(Of DataGridView))
         For Each steps In visits
             WizardDriver.Run(GetType(ItemSelectAction), New Hashtable From {{"ConceptRef", concept}},
                 Sub(w)
