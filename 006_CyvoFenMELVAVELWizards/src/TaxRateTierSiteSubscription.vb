@@ -105,6 +105,7 @@ Public Class TaxRateTierSiteSubscription
             ' row lookup or the Guid conversion ends the handler, leaving that site unchanged.
             site = Me.Concept.Sites.Item(dgvSites.Rows.Item(e.RowIndex).Cells.Item("SiteID").Value)
             site.TaxRateTierID = CType(dgvSites.Rows.Item(e.RowIndex).Cells.Item(e.ColumnIndex).Value, Guid)
+            Me.Frame.GetSession(Of Hashtable)("htSites")(site.SiteNumber) = site
         Catch
             Exit Sub
         End Try

@@ -393,16 +393,20 @@ Public Class MonoGridTests
     End Sub
 
     <Fact>
-    Public Sub TaxRateTierPickedByMouseInASiteCellThatEditsOnEnterIsTaken()
+    Public Sub TaxRateTierPickedByMouseInASiteCellThatEditsOnEnterIsSavedAsTheTierIsTurnedOff()
         Dim concept As Concept = Nothing, site As Site = Nothing
         Dim tiers = TwoTiersAndASite("ComboTaxRateTier", Function(c, name) c.CreateTaxRateTier(name, True), Sub(s, t) s.TaxRateTierID = t.ID, concept, site)
         concept.LoadTaxRateTiers(False)
-        Dim session As New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", True}}
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", False}}
 
         WizardDriver.Run(GetType(TaxRateTierSiteSubscription), session,
-            Sub(w) w.Pick("dgvSites", "cboTaxRateTier", EntryIndex(w.Find(Of DataGridView)("dgvSites"), "cboTaxRateTier", "Second")))
+            Sub(w)
+                w.Pick("dgvSites", "cboTaxRateTier", EntryIndex(w.Find(Of DataGridView)("dgvSites"), "cboTaxRateTier", "Second"))
+                w.Next()
+                w.Click("cmdTurnTaxRateTierOnOff")
+            End Sub)
 
-        Assert.Equal(tiers(1).ID, concept.Sites(site.ID).TaxRateTierID)
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Sites] WHERE SiteId = @p0 AND TaxRateTierId = @p1", site.ID, tiers(1).ID))
     End Sub
 
     ''' <summary>A new concept with two saved tiers, First and Second, made by create, and a saved site that subscribe puts on the first; the concept's sites are read again.</summary>
