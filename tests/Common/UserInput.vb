@@ -6,11 +6,12 @@ Public Class UserInput
         System.Windows.Forms.Application.DoEvents()
         Dim lParam As New IntPtr(((area.Y + area.Height \ 2) << 16) Or (area.X + area.Width \ 2))
         Dim down As Integer = If(right, &H204, &H201)
-        For Each message As Integer In {down, down + 1}
-            GetType(System.Windows.Forms.Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target,
-                New Object() {System.Windows.Forms.Message.Create(target.Handle, message, New IntPtr(If(message = down, If(right, 2, 1), 0)), lParam)})
-            System.Windows.Forms.Application.DoEvents()
-        Next
+        Dim send = Sub(message As Integer, buttons As Integer) GetType(System.Windows.Forms.Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target,
+            New Object() {System.Windows.Forms.Message.Create(target.Handle, message, New IntPtr(buttons), lParam)})
+        ' The up message waits in the queue while the down message is handled, as a user's click comes.
+        target.BeginInvoke(New System.Windows.Forms.MethodInvoker(Sub() send(down + 1, 0)))
+        send(down, If(right, 2, 1))
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
     ''' <summary>Presses a key on a control as the message loop hands it over: to its pre-processing first, else to the control.</summary>
