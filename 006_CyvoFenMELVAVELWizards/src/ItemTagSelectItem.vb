@@ -305,7 +305,8 @@ Public Class ItemTagSelectItem
         End If
 
         dgvSearchResults.ResumeLayout()
-        System.Windows.Forms.Application.DoEvents()
+        ' No DoEvents here: Mono's grid raises this as it commits a box on the press of the next click,
+        ' and the release handled here ticked the next box outside an edit, so its tick was never saved.
     End Sub
 
 #End Region

@@ -225,11 +225,11 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
-    Public Sub ItemTagAssignmentSavesTheTickedItem()
+    Public Sub ItemTagAssignmentSavesTheBoxesTickedAndUntickedByMouse()
         Dim root = WizardDriver.Start("WizardsItemTagItems")
         Dim concept = WizardDriver.NewConcept(root, "Tag items concept")
         SaveTiers(concept)
-        Dim burger = SaveItem(concept, "Burger")
+        Dim items = {SaveItem(concept, "Burger", 100), SaveItem(concept, "Fries", 101)}
         Dim diet = concept.CreateItemTagType("Diet", 1)
         diet.ItemTags.Add(diet.CreateItemTag("Vegan", 1))
         concept.ItemTagTypes.Add(diet)
@@ -239,12 +239,15 @@ Public Class MoreFamilyTests
             Sub(w)
                 Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
                 WizardDriver.WaitFor(Function() w.Find(Of ComboBox)("cmbItemTag").SelectedItem IsNot Nothing)
-                grid.Rows(0).Cells("ItemTag").Value = True
+                For Each row As Integer In {0, 1, 0}
+                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, row, False))
+                Next
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemName").Index, 1, False))
                 w.Next()
                 w.Click("cmdSave")
             End Sub)
 
-        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", burger.ID, diet.ItemTags(0).ID))
+        Assert.Equal({0, 1}, items.Select(Function(item) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", item.ID, diet.ItemTags(0).ID)))
     End Sub
 
     <Fact>
