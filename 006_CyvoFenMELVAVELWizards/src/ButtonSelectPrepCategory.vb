@@ -543,7 +543,7 @@ Public Class ButtonSelectPrepCategory
         If Concept.PrepSequences.Count > 0 Then
             If Button IsNot Nothing Then 'valid tests a button
                 Select Case Button.ButtonType
-                    Case Button.ButtonTypes.CouponActivation
+                    Case Button.ButtonTypes.Coupon
                         Me.NextPage = GetType(ButtonModifierSelectAction)
                     Case Button.ButtonTypes.PrintFunction
                         If ButtonProperties.FunctionType = ButtonProperties.FunctionTypes.SetProjectButton Then
@@ -579,7 +579,7 @@ Public Class ButtonSelectPrepCategory
                 Select Case TheButton.ButtonType
                     Case Button.ButtonTypes.Menu, Button.ButtonTypes.Group
                         Me.NextPage = GetType(ButtonModifierSelectAction)
-                    Case Button.ButtonTypes.CouponActivation
+                    Case Button.ButtonTypes.Coupon
                         Me.NextPage = GetType(CouponSaveExit)
                     Case Button.ButtonTypes.Modifier, Button.ButtonTypes.PrintFunction
                         Me.NextPage = GetType(ButtonSelectProject)

@@ -393,6 +393,34 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub CompInAConceptWithPrepCategoriesPassesThemAndIsSavedWithOrWithoutPrepSequences()
+        Dim root = WizardDriver.Start("WizardsCompPrep")
+        Dim concept = WizardDriver.NewConcept(root, "Comp prep concept")
+        concept.PrepCategories.Add(concept.CreatePrepCategory("Fryer", 1))
+        For Each name In {"Deli deal", "Soup deal"}
+            If name = "Soup deal" Then concept.PrepSequences.Add(concept.CreatePrepSequence("First", 1))
+            concept.Save(True)
+            WizardDriver.PricedItem(concept, name, 900 + concept.PrepSequences.Count)
+            Dim pages As New List(Of Type)
+            WizardDriver.Run(New CouponWizardCommand("LaunchCouponWizard", root),
+                Sub(w)
+                    Array.ForEach({"cmdAddCoupon", "cmdCreateNewCoupon", "cmdDiscounts", "cmdOpenDollarMaxAmount"}, AddressOf w.Click)
+                    w.DoubleClick("dgvSearchResults", w.Find(Of DataGridView)("dgvSearchResults").Rows.Cast(Of DataGridViewRow).First(Function(r) CBool(r.Cells("CanEdit").Value)).Index)
+                    Do Until pages.Count = 12 OrElse TypeOf w.Page Is CouponSaveExit OrElse TypeOf w.Page Is ButtonSaveExit
+                        pages.Add(w.Page.GetType())
+                        If TypeOf w.Page Is CouponEnterAmount Then w.Type("txtReductionAmount", "5")
+                        w.Next()
+                    Loop
+                    Assert.Contains(GetType(ButtonSelectPrepCategory), pages)
+                    Assert.IsType(Of CouponSaveExit)(w.Page)
+                    w.Click("cmdSave")
+                End Sub)
+        Next
+
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Coupons] c INNER JOIN [MELVAVEL.Buttons] b ON b.ButtonId = c.ButtonId INNER JOIN [MELVAVEL.Items.Prices] p ON p.ItemId = b.ItemId WHERE c.CouponType = @p0 AND p.ItemPrice = 5", CInt(Cyvofen.MELVAVEL.DataObjects.Coupon.CouponTypes.OpenDollarToMaxAmount)))
+    End Sub
+
+    <Fact>
     Public Sub CouponQualifierGroupsFollowTheMinimumPurchase()
         Dim root = WizardDriver.Start("WizardsCouponGroups")
         Dim concept = WizardDriver.NewConcept(root, "Coupon concept")
