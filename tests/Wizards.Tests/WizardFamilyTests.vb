@@ -57,8 +57,7 @@ Public Class WizardFamilyTests
     Public Sub ConceptCostCenterPageRefusesNextWithNoCostCenter()
         WizardDriver.Run(GetType(ConceptEnterCostCenters), New Hashtable From {{"ConceptRef", New DataObjects.Concept With {.Name = "No centers"}}},
             Sub(w)
-                Dim nextButton = w.Wizard.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = "Next")
-                WizardDriver.MouseClick(nextButton, nextButton.ClientRectangle)
+                WizardDriver.MouseNext(w.Wizard)
                 Assert.IsType(Of ConceptEnterCostCenters)(w.Page)
                 Assert.Equal("* At least one cost center must be entered.", w.Find(Of Label)("lblErrorMessage").Text)
             End Sub)

@@ -16,8 +16,7 @@ Public Class WizardFocusAndKeyTests
                 levels.CurrentCell = levels.Rows(levels.NewRowIndex).Cells(1)
                 levels.BeginEdit(True)
                 levels.EditingControl.Text = "Happy hour"
-                Dim nextButton = w.Wizard.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = "Next")
-                WizardDriver.MouseClick(nextButton, nextButton.ClientRectangle)
+                WizardDriver.MouseNext(w.Wizard)
                 Dim costCenters = w.Find(Of DataGridView)("dgvCostCenters")
                 WizardDriver.MouseClick(costCenters, costCenters.GetCellDisplayRectangle(1, 0, False))
                 Assert.True(costCenters.Focused)
