@@ -156,6 +156,47 @@ Public Class DataGridViewCheckBoxHeaderCell
     End Sub
 
 
+    ''' <summary>
+    ''' Paints the header with its box where CheckBoxAlignment puts it, centred in height, and keeps
+    ''' the box's place and size for OnMouseClick. Beside a box on the left, the text and sort glyph
+    ''' start right of the box.
+    ''' </summary>
+    Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal dataGridViewElementState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+        m_CellLocation = cellBounds.Location
+        m_CheckBoxSize = CheckBoxRenderer.GetGlyphSize(graphics, Me.CheckBoxState)
+        Select Case m_CheckBoxAlignment
+            Case HorizontalAlignment.Left
+                m_CheckBoxLocation.X = cellBounds.X + 3
+            Case HorizontalAlignment.Center
+                m_CheckBoxLocation.X = cellBounds.X + (cellBounds.Width - m_CheckBoxSize.Width) \ 2
+            Case Else
+                m_CheckBoxLocation.X = cellBounds.Right - m_CheckBoxSize.Width - 3
+        End Select
+        m_CheckBoxLocation.Y = cellBounds.Y + (cellBounds.Height - m_CheckBoxSize.Height) \ 2
+
+        MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, dataGridViewElementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+        If m_CheckBoxAlignment = HorizontalAlignment.Left Then cellBounds = Rectangle.FromLTRB(m_CheckBoxLocation.X + m_CheckBoxSize.Width, cellBounds.Y, cellBounds.Right, cellBounds.Bottom)
+        MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, dataGridViewElementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And DataGridViewPaintParts.ContentForeground)
+        CheckBoxRenderer.DrawCheckBox(graphics, m_CheckBoxLocation, Me.CheckBoxState)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid hands a click on a column header to its ColumnHeaderMouseClick only, never to the
+    ''' header cell, so the cell takes its column's header clicks from there. Nor does it repaint a
+    ''' header whose cell is replaced, so the grid is repainted here, which places the new box.
+    ''' </summary>
+    Protected Overrides Sub OnDataGridViewChanged()
+        MyBase.OnDataGridViewChanged()
+        If Me.DataGridView IsNot Nothing Then
+            AddHandler Me.DataGridView.ColumnHeaderMouseClick, AddressOf DataGridView_ColumnHeaderMouseClick
+            Me.DataGridView.Invalidate()
+        End If
+    End Sub
+
+    Private Sub DataGridView_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+        If DirectCast(sender, DataGridView).Columns(e.ColumnIndex).HeaderCell Is Me Then Me.OnMouseClick(e)
+    End Sub
+
     Protected Overrides Sub OnMouseClick(ByVal e As DataGridViewCellMouseEventArgs)
 
         ' e.X and e.Y are relative to the cell. Adding the cell location puts the click in the
