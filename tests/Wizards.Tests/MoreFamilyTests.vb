@@ -251,6 +251,30 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ItemTagAssignmentSavesEveryItemTickedByTheHeaderBox()
+        Dim root = WizardDriver.Start("WizardsItemTagAll")
+        Dim concept = WizardDriver.NewConcept(root, "Tag all concept")
+        SaveTiers(concept)
+        Dim items = {SaveItem(concept, "Burger", 100), SaveItem(concept, "Fries", 101)}
+        Dim diet = concept.CreateItemTagType("Diet", 1)
+        diet.ItemTags.Add(diet.CreateItemTag("Vegan", 1))
+        concept.ItemTagTypes.Add(diet)
+        concept.SaveItemTagTypes()
+
+        WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagItemsWizardModify", root),
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                WizardDriver.WaitFor(Function() w.Find(Of ComboBox)("cmbItemTag").SelectedItem IsNot Nothing)
+                Dim header = grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, -1, False)
+                WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
+                WizardDriver.MouseNext(w.Wizard)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal({1, 1}, items.Select(Function(item) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", item.ID, diet.ItemTags(0).ID)))
+    End Sub
+
+    <Fact>
     Public Sub MultipleRecordChangeSavesPrepMinutesOnEachItemRefusingText()
         Dim root = WizardDriver.Start("WizardsMultiRecord")
         Dim concept = WizardDriver.NewConcept(root, "Multi record concept")
