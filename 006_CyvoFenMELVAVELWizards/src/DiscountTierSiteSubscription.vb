@@ -105,9 +105,11 @@ Public Class DiscountTierSiteSubscription
         ' Cleared first so re-entering the page does not duplicate rows.
         dgvSites.Rows.Clear()
 
+        RemoveHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged ' Mono's grid raises it for the values Rows.Add fills in; .NET's does not
         For Each Site As Site In DiscountTier.Sites
             dgvSites.Rows.Add(New Object() {Site.SiteNumber, Site.Name, Site.DiscountTierID})
         Next
+        AddHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged
         SetNextPage()
     End Sub
 

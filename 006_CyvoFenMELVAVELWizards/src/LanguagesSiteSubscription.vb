@@ -74,9 +74,11 @@ Public Class LanguagesSiteSubscription
         ' Rows are rebuilt on every page enter, so re-entering the page does not duplicate sites.
         dgvSites.Rows.Clear()
 
+        RemoveHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged ' Mono's grid raises it for the values Rows.Add fills in; .NET's does not
         For Each s As Site In Language.Sites
             dgvSites.Rows.Add(New Object() {s.SiteNumber, s.Name, s.Language.ID})
         Next
+        AddHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged
 
         SetNextPage()
     End Sub

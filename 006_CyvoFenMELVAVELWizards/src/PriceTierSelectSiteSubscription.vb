@@ -296,6 +296,7 @@ Public Class PriceTierSelectSiteSubscription
     ''' </summary>
     Private Sub LoadDataGrid()
         Me.dgvSites.Rows.Clear()
+        RemoveHandler Me.dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged ' Mono's grid raises it for the values Rows.Add fills in; .NET's does not
         For Each site As Cyvofen.MELVAVEL.DataObjects.Site In Me.Concept.Sites
             ' Sites on a disabled tier get no row. Sites with no tier in this group get a row with
             ' an empty tier cell.
@@ -309,6 +310,7 @@ Public Class PriceTierSelectSiteSubscription
                 Me.dgvSites.Rows.Add(site.SiteNumber, site.Name, String.Empty, GetSiteGroupIds(site))
             End If
         Next
+        AddHandler Me.dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged
         ' Rows are sorted by name after filling, so row order does not follow Concept.Sites.
         Me.dgvSites.Sort(
       Me.dgvSites.Columns("SiteName"), System.ComponentModel.ListSortDirection.Ascending)

@@ -54,11 +54,13 @@ Public Class ShiftTierSelectSiteSubscription
 
         'Loads the sites from the shift tier into the data grid. 
         dgvSites.Rows.Clear()
+        RemoveHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged ' Mono's grid raises it for the values Rows.Add fills in; .NET's does not
         For Each tierSite As Site In ShiftTier.Sites
             ' The third cell holds ShiftTierID, which the combo column matches against its
             ' ValueMember "Id".
             dgvSites.Rows.Add(New Object() {tierSite.SiteNumber, tierSite.Name, tierSite.ShiftTierID})
         Next
+        AddHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged
 
         ' ViewSubscriptionPage can change between visits, so the next page is chosen again on
         ' every enter.

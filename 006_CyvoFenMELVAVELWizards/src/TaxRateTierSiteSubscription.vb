@@ -78,11 +78,13 @@ Public Class TaxRateTierSiteSubscription
         dgvSites.Rows.Clear()
 
 
+        RemoveHandler Me.dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged ' Mono's grid raises it for the values Rows.Add fills in; .NET's does not
         ' Only active sites whose TaxRateTierID equals the current tier's ID are listed; the tier
         ' ID fills the combo column.
         For Each site In Me.Concept.Sites.GetActive.Where(Function(x) x.TaxRateTierID.Equals(Me.TaxRateTier.ID)).ToList
             Me.dgvSites.Rows.Add(site.ID, site.SiteNumber, site.Name, site.TaxRateTierID)
         Next
+        AddHandler Me.dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged
 
 
         ' EditOnEnter opens the combo for editing without an extra click.

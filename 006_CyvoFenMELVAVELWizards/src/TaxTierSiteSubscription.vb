@@ -68,10 +68,12 @@ Public Class TaxTierSiteSubscription
         End With
 
         dgvSites.Rows.Clear()
+        RemoveHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged ' Mono's grid raises it for the values Rows.Add fills in; .NET's does not
         For Each oSite As Site In TaxTier.Sites
             ' The values follow the designer column order: number, name, tier.
             dgvSites.Rows.Add(oSite.SiteNumber, oSite.Name, oSite.TaxTierID)
         Next
+        AddHandler dgvSites.CellValueChanged, AddressOf dgvSites_CellValueChanged
 
         dgvSites.Columns.Item("SiteName").DefaultCellStyle.BackColor = Color.Gainsboro
 
