@@ -162,8 +162,8 @@ Public Class TaxRateTierSiteSubscription
 
         ' Only the turn-off flow is checked; in view mode the page is always valid.
         If Not Me.ViewSubscriptionPage Then
-            'there are no sites subscribed to the tax rate tier
-            If Me.TaxRateTier.Sites.Count <= 0 Then
+            'a site of the tax rate tier has not been moved to another tier
+            If Me.TaxRateTier.Sites.GetActive.Any(Function(x) Not Me.Frame.GetSession(Of Hashtable)("htSites").ContainsKey(x.SiteNumber)) Then
                 errMsg.AppendLine("* You must reassign all subscribers to another tax rate tier")
                 bIsValid = False
             End If

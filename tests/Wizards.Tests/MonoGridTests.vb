@@ -408,6 +408,21 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Sites] WHERE SiteId = @p0 AND TaxRateTierId = @p1", site.ID, tiers(1).ID))
     End Sub
 
+    <Fact>
+    Public Sub NextIsRefusedWhileASiteIsLeftOnTheTaxRateTierBeingTurnedOff()
+        Dim concept As Concept = Nothing, site As Site = Nothing
+        Dim tiers = TwoTiersAndASite("LeftTaxRateTier", Function(c, name) c.CreateTaxRateTier(name, True), Sub(s, t) s.TaxRateTierID = t.ID, concept, site)
+        concept.LoadTaxRateTiers(False)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", False}}
+
+        WizardDriver.Run(GetType(TaxRateTierSiteSubscription), session,
+            Sub(w)
+                WizardDriver.MouseNext(w.Wizard)
+                Assert.IsType(Of TaxRateTierSiteSubscription)(w.Page)
+                Assert.Equal("* You must reassign all subscribers to another tax rate tier", w.Find(Of Label)("lblErrorMessage").Text.Trim())
+            End Sub)
+    End Sub
+
     ''' <summary>A new concept with two saved tiers, First and Second, made by create, and a saved site that subscribe puts on the first; the concept's sites are read again.</summary>
     Private Shared Function TwoTiersAndASite(Of TTier)(ByVal database As String, ByVal create As Func(Of Concept, String, TTier), ByVal subscribe As Action(Of Site, TTier), ByRef concept As Concept, ByRef site As Site) As TTier()
         Dim owner = WizardDriver.NewConcept(WizardDriver.Start(database), "Combo concept")
