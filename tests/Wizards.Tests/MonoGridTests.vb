@@ -417,6 +417,7 @@ Public Class MonoGridTests
 
         WizardDriver.Run(GetType(TaxRateTierSiteSubscription), session,
             Sub(w)
+                w.Pick("dgvSites", "cboTaxRateTier", -1)
                 WizardDriver.MouseNext(w.Wizard)
                 Assert.IsType(Of TaxRateTierSiteSubscription)(w.Page)
                 Assert.Equal("* You must reassign all subscribers to another tax rate tier", w.Find(Of Label)("lblErrorMessage").Text.Trim())

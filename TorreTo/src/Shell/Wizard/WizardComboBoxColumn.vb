@@ -57,6 +57,11 @@ Namespace Shell.Wizard
         Protected Overrides Sub OnMouseDown(ByVal e As DataGridViewCellMouseEventArgs)
         End Sub
 
+        ''' <summary>A value equal to the held one changes nothing and raises no CellValueChanged, as on .NET; Mono's cell compares by reference, so an edit ended without a pick raised it for the same value.</summary>
+        Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
+            Return Object.Equals(GetValue(rowIndex), value) OrElse MyBase.SetValue(rowIndex, value)
+        End Function
+
         Protected Overrides Sub OnMouseClick(ByVal e As DataGridViewCellMouseEventArgs)
             MyBase.OnMouseClick(e)
             If e.Button <> MouseButtons.Left OrElse Me.ReadOnly OrElse e.X < DataGridView.GetCellDisplayRectangle(ColumnIndex, e.RowIndex, False).Width - 18 Then Return
