@@ -182,7 +182,8 @@ Public Class DataGridViewCheckBoxHeaderCell
 
     ''' <summary>
     ''' Mono's grid hands a click on a column header to its ColumnHeaderMouseClick only, never to the
-    ''' header cell, so the cell takes its column's header clicks from there. Nor does it repaint a
+    ''' header cell, so the cell takes its column's header clicks from there (.NET's grid hands the same
+    ''' click to both, so a click the cell has had is not taken again). Nor does it repaint a
     ''' header whose cell is replaced, so the grid is repainted here, which places the new box.
     ''' </summary>
     Protected Overrides Sub OnDataGridViewChanged()
@@ -193,11 +194,14 @@ Public Class DataGridViewCheckBoxHeaderCell
         End If
     End Sub
 
+    Private m_LastClick As DataGridViewCellMouseEventArgs
+
     Private Sub DataGridView_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
-        If DirectCast(sender, DataGridView).Columns(e.ColumnIndex).HeaderCell Is Me Then Me.OnMouseClick(e)
+        If DirectCast(sender, DataGridView).Columns(e.ColumnIndex).HeaderCell Is Me AndAlso e IsNot m_LastClick Then Me.OnMouseClick(e)
     End Sub
 
     Protected Overrides Sub OnMouseClick(ByVal e As DataGridViewCellMouseEventArgs)
+        m_LastClick = e
 
         ' e.X and e.Y are relative to the cell. Adding the cell location puts the click in the
         ' same coordinates as the checkbox location, and the bounds test includes all four edges.

@@ -265,6 +265,8 @@ Public Class MoreFamilyTests
             Sub(w)
                 Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
                 WizardDriver.WaitFor(Function() w.Find(Of ComboBox)("cmbItemTag").SelectedItem IsNot Nothing)
+                ' The first wizard of a test run is not painted while its steps run; the grid is drawn as the screen shows it, which places the header's box.
+                Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
                 Dim header = grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, -1, False)
                 WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
                 WizardDriver.MouseNext(w.Wizard)
