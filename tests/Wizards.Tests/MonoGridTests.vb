@@ -393,10 +393,8 @@ Public Class MonoGridTests
 
     <Fact>
     Public Sub TaxRateTierPickedByMouseInASiteCellThatEditsOnEnterIsSavedAsTheTierIsTurnedOff()
-        Dim concept As Concept = Nothing, site As Site = Nothing
-        Dim tiers = TwoTiersAndASite("ComboTaxRateTier", Function(c, name) c.CreateTaxRateTier(name, True), Sub(s, t) s.TaxRateTierID = t.ID, concept, site)
-        concept.LoadTaxRateTiers(False)
-        Dim session As New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", False}}
+        Dim site As Site = Nothing, tiers As TaxRateTier() = Nothing
+        Dim session = TaxRateTierTurnOff("ComboTaxRateTier", site, tiers)
 
         WizardDriver.Run(GetType(TaxRateTierSiteSubscription), session,
             Sub(w)
@@ -410,10 +408,7 @@ Public Class MonoGridTests
 
     <Fact>
     Public Sub NextIsRefusedWhileASiteIsLeftOnTheTaxRateTierBeingTurnedOff()
-        Dim concept As Concept = Nothing, site As Site = Nothing
-        Dim tiers = TwoTiersAndASite("LeftTaxRateTier", Function(c, name) c.CreateTaxRateTier(name, True), Sub(s, t) s.TaxRateTierID = t.ID, concept, site)
-        concept.LoadTaxRateTiers(False)
-        Dim session As New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", False}}
+        Dim session = TaxRateTierTurnOff("LeftTaxRateTier", Nothing, Nothing)
 
         WizardDriver.Run(GetType(TaxRateTierSiteSubscription), session,
             Sub(w)
@@ -423,6 +418,14 @@ Public Class MonoGridTests
                 Assert.Equal("* You must reassign all subscribers to another tax rate tier", w.Find(Of Label)("lblErrorMessage").Text.Trim())
             End Sub)
     End Sub
+
+    ''' <summary>Two tax rate tiers and a site on the first (TwoTiersAndASite); the session of the first tier's turn-off site page.</summary>
+    Private Shared Function TaxRateTierTurnOff(ByVal database As String, ByRef site As Site, ByRef tiers As TaxRateTier()) As Hashtable
+        Dim concept As Concept = Nothing
+        tiers = TwoTiersAndASite(database, Function(c, name) c.CreateTaxRateTier(name, True), Sub(s, t) s.TaxRateTierID = t.ID, concept, site)
+        concept.LoadTaxRateTiers(False)
+        Return New Hashtable From {{"ConceptRef", concept}, {"TaxRateTierRef", concept.TaxRateTiers(tiers(0).ID)}, {"ViewSubscriptionPage", False}}
+    End Function
 
     ''' <summary>A new concept with two saved tiers, First and Second, made by create, and a saved site that subscribe puts on the first; the concept's sites are read again.</summary>
     Private Shared Function TwoTiersAndASite(Of TTier)(ByVal database As String, ByVal create As Func(Of Concept, String, TTier), ByVal subscribe As Action(Of Site, TTier), ByRef concept As Concept, ByRef site As Site) As TTier()

@@ -226,7 +226,31 @@ Public Class MoreFamilyTests
 
     <Fact>
     Public Sub ItemTagAssignmentSavesTheBoxesTickedAndUntickedByMouse()
-        Dim root = WizardDriver.Start("WizardsItemTagItems")
+        Assert.Equal({0, 1}, ItemTagsSavedAfter("WizardsItemTagItems",
+            Sub(w, grid)
+                For Each row As Integer In {0, 1, 0}
+                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, row, False))
+                Next
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemName").Index, 1, False))
+                w.Next()
+            End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub ItemTagAssignmentSavesEveryItemTickedByTheHeaderBox()
+        Assert.Equal({1, 1}, ItemTagsSavedAfter("WizardsItemTagAll",
+            Sub(w, grid)
+                ' The first wizard of a test run is not painted while its steps run; the grid is drawn as the screen shows it, which places the header's box.
+                Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
+                Dim header = grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, -1, False)
+                WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
+                WizardDriver.MouseNext(w.Wizard)
+            End Sub))
+    End Sub
+
+    ''' <summary>A new concept with the items Burger and Fries and the item tag Diet › Vegan; the item tag assignment page is opened, the steps run on its grid and the page is saved. Gives each item's count of saved Vegan tags.</summary>
+    Private Shared Function ItemTagsSavedAfter(ByVal database As String, ByVal steps As Action(Of WizardDriver, DataGridView)) As Integer()
+        Dim root = WizardDriver.Start(database)
         Dim concept = WizardDriver.NewConcept(root, "Tag items concept")
         SaveTiers(concept)
         Dim items = {SaveItem(concept, "Burger", 100), SaveItem(concept, "Fries", 101)}
@@ -239,42 +263,12 @@ Public Class MoreFamilyTests
             Sub(w)
                 Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
                 WizardDriver.WaitFor(Function() w.Find(Of ComboBox)("cmbItemTag").SelectedItem IsNot Nothing)
-                For Each row As Integer In {0, 1, 0}
-                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, row, False))
-                Next
-                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemName").Index, 1, False))
-                w.Next()
+                steps(w, grid)
                 w.Click("cmdSave")
             End Sub)
 
-        Assert.Equal({0, 1}, items.Select(Function(item) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", item.ID, diet.ItemTags(0).ID)))
-    End Sub
-
-    <Fact>
-    Public Sub ItemTagAssignmentSavesEveryItemTickedByTheHeaderBox()
-        Dim root = WizardDriver.Start("WizardsItemTagAll")
-        Dim concept = WizardDriver.NewConcept(root, "Tag all concept")
-        SaveTiers(concept)
-        Dim items = {SaveItem(concept, "Burger", 100), SaveItem(concept, "Fries", 101)}
-        Dim diet = concept.CreateItemTagType("Diet", 1)
-        diet.ItemTags.Add(diet.CreateItemTag("Vegan", 1))
-        concept.ItemTagTypes.Add(diet)
-        concept.SaveItemTagTypes()
-
-        WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagItemsWizardModify", root),
-            Sub(w)
-                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
-                WizardDriver.WaitFor(Function() w.Find(Of ComboBox)("cmbItemTag").SelectedItem IsNot Nothing)
-                ' The first wizard of a test run is not painted while its steps run; the grid is drawn as the screen shows it, which places the header's box.
-                Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
-                Dim header = grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, -1, False)
-                WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
-                WizardDriver.MouseNext(w.Wizard)
-                w.Click("cmdSave")
-            End Sub)
-
-        Assert.Equal({1, 1}, items.Select(Function(item) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", item.ID, diet.ItemTags(0).ID)))
-    End Sub
+        Return items.Select(Function(item) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTag.Items] WHERE ItemId = @p0 AND ItemTagId = @p1", item.ID, diet.ItemTags(0).ID)).ToArray()
+    End Function
 
     <Fact>
     Public Sub MultipleRecordChangeSavesPrepMinutesOnEachItemRefusingText()
