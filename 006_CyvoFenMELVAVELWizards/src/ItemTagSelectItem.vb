@@ -233,6 +233,17 @@ Public Class ItemTagSelectItem
         System.Windows.Forms.Application.DoEvents()
     End Sub
 
+    ' Under "Selected" an unticked row leaves the view as its value is set. Mono's grid then raises no
+    ' CellValueChanged for it and commits the box again into the rows that move up. The row is held
+    ' in an edit from here until the grid's edit has ended, and leaves the view only then.
+    Private Sub dgvSearchResults_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvSearchResults.CellBeginEdit
+        DirectCast(dgvSearchResults.Rows(e.RowIndex).DataBoundItem, DataRowView).BeginEdit()
+    End Sub
+
+    Private Sub dgvSearchResults_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSearchResults.CellEndEdit
+        DirectCast(dgvSearchResults.Rows(e.RowIndex).DataBoundItem, DataRowView).EndEdit()
+    End Sub
+
     Private Sub dgvSearchResults_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResults.CellValueChanged
         dgvSearchResults.SuspendLayout()
 
@@ -454,11 +465,15 @@ Public Class ItemTagSelectItem
     'Updates all of the visible rows when the checkbox header is clicked.
     Private Sub UpdateCheckBoxHeader(ByVal sender As Object, ByVal e As DataGridViewCheckBoxHeaderCellEventArgs)
         Dim columnIndex As Integer = DirectCast(sender, DataGridViewCheckBoxHeaderCell).ColumnIndex
-        For Each row As DataGridViewRow In dgvSearchResults.Rows
+        For Each row As DataGridViewRow In dgvSearchResults.Rows.Cast(Of DataGridViewRow)().ToList()
             If (row.Visible) Then
                 ' Only rows left visible by the current filter are changed. Each Value assignment
-                ' raises CellValueChanged, which records that row's add or delete.
+                ' raises CellValueChanged, which records that row's add or delete. The rows are
+                ' walked from a copy, as under "Selected" an unticked row leaves the grid; each is
+                ' held in an edit until its change is recorded.
+                DirectCast(row.DataBoundItem, DataRowView).BeginEdit()
                 row.Cells(columnIndex).Value = e.Checked
+                DirectCast(row.DataBoundItem, DataRowView).EndEdit()
             End If
         Next 'row
         ' Refreshes the cell being edited so it shows the new value.

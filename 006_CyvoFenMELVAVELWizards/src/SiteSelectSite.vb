@@ -634,9 +634,13 @@ Public Class SiteSelectSite
     Private Sub UpdateCheckBoxHeader(ByVal sender As Object, ByVal e As DataGridViewCheckBoxHeaderCellEventArgs)
         Dim colIndex As Integer = DirectCast(sender, DataGridViewCheckBoxHeaderCell).ColumnIndex
         Dim row As DataGridViewRow
-        For Each row In Me.dgvSearchResults.Rows
+        ' Walked from a copy, as under "Selected" an unticked row leaves the grid; each row is held in
+        ' an edit while its box is set, as on the item tag page.
+        For Each row In Me.dgvSearchResults.Rows.Cast(Of DataGridViewRow)().ToList()
             If row.Visible Then
+                DirectCast(row.DataBoundItem, DataRowView).BeginEdit()
                 row.Cells(colIndex).Value = e.Checked
+                DirectCast(row.DataBoundItem, DataRowView).EndEdit()
             End If
         Next
         ' Refreshes the cell being edited so it shows the new value.

@@ -226,19 +226,16 @@ Public Class MoreFamilyTests
 
     <Fact>
     Public Sub ItemTagAssignmentSavesTheBoxesTickedAndUntickedByMouse()
-        Assert.Equal({0, 1}, ItemTagsSavedAfter("WizardsItemTagItems",
+        Assert.Equal({0, 1, 0}, ItemTagsSavedAfter("WizardsItemTagItems",
             Sub(w, grid)
-                For Each row As Integer In {0, 1, 0}
-                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, row, False))
-                Next
-                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemName").Index, 1, False))
+                ClickTagBoxes(grid, {0, 1, 0}, 1)
                 w.Next()
             End Sub))
     End Sub
 
     <Fact>
     Public Sub ItemTagAssignmentSavesEveryItemTickedByTheHeaderBox()
-        Assert.Equal({1, 1}, ItemTagsSavedAfter("WizardsItemTagAll",
+        Assert.Equal({1, 1, 1}, ItemTagsSavedAfter("WizardsItemTagAll",
             Sub(w, grid)
                 ' The first wizard of a test run is not painted while its steps run; the grid is drawn as the screen shows it, which places the header's box.
                 Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
@@ -248,12 +245,36 @@ Public Class MoreFamilyTests
             End Sub))
     End Sub
 
-    ''' <summary>A new concept with the items Burger and Fries and the item tag Diet › Vegan; the item tag assignment page is opened, the steps run on its grid and the page is saved. Gives each item's count of saved Vegan tags.</summary>
+    <Fact>
+    Public Sub ItemTagAssignmentUntickedUnderShowSelectedIsSaved()
+        Assert.Equal({0, 1, 1}, ItemTagsSavedAfter("WizardsItemTagSelected",
+            Sub(w, grid)
+                ClickTagBoxes(grid, {0, 1, 2}, 0)
+                Dim selected = w.Find(Of RadioButton)("rbSelected")
+                WizardDriver.MouseClick(selected, selected.ClientRectangle)
+                ' Burger unticked, then a click on Salad's row commits it as Burger leaves the list.
+                ClickTagBoxes(grid, {0}, 2)
+                Dim all = w.Find(Of RadioButton)("rbAll")
+                WizardDriver.MouseClick(all, all.ClientRectangle)
+                Assert.Equal({False, True, True}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CBool(r.Cells("ItemTag").Value)))
+                WizardDriver.MouseNext(w.Wizard)
+            End Sub))
+    End Sub
+
+    ''' <summary>Clicks the "Apply Tag" box of each row in turn, then the Name cell of a row; Mono's grid commits a box on the next click.</summary>
+    Private Shared Sub ClickTagBoxes(ByVal grid As DataGridView, ByVal rows As Integer(), ByVal nameRow As Integer)
+        For Each row As Integer In rows
+            WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, row, False))
+        Next
+        WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ItemName").Index, nameRow, False))
+    End Sub
+
+    ''' <summary>A new concept with the items Burger, Fries and Salad and the item tag Diet › Vegan; the item tag assignment page is opened, the steps run on its grid and the page is saved. Gives each item's count of saved Vegan tags.</summary>
     Private Shared Function ItemTagsSavedAfter(ByVal database As String, ByVal steps As Action(Of WizardDriver, DataGridView)) As Integer()
         Dim root = WizardDriver.Start(database)
         Dim concept = WizardDriver.NewConcept(root, "Tag items concept")
         SaveTiers(concept)
-        Dim items = {SaveItem(concept, "Burger", 100), SaveItem(concept, "Fries", 101)}
+        Dim items = {SaveItem(concept, "Burger", 100), SaveItem(concept, "Fries", 101), SaveItem(concept, "Salad", 102)}
         Dim diet = concept.CreateItemTagType("Diet", 1)
         diet.ItemTags.Add(diet.CreateItemTag("Vegan", 1))
         concept.ItemTagTypes.Add(diet)
