@@ -271,6 +271,16 @@ Public Class SiteSelectSite
 
 
     End Sub
+
+    ' Under "Selected" an unticked row leaves the view as its value is set, as on the item tag page;
+    ' the row is held in an edit until the grid's edit has ended.
+    Private Sub dgvSearchResults_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvSearchResults.CellBeginEdit
+        DirectCast(dgvSearchResults.Rows(e.RowIndex).DataBoundItem, DataRowView).BeginEdit()
+    End Sub
+
+    Private Sub dgvSearchResults_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSearchResults.CellEndEdit
+        DirectCast(dgvSearchResults.Rows(e.RowIndex).DataBoundItem, DataRowView).EndEdit()
+    End Sub
 #End Region
 
 #Region "Private Methods"

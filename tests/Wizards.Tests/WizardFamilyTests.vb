@@ -493,4 +493,43 @@ Public Class WizardFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Groups.Sites] s INNER JOIN [MELVAVEL.Groups] g ON g.GroupId = s.GroupId WHERE g.GroupName = @p0 AND s.SiteId = @p1", "Downtown", site.ID))
     End Sub
 
+    <Fact>
+    Public Sub SiteGroupSiteUntickedUnderShowSelectedIsSaved()
+        Dim root = WizardDriver.Start("WizardsSiteGroupSelected")
+        Dim concept = WizardDriver.NewConcept(root, "Site group concept")
+        Dim sites = {"Bayfront", "Harborview", "Pier Point"}.Select(Function(name, i) concept.CreateSite(name, CStr(101 + i))).ToArray()
+        For Each site In sites
+            site.Save(True)
+        Next
+        concept.LoadSites(False)
+
+        WizardDriver.Run(New SiteGroupCommands("SiteGroupWizard", root),
+            Sub(w)
+                w.Click("cmdAddSiteGroup")
+                w.Click("cmdCreateBlankSiteGroup")
+                w.Type("txtSiteGroupName", "Bay")
+                w.Type("txtSiteGroupDescription", "Bay sites")
+                w.Next()
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                Dim click = Sub(column As String, row As Integer) WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False))
+                ' The header box ticks all three; the grid is drawn first, as the screen shows it, which places the header's box.
+                Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
+                Dim header = grid.GetCellDisplayRectangle(grid.Columns("AssociateSiteGroup").Index, -1, False)
+                WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
+                Dim selected = w.Find(Of RadioButton)("rbSelected")
+                WizardDriver.MouseClick(selected, selected.ClientRectangle)
+                ' Harborview's box: the first click selects it, the second unticks it; a click on Bayfront's name then commits it as Harborview leaves the list.
+                click("AssociateSiteGroup", 1)
+                click("AssociateSiteGroup", 1)
+                click("SiteName", 0)
+                Dim all = w.Find(Of RadioButton)("rbAll")
+                WizardDriver.MouseClick(all, all.ClientRectangle)
+                Assert.Equal({True, False, True}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CBool(r.Cells("AssociateSiteGroup").Value)))
+                WizardDriver.MouseNext(w.Wizard)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal({1, 0, 1}, sites.Select(Function(site) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Groups.Sites] s INNER JOIN [MELVAVEL.Groups] g ON g.GroupId = s.GroupId WHERE g.GroupName = @p0 AND s.SiteId = @p1", "Bay", site.ID)))
+    End Sub
+
 End Class
