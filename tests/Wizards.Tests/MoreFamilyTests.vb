@@ -237,10 +237,7 @@ Public Class MoreFamilyTests
     Public Sub ItemTagAssignmentSavesEveryItemTickedByTheHeaderBox()
         Assert.Equal({1, 1, 1}, ItemTagsSavedAfter("WizardsItemTagAll",
             Sub(w, grid)
-                ' The first wizard of a test run is not painted while its steps run; the grid is drawn as the screen shows it, which places the header's box.
-                Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
-                Dim header = grid.GetCellDisplayRectangle(grid.Columns("ItemTag").Index, -1, False)
-                WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
+                WizardDriver.MouseClickHeaderBox(grid, "ItemTag")
                 WizardDriver.MouseNext(w.Wizard)
             End Sub))
     End Sub

@@ -213,6 +213,13 @@ Public Class WizardDriver
         MouseClick(button, button.ClientRectangle)
     End Sub
 
+    ''' <summary>Clicks the box of a column's select-all header cell by mouse. The grid is drawn first, as the screen shows it, which places the header's box: the first wizard of a test run is not painted while its steps run.</summary>
+    Public Shared Sub MouseClickHeaderBox(ByVal grid As DataGridView, ByVal column As String)
+        Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
+        Dim header = grid.GetCellDisplayRectangle(grid.Columns(column).Index, -1, False)
+        MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
+    End Sub
+
     Private Shared Function All(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
     End Function

@@ -512,10 +512,8 @@ Public Class WizardFamilyTests
                 w.Next()
                 Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
                 Dim click = Sub(column As String, row As Integer) WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False))
-                ' The header box ticks all three; the grid is drawn first, as the screen shows it, which places the header's box.
-                Using shot As New Drawing.Bitmap(grid.Width, grid.Height) : grid.DrawToBitmap(shot, grid.ClientRectangle) : End Using
-                Dim header = grid.GetCellDisplayRectangle(grid.Columns("AssociateSiteGroup").Index, -1, False)
-                WizardDriver.MouseClick(grid, New Drawing.Rectangle(header.X + 3, header.Y, 13, header.Height))
+                ' The header box ticks all three.
+                WizardDriver.MouseClickHeaderBox(grid, "AssociateSiteGroup")
                 Dim selected = w.Find(Of RadioButton)("rbSelected")
                 WizardDriver.MouseClick(selected, selected.ClientRectangle)
                 ' Harborview's box: the first click selects it, the second unticks it; a click on Bayfront's name then commits it as Harborview leaves the list.
