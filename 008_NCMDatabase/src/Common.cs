@@ -2,6 +2,7 @@ namespace NCM.Database
 {
     using System.Data.Common;
     using System.Data.SqlClient;
+    using System.Linq;
     using System.Reflection;
 
     using log4net;
@@ -35,7 +36,7 @@ namespace NCM.Database
 
         #endregion Properties
 
-        #region Methods (10)
+        #region Methods (11)
 
         // Public Methods (8) 
 
@@ -48,7 +49,7 @@ namespace NCM.Database
 
                 _logger.InfoFormat("Creating Database {0}", databaseName);
 
-                string[] queries = Resources.ResourceManager.GetObject(scriptName).ToString().Replace("<DatabaseName>", databaseName).Split(new string[] { "GO" }, System.StringSplitOptions.RemoveEmptyEntries);
+                string[] queries = SplitBatches(Resources.ResourceManager.GetObject(scriptName).ToString().Replace("<DatabaseName>", databaseName));
                 return ExecuteSQL(connection, queries);
             }
             catch (System.Exception ex)
@@ -65,7 +66,7 @@ namespace NCM.Database
             {
                 _logger.InfoFormat("Versioning Table: {0}", tableName.Replace("dbo.", "").Replace(".Table", ""));
                 SqlConnection connection = new SqlConnection(_ConnectionString);
-                string[] queries = Resources.ResourceManager.GetObject(tableName.Replace(".", "_")).ToString().Split(new string[] { "GO" }, System.StringSplitOptions.RemoveEmptyEntries);
+                string[] queries = SplitBatches(Resources.ResourceManager.GetObject(tableName.Replace(".", "_")).ToString());
                 return ExecuteSQLTransaction(connection, queries);
             }
             catch (System.Exception ex)
@@ -82,7 +83,7 @@ namespace NCM.Database
             {
                 _logger.InfoFormat("Versioning Function: {0}", functionName.Replace("dbo.", "").Replace(".UserDefinedFunction", ""));
                 SqlConnection connection = new SqlConnection(_ConnectionString);
-                string[] queries = Resources.ResourceManager.GetObject(functionName.Replace(".", "_")).ToString().Split(new string[] { "GO" }, System.StringSplitOptions.RemoveEmptyEntries);
+                string[] queries = SplitBatches(Resources.ResourceManager.GetObject(functionName.Replace(".", "_")).ToString());
                 return ExecuteSQLTransaction(connection, queries);
             }
             catch (System.Exception ex)
@@ -99,7 +100,7 @@ namespace NCM.Database
             {
                 _logger.InfoFormat("Versioning Stored Procedure: {0}", procedureName.Replace("dbo.", "").Replace(".StoredProcedure",""));
                 SqlConnection connection = new SqlConnection(_ConnectionString);
-                string[] queries = Resources.ResourceManager.GetObject(procedureName.Replace(".", "_")).ToString().Split(new string[] { "GO" }, System.StringSplitOptions.RemoveEmptyEntries);
+                string[] queries = SplitBatches(Resources.ResourceManager.GetObject(procedureName.Replace(".", "_")).ToString());
                 return ExecuteSQLTransaction(connection, queries);
             }
             catch (System.Exception ex)
@@ -116,7 +117,7 @@ namespace NCM.Database
             {
                 _logger.InfoFormat("Running {0}", System.Text.RegularExpressions.Regex.Replace(scriptName, "(\\B[A-Z])", " $1"));
                 SqlConnection connection = new SqlConnection(_ConnectionString);
-                string[] queries = Resources.ResourceManager.GetObject(scriptName.Replace(".", "_")).ToString().Split(new string[] { "GO" }, System.StringSplitOptions.RemoveEmptyEntries);
+                string[] queries = SplitBatches(Resources.ResourceManager.GetObject(scriptName.Replace(".", "_")).ToString());
                 return ExecuteSQLTransaction(connection, queries);
             }
             catch (System.Exception ex)
@@ -198,7 +199,7 @@ namespace NCM.Database
             return success;
         }
 
-        // Private Methods (2) 
+        // Private Methods (3) 
 
         private string GetMasterConnectionString(string connectionString)
         {
@@ -253,6 +254,12 @@ namespace NCM.Database
             }
 
             return databaseName;
+        }
+
+        private static string[] SplitBatches(string script)
+        {
+            return System.Text.RegularExpressions.Regex.Split(script, @"^\s*GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline)
+                .Where(q => q.Trim().Length > 0).ToArray();
         }
         #endregion Methods
 

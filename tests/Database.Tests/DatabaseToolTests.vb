@@ -41,6 +41,11 @@ Public Class DatabaseToolTests
     End Sub
 
     <Fact>
+    Public Sub CreatesDatabaseWhoseNameHoldsTheBatchSeparatorLetters()
+        Assert.Equal(0, TestDatabase.RunTool(String.Format("Server={0};Database=NCM_CHICAGO;User ID=sa;Password=sa", TestDatabase.Server)))
+    End Sub
+
+    <Fact>
     Public Sub UnreachableServerGivesExitCodeMinusOne()
         Assert.Equal(-1, TestDatabase.RunTool("Server=127.0.0.1,1;Database=Nowhere;User ID=sa;Password=sa;Connect Timeout=3"))
     End Sub
