@@ -136,7 +136,7 @@ Public Class CommandLineProbe
             Return
         End If
         If args.Length > 0 AndAlso args(0) = "restart" Then
-            Issue24Tests.SignInFailsThenRestart()
+            RestartFromErrorReportTests.SignInFailsThenRestart()
             Return
         End If
         Using dialog As New LoginDialog

@@ -5,7 +5,7 @@ Imports Cyvofen.MELVAVEL.DataObjects
 ''' <summary>
 ''' Site copy, comp types, imported items' prices and the task link texts.
 ''' </summary>
-Public Class Issue20Tests
+Public Class SiteCopyCompTypeAndImportedPriceTests
 
     <Fact>
     Public Sub SiteCopyIsANewSiteRefusingTheSourcesNumber()

@@ -1,5 +1,5 @@
 ''' <summary>Tools › Set Active Concept when the concept list was reloaded after the menu opened.</summary>
-Public Class Issue19Tests
+Public Class SetActiveConceptTests
 
     <Fact>
     Public Sub SetActiveConceptFindsThePickAfterTheListReloads()

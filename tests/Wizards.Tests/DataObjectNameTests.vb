@@ -1,7 +1,7 @@
 Imports CyvoFen.MELVAVEL
 
 ''' <summary>Lists of data objects show their names.</summary>
-Public Class Issue19Tests
+Public Class DataObjectNameTests
 
     <Fact>
     Public Sub ItemWizardCategoryListShowsNames()

@@ -2,12 +2,12 @@ Imports CyvoFen.Desktop
 Imports TorreTo.Shell
 
 ''' <summary>Restart from an error report shown inside a dialog's handler leaves only the new instance running.</summary>
-Public Class Issue24Tests
+Public Class RestartFromErrorReportTests
 
     <Fact>
     Public Sub RestartFromTheReportEndsThisInstance()
-        Issue19Tests.UseNoServer()
-        Dim start As New ProcessStartInfo("mono", """" & GetType(Issue24Tests).Assembly.Location & """ restart")
+        ErrorReportTests.UseNoServer()
+        Dim start As New ProcessStartInfo("mono", """" & GetType(RestartFromErrorReportTests).Assembly.Location & """ restart")
         start.UseShellExecute = False
         start.RedirectStandardOutput = True
         Using p As Process = Process.Start(start)
@@ -23,11 +23,11 @@ Public Class Issue24Tests
     ''' report with Restart ticked. The instance that Restart starts only says so.
     ''' </summary>
     Friend Shared Sub SignInFailsThenRestart()
-        If Environment.GetEnvironmentVariable("Issue24Restarted") IsNot Nothing Then
+        If Environment.GetEnvironmentVariable("ErrorReportRestarted") IsNot Nothing Then
             Console.WriteLine("restarted")
             Return
         End If
-        Environment.SetEnvironmentVariable("Issue24Restarted", "1")
+        Environment.SetEnvironmentVariable("ErrorReportRestarted", "1")
         Dim clicked As New List(Of Form)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,

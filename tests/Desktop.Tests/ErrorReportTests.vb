@@ -3,7 +3,7 @@ Imports Microsoft.Reporting.WinForms
 Imports TorreTo.Shell
 
 ''' <summary>An error in the sign-in dialog's handler reaches the error report; Cancel on a report prompt runs nothing.</summary>
-Public Class Issue19Tests
+Public Class ErrorReportTests
 
     ''' <summary>Points the settings file at a server that is not there and forgets the remembered login, so signing in fails.</summary>
     Friend Shared Sub UseNoServer()
