@@ -3,7 +3,7 @@ Imports CyvoFen.MELVAVEL.Wizards
 Imports Cyvofen.MELVAVEL.DataObjects
 
 ''' <summary>
-''' Site copy, comp types, imported items' prices and the task link texts.
+''' Site copy, comp types and imported items' prices.
 ''' </summary>
 Public Class SiteCopyCompTypeAndImportedPriceTests
 
