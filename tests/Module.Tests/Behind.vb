@@ -14,7 +14,7 @@ Public Class Behind
     Public Shared ReadOnly Unexpected As New Dialogs
 
     Shared Sub New()
-        Settings.FileName = Path.Combine(Path.GetTempPath(), "h6settings" & Guid.NewGuid().ToString("N") & ".xml")
+        Settings.FileName = Path.Combine(Path.GetTempPath(), "ModuleTestsSettings" & Guid.NewGuid().ToString("N") & ".xml")
         Seed.Create()
         Shell = New Office2007Shell
         Functions.RegisterSites(Root, Shell)

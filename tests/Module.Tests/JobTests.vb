@@ -132,7 +132,7 @@ Public Class JobTests
     <Fact>
     Public Sub ItemPriceImportSavesTheCsvPricesAndLogsEachChange()
         Behind.Concepts.CurrentConcept = Alpha()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), "h6prices" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "ModuleTestsPrices" & Guid.NewGuid().ToString("N") & ".csv")
         File.WriteAllText(csv, "PriceTierId,PriceTierName,POSiItemNum,ItemName,Price1,Price2,Price3,Price4,Price5,Price6,Price7,Price8,Price9,Price10" & vbCrLf &
                                Seed.Tier.ID.ToString & ",North," & Seed.Item.Number & ",""Burger, grilled"",7.25,0,0,0,0,0,0,0,0,0" & vbCrLf)
         Dim reason As Func(Of Form, Boolean) =
