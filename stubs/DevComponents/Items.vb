@@ -9,10 +9,10 @@ Namespace DotNetBar
     Public Class SubItemsCollection
         Inherits CollectionBase
 
-        Private ReadOnly m_Owner As Action
+        Private ReadOnly m_OnChanged As Action
 
         Friend Sub New(ByVal onChanged As Action)
-            m_Owner = onChanged
+            m_OnChanged = onChanged
         End Sub
 
         Public Function Add(ByVal item As BaseItem) As Integer
@@ -32,15 +32,15 @@ Namespace DotNetBar
         End Property
 
         Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
-            m_Owner()
+            m_OnChanged()
         End Sub
 
         Protected Overrides Sub OnRemoveComplete(ByVal index As Integer, ByVal value As Object)
-            m_Owner()
+            m_OnChanged()
         End Sub
 
         Protected Overrides Sub OnClearComplete()
-            m_Owner()
+            m_OnChanged()
         End Sub
 
         ''' <summary>Puts the items' tool strip items (containers: their contents) into target.</summary>
