@@ -90,7 +90,7 @@ Namespace Reporting
             For run As Integer = 0 To If(sources.Count = 0, 0, sources.Max(Function(s) s.Length) - 1)
                 Dim r As Integer = run
                 Dim table As DataTable = Data.Authentication.Security.Connection.ExecuteDataTable(sql,
-                    names.Select(Function(n, i) CType(New SqlClient.SqlParameter(n, sources(i)(Math.Min(r, sources(i).Length - 1))), Global.System.Data.Common.DbParameter)).ToArray())
+                    names.Select(Function(n, i) New SqlClient.SqlParameter(n, sources(i)(Math.Min(r, sources(i).Length - 1)))).ToArray())
                 If result Is Nothing Then result = table Else result.Merge(table)
             Next
             Return result
