@@ -130,7 +130,7 @@ Namespace Data
         End Function
 
         ''' <summary>
-        ''' The item with this ID, or Nothing; setting adds the value when no item has its ID.
+        ''' The item with this ID, or Nothing.
         ''' </summary>
         Default Public Overloads ReadOnly Property Item(ByVal ID As Guid) As T
             Get
