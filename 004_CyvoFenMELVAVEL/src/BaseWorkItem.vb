@@ -289,7 +289,7 @@ Public Class BaseWorkItem : Inherits WorkItem
                 If MsgBox("Are you sure?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Perform Database Maintenance?") = MsgBoxResult.Yes Then
                     For Each query As String In queryList
                         If Not performedMaintenanceList.Contains(query) Then
-                            Select Case query.ToString
+                            Select Case query
                                 Case "4465"
                                     database.TT4465()
                                 Case "107"
@@ -630,12 +630,12 @@ Public Class BaseWorkItem : Inherits WorkItem
 
             ' Each list view is registered with the root work item under a fixed ID and reused
             ' for every later list command.
-            m_ButtonListView = CType(RootWorkItem.SmartParts, TorreTo.CompositeUI.Collections.ManagedObjectCollection(Of Object)).AddNew(Of ButtonListView)("MELVAVEL.ButtonListView")
-            m_ItemListView = CType(RootWorkItem.SmartParts, TorreTo.CompositeUI.Collections.ManagedObjectCollection(Of Object)).AddNew(Of ItemListView)("MELVAVEL.ItemListView")
-            m_ItemListViewForItemTags = CType(RootWorkItem.SmartParts, TorreTo.CompositeUI.Collections.ManagedObjectCollection(Of Object)).AddNew(Of ItemListViewForItemTags)("MELVAVEL.ItemListViewForItemTags")
-            m_ItemListViewForPriceTierGroup = CType(RootWorkItem.SmartParts, TorreTo.CompositeUI.Collections.ManagedObjectCollection(Of Object)).AddNew(Of ItemListViewForPriceTierGroup)("MELVAVEL.ItemListViewForPriceTierGroup")
-            m_ItemListViewForPriceTier = CType(RootWorkItem.SmartParts, TorreTo.CompositeUI.Collections.ManagedObjectCollection(Of Object)).AddNew(Of ItemListViewForPriceTier)("MELVAVEL.ItemListViewForPriceTier")
-            m_CouponListView = CType(RootWorkItem.SmartParts, TorreTo.CompositeUI.Collections.ManagedObjectCollection(Of Object)).AddNew(Of CouponListView)("MELVAVEL.CouponListView")
+            m_ButtonListView = RootWorkItem.SmartParts.AddNew(Of ButtonListView)("MELVAVEL.ButtonListView")
+            m_ItemListView = RootWorkItem.SmartParts.AddNew(Of ItemListView)("MELVAVEL.ItemListView")
+            m_ItemListViewForItemTags = RootWorkItem.SmartParts.AddNew(Of ItemListViewForItemTags)("MELVAVEL.ItemListViewForItemTags")
+            m_ItemListViewForPriceTierGroup = RootWorkItem.SmartParts.AddNew(Of ItemListViewForPriceTierGroup)("MELVAVEL.ItemListViewForPriceTierGroup")
+            m_ItemListViewForPriceTier = RootWorkItem.SmartParts.AddNew(Of ItemListViewForPriceTier)("MELVAVEL.ItemListViewForPriceTier")
+            m_CouponListView = RootWorkItem.SmartParts.AddNew(Of CouponListView)("MELVAVEL.CouponListView")
 
             tmpPane.RootWorkItem = Me
             m_ButtonListView.RootWorkItem = Me

@@ -116,16 +116,16 @@ Public Class ItemListViewForPriceTierGroup
                 .Title = "Item"
                 .HeaderImage = CyvoFen.MELVAVEL.Wizards.Resources.Items.Images.barcode_48
                 .Frame.WizardSession.Item("WizardMode") = WizardUtilities.WizardMode.Modify
-                .Frame.SetSession("ConceptRef", DirectCast(m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept, Concept))
+                .Frame.SetSession("ConceptRef", m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept)
                 If ItemId <> Guid.Empty Then
                     ' The item is loaded before it is placed in the session, so the wizard works
                     ' on loaded data.
-                    DirectCast(m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept.Items.Item(ItemId), Cyvofen.MELVAVEL.DataObjects.Item).Load(True)
-                    .Frame.WizardSession.Item("ItemRef") = DirectCast(m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept.Items.Item(ItemId), TorreTo.Data.ICloneableObject)
+                    m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept.Items.Item(ItemId).Load(True)
+                    .Frame.WizardSession.Item("ItemRef") = m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept.Items.Item(ItemId)
                 End If
                 .Frame.Go(StartPage)
                 If .ShowDialog(Me) = DialogResult.OK Then
-                    m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept = DirectCast(m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept, Concept)
+                    m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept = m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept
                     ' After OK, the list is rebuilt for the project and minor category of the item
                     ' left in the session.
                     SetData(m_InnerRootWorkItem.Services.Get(Of ConceptService)().CurrentConcept.GetItemTable(.Frame.GetSession(Of Item)("ItemRef").Project.ID.ToString, .Frame.GetSession(Of Item)("ItemRef").MinorCategoryID.ToString))

@@ -228,7 +228,7 @@ Public Class MELVAVELOptions
                     End If
 
                     'Increment Progress bar
-                    frmProgress.progBar.Value = (CInt(frmProgress.progBar.Value) + 1)
+                    frmProgress.progBar.Value = (frmProgress.progBar.Value + 1)
                 Next
                 frmProgress.Hide()
                 frmProgress.Close()

@@ -287,7 +287,7 @@ Public Class ApplicationWorkItem
             Dim t As CommandListButton = CType(sender, CommandListButton)
             Commands(t.Name).Execute(New Object() {})
         Else
-            Commands(CStr(e.Value)).Execute(New Object() {})
+            Commands(e.Value).Execute(New Object() {})
         End If
     End Sub
 

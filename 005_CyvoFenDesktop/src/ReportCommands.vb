@@ -28,7 +28,7 @@ Public Class ReportCommands
                 ' Both conditions are always evaluated, but neither can throw here.
                 If args.Length > 0 And Not m_Service Is Nothing Then
                     For Each report As TorreTo.Reporting.LocalReportService.Report In m_Service.ToReportArray
-                        If report.Name.ToString.ToLower = args(0).ToString.ToLower Then
+                        If report.Name.ToLower = args(0).ToString.ToLower Then
                             Dim param As Integer = 1
                             ' This stays Nothing when no argument contains "=", so
                             ' ExecuteReport then receives Nothing rather than an empty
@@ -42,7 +42,7 @@ Public Class ReportCommands
                                     ' The split is limited to two parts, so later "=" signs
                                     ' stay in the value: "Filter=a=b" gives key "Filter" and
                                     ' value "a=b". A repeated key makes Add throw.
-                                    Parameters.Add(args(param).ToString.Split(New Char() {"="c}, 2)(0).ToString, args(param).ToString.Split(New Char() {"="c}, 2)(1))
+                                    Parameters.Add(args(param).ToString.Split(New Char() {"="c}, 2)(0), args(param).ToString.Split(New Char() {"="c}, 2)(1))
                                 End If
                                 param = param + 1
                             End While

@@ -47,7 +47,7 @@ next_DialogCheck:
                             MessageBox.Show("Your account has been disabled." & ControlChars.NewLine & "Please contact your system administrator.", "Disabled Account", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         ElseIf (Security.CurrentUser.ValidUser) Then
                             'setup log4net after security is established
-                            SetupLog4net(CType(Security.CurrentUser, TorreTo.Data.DataObject).Connection.ConnectionString)
+                            SetupLog4net(Security.CurrentUser.Connection.ConnectionString)
 
                             _logger.Info("Intializing NCM")
 
@@ -66,7 +66,7 @@ next_Login:
                     If Not (Security.CurrentUser.Disabled) Then
                         If (Security.CurrentUser.ValidUser) Then
                             'setup log4net after security is established
-                            SetupLog4net(CType(Security.CurrentUser, TorreTo.Data.DataObject).Connection.ConnectionString)
+                            SetupLog4net(Security.CurrentUser.Connection.ConnectionString)
 
                             _logger.Info("Intializing NCM")
 
@@ -82,7 +82,7 @@ next_Done:
                 End Using
             Else
                 'setup log4net after security is established
-                SetupLog4net(CType(Security.CurrentUser, TorreTo.Data.DataObject).Connection.ConnectionString)
+                SetupLog4net(Security.CurrentUser.Connection.ConnectionString)
 
                 _logger.Info("Intializing NCM")
 
@@ -112,7 +112,7 @@ next_Done:
             ' log4net applies a changed ConnectionString only after ActivateOptions.
             a.ActivateOptions()
         End If
-        log4net.GlobalContext.Properties("user") = CType(Security.CurrentUser, NamedObject).Name
+        log4net.GlobalContext.Properties("user") = Security.CurrentUser.Name
     End Sub
 
     ''' <summary>

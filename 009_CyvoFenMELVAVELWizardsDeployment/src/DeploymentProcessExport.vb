@@ -978,7 +978,7 @@ Public Class DeploymentProcessExport
             .Script = My.Resources.POSiMenuUpdateScript
             .FunctionName = "POSiMenuUpdate"
 
-            .Params = String.Format("/uncpath:{0} /username:{1} /password:{2} /xmlpath:\cyvofen\temp\{3} /immediate:{4} /confirm:{5}", uncPath.ToString.ToLower, userName, password, SiteNumber, Immediate.ToString.ToLower, CStr(False).ToLower)
+            .Params = String.Format("/uncpath:{0} /username:{1} /password:{2} /xmlpath:\cyvofen\temp\{3} /immediate:{4} /confirm:{5}", uncPath.ToLower, userName, password, SiteNumber, Immediate.ToString.ToLower, CStr(False).ToLower)
 
         End With
 

@@ -98,7 +98,7 @@ Public Class DeploymentSelectPrerequisite
         selectedConcept = Nothing
 
         If Me.Frame.WizardSession("ConceptRef") IsNot Nothing Then
-            CType(Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef"), TorreTo.Data.DataObject).Load(True)
+            Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Load(True)
         End If
 
     End Sub
@@ -114,7 +114,7 @@ Public Class DeploymentSelectPrerequisite
                     Case "site.add"
                         ' site.add is also dropped once the concept has at least one site, even
                         ' when another step added it.
-                        If CType(Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Sites, List(Of Cyvofen.MELVAVEL.DataObjects.Site)).Count > 0 Then
+                        If Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Sites.Count > 0 Then
                             buttonsToRemove.Add(uiButton)
                         End If
                 End Select

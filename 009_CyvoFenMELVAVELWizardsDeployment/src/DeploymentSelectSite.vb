@@ -15,10 +15,10 @@ Public Class DeploymentSelectSite
         If Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef") IsNot Nothing Then
             cmbSiteGroups.Items.Clear()
             ' The empty branch only means that no group items are added.
-            If CType(Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Groups, List(Of Cyvofen.MELVAVEL.DataObjects.SiteGroup)).Count = 0 Then
+            If Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Groups.Count = 0 Then
 
             Else
-                For Each groupItem As Cyvofen.MELVAVEL.DataObjects.SiteGroup In CType(Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Groups, List(Of Cyvofen.MELVAVEL.DataObjects.SiteGroup))
+                For Each groupItem As Cyvofen.MELVAVEL.DataObjects.SiteGroup In Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Groups
                     cmbSiteGroups.Items.Add(groupItem)
                 Next
             End If
@@ -44,7 +44,7 @@ Public Class DeploymentSelectSite
 
             ' The displayed group text is the key into Groups, and the group's sites are loaded
             ' before they are read.
-            CType(selectedConcept.Groups(cmbSiteGroups.Text), Cyvofen.MELVAVEL.DataObjects.Group(Of Cyvofen.MELVAVEL.DataObjects.Site)).LoadAssociatedObjects()
+            selectedConcept.Groups(cmbSiteGroups.Text).LoadAssociatedObjects()
 
             For Each siteItem As Cyvofen.MELVAVEL.DataObjects.Site In selectedConcept.Groups(cmbSiteGroups.Text).Sites
                 ' Disabled sites get no button, in both branches.

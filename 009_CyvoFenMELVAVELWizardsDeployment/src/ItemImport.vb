@@ -174,7 +174,7 @@ Public Class ItemImport
                 Next
 
             Catch ex As Exception
-                Me.Errors.Add(String.Format("System Error {0}", ex.Message.ToString))
+                Me.Errors.Add(String.Format("System Error {0}", ex.Message))
                 Result = False
             End Try
         Else

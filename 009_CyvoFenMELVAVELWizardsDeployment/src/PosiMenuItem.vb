@@ -638,7 +638,7 @@ Public Class PosiMenuItem
             ' which is any save that is not prices-only.
             If Concept.ExportCoversPre64x Then
                 ' This format carries covers as tenths in a whole number, so 1.5 becomes 15.
-                sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("Covers")).InnerText = Covers * CType(10, Decimal)
+                sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("Covers")).InnerText = Covers * 10
             Else
                 ' Zero is handled on its own because "##.0" would render it as ".0".
                 If Covers = 0 Then

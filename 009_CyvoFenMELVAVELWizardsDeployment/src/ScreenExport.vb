@@ -219,14 +219,14 @@ Public Class ScreenExport
                       Throw New NotSupportedException(String.Format("Button Type {0} Is not Supported", b_sb.Button.ButtonType.ToString))
                   End Select
                 Catch ex As Exception
-                  Me.Errors.Add(String.Format("Button {0} failed to export - {1}", b_sb.Name, ex.Message.ToString))
+                  Me.Errors.Add(String.Format("Button {0} failed to export - {1}", b_sb.Name, ex.Message))
                 End Try
               Next
             End If
           End If
           os = Nothing
         Catch ex As Exception
-          Me.Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", sc.Name, ex.Message.ToString))
+          Me.Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", sc.Name, ex.Message))
         End Try
       End If
     Next
@@ -362,7 +362,7 @@ Public Class ScreenExport
         d.Save(fp)
         m_SiteItemExportFiles.Add(New KeyValuePair(Of Guid, String)(site.ID, fp))
       Catch ex As Exception
-        Me.Errors.Add(String.Format("Error Save {0} Items to File '{1}' - {2}", m_ItemExports(site.ID).Count, fp, ex.Message.ToString))
+        Me.Errors.Add(String.Format("Error Save {0} Items to File '{1}' - {2}", m_ItemExports(site.ID).Count, fp, ex.Message))
 
       Finally
         d = Nothing
@@ -586,8 +586,8 @@ Public Class ScreenExport
   Private Function IsActiveScreen(ByVal ScreenId As Guid, ByVal Site As Site) As Boolean
     Dim bIsActive As Boolean = False
     For Each m As Menu In Concept.Menus
-      If Not (m.Disabled OrElse CType(m, Menu).Project.Disabled OrElse Concept.Screens.Item(ScreenId).Project.Disabled) Then
-        If m.Screens.Contains(ScreenId) AndAlso Site.Projects.Contains(CType(Concept.Screens.Item(ScreenId), Screen).Project.ID) Then
+      If Not (m.Disabled OrElse m.Project.Disabled OrElse Concept.Screens.Item(ScreenId).Project.Disabled) Then
+        If m.Screens.Contains(ScreenId) AndAlso Site.Projects.Contains(Concept.Screens.Item(ScreenId).Project.ID) Then
           bIsActive = True
           Exit For
         End If
@@ -896,9 +896,9 @@ Public Class ScreenExport
       .ExcludeFromCouponValue = Button.ButtonProperties.ExcludeCoupons
       .Exclusive = Button.ButtonProperties.OneDiscountPerCheck
       .InventoryNumber = Button.Button.Item.Number
-      .MajorCategory = CType(Button.Button.Item.MajorCategory, Category).Number
+      .MajorCategory = Button.Button.Item.MajorCategory.Number
       .Manager = Button.ButtonProperties.RequiresManager
-      .MinorCategory = CType(Button.Button.Item.MinorCategory, Category).Number
+      .MinorCategory = Button.Button.Item.MinorCategory.Number
       .MixModGroups = Button.ButtonProperties.MixModGroups
       ' Open dollar-off coupons always turn off both modifier popups; otherwise each popup
       ' follows its own Hide setting.
@@ -941,7 +941,7 @@ Public Class ScreenExport
         .PrepCategory = iPrepCategory
       Else
         If Button.ButtonProperties.PrepCategory IsNot Nothing Then
-          .PrepCategory = CType(Button.ButtonProperties.PrepCategory, PrepCategory).Number
+          .PrepCategory = Button.ButtonProperties.PrepCategory.Number
         End If
       End If
 
@@ -977,9 +977,9 @@ Public Class ScreenExport
       If Concept.ExportCoversPre64x Then
         Select Case Button.Button.ButtonType
           Case ButtonTypes.Sales
-            .Quantity = CType(Button.ButtonProperties.Covers * 10, Decimal)
+            .Quantity = Button.ButtonProperties.Covers * 10
           Case ButtonTypes.Modifier
-            .Quantity = CType(Button.ButtonProperties.Covers * 10, Decimal)
+            .Quantity = Button.ButtonProperties.Covers * 10
           Case Else
             .Quantity = Button.ButtonProperties.Covers
         End Select
@@ -1273,7 +1273,7 @@ Public Class ScreenExport
           Dim screenButton As ScreenButton = New ScreenButton(sampleGeneralButton)
           screenButton.Button = sampleGeneralButton
           screenButton.ButtonProperties = sampleGeneralButton.Properties
-          CType(targetScreen.MasterScreenButtons.Add(screenButton), ScreenButton).Name = sampleGeneralButton.Name
+          targetScreen.MasterScreenButtons.Add(screenButton).Name = sampleGeneralButton.Name
           Me.Messages.Add(String.Format("Created General Modifier For Coupon '{0}'", Button.Button.Coupon.Name))
         Else
           Me.Errors.Add(String.Format("Could not add general multiplier for coupon '{0}'", Button.Button.Coupon.Name))
@@ -1322,7 +1322,7 @@ Public Class ScreenExport
       End Select
       .FastFoodOrderType = Menu.FastFoodOrderType
       If Menu.FastOrderCostCenterID <> Guid.Empty Then
-        .FastOrderCostCenter = CType(Menu.FastOrderCostCenter, CostCenter).Number
+        .FastOrderCostCenter = Menu.FastOrderCostCenter.Number
       End If
       .HandHeldMenu = Menu.IsHandHeldMenu
       .JumpToScreen1 = Menu.JumpFirstOrderScreen
@@ -1671,7 +1671,7 @@ Public Class ScreenExport
         End With
 
       Catch ex As Exception
-        Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", dr("Title"), ex.Message.ToString))
+        Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", dr("Title"), ex.Message))
       End Try
     Next
   End Sub
@@ -1715,7 +1715,7 @@ Public Class ScreenExport
         End With
 
       Catch ex As Exception
-        Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", dr("Title"), ex.Message.ToString))
+        Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", dr("Title"), ex.Message))
       End Try
 
     Next
@@ -1761,7 +1761,7 @@ Public Class ScreenExport
         End With
 
       Catch ex As Exception
-        Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", dr("Title"), ex.Message.ToString))
+        Errors.Add(String.Format("Error Adding Screen '{0}' to Export - {1}", dr("Title"), ex.Message))
       End Try
 
     Next

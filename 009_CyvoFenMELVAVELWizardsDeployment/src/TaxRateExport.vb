@@ -232,7 +232,7 @@ Public Class TaxRateExport
             End Using
         Catch ex As Exception
             Errors.Add("An Error has occurred trying to retreive the Rocket Working Folder.")
-            Errors.Add(String.Format("Message: '{0}'", ex.Message.ToString))
+            Errors.Add(String.Format("Message: '{0}'", ex.Message))
         End Try
         Return GetLPadSitePathByNumber
     End Function

@@ -33,7 +33,7 @@ Namespace Deployment
                 Catch ex As TypeLoadException
                     ' A runtime without ClickOnce (Mono) has no ApplicationDeployment: not deployed.
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                 Finally
                 End Try
                 Return UpdateAvailable
@@ -137,7 +137,7 @@ Namespace Deployment
                 m_UpdateDialog.UpdateStatus(String.Empty, "Download complete", 100, 100)
                 m_UpdateSuccess = True
             Else
-                m_UpdateDialog.UpdateStatus(String.Empty, String.Format("Download Failed" & vbCrLf & "{0}", e.Error.Message.ToString), 100, 100)
+                m_UpdateDialog.UpdateStatus(String.Empty, String.Format("Download Failed" & vbCrLf & "{0}", e.Error.Message), 100, 100)
                 m_UpdateSuccess = False
             End If
         End Sub
@@ -147,7 +147,7 @@ Namespace Deployment
                 m_UpdateDialog.UpdateStatus(String.Empty, "Update complete", 100, 100)
                 m_UpdateSuccess = True
             Else
-                m_UpdateDialog.UpdateStatus(String.Empty, String.Format("Update Failed" & vbCrLf & "{0}", e.Error.Message.ToString), 100, 100)
+                m_UpdateDialog.UpdateStatus(String.Empty, String.Format("Update Failed" & vbCrLf & "{0}", e.Error.Message), 100, 100)
                 m_UpdateSuccess = False
             End If
         End Sub
