@@ -60,8 +60,7 @@ Public Class DeploymentDIFSReview
     End Sub
 
     Public Overrides Function ValidateForm() As Boolean
-        Dim isValid As Boolean = True
-        Return isValid
+        Return True
     End Function
 
 

@@ -140,8 +140,7 @@ Public Class DeploymentSelectSites
     Private Sub ApplyFilter(ByVal NewFilter As String)
         If dgvSearchResults.DataSource IsNot Nothing Then
             Try
-                Dim dv As DataView = CType(dgvSearchResults.DataSource, DataView)
-                dv.RowFilter = NewFilter
+                CType(dgvSearchResults.DataSource, DataView).RowFilter = NewFilter
             Catch ex As Exception
             End Try
         End If

@@ -79,8 +79,7 @@ Friend Module ExtensionMethods
     Public Function UTF8ByteArrayToString(ByVal ArrBytes As Byte()) As String
         Dim enc As New UTF8Encoding()
         ' Invalid byte sequences decode to U+FFFD instead of throwing.
-        Dim str As String = enc.GetString(ArrBytes)
-        Return str
+        Return enc.GetString(ArrBytes)
     End Function
 
     <System.Runtime.CompilerServices.Extension()> _
