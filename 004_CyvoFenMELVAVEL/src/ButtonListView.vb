@@ -160,7 +160,7 @@ Imports TorreTo.Data
                 End If
 
                 'Sets the Button Type
-                If ButtonType > -1 Then
+                If ButtonType > Button.ButtonTypes.None Then
                     ' A known type is preselected and the type selection page is skipped.
                     .Frame.WizardSession("ButtonType") = ButtonType
                     .Frame.WizardSession("SkipTypeSelect") = True

@@ -109,9 +109,9 @@ Public Class ButtonWizardCommand
                 ' add page does not.
                 If StartPage Is GetType(ButtonSelectAction) OrElse StartPage Is GetType(ButtonSelectButton) Then .Frame.WizardSession.Item("WizardMode") = WizardMode.Redirect
 
-                ' The type is stored only when its value is above -1. Otherwise SkipTypeSelect
+                ' The type is stored only when its value is above None. Otherwise SkipTypeSelect
                 ' is still written, as False, so the session always holds that key.
-                If ButtonType > -1 Then
+                If ButtonType > Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.None Then
                     .Frame.WizardSession("ButtonType") = ButtonType
                     .Frame.WizardSession("SkipTypeSelect") = True
                 Else

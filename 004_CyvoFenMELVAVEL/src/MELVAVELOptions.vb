@@ -379,17 +379,16 @@ Public Class MELVAVELOptions
             .BypassProxyOnLocal = False
             .TransactionFlow = False
             .HostNameComparisonMode = HostNameComparisonMode.StrongWildcard
-            ' 2147483647 is Int32.MaxValue, so size limits on messages, strings and arrays are
-            ' effectively lifted.
-            .MaxBufferPoolSize = 2147483647
-            .MaxReceivedMessageSize = 2147483647
+            ' Integer.MaxValue effectively lifts the size limits on messages, strings and arrays.
+            .MaxBufferPoolSize = Integer.MaxValue
+            .MaxReceivedMessageSize = Integer.MaxValue
             .MessageEncoding = WSMessageEncoding.Mtom
             .TextEncoding = Encoding.UTF8
             .UseDefaultWebProxy = True
             .AllowCookies = False
             .ReaderQuotas.MaxDepth = 64
-            .ReaderQuotas.MaxStringContentLength = 2147483647
-            .ReaderQuotas.MaxArrayLength = 2147483647
+            .ReaderQuotas.MaxStringContentLength = Integer.MaxValue
+            .ReaderQuotas.MaxArrayLength = Integer.MaxValue
             .ReaderQuotas.MaxBytesPerRead = 4096
             .ReaderQuotas.MaxNameTableCharCount = 16384
             .ReliableSession.Ordered = True
