@@ -141,7 +141,7 @@ Imports CyvoFen.MELVAVEL.Wizards.Resources
 #End Region
 
 #Region "Private Methods"
-	Private Sub ButtonListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+	Private Sub CouponListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
 
 		' Only a single selected row opens the wizard; no selection or several rows do
 		' nothing.

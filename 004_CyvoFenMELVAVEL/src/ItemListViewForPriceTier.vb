@@ -112,7 +112,7 @@ Public Class ItemListViewForPriceTier
 
     End Sub
 
-    Private Sub ItemListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+    Private Sub ItemListViewForPriceTier_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         If Me.SelectedItems.Count = 1 Then
             ' Launch the edit action wizard with this item
             LaunchWizard(GetType(ItemSelectModifyAction), Me.SelectedItems.Item(0).Tag("ItemId"))

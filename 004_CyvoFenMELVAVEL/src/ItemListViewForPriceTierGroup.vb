@@ -98,7 +98,7 @@ Public Class ItemListViewForPriceTierGroup
         Me.ResumeLayout()
     End Sub
 
-    Private Sub ItemListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+    Private Sub ItemListViewForPriceTierGroup_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         If Me.SelectedItems.Count = 1 Then
             ' Tag holds the DataRow, so the ItemId column is read late-bound from it.
             Me.LaunchWizard(GetType(ItemSelectModifyAction), Me.SelectedItems.Item(0).Tag("ItemId"))

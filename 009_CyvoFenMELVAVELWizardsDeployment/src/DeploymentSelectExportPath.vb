@@ -14,14 +14,14 @@ Public Class DeploymentSelectExportPath
 #End Region
 
 #Region " Private Methods "
-    Private Sub DeploymentSelectDatabase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DeploymentSelectExportPath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Dock = DockStyle.Fill
         ' This page always moves on to the iWay review page.
         NextPage = GetType(CyvoFen.MELVAVEL.Wizards.Deployment.DeploymentIWayReview)
         MustValidateForm = True
     End Sub
 
-    Private Sub DeploymentSelectDatabase_WizardPageEnter(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub DeploymentSelectExportPath_WizardPageEnter(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Title = "Select the export path"
 
         ' A saved "ExportPath" user setting wins over any folder already held in the session.
@@ -35,7 +35,7 @@ Public Class DeploymentSelectExportPath
 
     End Sub
 
-    Private Sub DeploymentSelectDatabase_WizardPageLeave(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub DeploymentSelectExportPath_WizardPageLeave(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         If ValidateForm() Then
             ' An invalid path leaves the earlier "DataFolder" value untouched.
             Frame.WizardSession("DataFolder") = txtBrowsePath.Text
