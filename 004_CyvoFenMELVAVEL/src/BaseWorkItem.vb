@@ -247,9 +247,9 @@ Public Class BaseWorkItem : Inherits WorkItem
         Dim performedMaintenanceList As List(Of String) = New List(Of String)
         Dim performMaintenance As Boolean
 
-        For Each sqlU As ConceptMaintenance In m_CurrentConcept.CurrentConcept.ConceptMaintenanceRecords
+        For Each maintenanceRecord As ConceptMaintenance In m_CurrentConcept.CurrentConcept.ConceptMaintenanceRecords
             ' Task numbers are compared as strings against the entries in queryList.
-            performedMaintenanceList.Add(sqlU.TestTrackNumber.ToString)
+            performedMaintenanceList.Add(maintenanceRecord.TestTrackNumber.ToString)
         Next
 
         database = New ConceptDBMaintenance(m_CurrentConcept.CurrentConcept)

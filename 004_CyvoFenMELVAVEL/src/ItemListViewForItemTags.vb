@@ -121,8 +121,8 @@ Partial Public Class ItemListViewForItemTags
         ' Display the catalog item wizard
         Using wizard As New TorreTo.Shell.Wizard.AeroWizard
 
-            Dim mmtSetup As DataTable
-            Dim mmtSetupItemTag As DataTable
+            Dim itemTable As DataTable
+            Dim tagItemTable As DataTable
             Dim CurrentTag As ItemTag
             Dim CurrentRow As DataRow
             With wizard
@@ -139,33 +139,33 @@ Partial Public Class ItemListViewForItemTags
                 If .ShowDialog(Me) = DialogResult.OK Then
                     m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept = m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept
                     If CurrentItemTag Is Nothing Then
-                        mmtSetup = Nothing
-                        ' If the tag type has no tags, mmtSetup stays Nothing and SetData shows an
+                        itemTable = Nothing
+                        ' If the tag type has no tags, itemTable stays Nothing and SetData shows an
                         ' empty list.
                         For Each CurrentTag In CurrentItemTagType.ItemTags
-                            mmtSetupItemTag = m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept.GetItemTableForItemTags(CurrentTag.ID.ToString)
+                            tagItemTable = m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept.GetItemTableForItemTags(CurrentTag.ID.ToString)
                             ' The tag name is stamped on each row so rows merged from several tags
                             ' still show which tag they came from.
-                            mmtSetupItemTag.Columns.Add("ItemTag")
-                            For Each CurrentRow In mmtSetupItemTag.Rows
+                            tagItemTable.Columns.Add("ItemTag")
+                            For Each CurrentRow In tagItemTable.Rows
                                 CurrentRow.Item("ItemTag") = CurrentTag.Name
                             Next
                             ' The first tag's table becomes the target and later tables are merged
                             ' into it.
-                            If mmtSetup Is Nothing Then
-                                mmtSetup = mmtSetupItemTag
+                            If itemTable Is Nothing Then
+                                itemTable = tagItemTable
                             Else
-                                mmtSetup.Merge(mmtSetupItemTag)
+                                itemTable.Merge(tagItemTable)
                             End If
                         Next
-                        Me.SetData(mmtSetup)
+                        Me.SetData(itemTable)
                     Else
-                        mmtSetup = m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept.GetItemTableForItemTags(CurrentItemTag.ID.ToString)
-                        mmtSetup.Columns.Add("ItemTag")
-                        For Each CurrentRow In mmtSetup.Rows
+                        itemTable = m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept.GetItemTableForItemTags(CurrentItemTag.ID.ToString)
+                        itemTable.Columns.Add("ItemTag")
+                        For Each CurrentRow In itemTable.Rows
                             CurrentRow.Item("ItemTag") = CurrentItemTag.Name
                         Next
-                        Me.SetData(mmtSetup)
+                        Me.SetData(itemTable)
                     End If
                     ' The report runs only after the list has reloaded and only when the wizard
                     ' set ShowItemReport.

@@ -690,8 +690,8 @@ Public Class DeploymentProcessExport
         SetStatusMessage("Scheduling Job with CyvoFen Communications Server")
 
         'create binding
-        Dim WSFederationBnd As System.ServiceModel.WSHttpBinding
-        WSFederationBnd = GenerateWSHttpBinding()
+        Dim DIFSBinding As System.ServiceModel.WSHttpBinding
+        DIFSBinding = GenerateWSHttpBinding()
 
         'create end point address 
         Dim DIFSEndpointAddress As EndpointAddress
@@ -702,7 +702,7 @@ Public Class DeploymentProcessExport
         'create PackageFocument
         Dim PackageList As List(Of PackageDTO)
         DIFSEndpointAddress = New EndpointAddress(Concept.DIFSWebServiceURI)
-        FileServer = New FileServerServiceClient(WSFederationBnd, DIFSEndpointAddress)
+        FileServer = New FileServerServiceClient(DIFSBinding, DIFSEndpointAddress)
 
         FileServer.Open()
         PackageList = New List(Of PackageDTO)

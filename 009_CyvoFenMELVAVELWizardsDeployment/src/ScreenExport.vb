@@ -140,14 +140,14 @@ Public Class ScreenExport
 
 #Region " Screens "
     ' Filter the list of screens to export
-    Dim b As System.Collections.Generic.List(Of Screen) = Me.BuildScreenList(site)
+    Dim screens As System.Collections.Generic.List(Of Screen) = Me.BuildScreenList(site)
 
     ' Screens are exported in number order. Numbers of 0 have already been replaced with free
     ' slots by BuildScreenList.
-    b.Sort(Function(p1, p2) p1.Number.CompareTo(p2.Number))
+    screens.Sort(Function(p1, p2) p1.Number.CompareTo(p2.Number))
     Dim bShowModifiersLabel As Boolean = False
 
-    For Each sc As Screen In b
+    For Each sc As Screen In screens
       ' Site screens are not exported as new screens. They are also left out of the delete list
       ' below, so the register keeps its own copy.
       If Not sc.IsSiteScreen Then
@@ -174,15 +174,15 @@ Public Class ScreenExport
               Case ButtonTypes.Sales
                 ' The new cell is always the last one in Cells, so the setter receives it by
                 ' index.
-                SetSalesButton(b_sb, os.Cells(os.Cells.Count - 1), site, b)
+                SetSalesButton(b_sb, os.Cells(os.Cells.Count - 1), site, screens)
               Case ButtonTypes.Modifier
-                SetModifierButton(b_sb, os.Cells(os.Cells.Count - 1), site, b)
+                SetModifierButton(b_sb, os.Cells(os.Cells.Count - 1), site, screens)
               Case ButtonTypes.ModifierFunction
-                SetFunctionButton(b_sb, os.Cells(os.Cells.Count - 1), site, b)
+                SetFunctionButton(b_sb, os.Cells(os.Cells.Count - 1), site, screens)
               Case ButtonTypes.Modifier_Function
-                SetModifierFunctionButton(b_sb, os.Cells(os.Cells.Count - 1), site, b)
+                SetModifierFunctionButton(b_sb, os.Cells(os.Cells.Count - 1), site, screens)
               Case ButtonTypes.Coupon
-                SetCouponButton(b_sb, os.Cells(os.Cells.Count - 1), site, b)
+                SetCouponButton(b_sb, os.Cells(os.Cells.Count - 1), site, screens)
               Case ButtonTypes.[Function]
                 Warnings.Add("Discount Buttons are currently not exportable")
               Case Else
@@ -200,19 +200,19 @@ Public Class ScreenExport
                 Else
                   os.Cells.Add(New Cell(b_sb.Button.Number, b_sb.Name))
                 End If
-                Dim io As Cell = os.Cells(os.Cells.Count - 1)
+                Dim tierCell As Cell = os.Cells(os.Cells.Count - 1)
                 Try
                   Select Case b_sb.Button.ButtonType
                     Case ButtonTypes.Sales
-                      SetSalesButton(b_sb, io, site, b)
+                      SetSalesButton(b_sb, tierCell, site, screens)
                     Case ButtonTypes.Modifier
-                      SetModifierButton(b_sb, io, site, b)
+                      SetModifierButton(b_sb, tierCell, site, screens)
                     Case ButtonTypes.ModifierFunction
-                      SetFunctionButton(b_sb, io, site, b)
+                      SetFunctionButton(b_sb, tierCell, site, screens)
                     Case ButtonTypes.Modifier_Function
-                      SetModifierFunctionButton(b_sb, io, site, b)
+                      SetModifierFunctionButton(b_sb, tierCell, site, screens)
                     Case ButtonTypes.Coupon
-                      SetCouponButton(b_sb, io, site, b)
+                      SetCouponButton(b_sb, tierCell, site, screens)
                     Case ButtonTypes.[Function]
                       Warnings.Add("Discount Buttons are currently not exportable")
                     Case Else
@@ -231,20 +231,20 @@ Public Class ScreenExport
       End If
     Next
 
-    Dim w As Generic.List(Of System.String) = New Generic.List(Of System.String)
-    w.Clear()
+    Dim screenNumbersToDelete As Generic.List(Of System.String) = New Generic.List(Of System.String)
+    screenNumbersToDelete.Clear()
     For sn As Integer = 1 To iMaxScreens
-      w.Add(sn.ToString)
+      screenNumbersToDelete.Add(sn.ToString)
     Next
-    For Each sss_sc As Screen In b
-      If sss_sc.IsSiteScreen Then
-        w.Remove(sss_sc.Number.ToString)
+    For Each sc As Screen In screens
+      If sc.IsSiteScreen Then
+        screenNumbersToDelete.Remove(sc.Number.ToString)
       End If
     Next
     ' Every screen number from 1 to the limit is listed for deletion except site screens, which
     ' the register keeps. With a limit of 120 and site screens 5 and 7 this gives
     ' "1,2,3,4,6,8,...,120".
-    m_SiteExports(site.ID).DeleteScreens = Me.FlagsToString(w.ToArray())
+    m_SiteExports(site.ID).DeleteScreens = Me.FlagsToString(screenNumbersToDelete.ToArray())
 
     For Each mnu As Menu In Concept.Menus
       If Not mnu.Disabled Then
