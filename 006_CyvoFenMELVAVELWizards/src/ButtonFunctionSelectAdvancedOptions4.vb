@@ -22,8 +22,7 @@ Public Class ButtonFunctionSelectAdvancedOptions4
   End Property
   Private ReadOnly Property ButtonProperties As DataObjects.ButtonProperties
     Get
-      Dim ButtonPropertiesRef As DataObjects.ButtonProperties = Frame.GetSession(Of DataObjects.ButtonProperties)("ButtonPropertiesRef")
-      Return ButtonPropertiesRef
+      Return Frame.GetSession(Of DataObjects.ButtonProperties)("ButtonPropertiesRef")
     End Get
   End Property
   Private ReadOnly Property ButtonName As String

@@ -30,8 +30,7 @@ Public Class POSiButton
         Get
             ' Design-time default only. ButtonSize multiplies whatever size the button has when
             ' ButtonSize is first set, which need not be this one.
-            Dim sizeDefault As New Size(250, 100)
-            Return sizeDefault
+            Return New Size(250, 100)
         End Get
     End Property
 

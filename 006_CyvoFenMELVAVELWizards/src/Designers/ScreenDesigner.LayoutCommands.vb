@@ -434,8 +434,7 @@ Partial Public Class ScreenDesigner
         Dim col As Integer = GetColumnFromSequenceNumber(SequenceNumber)
         ' Columns hold 12 buttons each, so the row is what is left after whole columns are
         ' removed. Sequence 14 gives column 1 and row 14 - 12 - 1 = 1; sequence 1 gives row 0.
-        Dim rc As Integer = SequenceNumber - (col * 12) - 1 'Zero based
-        Return rc
+        Return SequenceNumber - (col * 12) - 1 'Zero based
     End Function
     Private Function GetColumnFromSequenceNumber(ByVal SequenceNumber As Integer) As Integer
         ' Sequence numbers run 1 to 60 over five columns of 12, filled top to bottom. A number
