@@ -84,8 +84,8 @@ Public Class ConceptEnterMinorCategoryRanges
                 ' Writes back by position. This relies on combo items being in
                 ' Concept.MajorCategories order, which LoadData guarantees, and on grid rows being
                 ' in MinorCategories order. Both bounds are written whenever either cell changes.
-                CType(CType(_concept.MajorCategories(cmbMajorCategory.SelectedIndex), MajorCategory).MinorCategories(e.RowIndex), Category).InventoryStart = CInt(dgvMinorRanges.Rows(e.RowIndex).Cells("InventoryStart").Value)
-                CType(CType(_concept.MajorCategories(cmbMajorCategory.SelectedIndex), MajorCategory).MinorCategories(e.RowIndex), Category).InventoryEnd = CInt(dgvMinorRanges.Rows(e.RowIndex).Cells("InventoryEnd").Value)
+                _concept.MajorCategories(cmbMajorCategory.SelectedIndex).MinorCategories(e.RowIndex).InventoryStart = CInt(dgvMinorRanges.Rows(e.RowIndex).Cells("InventoryStart").Value)
+                _concept.MajorCategories(cmbMajorCategory.SelectedIndex).MinorCategories(e.RowIndex).InventoryEnd = CInt(dgvMinorRanges.Rows(e.RowIndex).Cells("InventoryEnd").Value)
                 _concept = Nothing
             End If
         Catch

@@ -16,7 +16,7 @@ Public Class ConceptSelectMajorInventory
 
         Me.Title = "Do you want to enforce item number ranges?"
         ' Assumes an earlier page stored a Concept under "ConceptRef".
-        Me.HeaderTitle = String.Format("Adding '{0}'", DirectCast(MyBase.Frame.GetSession(Of Concept)("ConceptRef"), Concept).Name)
+        Me.HeaderTitle = String.Format("Adding '{0}'", MyBase.Frame.GetSession(Of Concept)("ConceptRef").Name)
         Me.cmdYesEnforceMajorRanges.Image = Resources.Concept.Images.concept_right_48x48
         Me.cmdNoEnforceMajorRanges.Image = Resources.Concept.Images.concept_delete_48x48
         Me.lnkHelpText.Text = Resources.Concept.Text.ConceptItemRanges_HelpLinkText

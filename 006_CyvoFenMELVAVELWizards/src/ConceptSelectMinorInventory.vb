@@ -14,7 +14,7 @@ Public Class ConceptSelectMinorInventory
         Me.Title = "Do you want to enforce item number ranges for minor categories?"
         ' Assumes an earlier page stored a Concept under "ConceptRef"; the header shows its
         ' current name.
-        Me.HeaderTitle = String.Format("Adding '{0}'", DirectCast(MyBase.Frame.GetSession(Of Concept)("ConceptRef"), Concept).Name)
+        Me.HeaderTitle = String.Format("Adding '{0}'", MyBase.Frame.GetSession(Of Concept)("ConceptRef").Name)
 
         Me.cmdYesEnforceMinorRanges.Image = Resources.Concept.Images.concept_right_48x48
         Me.cmdNoEnforceMinorRanges.Image = Resources.Concept.Images.concept_delete_48x48

@@ -385,7 +385,7 @@ Public Class GlobalItemEnterMultiple
                         ' last real row, the one just committed from the placeholder. With 5 grid
                         ' rows, index 3 is treated like a new row.
                         If CurrentRow.IsNewRow Or e.RowIndex = dgvGlobalItems.Rows.Count - 2 Then
-                            ErrorMessage = ValidateCellNumber(CType(CurrentRow.Cells(e.ColumnIndex).Value.ToString, String), True)
+                            ErrorMessage = ValidateCellNumber(CurrentRow.Cells(e.ColumnIndex).Value.ToString, True)
 
                             If ErrorMessage = "" Then
                                 dgvGlobalItems.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = Color.White
@@ -407,7 +407,7 @@ Public Class GlobalItemEnterMultiple
                             ' A number reset to its loaded value skips validation and marks the
                             ' row as not dirty. DBNull reads as an empty string here.
                             If CurrentRow.Cells(e.ColumnIndex).Value.ToString <> CurrentRow.Cells("OriginalGlobalItemNumber").Value.ToString Then
-                                ErrorMessage = ValidateCellNumber(CType(CurrentRow.Cells(e.ColumnIndex).Value.ToString, String))
+                                ErrorMessage = ValidateCellNumber(CurrentRow.Cells(e.ColumnIndex).Value.ToString)
 
 
                                 If ErrorMessage = "" Then

@@ -10,7 +10,7 @@ Public Class ItemSelectAdvancedAdditionalOptions
 
     Private ReadOnly Property WizardMode() As WizardUtilities.WizardMode
         Get
-            Return DirectCast(Me.Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode"), WizardUtilities.WizardMode)
+            Return Me.Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode")
         End Get
     End Property
 

@@ -58,7 +58,7 @@ Public Class ItemSelectItem
 
     Private Property WizardMode() As WizardUtilities.WizardMode
         Get
-            Return DirectCast(Me.Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode"), WizardUtilities.WizardMode)
+            Return Me.Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode")
         End Get
         Set(ByVal value As WizardUtilities.WizardMode)
             Me.Frame.WizardSession("WizardMode") = value
@@ -153,7 +153,7 @@ Public Class ItemSelectItem
 
     Private Property ButtonType() As Button.ButtonTypes
         Get
-            Return DirectCast(Me.Frame.GetSession(Of Button.ButtonTypes)("ButtonType"), Button.ButtonTypes)
+            Return Me.Frame.GetSession(Of Button.ButtonTypes)("ButtonType")
         End Get
         Set(ByVal value As Button.ButtonTypes)
             Me.Frame.WizardSession("ButtonType") = value

@@ -327,7 +327,7 @@ Public Class ItemSelectItems
                     ' fires TextChanged, which filters the grid down to the new item.
                     Concept.LoadItems(False)
                     Me.LoadData()
-                    strItem = CType(.Frame.GetSession(Of Item)("ItemRef"), Item).Name
+                    strItem = .Frame.GetSession(Of Item)("ItemRef").Name
                     Me.txtSearchWords.Text = strItem
                 End If
             End With

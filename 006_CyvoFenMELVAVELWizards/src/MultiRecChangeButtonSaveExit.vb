@@ -136,7 +136,7 @@ Public Class MultiRecChangeButtonSaveExit
                 If row.Cells(0).Value = True Then
                     ' The ID came from scrbtn.ID.ToString in LoadGrid, so it parses back to the
                     ' same Guid the Save routines look for with Contains.
-                    m_ScrnBtns.Add(New Guid(CType(row.Cells("ScreenButtonId").Value.ToString, String)))
+                    m_ScrnBtns.Add(New Guid(row.Cells("ScreenButtonId").Value.ToString))
                 End If
             Next
         End If
@@ -308,7 +308,7 @@ Public Class MultiRecChangeButtonSaveExit
             If dgvScreenButtons.Rows.Count > 0 Then
                 For Each row In dgvScreenButtons.Rows
                     If row.Cells(0).Value = True Then
-                        MstrScrnBtnIDs.Add(New Guid(CType(row.Cells("ScreenButtonId").Value.ToString, String)))
+                        MstrScrnBtnIDs.Add(New Guid(row.Cells("ScreenButtonId").Value.ToString))
                     End If
 
                 Next

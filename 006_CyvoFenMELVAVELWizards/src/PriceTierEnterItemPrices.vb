@@ -314,9 +314,9 @@ Public Class PriceTierEnterItemPrices
             NextPage = GetType(PriceTierSelectSiteSubscription)
         Else 'If the wizard is in the Modify process
             'If the Subscription Page was displayed
-            If (CType(Me.Frame.GetSession(Of Boolean)("ViewSubscriptionPage"), Boolean)) Then
+            If (Me.Frame.GetSession(Of Boolean)("ViewSubscriptionPage")) Then
                 'Only display the subscription page if the concept has sites
-                If (CType(Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef"), Cyvofen.MELVAVEL.DataObjects.Concept)).Sites.Count > 0 Then
+                If Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Sites.Count > 0 Then
                     ViewSubscriptionPage = True
                     NextPage = GetType(PriceTierSelectSiteSubscription)
                 Else

@@ -84,7 +84,7 @@ Public Class SiteEnterPrepCategories
         Try
             If Not Me.Site Is Nothing Then
                 If Not dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value Is Nothing Then
-                    Me.Site.PrepCategories.ItemByNumber(CType(CType(CType(dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryNumber").Value, Integer), Object), Integer)).Name = CStr(dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value.ToString)
+                    Me.Site.PrepCategories.ItemByNumber(CType(dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryNumber").Value, Integer)).Name = dgvPrepCategories.Rows(e.RowIndex).Cells("PrepCategoryName").Value.ToString
                 End If
             End If
         Catch

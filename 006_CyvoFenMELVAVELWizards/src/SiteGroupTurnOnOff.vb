@@ -14,13 +14,13 @@ Public Class SiteGroupTurnOnOff
 
         Dim bTurnOn As Boolean = True
 
-        HeaderTitle = String.Format("Managing '{0}'", CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Name)
+        HeaderTitle = String.Format("Managing '{0}'", Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Name)
         ' Hide any error left from an earlier visit.
         lblErrorMessage.Visible = False
 
         ' Prompt, button text and icon are rebuilt from the stored state on every entry, replacing
         ' the designer defaults.
-        Select Case CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Disabled
+        Select Case Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Disabled
             Case Is = False
                 Title = "Are you sure you want to turn off this site group?"
                 cmdTurnSiteGroupOnOff.Text = "I'm sure, turn off this site group"
@@ -41,16 +41,16 @@ Public Class SiteGroupTurnOnOff
         Dim bTurnOn As Boolean = True
 
         ' Branches on the state before the change, so each click flips Disabled exactly once.
-        Select Case CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Disabled
+        Select Case Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Disabled
             Case Is = False
-                CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Disabled = True
-                CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Save(False)
+                Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Disabled = True
+                Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Save(False)
                 ' Turning a group off ends the wizard, while turning it back on returns to the
                 ' group's action list.
                 Frame.Finish()
             Case Is = bTurnOn
-                CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Disabled = False
-                CType(Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef"), DataObjects.SiteGroup).Save(False)
+                Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Disabled = False
+                Frame.GetSession(Of DataObjects.SiteGroup)("SiteGroupRef").Save(False)
                 Frame.Go(GetType(SiteGroupSelectModifyAction))
         End Select
 

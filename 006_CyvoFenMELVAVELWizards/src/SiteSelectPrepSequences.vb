@@ -93,7 +93,7 @@ Public Class SiteSelectPrepSequences
             If dgvPrepSequences.Rows.Count > 0 Then
                 Dim PrepSequence As SitePrepSequence
                 ' The hidden id column holds the Guid, which is parsed back from its text here.
-                Dim PrepSequenceId As Guid = New Guid(CType(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceId").Value.ToString, String))
+                Dim PrepSequenceId As Guid = New Guid(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceId").Value.ToString)
                 Dim Disabled As Boolean = CType(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceDisabled").Value.ToString, Boolean)
                 Dim DisabledBySomeOther As Boolean = False
                 If DisabledBySomeOther = False Then
@@ -116,7 +116,7 @@ Public Class SiteSelectPrepSequences
         ' LoadData clears this flag while it refills the grid, so values it writes are not treated
         ' as user edits, and the LoadData call below cannot start another write-back.
         If (Me.isLoadingDone) Then
-            Dim PrepSequenceId As Guid = New Guid(CType(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceId").Value.ToString, String))
+            Dim PrepSequenceId As Guid = New Guid(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceId").Value.ToString)
             Dim PrepSequence As SitePrepSequence
             ' The cell text is converted to Int32, so non-numeric input makes the conversion
             ' throw.

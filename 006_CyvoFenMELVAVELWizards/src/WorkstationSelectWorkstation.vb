@@ -176,10 +176,10 @@ Public Class WorkstationSelectWorkstation
                     Else
                         tBuffer = "N:"
                     End If
-                    If CStr(aBuffer) <> "" Then
+                    If aBuffer <> "" Then
                         aBuffer += ", "
                     End If
-                    If CStr(nBuffer) <> "" Then
+                    If nBuffer <> "" Then
                         nBuffer += ", "
                     End If
                 Next
