@@ -78,7 +78,7 @@ Public Class POSiButtonColors
         End Get
     End Property
 
-    Public Shared ReadOnly Property Decomp() As System.Drawing.Color
+    Public Shared ReadOnly Property LightBlue() As System.Drawing.Color
         Get
             Return Color.FromArgb(0, 107, 165)
         End Get
@@ -125,7 +125,7 @@ Public Class POSiButtonColors
         Dict.Add(Orange, "Brown")
         Dict.Add(LightGrey, "Light Grey")
         Dict.Add(DarkGrey, "Dark Grey")
-        Dict.Add(Decomp, "Light Blue")
+        Dict.Add(LightBlue, "Light Blue")
         Dict.Add(LightGreen, "Light Green")
         Dict.Add(LightCyan, "Light Cyan")
         Dict.Add(Red, "Light Red")
@@ -150,7 +150,7 @@ Public Class POSiButtonColors
         Arr.Add(Orange)
         Arr.Add(LightGrey)
         Arr.Add(DarkGrey)
-        Arr.Add(Decomp)
+        Arr.Add(LightBlue)
         Arr.Add(LightGreen)
         Arr.Add(LightCyan)
         Arr.Add(Red)
