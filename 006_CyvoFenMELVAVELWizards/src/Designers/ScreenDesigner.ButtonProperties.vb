@@ -401,7 +401,7 @@ Namespace Designers
     ''' </summary>
     Private Sub txtCustomerCount_InputTextChanged(ByVal sender As System.Object) Handles txtCustomerCount.InputTextChanged
       If POSiButton IsNot Nothing Then
-        Dim ColdValue As Object = POSiButton.Button.ButtonProperties.NumberCustomers
+        Dim OldValue As Object = POSiButton.Button.ButtonProperties.NumberCustomers
         Dim NewValue As Integer = 0
         If Int32.TryParse(txtCustomerCount.ControlText, NewValue) Then
           If Int32.Parse(txtCustomerCount.ControlText) >= 0 Then
@@ -419,9 +419,9 @@ Namespace Designers
           POSiButton.Button.ButtonProperties.NumberCustomers = 0
           txtCustomerCount.ControlText = 0
         End If
-        ' ColdValue was captured before clamping. Input that clamps back to the stored value does
+        ' OldValue was captured before clamping. Input that clamps back to the stored value does
         ' not mark the screen as changed.
-        If ColdValue <> POSiButton.Button.ButtonProperties.NumberCustomers Then
+        If OldValue <> POSiButton.Button.ButtonProperties.NumberCustomers Then
           If Not LoadingControls Then
             PendingChanges = True
           End If
@@ -437,7 +437,7 @@ Namespace Designers
     ''' </summary>
     Private Sub txtCoverCount_InputTextChanged(ByVal sender As System.Object) Handles txtCoverCount.InputTextChanged
       If POSiButton IsNot Nothing Then
-        Dim ColdValue As Object = POSiButton.Button.ButtonProperties.Covers
+        Dim OldValue As Object = POSiButton.Button.ButtonProperties.Covers
         Dim NewValue As Decimal = 0
         If Decimal.TryParse(txtCoverCount.ControlText, NewValue) Then
           If Concept.ExportCoversPre64x Then
@@ -471,7 +471,7 @@ Namespace Designers
           POSiButton.Button.ButtonProperties.Covers = 0
           txtCoverCount.ControlText = 0
         End If
-        If ColdValue <> POSiButton.Button.ButtonProperties.Covers Then
+        If OldValue <> POSiButton.Button.ButtonProperties.Covers Then
           If Not LoadingControls Then
             PendingChanges = True
           End If
