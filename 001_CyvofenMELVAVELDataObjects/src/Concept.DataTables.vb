@@ -476,9 +476,8 @@ Partial Public Class Concept
             ' The default of -1 means no button type filter.
             If ButtonType > -1 Then
                 q.AppendWhere("ButtonType=@ButtonType")
-                ' Converting the enum to its numeric text and back sends the filter as an
-                ' integer parameter.
-                Parameters.Add(New SqlClient.SqlParameter("@ButtonType", Int32.Parse(CType(ButtonType, String))))
+                ' The enum goes to the filter as an integer parameter.
+                Parameters.Add(New SqlClient.SqlParameter("@ButtonType", CInt(ButtonType)))
             End If
 
             If ProjectId.Length > 0 Then

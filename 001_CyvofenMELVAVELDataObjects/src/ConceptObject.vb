@@ -39,7 +39,7 @@ Public Class ConceptObject
             If m_ConceptID <> Guid.Empty Then
                 Return Global.Cyvofen.MELVAVEL.DataObjects.Concept.Concepts.Item(m_ConceptID)
             End If
-            Return CType(Nothing, Concept)
+            Return Nothing
         End Get
     End Property
 

@@ -1244,7 +1244,7 @@ Public Class Item : Inherits DeployableObject
 
                 If Me.Prices.Count > 0 Then
                     'Default to the first setting
-                    backupPrices.Add(New Price(CType(1, Byte), Me.Prices(0).Price, oldPriceTier.ID))
+                    backupPrices.Add(New Price(1, Me.Prices(0).Price, oldPriceTier.ID))
                 Else
                     ' With no price to copy from, defaults come from the tier itself for this
                     ' single item using the concept's price levels. Nothing is added to

@@ -29,7 +29,7 @@ Public Class LanguageString : Inherits TimestampedObject
             Return Me.m_LanguageID
         End Get
         Set(ByVal Value As Guid)
-            Me.m_LanguageID = CType(Value, Guid)
+            Me.m_LanguageID = Value
         End Set
     End Property
 
@@ -39,7 +39,7 @@ Public Class LanguageString : Inherits TimestampedObject
             Return Me.m_ObjectID
         End Get
         Set(ByVal Value As Guid)
-            Me.m_ObjectID = CType(Value, Guid)
+            Me.m_ObjectID = Value
         End Set
     End Property
 
@@ -49,7 +49,7 @@ Public Class LanguageString : Inherits TimestampedObject
             Return Me.m_PropertyName
         End Get
         Set(ByVal Value As String)
-            Me.m_PropertyName = CType(Value, String)
+            Me.m_PropertyName = Value
         End Set
     End Property
 
@@ -62,7 +62,7 @@ Public Class LanguageString : Inherits TimestampedObject
             Return Me.m_Text
         End Get
         Set(ByVal Value As String)
-            Me.m_Text = CType(Value, String)
+            Me.m_Text = Value
         End Set
     End Property
 

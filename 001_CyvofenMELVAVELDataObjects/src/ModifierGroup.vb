@@ -213,11 +213,11 @@ Public Class ModifierGroup
       ' If the override lookup fails, DT_Mod_PrepSeqs stays Nothing. Every button then keeps the
       ' default override with an empty ID.
       Try
-        Dim DT_Mod_PrepSeqsSql As Object = "Select ops.ModifierGroupButtonId, ps.* " & vbCrLf & _
+        Dim DT_Mod_PrepSeqsSql As String = "Select ops.ModifierGroupButtonId, ps.* " & vbCrLf & _
                                            "From [MELVAVEL.PrepSequences] ps " & vbCrLf & _
                                            "Inner Join [MELVAVEL.ModifierGroupButton.Override.PrepSequence] ops on ps.PrepSequenceId = ops.PrepSequenceId" & vbCrLf & _
                                            "Where ops.ModifierGroupId = @ModifierGroupID"
-        DT_Mod_PrepSeqs = Me.Connection.ExecuteDataTable(CType(DT_Mod_PrepSeqsSql, String), New Common.DbParameter() {New SqlClient.SqlParameter("@ModifierGroupId", Me.ID)})
+        DT_Mod_PrepSeqs = Me.Connection.ExecuteDataTable(DT_Mod_PrepSeqsSql, New Common.DbParameter() {New SqlClient.SqlParameter("@ModifierGroupId", Me.ID)})
       Catch
         'no override sequence
       End Try

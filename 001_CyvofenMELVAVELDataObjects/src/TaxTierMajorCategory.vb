@@ -128,7 +128,7 @@ Public Class TaxTierMajorCategory
         MyBase.Copy(CType(SourceCategory, DataObject), CopyAll)
 
         If SourceCategory IsNot Nothing AndAlso TypeOf (SourceCategory) Is TaxTierMajorCategory Then
-            With CType(SourceCategory, TaxTierMajorCategory)
+            With SourceCategory
                 Me.m_MajorCategoryID = .m_MajorCategoryID
                 Me.CategoryNumber = .CategoryNumber
                 Me.m_SalesButtonItemType = .m_SalesButtonItemType

@@ -70,7 +70,7 @@ Public Class TaxTierMenu
         MyBase.Copy(CType(SourceMenu, DataObject), CopyAll)
 
         If SourceMenu IsNot Nothing AndAlso TypeOf (SourceMenu) Is TaxTierMenu Then
-            With CType(SourceMenu, TaxTierMenu)
+            With SourceMenu
                 Me.MenuID = .MenuID
 
                 If CopyAll Then

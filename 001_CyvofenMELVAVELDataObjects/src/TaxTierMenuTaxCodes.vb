@@ -117,7 +117,7 @@ Public Class TaxTierMenuTaxCodes
         MyBase.Copy(CType(Source, DataObject), CopyAll)
 
         If Source IsNot Nothing AndAlso TypeOf (Source) Is TaxTierMenuTaxCodes Then
-            With CType(Source, TaxTierMenuTaxCodes)
+            With Source
                 Me.m_MenuID = .m_MenuID
                 ' MenuName is copied even though it is not in the schema, so it is never loaded or
                 ' saved by the query builder.
