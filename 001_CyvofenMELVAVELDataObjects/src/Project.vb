@@ -472,8 +472,6 @@ Public Class Project
 		' ModifiedDate. Example: a project changed at 10:00 with one button changed at 12:00
 		' returns 12:00. With no linked content it returns 10:00.
 		Dim sb As StringBuilder = New StringBuilder()
-		Dim dt As New DateTime
-		dt = Me.ModifiedDate
 
 		sb.AppendLine("SELECT ")
 		sb.AppendLine(vbTab & "ISNULL(MAX(DeployableItems.ModifiedDate), MAX([MELVAVEL.Projects].ModifiedDate)) AS LastModified ")
@@ -498,8 +496,7 @@ Public Class Project
 		sb.AppendLine("WHERE [MELVAVEL.Projects].ProjectId = @ProjectId")
 		sb.AppendLine("GROUP BY [MELVAVEL.Projects].ProjectId, [MELVAVEL.Projects].ProjectName")
 
-		dt = CDate(Connection.ExecuteScalar(sb.ToString, New DbParameter() {New SqlParameter("@ProjectId", Me.ID)}))
-		Return dt
+		Return CDate(Connection.ExecuteScalar(sb.ToString, New DbParameter() {New SqlParameter("@ProjectId", Me.ID)}))
 	End Function
 
 	Protected Overrides Sub SaveObjectCollection()
