@@ -277,7 +277,7 @@ Public Class CouponQualifier
       .Table = "MELVAVEL.Coupons.Qualifiers"
 
       ' Maps the CouponQualifierId column to the ID property.
-      .Schema.Rows.Add("CouponQualifierId", "ID", CType(39, ColumnFlags))
+      .Schema.Rows.Add("CouponQualifierId", "ID", ColumnFlags.Everything)
 
       BindAttributes(oQueryBuilder)
 

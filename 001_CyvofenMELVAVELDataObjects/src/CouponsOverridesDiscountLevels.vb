@@ -147,7 +147,7 @@ Public Class CouponsOverridesDiscountLevels
 
       ' Only CouponId carries the extra column flags. The tier and level columns are mapped with
       ' defaults.
-      .Schema.Rows.Add("CouponId", "CouponID", CType(39, ColumnFlags))
+      .Schema.Rows.Add("CouponId", "CouponID", ColumnFlags.Everything)
       .Schema.Rows.Add("DiscountTierID", "DiscountTierID")
       .Schema.Rows.Add("DiscountLevelId", "DiscountLevelId")
 

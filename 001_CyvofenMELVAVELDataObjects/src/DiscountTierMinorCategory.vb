@@ -151,13 +151,13 @@ Public Class DiscountTierMinorCategory
             ' tier and category pair once.
             .Distinct = True
 
-            .Schema.Rows.Add(New Object() {"DiscountTierId", "DiscountTierID", CType(39, ColumnFlags)})
-            .Schema.Rows.Add(New Object() {"MinorCategoryId", "MinorCategoryID", CType(39, ColumnFlags)})
+            .Schema.Rows.Add(New Object() {"DiscountTierId", "DiscountTierID", ColumnFlags.Everything})
+            .Schema.Rows.Add(New Object() {"MinorCategoryId", "MinorCategoryID", ColumnFlags.Everything})
             ' CategoryNumber comes from the joined minor categories table, so the alias mi must
             ' match the join added below.
-            .Schema.Rows.Add(New Object() {"mi.MinorCategoryNumber AS 'CategoryNumber'", "CategoryNumber", CType(2, ColumnFlags)})
+            .Schema.Rows.Add(New Object() {"mi.MinorCategoryNumber AS 'CategoryNumber'", "CategoryNumber", ColumnFlags.Select})
 
-            .Schema.Rows.Add(New Object() {"CategoryNumber", "CategoryNumber", CType(32, ColumnFlags)})
+            .Schema.Rows.Add(New Object() {"CategoryNumber", "CategoryNumber", ColumnFlags.Write})
 
             'Add qualified column to select
             sbSelectJoin = New StringBuilder(.SelectJoin)

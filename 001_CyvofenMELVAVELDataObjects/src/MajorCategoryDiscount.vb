@@ -113,9 +113,9 @@ Public Class MajorCategoryDiscount
 
             ' The tier, major category and discount number columns share the same flags and
             ' together form the row key.
-            .Schema.Rows.Add(New Object() {"DiscountTierId", "DiscountTierID", CType(39, ColumnFlags)})
-            .Schema.Rows.Add(New Object() {"MajorCategoryId", "MajorCategoryID", CType(39, ColumnFlags)})
-            .Schema.Rows.Add(New Object() {"DiscountNumber", "Number", CType(39, ColumnFlags)})
+            .Schema.Rows.Add(New Object() {"DiscountTierId", "DiscountTierID", ColumnFlags.Everything})
+            .Schema.Rows.Add(New Object() {"MajorCategoryId", "MajorCategoryID", ColumnFlags.Everything})
+            .Schema.Rows.Add(New Object() {"DiscountNumber", "Number", ColumnFlags.Everything})
             ' The DiscountAllowed column maps to DiscountFlag and is given no flags.
             .Schema.Rows.Add(New Object() {"DiscountAllowed", "DiscountFlag"})
         End With

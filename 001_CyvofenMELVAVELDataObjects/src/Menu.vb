@@ -1023,7 +1023,7 @@ Public Property SetRegularTableCostCenterFromMenu() As Boolean
         Dim NewQuery As New QueryBuilder(MyBase.BaseQueryBuilder)
         With NewQuery
             .Table = "MELVAVEL.Menus"
-            .Schema.Rows.Add("MenuId", "ID", CType(39, ColumnFlags))
+            .Schema.Rows.Add("MenuId", "ID", ColumnFlags.Everything)
             ' Each row maps a column of MELVAVEL.Menus to a public property name. The names must match
             ' the properties, for example MenuModifyFunction holds DisableModifyFunction.
             .Schema.Rows.Add("MenuName", "Name")

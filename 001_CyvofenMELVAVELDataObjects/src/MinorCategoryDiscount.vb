@@ -113,9 +113,9 @@ Public Class MinorCategoryDiscount
 
             ' The tier, minor category and discount number columns share the same flags and
             ' together form the row key.
-            .Schema.Rows.Add(New Object() {"DiscountTierId", "DiscountTierID", CType(39, ColumnFlags)})
-            .Schema.Rows.Add(New Object() {"MinorCategoryId", "MinorCategoryID", CType(39, ColumnFlags)})
-            .Schema.Rows.Add(New Object() {"DiscountNumber", "Number", CType(39, ColumnFlags)})
+            .Schema.Rows.Add(New Object() {"DiscountTierId", "DiscountTierID", ColumnFlags.Everything})
+            .Schema.Rows.Add(New Object() {"MinorCategoryId", "MinorCategoryID", ColumnFlags.Everything})
+            .Schema.Rows.Add(New Object() {"DiscountNumber", "Number", ColumnFlags.Everything})
             ' The DiscountAllowed column maps to DiscountFlag and is given no flags.
             .Schema.Rows.Add(New Object() {"DiscountAllowed", "DiscountFlag"})
         End With

@@ -228,7 +228,7 @@ Public Class Project
 
 			' ProjectId is mapped to the ID property, and the flags are passed through as
 			' given.
-			.Schema.Rows.Add("ProjectId", "ID", CType(39, ColumnFlags))
+			.Schema.Rows.Add("ProjectId", "ID", ColumnFlags.Everything)
 			.Schema.Rows.Add("ProjectName", "Name")
 			.Schema.Rows.Add("ProjectDescription", "Description")
 
