@@ -582,7 +582,7 @@ Partial Public Class Concept
     ''' Rebuilds the table of m_dsModifierGroups. With RefreshData, the groups
     ''' are reloaded from the database before the table is built.
     ''' </summary>
-    Private Sub LoadMoifierGroupsTable(Optional ByVal RefreshData As Boolean = False, Optional ByVal LoadSearchStrings As Boolean = False)
+    Private Sub LoadModifierGroupsTable(Optional ByVal RefreshData As Boolean = False, Optional ByVal LoadSearchStrings As Boolean = False)
 
         If RefreshData = True Then
             LoadModifierGroups(True)
@@ -644,7 +644,7 @@ Partial Public Class Concept
 
     Public Function GetModifierGroupsTable(Optional ByVal RefreshData As Boolean = False, Optional ByVal LoadSearchStrings As Boolean = False) As DataSet
 
-        LoadMoifierGroupsTable(RefreshData, LoadSearchStrings)
+        LoadModifierGroupsTable(RefreshData, LoadSearchStrings)
         ' The same DataSet instance is returned on every call, not a copy.
         Return m_dsModifierGroups
 

@@ -80,7 +80,7 @@ Partial Public Class Concept
         LoadShiftTiers(False)
         LoadDiscountTiers(False)
         LoadPriceLevels(False)
-        LoadMoifierGroupsTable(True, False)
+        LoadModifierGroupsTable(True, False)
         ' Items are loaded here without their own associated objects, which keeps this to one
         ' query for the whole item list.
         LoadItems()

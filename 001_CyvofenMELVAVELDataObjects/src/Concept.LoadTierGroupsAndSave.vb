@@ -829,18 +829,18 @@ Partial Public Class Concept
     ''' Returns one more than the site's highest prep category Number, or num unchanged when the
     ''' site has none. For example, numbers 3, 7 and 5 give 8.
     ''' </summary>
-    Private Function GetNextPrepCategoryNumber(ByVal lst As Site, ByVal num As Integer) As Integer
+    Private Function GetNextPrepCategoryNumber(ByVal targetSite As Site, ByVal num As Integer) As Integer
         Dim highest As Integer = 0
 
-        If lst.PrepCategories.Count > 0 Then
+        If targetSite.PrepCategories.Count > 0 Then
 
             ' Seeding from the first entry instead of zero lets a list of only negative numbers
             ' yield its true maximum.
-            highest = lst.PrepCategories(0).Number
+            highest = targetSite.PrepCategories(0).Number
 
-            For j As Integer = 0 To lst.PrepCategories.Count - 1
-                If highest < lst.PrepCategories(j).Number Then
-                    highest = lst.PrepCategories(j).Number
+            For j As Integer = 0 To targetSite.PrepCategories.Count - 1
+                If highest < targetSite.PrepCategories(j).Number Then
+                    highest = targetSite.PrepCategories(j).Number
                 End If
             Next
 

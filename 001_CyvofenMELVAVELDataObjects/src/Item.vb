@@ -1321,13 +1321,13 @@ Public Class Item : Inherits DeployableObject
                     Dim pricesNew As New DataObjectList(Of Price)
                     ' The first tier is the tier of the first price in the list. All of its
                     ' levels are kept and every other tier is dropped.
-                    For Each Priceleve As Price In m_Prices
+                    For Each Pricelevel As Price In m_Prices
                         If firstPriceTierID = Guid.Empty Then
-                            firstPriceTierID = Priceleve.PriceTierID
-                            pricesNew.Add(New Price(Priceleve.Number, Priceleve.Price, Priceleve.PriceTierID))
+                            firstPriceTierID = Pricelevel.PriceTierID
+                            pricesNew.Add(New Price(Pricelevel.Number, Pricelevel.Price, Pricelevel.PriceTierID))
                         Else
-                            If Priceleve.PriceTierID = firstPriceTierID Then
-                                pricesNew.Add(New Price(Priceleve.Number, Priceleve.Price, Priceleve.PriceTierID))
+                            If Pricelevel.PriceTierID = firstPriceTierID Then
+                                pricesNew.Add(New Price(Pricelevel.Number, Pricelevel.Price, Pricelevel.PriceTierID))
                             Else
                                 'Skip
                             End If

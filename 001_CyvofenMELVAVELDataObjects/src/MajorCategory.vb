@@ -256,24 +256,24 @@ Public Class MajorCategory
                 Dim SQL As String = String.Empty
                 ' This instance exists only to supply the MinorCategory query builder.
                 Dim MC As New MinorCategory
-                Dim MCQueryBuiler As QueryBuilder = MC.QueryBuilder
-                Dim MCIDPram As SqlClient.SqlParameter = Nothing
+                Dim MCQueryBuilder As QueryBuilder = MC.QueryBuilder
+                Dim MCIDParam As SqlClient.SqlParameter = Nothing
 
-                With MCQueryBuiler
+                With MCQueryBuilder
                     .AppendWhere(.GetQualifiedColumn("MajorCategoryID") & " = @MajorCategoryID")
 
                     ' Order by
                     .AppendOrderBy("MinorCategoryNumber")
 
                     ' Add parameter
-                    MCIDPram = New SqlClient.SqlParameter("@MajorCategoryID", ID)
+                    MCIDParam = New SqlClient.SqlParameter("@MajorCategoryID", ID)
 
                     ' Select
                     SQL = .GetSelectQuery
                 End With
 
                 ' Execute the query to load the minor categories
-                Dim dt As DataTable = Connection.ExecuteDataTable(SQL, MCIDPram)
+                Dim dt As DataTable = Connection.ExecuteDataTable(SQL, MCIDParam)
                 ' The DataTable is disposed once every row has been copied into a MinorCategory by
                 ' Fill.
                 Using dt

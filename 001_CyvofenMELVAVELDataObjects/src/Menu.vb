@@ -88,7 +88,7 @@ Public Class Menu
     Private m_DisableConditionalRouting As String = "DisableConditionalRouting"
     Private m_DisableForcedSeatSelection As String = "DisableForcedSeatSelection"
     Private m_DisableClubLookup As String = "DisableClubLookup"
-    Private m_IsHandleHeldMenu As String = "IsHandHeldMenu"
+    Private m_IsHandHeldMenu As String = "IsHandHeldMenu"
     Private m_DisableAutoComboDetect As String = "DisableAutoComboDetect"
     Private m_DisableCompareToNumberInParty As String = "DisableCompareToNumberInPart"
     Private m_DisableTent As String = "DisableTent"
@@ -641,12 +641,12 @@ Public Property SetRegularTableCostCenterFromMenu() As Boolean
 
     Public Property IsHandHeldMenu() As Boolean
         Get
-            If Not Properties.Contains(m_IsHandleHeldMenu) Then Properties.Add(New PropertyObject(m_IsHandleHeldMenu, Boolean.FalseString))
-            Return Boolean.Parse(Properties(m_IsHandleHeldMenu).Value)
+            If Not Properties.Contains(m_IsHandHeldMenu) Then Properties.Add(New PropertyObject(m_IsHandHeldMenu, Boolean.FalseString))
+            Return Boolean.Parse(Properties(m_IsHandHeldMenu).Value)
         End Get
         Set(ByVal Value As Boolean)
-            If Not Properties.Contains(m_IsHandleHeldMenu) Then Properties.Add(New PropertyObject(m_IsHandleHeldMenu, Boolean.FalseString))
-            Properties(m_IsHandleHeldMenu).Value = Value.ToString
+            If Not Properties.Contains(m_IsHandHeldMenu) Then Properties.Add(New PropertyObject(m_IsHandHeldMenu, Boolean.FalseString))
+            Properties(m_IsHandHeldMenu).Value = Value.ToString
         End Set
     End Property
 

@@ -107,9 +107,9 @@ Public Class TaxTierMajorCategory
         End With
     End Sub
 
-    Public Sub New(ByVal SourceMajorCategory As MajorCategory, ByVal Mym_SalesButtonItemType As Integer)
+    Public Sub New(ByVal SourceMajorCategory As MajorCategory, ByVal MySalesButtonItemType As Integer)
         Me.New(SourceMajorCategory)
-        m_SalesButtonItemType = Mym_SalesButtonItemType
+        m_SalesButtonItemType = MySalesButtonItemType
     End Sub
 
     Public Sub New(ByVal SourceCategory As TaxTierMajorCategory)

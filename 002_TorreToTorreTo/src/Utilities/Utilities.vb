@@ -211,11 +211,11 @@ Namespace Utilities
         ''' its own name always returns True. Any error returns False.
         ''' </summary>
         Public Shared Function PrevInstance(ByVal ApplicationName As String) As Boolean
-            Dim lsit() As Process = Nothing
+            Dim processes() As Process = Nothing
             Try
-                lsit = System.Diagnostics.Process.GetProcessesByName(ApplicationName)
+                processes = System.Diagnostics.Process.GetProcessesByName(ApplicationName)
 
-                If lsit.Length >= 1 Then
+                If processes.Length >= 1 Then
                     Return True
                 Else
                     Return False
@@ -224,7 +224,7 @@ Namespace Utilities
             Catch ex As Exception
                 Return False
             Finally
-                lsit = Nothing
+                processes = Nothing
             End Try
 
         End Function
