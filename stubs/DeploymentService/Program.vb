@@ -1,5 +1,5 @@
-' Stand-in for the deployment history web service that part 009 calls (IDeploymentHistory,
-' BasicHttpBinding, at the concept's DeploymentHistoryUrl). It hosts the contract of part 009's
+' Stand-in for the deployment history web service that part CyvoFen.MELVAVEL.Wizards.Deployment calls (IDeploymentHistory,
+' BasicHttpBinding, at the concept's DeploymentHistoryUrl). It hosts the contract of part CyvoFen.MELVAVEL.Wizards.Deployment's
 ' client on 127.0.0.1 and records each history it receives as <DeploymentId>.xml in a folder.
 ' Usage: mono DeploymentService.exe [url] [folder]
 ' (default http://127.0.0.1:8733/DeploymentHistory and the current folder).

@@ -1,7 +1,7 @@
-' Stand-in for the communications server's FileServer web service that part 009 calls
+' Stand-in for the communications server's FileServer web service that part CyvoFen.MELVAVEL.Wizards.Deployment calls
 ' (IFileServerService over WSHttpBinding with MTOM and no security). Mono's WCF host cannot read
 ' the MTOM requests Mono's client sends (the MIME headers arrive in the body), so this is a plain
-' HTTP listener on 127.0.0.1 that unpacks the MIME parts, reads each request with part 009's own
+' HTTP listener on 127.0.0.1 that unpacks the MIME parts, reads each request with part CyvoFen.MELVAVEL.Wizards.Deployment's own
 ' message contracts and answers in MTOM. It keeps what it receives in a folder:
 '   SaveFile -> <folder>\<SiteNumber>\<file> (version = count of uploads of that name),
 '   CreatePackagesWithSchedule -> <folder>\jobs\<job name>.xml, GetConcepts -> an empty list.

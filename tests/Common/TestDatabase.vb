@@ -1,5 +1,5 @@
 ''' <summary>
-''' Creates a fresh database on the SQL Server stand-in through part 008's tool, run in-process.
+''' Creates a fresh database on the SQL Server stand-in through part NCM.Database's tool, run in-process.
 ''' </summary>
 Public Class TestDatabase
     Public Shared ReadOnly Property Server As String

@@ -2,7 +2,7 @@ Imports Cyvofen.MELVAVEL.DataObjects
 Imports CyvoFen.MELVAVEL.Wizards
 
 ''' <summary>
-''' The wizard framework hosting part 006's application pages, driven as a user drives it.
+''' The wizard framework hosting part CyvoFen.MELVAVEL.Wizards's application pages, driven as a user drives it.
 ''' </summary>
 Public Class WizardTests
 

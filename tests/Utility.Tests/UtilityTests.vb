@@ -1,7 +1,7 @@
 Imports TorreTo.TorreTo.Data
 Imports TorreTo.TorreTo.File
 
-Public Class Part002Tests
+Public Class UtilityTests
     <Fact>
     Public Sub DelimitedStreamReaderSplitsEachLineThenReportsEof()
         Dim path As String = System.IO.Path.GetTempFileName()

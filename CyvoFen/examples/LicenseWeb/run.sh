@@ -1,7 +1,7 @@
 #!/bin/sh
 # Example: serves Default.aspx, which hosts CyvoFen.LicenseWebGUI, on http://127.0.0.1:8086/ (or the port given):
 # Debian's nginx in front of Mono's fastcgi-mono-server4 (FastCGI on 127.0.0.1, the next port up).
-# Builds part 007 into a scratch site folder first. Usage: 007_CyvoFen/examples/LicenseWeb/run.sh [port]
+# Builds part CyvoFen into a scratch site folder first. Usage: CyvoFen/examples/LicenseWeb/run.sh [port]
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 port=${1:-8086}; fcgi=$((port + 1))
