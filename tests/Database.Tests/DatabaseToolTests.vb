@@ -42,7 +42,7 @@ Public Class DatabaseToolTests
 
     <Fact>
     Public Sub CreatesDatabaseWhoseNameHoldsTheBatchSeparatorLetters()
-        Assert.Equal(0, TestDatabase.RunTool(String.Format("Server={0};Database=NCM_CHICAGO;User ID=sa;Password=sa", TestDatabase.Server)))
+        TestDatabase.Create("NCM_CHICAGO")
     End Sub
 
     <Fact>
