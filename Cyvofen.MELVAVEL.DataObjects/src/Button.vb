@@ -807,8 +807,8 @@ Public Class Button
             ' saved modifier row to this button. If the modifiers were never read,
             ' Me.Modifiers loads them first.
             Me.Modifiers.Save(Me.ID, True)
-            m_NotProcessModifierFlag = False 'Reset the flag
         End If
+        m_NotProcessModifierFlag = False 'Reset the flag
 
     End Sub
 

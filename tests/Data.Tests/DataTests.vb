@@ -168,4 +168,26 @@ Public Class DataTests
         Assert.True(Security.Login("admin", "admin"))
         Assert.True(Security.CurrentUser.HasRight("ViewRoles"))
     End Sub
+
+    ''' <summary>
+    ''' A save that skips the modifiers (as the multiple-change pages ask) skips them once: the
+    ''' button's next save stores the modifier added since.
+    ''' </summary>
+    <Fact>
+    Public Sub ButtonModifiersSavedAfterASaveThatSkippedThem()
+        Dim c As New Concept("Modifier flag")
+        Assert.True(c.Save(True))
+        Dim group As ModifierGroup = c.ModifierGroups.Add(c.CreateModifierGroup("Toppings", 5))
+        Assert.True(group.Save(True))
+        Dim button As Button = c.Buttons.Add(c.CreateButton("Burger"))
+        Assert.True(button.Save(True))
+
+        button.NotProcessModifierFlag = True
+        Assert.True(button.Save(True))
+        button.Modifiers.Add(New Modifier With {.ModifierGroupId = group.ID, .SequenceNumber = 1})
+        Assert.True(button.Save(True))
+        Assert.Equal(1, Count("MELVAVEL.Buttons.Modifiers", "ButtonId", button.ID))
+        c.Delete(True)
+    End Sub
+
 End Class
