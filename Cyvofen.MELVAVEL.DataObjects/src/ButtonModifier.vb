@@ -147,7 +147,7 @@ Public Class ButtonModifier
     Private m_Buttons As UniqueObjectList(Of ScreenButton) = Nothing
     Public Sub Copy(ByVal SourceButton As Object, Optional ByVal CopyAll As Boolean = True)
 
-        CObj(Me).Copy(SourceButton, CopyAll)
+        MyBase.Copy(TryCast(SourceButton, NamedTimestampedObject), CopyAll)
 
         Dim lobj As Object
         ' This check runs after the inherited copy, so a Nothing source returns here with only
