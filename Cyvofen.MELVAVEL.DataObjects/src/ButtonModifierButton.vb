@@ -218,25 +218,28 @@ Public Class ButtonModifierButton
             da.SelectCommand = cmd
             ' The connection is opened before Fill, so Fill leaves it open. It has to be
             ' closed explicitly below.
-            cn.Open()
-            ' The stored procedure's first result set is named "Buttons" and the second
-            ' "Default". Callers look up the tables by these names.
-            da.TableMappings.Add("Table", "Buttons")
-            da.TableMappings.Add("Table1", "Default")
-            da.Fill(lDs)
-            If Not cn Is Nothing Then
-                cn.Close()
-                cn.Dispose()
-                cn = Nothing
-            End If
-            If Not cmd Is Nothing Then
-                cmd.Dispose()
-                cmd = Nothing
-            End If
-            If Not da Is Nothing Then
-                da.Dispose()
-                da = Nothing
-            End If
+            Try
+                cn.Open()
+                ' The stored procedure's first result set is named "Buttons" and the second
+                ' "Default". Callers look up the tables by these names.
+                da.TableMappings.Add("Table", "Buttons")
+                da.TableMappings.Add("Table1", "Default")
+                da.Fill(lDs)
+            Finally
+                If Not cn Is Nothing Then
+                    cn.Close()
+                    cn.Dispose()
+                    cn = Nothing
+                End If
+                If Not cmd Is Nothing Then
+                    cmd.Dispose()
+                    cmd = Nothing
+                End If
+                If Not da Is Nothing Then
+                    da.Dispose()
+                    da = Nothing
+                End If
+            End Try
         End If
         Return lDs
     End Function
