@@ -1174,6 +1174,8 @@ Public Class ButtonProperties
                 Me.RequiresSeatNumber = .RequiresSeatNumber
                 Me.RoutingOption = .RoutingOption
                 Me.TimedPriceAmount = .TimedPriceAmount
+                Me.MaxAmountInPrice2 = .MaxAmountInPrice2
+                Me.MemoReplacesMainItemName = .MemoReplacesMainItemName
                 Me.BulkActivation = .BulkActivation
 
                 ' Only the override collections depend on CopyAll, and every direct property
@@ -1527,7 +1529,7 @@ Public Class ButtonProperties
 
     ''' <summary>
     ''' ParameterSuffix is appended to every parameter name so that deletes for several objects
-    ''' can be combined in one batch without name clashes. All three child-table deletes share
+    ''' can be combined in one batch without name clashes. All four child-table deletes share
     ''' the single parameter added below.
     ''' </summary>
     Public Overrides Function GetDeleteQueryInfo(Optional ByVal ParameterSuffix As String = "") As TorreTo.Data.QueryInfo
@@ -1541,6 +1543,7 @@ Public Class ButtonProperties
             qiProps.Queries.Add("DELETE FROM [MELVAVEL.Properties] WHERE ObjectId = @ButtonPropertiesId" & ParameterSuffix)
             qiProps.Queries.Add("DELETE FROM [MELVAVEL.ButtonProperty.Overrides.PrepCategory] WHERE ButtonPropertyId = @ButtonPropertiesId" & ParameterSuffix)
             qiProps.Queries.Add("DELETE FROM [MELVAVEL.ButtonProperty.Overrides.PrepSequence] WHERE ButtonPropertyId = @ButtonPropertiesId" & ParameterSuffix)
+            qiProps.Queries.Add("DELETE FROM [MELVAVEL.ButtonProperty.Overrides.ButtonModifierType] WHERE ButtonPropertyId = @ButtonPropertiesId" & ParameterSuffix)
             qiProps.Parameters.Add(New SqlParameter("@ButtonPropertiesId" & ParameterSuffix, Me.ID))
         End If
 
