@@ -144,6 +144,7 @@ Public Class ColorMap
         If Not (SourceObject Is Nothing) Then
             With SourceObject
                 ConceptColorNumber = .ConceptColorNumber
+                ARGB = .ARGB
                 ConceptID = .ConceptID
                 POSColorNumber = .POSColorNumber
             End With

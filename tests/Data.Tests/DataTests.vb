@@ -190,4 +190,24 @@ Public Class DataTests
         c.Delete(True)
     End Sub
 
+    ''' <summary>
+    ''' A copied concept keeps the colours of its colour map when saved.
+    ''' </summary>
+    <Fact>
+    Public Sub CopiedConceptKeepsColorMapColors()
+        Dim c As New Concept("Colours")
+        Dim red As ColorMap = c.Colors.Add(c.CreateColorMap(1, 5))
+        red.Color = Drawing.Color.Red
+        Assert.True(c.Save(True))
+
+        Dim copy As New Concept(c)
+        copy.Name = "Colours copy"
+        Assert.True(copy.Save(True))
+        Dim back As New Concept(copy.ID)
+        Assert.True(back.Load(True))
+        Assert.Equal(Drawing.Color.Red.ToArgb(), back.Colors(0).ARGB)
+        copy.Delete(True)
+        c.Delete(True)
+    End Sub
+
 End Class
