@@ -121,11 +121,10 @@ Partial Public Class Concept
                 End If
             Next
 
-            ' A number held by both a screen and a modifier group reaches logic.Add twice, and
-            ' Dictionary.Add throws ArgumentException on the second call. Screen and modifier
-            ' group numbers must not overlap.
+            ' A number held by both a screen and a modifier group is listed once, for the
+            ' screen. The modifier group is skipped for that number.
             For Each modGroup As ModifierGroup In ModifierGroups
-                If modGroup.Number = screenNum Then
+                If usedIndicator = False AndAlso modGroup.Number = screenNum Then
                     logic.Add(modGroup.Number, modGroup.Number.ToString & " - used by Modifier Group:" & modGroup.Name & ", " & modGroup.Description)
                     usedIndicator = True
                     Exit For
@@ -212,11 +211,14 @@ Partial Public Class Concept
                 dsExportItems.Tables("Proc_Error").Columns.Add("Return_Code", Type.GetType("System.Int32"))
                 dsExportItems.Tables("Proc_Error").Rows.Add(cmdNewExport.Parameters.Item("@Return").Value)
             Catch
-                Debug.WriteLine(String.Format("@Return = '{0}'", cmdNewExport.Parameters.Item("@Return").Value))
+                If cmdNewExport.Parameters.Contains("@Return") Then
+                    Debug.WriteLine(String.Format("@Return = '{0}'", cmdNewExport.Parameters.Item("@Return").Value))
 
-                dsExportItems.Tables.Add("Proc_Error")
-                dsExportItems.Tables("Proc_Error").Columns.Add("Return_Code", Type.GetType("System.Int32"))
-                dsExportItems.Tables("Proc_Error").Rows.Add(cmdNewExport.Parameters.Item("@Return").Value)
+                    dsExportItems.Tables.Add("Proc_Error")
+                    dsExportItems.Tables("Proc_Error").Columns.Add("Return_Code", Type.GetType("System.Int32"))
+                    dsExportItems.Tables("Proc_Error").Rows.Add(cmdNewExport.Parameters.Item("@Return").Value)
+                End If
+                Throw
             Finally
                 If Not conCyvofenNewExport Is Nothing Then
                     conCyvofenNewExport.Close()
@@ -304,6 +306,7 @@ Partial Public Class Concept
                 dsNewExport.Tables.Add("Proc_Error")
                 dsNewExport.Tables("Proc_Error").Columns.Add("Return_Code", Type.GetType("System.Int32"))
                 dsNewExport.Tables("Proc_Error").Rows.Add(cmdNewExport.Parameters.Item("@Return").Value)
+                Throw
             Finally
                 If Not conCyvofenNewExport Is Nothing Then
                     conCyvofenNewExport.Close()
@@ -380,6 +383,7 @@ Partial Public Class Concept
                 dsNewExport.Tables.Add("Proc_Error")
                 dsNewExport.Tables("Proc_Error").Columns.Add("Return_Code", Type.GetType("System.Int32"))
                 dsNewExport.Tables("Proc_Error").Rows.Add(cmdNewExport.Parameters.Item("@Return").Value)
+                Throw
             Finally
                 If Not conCyvofenNewExport Is Nothing Then
                     conCyvofenNewExport.Close()
