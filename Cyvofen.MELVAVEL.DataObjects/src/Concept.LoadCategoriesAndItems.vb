@@ -231,12 +231,13 @@ Partial Public Class Concept
     ''' </summary>
     Public Sub LoadItem(ByVal ItemId As Guid, Optional ByVal LoadAssociatedObjects As Boolean = False)
 
-        ' When no list exists yet, all items are loaded first, and then the item's row is fetched
-        ' by ID and added.
+        ' When no list exists yet, all items are loaded first, and the item's row is fetched by ID
+        ' and added only if it is not among them.
         If m_Items Is Nothing Then
             ' Create a new list
             LoadItems(False)
-        ElseIf m_Items.Contains(ItemId) Then
+        End If
+        If m_Items.Contains(ItemId) Then
             m_Items.Item(ItemId).Load(LoadAssociatedObjects)
             Exit Sub
         End If
