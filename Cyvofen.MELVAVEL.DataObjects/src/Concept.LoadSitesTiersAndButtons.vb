@@ -193,6 +193,7 @@ Partial Public Class Concept
                    For Each dr As DataRow In dt.Rows
                        Dim pl As New PriceLevel
                        pl.Fill(dr)
+                       If LoadAssociatedObjects Then pl.LoadAssociatedObjects()
                        m_PriceLevels.Add(pl)
                    Next
                End Using
