@@ -523,6 +523,13 @@ Public Class Coupon
                 Me.ScreenID = .ScreenID
                 Me.Project = .Project
                 Me.ExcludeFromCheck = .ExcludeFromCheck
+                Me.StartDate = .StartDate
+                Me.EndDate = .EndDate
+                Me.MinimumCheckAmount = .MinimumCheckAmount
+                Me.DiscountLevelNumber = .DiscountLevelNumber
+                Me.ReportAsDiscount = .ReportAsDiscount
+                Me.ShowMemo = .ShowMemo
+                Me.ReportingDiscount = .ReportingDiscount
             End With
             If CopyAll Then
                 CopyAssociatedObjects(SourceObject)

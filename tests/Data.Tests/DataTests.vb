@@ -210,4 +210,32 @@ Public Class DataTests
         c.Delete(True)
     End Sub
 
+    ''' <summary>
+    ''' A copied comp keeps the source's dates, discount level and reporting settings when saved.
+    ''' </summary>
+    <Fact>
+    Public Sub CopiedCouponKeepsDatesAndReporting()
+        Dim c As New Concept("Comp copy")
+        Assert.True(c.Save(True))
+        Dim source As Coupon = c.CreateCoupon()
+        source.Name = "Lunch comp"
+        source.StartDate = New Date(2024, 3, 1)
+        source.EndDate = New Date(2024, 9, 30)
+        source.DiscountLevelNumber = 3
+        source.ReportAsDiscount = True
+        source.ShowMemo = True
+        Assert.True(source.Save(True))
+
+        Dim copy As Coupon = c.CreateCoupon(source)
+        Assert.True(copy.Save(True))
+        Dim back As New Coupon(copy.ID)
+        Assert.True(back.Load(False))
+        Assert.Equal(New Date(2024, 3, 1), back.StartDate)
+        Assert.Equal(New Date(2024, 9, 30), back.EndDate)
+        Assert.Equal(3, back.DiscountLevelNumber)
+        Assert.True(back.ReportAsDiscount)
+        Assert.True(back.ShowMemo)
+        c.Delete(True)
+    End Sub
+
 End Class
