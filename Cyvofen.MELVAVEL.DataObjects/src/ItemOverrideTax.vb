@@ -160,10 +160,11 @@ Public Class ItemOverrideTax
 
             With SourceTax
 
-                ' Besides what the base copy handles, only ItemID, Number and TaxFlag are
+                ' Besides what the base copy handles, only ItemID, Number, Override and TaxFlag are
                 ' copied at this level.
                 ItemID = .ItemID
                 Number = .Number
+                [Override] = .Override
                 TaxFlag = .TaxFlag
 
             End With
@@ -289,6 +290,7 @@ Public Class ItemOverrideTax
         ' Both statements go as one string in one transaction and share the parameter array,
         ' so the update-or-insert is applied as a unit.
         Connection.ExecuteTransaction(Sql, Parms.ToArray())
+        Return True
 
     End Function
 
@@ -324,6 +326,7 @@ Public Class ItemOverrideTax
         Sql.Add(Builder.ToString())
 
         Connection.ExecuteTransaction(Sql, Parms.ToArray())
+        Return True
 
     End Function
 
