@@ -87,18 +87,20 @@ Public Class ItemPrices
 
     Public Overrides Function Save(Optional ByVal SaveAll As Boolean = True) As Boolean
         ' Each price takes this object's tier and item IDs before saving, so its key always
-        ' matches the owner. No value is returned, so the result is False.
+        ' matches the owner. The result is True only when every price saved.
+        Dim Result As Boolean = True
         For Each ItemPrice As Integer In Me.Prices.Keys
             Me.Prices(ItemPrice).PriceTierID = Me.PriceTierID
             Me.Prices(ItemPrice).ItemID = Me.ItemID
-            Me.Prices(ItemPrice).Save()
+            If Not Me.Prices(ItemPrice).Save() Then Result = False
         Next
+        Return Result
     End Function
 
     Public Overrides Function Delete(Optional ByVal DeleteAll As Boolean = True) As Boolean
-        ' Runs only once Prices has been read or filled. It deletes every stored price for this
+        ' Reading Prices ensures the dictionary exists. It deletes every stored price for this
         ' item and tier in one transaction, including rows not in the dictionary.
-        If Me.m_Prices IsNot Nothing Then
+        If Me.Prices IsNot Nothing Then
             Dim sqls As New List(Of String)
             Dim params As New List(Of Data.SqlClient.SqlParameter)
             Dim sb As New Text.StringBuilder()
@@ -108,6 +110,7 @@ Public Class ItemPrices
             Connection.ExecuteTransaction(sqls, params.ToArray())
             ' After deletion, the next read of Prices starts from an empty dictionary.
             Me.m_Prices = Nothing
+            Return True
         End If
     End Function
 
