@@ -412,6 +412,7 @@ Public Property ItemTagTypeID() As System.Guid
  Public Overloads Sub Copy(ByVal SourceObject As ItemTag, Optional ByVal CopyAll As Boolean = True)
 		MyBase.Copy(SourceObject, CopyAll)
 	  If SourceObject IsNot Nothing Then
+	   ItemTagTypeID = SourceObject.ItemTagTypeID
 	  End If
 	 End Sub
 #End Region
@@ -549,6 +550,7 @@ Public Overloads Overrides Function Save(Optional ByVal SaveAll As Boolean = Tru
    ' The delete is queued before the insert, so an existing link is replaced rather than
    ' duplicated.
    Connection.ExecuteTransaction(SQLQueries, SqlParams.ToArray)
+   ReturnValue = True
 
    Return ReturnValue
   End Function
@@ -578,6 +580,7 @@ Public Overloads Overrides Function Save(Optional ByVal SaveAll As Boolean = Tru
    SQLQueries.Add(sb.ToString)
 
    Connection.ExecuteTransaction(SQLQueries, SqlParams.ToArray)
+   ReturnValue = True
 
    Return ReturnValue
  End Function
