@@ -41,8 +41,8 @@ Public Class Language : Inherits ConceptObject
      Description("Collection of translated strings by ObjectId (Buttons, Items, Etc...)")> _
     Public ReadOnly Property ObjectStrings() As Dictionary(Of Guid, DataObjectDictionary(Of String, LanguageString))
         Get
-            ' m_ObjectStrings is filled only by LoadLanguageStrings, together with m_Strings, so
-            ' checking m_Strings is enough to trigger a load here.
+            ' m_ObjectStrings is filled by LoadLanguageStrings or CopyLanguageStrings, together with
+            ' m_Strings, so checking m_Strings is enough to trigger a load here.
             If (m_Strings Is Nothing) Then LoadLanguageStrings()
             Return m_ObjectStrings
         End Get
@@ -136,12 +136,19 @@ Public Class Language : Inherits ConceptObject
                 ' Reading Strings loads the saved strings from the database first when none are
                 ' loaded, and Clear then discards them.
                 Me.Strings.Clear(True)
+                m_ObjectStrings = New Dictionary(Of Guid, DataObjectDictionary(Of String, LanguageString))
                 Dim key As String
+                Dim objString As LanguageString
                 For Each key In .Strings.Keys
                     ' The copies keep the source keys. LanguageString.Copy does not copy
                     ' LanguageID, so each copy keeps its own LanguageID, Guid.Empty for a new
                     ' copy.
-                    Me.Strings.Add(key, New LanguageString(.Strings.Item(key)))
+                    objString = New LanguageString(.Strings.Item(key))
+                    Me.Strings.Add(key, objString)
+                    If (Not m_ObjectStrings.ContainsKey(objString.ObjectID)) Then
+                        m_ObjectStrings.Add(objString.ObjectID, New DataObjectDictionary(Of String, LanguageString))
+                    End If
+                    m_ObjectStrings.Item(objString.ObjectID).Add(objString.PropertyName, objString)
                 Next
             End With
         End If
