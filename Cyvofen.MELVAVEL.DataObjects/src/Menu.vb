@@ -838,6 +838,7 @@ Public Property SetRegularTableCostCenterFromMenu() As Boolean
             FastOrderCostCenterID = .FastOrderCostCenterID
             JumpFirstOrderScreen = .JumpFirstOrderScreen
             MiscTableCostCenterID = .MiscTableCostCenterID
+            OverrideTableCostCenterID = .OverrideTableCostCenterID
             DisableModifyFunction = .DisableModifyFunction
             StationNumber = .StationNumber
             UseShiftOverrides = .UseShiftOverrides
