@@ -64,9 +64,9 @@ Public Class MenuShiftOverride
 
    Public Sub New(ByVal ShiftNumber As Integer, ByVal ShiftOverrideSetting As Boolean)
       MyBase.new(ShiftNumber)
-      ' Converting a Boolean with CType gives True = -1 and False = 0, so this stores -1 or 0
+      ' Converting a Boolean with Convert.ToInt32 gives True = 1 and False = 0, so this stores 1 or 0
       ' as the price level.
-      OverrideShiftPriceLevel = CType(ShiftOverrideSetting, Integer)
+      OverrideShiftPriceLevel = Convert.ToInt32(ShiftOverrideSetting)
    End Sub
 
    ''' <summary>
