@@ -60,6 +60,7 @@ Public Class MinorCategory
 
       ' Continue only if an object was passed
       If SourceObject IsNot Nothing Then
+        m_MajorCategoryID = SourceObject.MajorCategoryID
             End If
         End Sub
 
