@@ -171,7 +171,8 @@ Public Class Modifier
         parameters.Add(New SqlClient.SqlParameter("@ModifierGroupId", ModifierGroupId))
         parameters.Add(New SqlClient.SqlParameter("@ButtonModifierId", ID))
         ' Deletes first so the inserts replace the old link rows instead of adding duplicates
-        ' beside them.
+        ' beside them. The chosen buttons are read before that, while their rows still exist.
+        If m_ModifierGroupButtons Is Nothing Then LoadModifierGroupButtons()
         DeleteAssociatedObjects()
         ' Reloads the group from the database so the membership checks below see its current
         ' buttons.
@@ -271,9 +272,9 @@ Public Class Modifier
         Dim queries As New List(Of String)
         Dim parameters As New List(Of Data.SqlClient.SqlParameter)
 
-        ' Matches on all three ids, so link rows stored under a group id other than the
-        ' current ModifierGroupId are not removed.
-        queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] Where ButtonModifierId = @ButtonModifierId AND ButtonId = @ButtonId AND ModifierGroupId = @ModifierGroupId")
+        ' Matches on the modifier and button ids only, so link rows stored under any group id
+        ' are removed.
+        queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] Where ButtonModifierId = @ButtonModifierId AND ButtonId = @ButtonId")
         parameters.Add(New SqlClient.SqlParameter("@ButtonModifierId", ID))
         parameters.Add(New SqlClient.SqlParameter("@ButtonId", ButtonId))
         parameters.Add(New SqlClient.SqlParameter("@ModifierGroupId", ModifierGroupId))

@@ -142,6 +142,34 @@ Public Class DataTests
     End Sub
 
     ''' <summary>
+    ''' A button's modifier keeps the group buttons chosen for it when the button is read back
+    ''' and saved again by a caller that never read those choices.
+    ''' </summary>
+    <Fact>
+    Public Sub ModifierChoicesKeptWhenButtonSavedAgain()
+        Dim c As New Concept("Modifier choices")
+        Dim burger As Button = c.Buttons.Add(c.CreateButton("Burger"))
+        Dim cheese As Button = c.Buttons.Add(c.CreateButton("Cheese"))
+        Dim group As ModifierGroup = c.ModifierGroups.Add(c.CreateModifierGroup("Toppings"))
+        Assert.True(c.Save(True))
+        Dim topping As ModifierGroupButton = group.Modifiers.Add(New ModifierGroupButton(group))
+        topping.ButtonId = cheese.ID
+        Assert.True(group.Save(True))
+        Dim choice As Modifier = burger.Modifiers.Add(New Modifier)
+        choice.ModifierGroupId = group.ID
+        choice.ModifierGroupButtons.Add(topping)
+        Assert.True(burger.Save(True))
+        Assert.Equal(1, Count("MELVAVEL.Buttons.Modifiers.Buttons", "ButtonId", burger.ID))
+
+        Dim again As New Button(burger.ID)
+        Assert.True(again.Load())
+        again.Name = "Double burger"
+        Assert.True(again.Save(True))
+        Assert.Equal(1, Count("MELVAVEL.Buttons.Modifiers.Buttons", "ButtonId", burger.ID))
+        c.Delete(True)
+    End Sub
+
+    ''' <summary>
     ''' Signing in is refused for a wrong password and for a disabled account; a user without
     ''' roles has no rights, and a global-admin role has them all; settings are kept.
     ''' </summary>
