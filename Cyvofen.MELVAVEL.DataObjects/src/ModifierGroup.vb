@@ -93,6 +93,8 @@ Public Class ModifierGroup
     MyBase.Copy(SourceObject, CopyAll)
     If Not SourceObject Is Nothing Then
       With SourceObject
+        Me.AlwaysExport = .AlwaysExport
+        Me.OverridePrepSequence = .OverridePrepSequence
       End With
       If CopyAll Then Me.CopyAssociatedObjects(SourceObject)
     End If
@@ -178,8 +180,8 @@ Public Class ModifierGroup
     ' A disabled group is detached from buttons. Its rows in both button-modifier tables are
     ' removed before the base save queries, which are appended after.
     If Me.Disabled Then
-      ReturnQI.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] WHERE ModifierGroupId=@ModifierGroupId")
-      ReturnQI.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers] WHERE ModifierGroupId=@ModifierGroupId")
+      ReturnQI.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] WHERE ModifierGroupId=@ModifierGroupId" & ParameterSuffix)
+      ReturnQI.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers] WHERE ModifierGroupId=@ModifierGroupId" & ParameterSuffix)
     End If
 
     ReturnQI.Append(MyBase.GetSaveQueryInfo(ParameterSuffix))

@@ -161,7 +161,7 @@ Public Class ModifierGroupButton
 
     Dim ReturnQI As New QueryInfo
     ' Links in MELVAVEL.Buttons.Modifiers.Buttons are removed before the base delete.
-    ReturnQI.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] Where ModifierGroupButtonId=@ModifierGroupButtonId")
+    ReturnQI.Queries.Add("DELETE FROM [MELVAVEL.Buttons.Modifiers.Buttons] Where ModifierGroupButtonId=@ModifierGroupButtonId" & ParameterSuffix)
     ReturnQI.Append(MyBase.GetDeleteQueryInfo(ParameterSuffix))
 
     Return ReturnQI
