@@ -209,10 +209,10 @@ Public Class ModifierGroupButton
 
   ''' <summary>
   ''' Runs in its own transaction, apart from the group's save queries. ModifierGroup must be set
-  ''' before calling.
+  ''' before calling. Returns False when the transaction failed and was rolled back.
   ''' </summary>
-  Public Sub SavePrepOverrides()
-    Dim ReturnCode As Integer = -999
+  Public Function SavePrepOverrides() As Boolean
+    Dim ReturnCode As Boolean = False
     Dim QI As New TorreTo.Data.QueryInfo
 
     Dim SqlPrepOverride As String = ""
@@ -244,8 +244,10 @@ Public Class ModifierGroupButton
     Try
       ReturnCode = Me.Connection.ExecuteTransaction(QI.Queries, CType(QI.Parameters.ToArray, Common.DbParameter()))
     Catch ex As Exception
+      Throw
     End Try
-  End Sub
+    Return ReturnCode
+  End Function
 
 #End Region
 
