@@ -86,7 +86,10 @@ Public Class Nic
         MyBase.Copy(SourceObject, CopyAll)
 
         If Not SourceObject Is Nothing Then
-
+            m_WorkstationID = SourceObject.WorkstationID
+            m_IPAddress = SourceObject.IPAddress
+            m_MacAddress = SourceObject.MacAddress
+            m_Assigned = SourceObject.Assigned
         End If
 
         If CopyAll Then CopyAssociatedObjects(SourceObject)
