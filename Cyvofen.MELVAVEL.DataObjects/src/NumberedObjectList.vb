@@ -80,9 +80,10 @@ Public Class NumberedObjectList(Of T As NumberedObject)
 
         Dim iNextNumber As Integer = StartNumber
         Dim b As Boolean = False
-        While iNumber = 0
+        While True
             If Not d.TryGetValue(iNextNumber, b) Then
                 iNumber = iNextNumber
+                Exit While
             Else
                 iNextNumber += 1
             End If
