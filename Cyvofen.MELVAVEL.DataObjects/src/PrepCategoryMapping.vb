@@ -114,7 +114,8 @@ Public Class PrepCategoryMapping
             .Table = "MELVAVEL.PrepCategory.Mapping"
 
             .Schema.Rows.Add("PrepCategoryId", "PrepCategoryId", ColumnFlags.ReadOnly)
-            .Schema.Rows.Add("SitePrepCategoryId", "PrepCategoryId", ColumnFlags.ReadOnly)
+            .Schema.Rows.Add("SitePrepCategoryId", "SitePrepCategoryId", ColumnFlags.ReadOnly)
+            .Schema.Rows.Add("SiteId", "SiteId", ColumnFlags.ReadOnly)
 
         End With
 
