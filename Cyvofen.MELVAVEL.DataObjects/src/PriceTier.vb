@@ -200,12 +200,14 @@ Public Class PriceTier
                 tmpItemPrices = New ItemPrices(Me.ID, tmpItem.ID)
                 Me.ItemDictionary(tmpItem.ID) = tmpItemPrices               'Add the item prices to the dictionary
                 Me.Items.Add(tmpItemPrices)      'Add the item prices to the collection
+                tmpItemPrices.IsDirty = True
             End If
             For Each tmpPriceLevel As PriceLevel In PriceLevels
                 Dim tmpPrice As Price = Nothing
                 If Not tmpItemPrices.Prices.TryGetValue(tmpPriceLevel.PriceNumber, tmpPrice) Then
                     'The specific price hasn't been added so create it and initialize it with the default value
                     tmpItemPrices.Prices(tmpPriceLevel.PriceNumber) = New Price(tmpPriceLevel.PriceNumber, DefaultPrice)
+                    tmpItemPrices.IsDirty = True
                 End If
             Next
         Next
@@ -401,6 +403,7 @@ Public Class PriceTier
         params.Add(New SqlClient.SqlParameter("@PriceTierID", Me.ID))
         Me.Connection.ExecuteTransaction(queries, params.ToArray())
         m_Items = Nothing
+        m_ItemDictionary = Nothing
     End Sub
 
     Public Overrides Function GetDeleteQueryInfo(Optional ByVal ParameterSuffix As String = "") As QueryInfo

@@ -170,6 +170,37 @@ Public Class DataTests
     End Sub
 
     ''' <summary>
+    ''' Default prices made for an item that has none in the tier are saved with the tier.
+    ''' </summary>
+    <Fact>
+    Public Sub PriceTierDefaultPricesSaved()
+        Dim c As New Concept("Default prices")
+        Dim major As MajorCategory = c.MajorCategories.Add(c.CreateMajorCategory("Food", 1, 0, 0))
+        Dim minor As MinorCategory = major.MinorCategories.Add(major.CreateMinorCategory("Sides", 1, 0, 0))
+        Dim group As PriceTierGroup = c.PriceTierGroups.Add(c.CreatePriceTierGroup("Prices"))
+        Dim tier As PriceTier = group.AppendPriceTier("Regular")
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+        Dim item As Item = c.CreateItem("Fries")
+        item.Name = "Fries"
+        item.Number = 12
+        item.MajorCategoryID = major.ID
+        item.MinorCategoryID = minor.ID
+        item.PriceTierGroupId = group.ID
+        Assert.True(item.Save(True))
+
+        Dim items As New ItemList(Of Item)
+        items.Add(item)
+        Dim levels As New NamedTimestampedObjectList(Of PriceLevel)
+        levels.Add(New PriceLevel With {.PriceNumber = 1})
+        tier.CreateDefaultsForItems(items, levels, 2.5D)
+        Assert.True(tier.Save(True))
+        Assert.Equal(1, Count("MELVAVEL.Items.Prices", "ItemId", item.ID))
+        Assert.Equal(2.5D, New PriceTier(tier.ID).GetItemPrice(item.ID, 1))
+        c.Delete(True)
+    End Sub
+
+    ''' <summary>
     ''' Signing in is refused for a wrong password and for a disabled account; a user without
     ''' roles has no rights, and a global-admin role has them all; settings are kept.
     ''' </summary>
