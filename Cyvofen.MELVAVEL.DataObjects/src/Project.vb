@@ -552,7 +552,7 @@ Public Class Project
 			' This deletes only link rows whose ObjectId is an Item. Buttons, menus, screens
 			' and coupons share [MELVAVEL.Projects.Items], so a delete without this join would
 			' remove their links too.
-			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ObjectId IN ")
+			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ProjectId = @ProjectId AND ObjectId IN ")
 			SQL.Append("( SELECT ObjectId FROM [MELVAVEL.Projects.Items] ")
 			SQL.Append("  INNER JOIN [MELVAVEL.Items] i on i.ItemId = ObjectId")
 			SQL.Append("  WHERE ProjectId = @ProjectId )")
@@ -584,7 +584,7 @@ Public Class Project
 			Dim SQL As New StringBuilder
 			' This works like SaveItems. The join on [MELVAVEL.Menus] limits the delete to menu
 			' links in the shared table.
-			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ObjectId IN ")
+			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ProjectId = @ProjectId AND ObjectId IN ")
 			SQL.Append("( SELECT ObjectId FROM [MELVAVEL.Projects.Items] ")
 			SQL.Append("  INNER JOIN [MELVAVEL.Menus] m on m.MenuId = ObjectId")
 			SQL.Append("  WHERE ProjectId = @ProjectId )")
@@ -612,7 +612,7 @@ Public Class Project
 			Dim SQL As New StringBuilder
 			' This works like SaveItems. The join on [MELVAVEL.Buttons] limits the delete to button
 			' links in the shared table.
-			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ObjectId IN ")
+			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ProjectId = @ProjectId AND ObjectId IN ")
 			SQL.Append("( SELECT ObjectId FROM [MELVAVEL.Projects.Items] ")
 			SQL.Append("  INNER JOIN [MELVAVEL.Buttons] b on b.ButtonId = ObjectId")
 			SQL.Append("  WHERE ProjectId = @ProjectId )")
@@ -640,7 +640,7 @@ Public Class Project
 			Dim SQL As New StringBuilder
 			' This works like SaveItems. The join on [MELVAVEL.Screens] limits the delete to screen
 			' links in the shared table.
-			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ObjectId IN ")
+			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ProjectId = @ProjectId AND ObjectId IN ")
 			SQL.Append("( SELECT ObjectId FROM [MELVAVEL.Projects.Items] ")
 			SQL.Append("  INNER JOIN [MELVAVEL.Screens] s on s.ScreenId = ObjectId")
 			SQL.Append("  WHERE ProjectId = @ProjectId )")
@@ -668,7 +668,7 @@ Public Class Project
 			Dim SQL As New StringBuilder
 			' This works like SaveItems. The join on [MELVAVEL.Coupons] limits the delete to coupon
 			' links in the shared table.
-			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ObjectId IN ")
+			SQL.Append("DELETE FROM [MELVAVEL.Projects.Items] WHERE ProjectId = @ProjectId AND ObjectId IN ")
 			SQL.Append("( SELECT ObjectId FROM [MELVAVEL.Projects.Items] ")
 			SQL.Append("  INNER JOIN [MELVAVEL.Coupons] cp on cp.CouponId = ObjectId")
 			SQL.Append("  WHERE ProjectId = @ProjectId )")

@@ -201,6 +201,27 @@ Public Class DataTests
     End Sub
 
     ''' <summary>
+    ''' A menu in two projects stays in the first when the second saves its menus again.
+    ''' </summary>
+    <Fact>
+    Public Sub SharedMenuKeptInOtherProjectOnSave()
+        Dim c As New Concept("Shared menus")
+        Dim lunch As Menu = c.Menus.Add(c.CreateMenu("Lunch"))
+        lunch.Number = 1
+        Dim first As Project = c.Projects.Add(c.CreateProject("First"))
+        Dim second As Project = c.Projects.Add(c.CreateProject("Second"))
+        Assert.True(c.Save(True))
+        first.Menus.Add(lunch)
+        Assert.True(first.Save(True))
+        second.Menus.Add(lunch)
+        Assert.True(second.Save(True))
+        Assert.True(second.Save(True))
+        Assert.Equal(2, Count("MELVAVEL.Projects.Items", "ObjectId", lunch.ID))
+        Assert.Equal("Lunch", New Project(first.ID).Menus(0).Name)
+        c.Delete(True)
+    End Sub
+
+    ''' <summary>
     ''' Signing in is refused for a wrong password and for a disabled account; a user without
     ''' roles has no rights, and a global-admin role has them all; settings are kept.
     ''' </summary>
