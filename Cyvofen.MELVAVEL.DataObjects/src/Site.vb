@@ -231,11 +231,8 @@ Public Class Site
        <Description( "Shift Tier" )> _
        Public Property ShiftTier() As ShiftTier
            Get
-               ' This getter returns the field without loading it. The shift tier is loaded in
-               ' LoadAssociatedObjects.
-               Return m_ShiftTier
-           End Get
-           Set(ByVal value As ShiftTier)
+               ' Loads on first read. A stub with an empty ID is never loaded and is returned as
+               ' is.
                If ( m_ShiftTier IsNot Nothing ) Then
                    If ( m_ShiftTier.IsLoaded = False ) Then
                        If ( m_ShiftTier.ID <> Guid.Empty ) Then
@@ -244,6 +241,9 @@ Public Class Site
                    End If
                End If
 
+               Return m_ShiftTier
+           End Get
+           Set(ByVal value As ShiftTier)
                m_ShiftTier = value
            End Set
        End Property
@@ -684,14 +684,14 @@ Public Class Site
                    Me.SiteNumber = .SiteNumber
                    Me.Language = .Language
                    ' The ScreenTiers getter loads this site's saved tiers first when it has an
-                   ' ID. Dictionary.Add throws ArgumentException if a group is already present.
+                   ' ID. A group already present takes the source's tier.
                    For Each kvp as KeyValuePair(Of ScreenTierGroup, ScreenTier) in .ScreenTiers
-                       ScreenTiers.Add(kvp.Key, kvp.Value)
+                       ScreenTiers.Item(kvp.Key) = kvp.Value
                    Next
                    ' Same as above: this site's saved price tiers are loaded first, and a group
-                   ' already present makes Add throw.
+                   ' already present takes the source's tier.
                    For Each kvp as KeyValuePair(Of PriceTierGroup, PriceTier) in .PriceTiers
-                       PriceTiers.Add(kvp.Key, kvp.Value)
+                       PriceTiers.Item(kvp.Key) = kvp.Value
                    Next
                    If CopyAll Then
                        Me.CopyAssociatedObjects(SourceSite)
@@ -1366,9 +1366,9 @@ Public Class Site
 
                Dim SearchParameter As SqlParameter = Nothing
 
-               qb.AppendWhere( qb.GetQualifiedColumn( "ButtonPropertyId" ) & " = @ButtonPropertyId" )
+               qb.AppendWhere( qb.GetQualifiedColumn( "SiteId" ) & " = @SiteId" )
 
-               SearchParameter = New SqlClient.SqlParameter( "@ButtonPropertyId", ID )
+               SearchParameter = New SqlClient.SqlParameter( "@SiteId", ID )
 
                QueryText = qb.GetSelectQuery
 
