@@ -207,12 +207,12 @@ Public Class TaxTier
 
         Dim MajorCategoryTax As TaxTierMajorCategory = Nothing
 
-        ' A major category created here gets no tax flags, unlike in
-        ' CreateDefaultsForNewMajorCategories. Items that fall back to it come out untaxed in
-        ' GetItemTaxes.
+        ' A major category created here gets tax flags from the current TaxLevels, as in
+        ' CreateDefaultsForNewMajorCategories.
         If Not Me.MajorCategories.TryGetValue(MyMajorCategory.Number, MajorCategoryTax) Then
             MajorCategoryTax = New TaxTierMajorCategory(MyMajorCategory, SalesButtonItemType)
             MajorCategoryTax.TaxTierID = Me.ID
+            Me.FillTaxSettings(MajorCategoryTax.Taxes, MyMajorCategory.ID, TaxFlagDefault)
             Me.MajorCategories.Item(MyMajorCategory.Number) = MajorCategoryTax
         End If
 
@@ -566,7 +566,7 @@ Public Class TaxTier
 
     ''' <summary>
     ''' Rows are grouped into one TaxTierMenu only while consecutive rows share a MenuID. A new
-    ''' group starts whenever the MenuID differs from the previous row. The query sets no ORDER BY.
+    ''' group starts whenever the MenuID differs from the previous row. The query orders rows by MenuId.
     ''' </summary>
     Public Sub LoadMenuTaxes()
         If Me.m_MenuTaxes Is Nothing Then Me.m_MenuTaxes = New DataObjectList(Of TaxTierMenu) Else Me.m_MenuTaxes.Clear(True)
@@ -581,6 +581,7 @@ Public Class TaxTier
             Dim CurrMenuTaxObj As New TaxTierMenu(System.Guid.Empty, System.Guid.Empty)
 
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierId")
+            qb.AppendOrderBy("MenuId")
             planparm = New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID)
 
             strQuery = qb.GetSelectQuery()
