@@ -132,6 +132,7 @@ Public Class TaxTierMajorCategory
                 Me.m_MajorCategoryID = .m_MajorCategoryID
                 Me.CategoryNumber = .CategoryNumber
                 Me.m_SalesButtonItemType = .m_SalesButtonItemType
+                Me.m_UseDryAreaTaxRules = .m_UseDryAreaTaxRules
 
                 If CopyAll Then CopyAssociatedObjects(SourceCategory)
             End With
