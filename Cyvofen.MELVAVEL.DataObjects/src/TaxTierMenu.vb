@@ -108,29 +108,29 @@ Public Class TaxTierMenu
     Public Overrides Function Save(Optional ByVal SaveAll As Boolean = True) As Boolean
         ' Each tax is stamped with this menu's TaxTierID and MenuID before saving. Taxes are
         ' always stored under this menu, whatever IDs they held.
+        Dim result As Boolean = True
         For Each tax In Me.Taxes.Keys
             Me.Taxes(tax).TaxTierID = Me.TaxTierID
             Me.Taxes(tax).MenuID = Me.MenuID
-            Me.Taxes(tax).Save(True)
+            result = Me.Taxes(tax).Save(True) AndAlso result
         Next
+        Return result
     End Function
 
     Public Overrides Function Delete(Optional ByVal DeleteAll As Boolean = True) As Boolean
-        ' The delete only runs once Taxes has been read at least once. It then removes every tax
-        ' row for this menu and tier, not just those in the collection.
-        If m_Taxes IsNot Nothing Then
-            Dim querylist As List(Of String) = New List(Of String)
-            Dim params As List(Of SqlParameter) = New List(Of SqlParameter)
-            Dim sql As StringBuilder = New StringBuilder()
+        ' The delete removes every tax row for this menu and tier, not just those in the
+        ' collection.
+        Dim querylist As List(Of String) = New List(Of String)
+        Dim params As List(Of SqlParameter) = New List(Of SqlParameter)
+        Dim sql As StringBuilder = New StringBuilder()
 
-            querylist.Add("DELETE FROM [MELVAVEL.TaxTiers.Menu.Taxes] WHERE MenuId = @MenuID AND TaxTierId = @TaxTierID")
-            params.Add(New SqlParameter("@MenuID", Me.MenuID))
-            params.Add(New SqlParameter("@TaxTierID", Me.TaxTierID))
-            Me.Connection.ExecuteTransaction(querylist, params.ToArray)
+        querylist.Add("DELETE FROM [MELVAVEL.TaxTiers.Menu.Taxes] WHERE MenuId = @MenuID AND TaxTierId = @TaxTierID")
+        params.Add(New SqlParameter("@MenuID", Me.MenuID))
+        params.Add(New SqlParameter("@TaxTierID", Me.TaxTierID))
+        Me.Connection.ExecuteTransaction(querylist, params.ToArray)
 
-            ' After the delete, the next read of Taxes yields a fresh empty collection.
-            m_Taxes = Nothing
-        End If
+        ' After the delete, the next read of Taxes yields a fresh empty collection.
+        m_Taxes = Nothing
     End Function
 #End Region
 
