@@ -188,6 +188,7 @@ Public Class TaxTierMinorCategory
             ' Reading SourceCategory.Taxes may load the source's taxes from the database. Each
             ' entry gets a new MinorCategoryTax built from the source tax, keyed by its Number
             ' as LoadTaxes does.
+            Taxes.Clear(True)
             For Each d As Integer In SourceCategory.Taxes.Keys
                 Taxes.Add(SourceCategory.Taxes(d).Number, New MinorCategoryTax(SourceCategory.Taxes(d)))
             Next
