@@ -67,8 +67,8 @@ Public Class UniqueObjectList(Of T As UniqueObject)
             Item = Me.Item(IndexOf(ID))
         End Get
         Set(ByVal Value As T)
-            ' An item whose ID is not already in the list is added instead of replacing one.
-            If Contains(Value.ID) Then
+            ' When no item has this ID, the value is added instead of replacing one.
+            If Contains(ID) Then
                 Me.Item(IndexOf(ID)) = Value
             Else
                 Add(Value)
