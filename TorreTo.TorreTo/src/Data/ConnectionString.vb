@@ -98,9 +98,11 @@ Namespace Data
                         ' trimmed, so " server" is a different key from "server".
                         If Not (result(0) = "") And Not (result(1) = "") Then
                             ' KeywordLookup returns Nothing for a key missing from the synonym
-                            ' table, and Hashtable rejects a Nothing key. So one unrecognised key
-                            ' ends the parse with False, and the pairs after it are not read.
-                            ' Pairs before it stay stored.
+                            ' table, and Hashtable rejects a Nothing key. Such a pair is skipped
+                            ' and the pairs after it are still read.
+                            If KeywordLookup(result(0).ToLower()) Is Nothing Then
+                                Continue For
+                            End If
                             If Not (_parsetable.Contains(KeywordLookup(result(0).ToLower()))) Then
                                 _parsetable.Add(KeywordLookup(result(0).ToLower()), result(1))
                             Else
@@ -158,7 +160,12 @@ Namespace Data
                 ' Parse and SetValue only ever store Strings. The non-String branch is reached
                 ' only through values added directly to ParsedValues.
                 If TypeOf _value Is String Then
-                    Return CheckConvertToBooleanInternal(keyname, CType(_value, String))
+                    Dim sv As String = CType(_value, String).Trim
+                    If CompareInsensitiveInvariant(sv, "true") OrElse CompareInsensitiveInvariant(sv, "yes") _
+                        OrElse CompareInsensitiveInvariant(sv, "false") OrElse CompareInsensitiveInvariant(sv, "no") Then
+                        Return CheckConvertToBooleanInternal(keyname, CType(_value, String))
+                    End If
+                    Return defaultvalue
                 Else
                     Return CType(_value, Boolean)
                 End If
