@@ -156,7 +156,7 @@ Public Class Environment
     Public Shared ReadOnly Property VidCardVidMemory() As Integer
         Get
             Dim strRet As String = CStr(Registry.GetRegKey(Microsoft.Win32.RegistryHive.LocalMachine, "HARDWARE\DEVICEMAP\VIDEO", "\Device\Video0"))
-            Return CInt(BitConverter.ToInt32(CType(Registry.GetRegKey(Microsoft.Win32.RegistryHive.LocalMachine, strRet.Replace("\Registry\Machine\", ""), "Device Description"), Byte()), 0) / 1024 / 1024)
+            Return CInt(BitConverter.ToInt32(CType(Registry.GetRegKey(Microsoft.Win32.RegistryHive.LocalMachine, strRet.Replace("\Registry\Machine\", ""), "HardwareInformation.MemorySize"), Byte()), 0) / 1024 / 1024)
         End Get
     End Property
     Public Shared ReadOnly Property UserName() As String
