@@ -16,17 +16,19 @@ Public Class [Event]
         Security = 2
     End Enum
     Shared Function WriteEvent(ByVal NewEvent As EventItem, Optional ByVal AppName As String = "TorreTo.Net") As Boolean
-        Dim elNewEvent As New EventLog(NewEvent.Type.ToString)
+        Using elNewEvent As New EventLog(NewEvent.Type.ToString)
         ' Creating a source needs administrative rights. Once created, the source is tied to
         ' the log named here.
         If EventLog.SourceExists(AppName) = False Then
             EventLog.CreateEventSource(AppName, NewEvent.Type.ToString)
+        Else
+            elNewEvent.Log = EventLog.LogNameFromSourceName(AppName, ".")
         End If
         elNewEvent.Source = AppName
         ' Every entry is written as Information whatever the event. Code becomes the event ID,
         ' which must lie between 0 and 65535.
         elNewEvent.WriteEntry(NewEvent.Description, EventLogEntryType.Information, NewEvent.Code)
-        elNewEvent = Nothing
+        End Using
         Return True
     End Function
     ''' <summary>
@@ -34,7 +36,9 @@ Public Class [Event]
     ''' log.
     ''' </summary>
     Shared Function ClearEvents(ByVal Section As EventType, Optional ByVal AppName As String = "TorreTo.Net") As Boolean
-        EventLog.DeleteEventSource(AppName)
+        If EventLog.SourceExists(AppName) Then
+            EventLog.DeleteEventSource(AppName)
+        End If
         Return True
     End Function
     Class Logger
