@@ -16,7 +16,7 @@ Namespace File
             ' Reads file contents from the file system and imports them into an
             ' internal byte array. Any failure (file missing, access failure, etc.) is thrown to the caller.
 
-            Dim strReader As StreamReader
+            Dim strReader As StreamReader = Nothing
             Dim bytContent() As Byte
 
             Try
@@ -39,6 +39,9 @@ Namespace File
 
             Finally
 
+                If strReader IsNot Nothing Then
+                    strReader.Close()
+                End If
                 strReader = Nothing
 
             End Try
