@@ -336,6 +336,7 @@ Namespace File
             Else
                 System.IO.File.WriteAllText(m_FileName, System.Convert.ToBase64String(System.Text.Encoding.Default.GetBytes(xDoc.OuterXml)))
             End If
+            Return True
         End Function
 #End Region
 #Region " IDisposable Support "
