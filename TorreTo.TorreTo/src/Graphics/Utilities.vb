@@ -17,13 +17,20 @@ Namespace Graphics
             ' example, "a.png" gives 2, and the substring is "png".
             Select Case FileName.Substring((InStrRev(FileName, "."))).ToLower
                 Case "jpg", "jpeg", "ico", "bmp", "tga", "png"
+                    Dim Strm As Stream
                     If FromResource = True Then
                         ' Image.FromStream requires the stream to stay open for as long as the
                         ' image is used.
-                        Return System.Drawing.Image.FromStream(File.IO.GetResourceStream(FileName))
+                        Strm = File.IO.GetResourceStream(FileName)
                     Else
-                        Return System.Drawing.Image.FromStream(File.IO.GetFileStream(FileName))
+                        Strm = File.IO.GetFileStream(FileName)
                     End If
+                    Try
+                        Return System.Drawing.Image.FromStream(Strm)
+                    Catch
+                        If Strm IsNot Nothing Then Strm.Dispose()
+                        Throw
+                    End Try
 
             End Select
             Return Nothing
@@ -50,11 +57,11 @@ Namespace Graphics
         ''' </summary>
         Public Shared Function Resize(ByVal Img As Image, ByVal Height As Integer, ByVal Width As Integer) As Image
             Dim Src As New Bitmap(Img)
-            Dim Bmp As New Bitmap(Height, Width)
+            Dim Bmp As New Bitmap(Width, Height)
             Dim tmpGraph As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Bmp)
             tmpGraph.DrawImage(Src, 0, 0, Bmp.Width + 1, Bmp.Height + 1)
-            Src = Nothing
-            tmpGraph = Nothing
+            Src.Dispose()
+            tmpGraph.Dispose()
             Return Bmp
         End Function
 
