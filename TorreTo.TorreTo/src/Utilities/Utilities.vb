@@ -43,7 +43,7 @@ Namespace Utilities
 
                 ' FileMode.Open throws if the file does not exist. There is no Try here, so that
                 ' exception reaches the caller.
-                Dim oStream As New FileStream(FileName, FileMode.Open)
+                Dim oStream As New FileStream(FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 ' BitConverter uses the same byte order in HashFinal and here, so this round trip
                 ' restores the integer CRC value.
                 iCRCValue = BitConverter.ToInt32(oCRC.ComputeHash(oStream), 0)
@@ -138,14 +138,14 @@ Namespace Utilities
         Public Shared Function SendEmail(ByVal SMTPServer As String, ByVal [To] As String, ByVal [From] As String, ByVal Subject As String, ByVal Body As String, Optional ByVal IsHTML As Boolean = False) As Boolean
 
             Try
-                Dim Message As New MailMessage([From], [To], Subject, Body)
-                Message.IsBodyHtml = IsHTML
+                Using Message As New MailMessage([From], [To], Subject, Body)
+                    Message.IsBodyHtml = IsHTML
 
-                Dim Relay As New SmtpClient(SMTPServer)
-                Relay.Send(Message)
+                    Using Relay As New SmtpClient(SMTPServer)
+                        Relay.Send(Message)
+                    End Using
+                End Using
 
-                Relay = Nothing
-                Message = Nothing
                 Return True
 
             Catch
