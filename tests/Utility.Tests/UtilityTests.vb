@@ -1,5 +1,7 @@
 Imports TorreTo.TorreTo.Data
 Imports TorreTo.TorreTo.File
+Imports System.Collections.Concurrent
+Imports System.Net
 
 Public Class UtilityTests
     <Fact>
@@ -31,5 +33,36 @@ Public Class UtilityTests
         End Using
         Dim ex = Assert.Throws(Of TorreTo.TorreTo.Exceptions.GenericException)(Function() New Datahandler(Datahandler.Databases.MYSQL))
         Assert.Contains("MYSQL", ex.Message)
+    End Sub
+
+    Private Class MessageClient
+        Inherits TorreTo.TorreTo.Web.Client.BaseTCP
+        Public ReadOnly Messages As New BlockingCollection(Of String)
+        Public Overrides Sub Recieve(ByVal strCommand As String)
+            Messages.Add(strCommand)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub TcpClientOnAnAcceptedSocketReceivesMessages()
+        ' The way a server takes a connection: parameterless client, accepted socket, Initialize.
+        Dim listener As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Using peer As New Sockets.TcpClient()
+            peer.Connect(IPAddress.Loopback, CType(listener.LocalEndpoint, IPEndPoint).Port)
+            Dim client As New MessageClient()
+            client.Socket = listener.AcceptSocket()
+            listener.Stop()
+            Try
+                client.Initialize()
+                Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes("Caf" & ChrW(&HE9) & " Menu" & ChrW(0))
+                peer.GetStream().Write(bytes, 0, bytes.Length)
+                Dim message As String = Nothing
+                Assert.True(client.Messages.TryTake(message, 5000))
+                Assert.Equal("Caf" & ChrW(&HE9) & " Menu", message)
+            Finally
+                client.Disconnect()
+            End Try
+        End Using
     End Sub
 End Class

@@ -16,6 +16,7 @@ Namespace Web.Client
         Private m_remotePort As Integer = 80
         Private m_commandBuilder As New StringBuilder
         Private m_disconnect As Boolean = False
+        Private m_decoder As Decoder = Encoding.UTF8.GetDecoder()
         ''' <summary>
         ''' VB array bounds are inclusive, so this holds 1025 bytes. Reads request 1024.
         ''' </summary>
@@ -83,8 +84,10 @@ Namespace Web.Client
 
                 ' A read of zero bytes means the peer closed the connection.
                 If (BytesRead < 1) Then
-                    Me.m_disconnect = True
-                    RaiseEvent SocketDisconnected(Me)
+                    If Not Me.m_disconnect Then
+                        Me.m_disconnect = True
+                        RaiseEvent SocketDisconnected(Me)
+                    End If
                     Exit Sub
                 End If
 
@@ -93,8 +96,10 @@ Namespace Web.Client
                 Me.BuildOutput(Me.m_recievedData, 0, BytesRead)
 
             Catch ex As System.Exception
-                Me.m_disconnect = True
-                RaiseEvent SocketDisconnected(Me)
+                If Not Me.m_disconnect Then
+                    Me.m_disconnect = True
+                    RaiseEvent SocketDisconnected(Me)
+                End If
 
             Finally
                 ' Finally also runs after the Exit Sub above, so every disconnect path reaches the
@@ -122,8 +127,8 @@ Namespace Web.Client
 
         Public Sub Initialize() Implements ITCPClient.Initialize
 
-            ' An empty address skips Connect and expects Socket to be connected already.
-            If Me.m_remoteAddress <> "" Then
+            ' An empty address, or a Socket that is connected already, skips Connect.
+            If Me.m_remoteAddress <> "" AndAlso Not Me.m_clientSocket.Connected Then
                 Me.m_clientSocket.Connect(Me.m_remoteAddress, Me.m_remotePort)
             End If
 
@@ -174,11 +179,14 @@ Namespace Web.Client
                 If Bytes(i) = 0 Then
                     Recieve(Me.m_commandBuilder.ToString)
                     Me.m_commandBuilder = New StringBuilder
+                    Me.m_decoder.Reset()
                     Continue For
                 End If
-                ' Each byte becomes a character code from 0 to 255, so a multi-byte UTF-8
-                ' character arrives as several characters.
-                Me.m_commandBuilder.Append(ChrW(Bytes(i)))
+                ' Bytes are decoded as UTF-8; a character split across reads is completed on a
+                ' later call.
+                Dim Chars() As Char = New Char(Me.m_decoder.GetCharCount(Bytes, i, 1) - 1) {}
+                Me.m_decoder.GetChars(Bytes, i, 1, Chars, 0)
+                Me.m_commandBuilder.Append(Chars)
             Next
 
         End Sub
