@@ -65,4 +65,35 @@ Public Class UtilityTests
             End Try
         End Using
     End Sub
+
+    Private Class DatagramClient
+        Inherits TorreTo.TorreTo.Web.Client.BaseUDP
+        Public ReadOnly Messages As New BlockingCollection(Of String)
+        Public Sub New(ByVal Address As String, ByVal RemotePort As Integer, ByVal LocalPort As Integer)
+            MyBase.New(Address, RemotePort, LocalPort)
+        End Sub
+        Public Overrides Sub Recieve(ByVal strCommand As String)
+            Messages.Add(strCommand)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub UdpClientSendsToItsPeerAndReceivesTheAnswer()
+        Using peer As New Sockets.UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+            peer.Client.ReceiveTimeout = 5000
+            Dim client As New DatagramClient("127.0.0.1", CType(peer.Client.LocalEndPoint, IPEndPoint).Port, 0)
+            Try
+                client.Send("PRICES" & ChrW(0))
+                Dim sender As New IPEndPoint(IPAddress.Any, 0)
+                Assert.Equal("PRICES" & ChrW(0), System.Text.Encoding.Default.GetString(peer.Receive(sender)))
+                Dim answer As Byte() = System.Text.Encoding.Default.GetBytes("OK" & ChrW(0))
+                peer.Send(answer, answer.Length, sender)
+                Dim message As String = Nothing
+                Assert.True(client.Messages.TryTake(message, 5000))
+                Assert.Equal("OK", message)
+            Finally
+                client.Disconnect()
+            End Try
+        End Using
+    End Sub
 End Class

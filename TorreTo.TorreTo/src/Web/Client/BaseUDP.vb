@@ -21,9 +21,10 @@ Namespace Web.Client
         Public Event SocketDisconnected(ByVal Sender As BaseUDP)
 
         Public Sub New(ByVal Address As String, ByVal RemotePort As Integer, ByVal LocalPort As Integer)
-            Me.m_clientSocket = New Socket(AddressFamily.Unspecified, SocketType.Dgram, ProtocolType.Udp)
-            Me.m_clientStream = New NetworkStream(Me.m_clientSocket)
-            Me.m_clientStream.BeginRead(Me.m_recievedData, 0, 4096, AddressOf DoStreamReceive, Nothing)
+            Me.m_remoteEndPoint = New System.Net.IPEndPoint(System.Net.Dns.GetHostAddresses(Address)(0), RemotePort)
+            Me.m_clientSocket = New Socket(Me.m_remoteEndPoint.AddressFamily, SocketType.Dgram, ProtocolType.Udp)
+            Me.m_clientSocket.Bind(New System.Net.IPEndPoint(If(Me.m_remoteEndPoint.AddressFamily = AddressFamily.InterNetworkV6, System.Net.IPAddress.IPv6Any, System.Net.IPAddress.Any), LocalPort))
+            Me.m_clientSocket.BeginReceive(Me.m_recievedData, 0, Me.m_recievedData.Length, SocketFlags.None, AddressOf DoStreamReceive, Nothing)
         End Sub
 
         Public ReadOnly Property RemoteAddress() As String
@@ -49,8 +50,8 @@ Namespace Web.Client
 
             Try
 
-                SyncLock Me.m_clientStream
-                    BytesRead = Me.m_clientStream.EndRead(ar)
+                SyncLock Me.m_clientSocket
+                    BytesRead = Me.m_clientSocket.EndReceive(ar)
                 End SyncLock
 
                 ' A read of zero bytes is treated as the end of the connection.
@@ -64,16 +65,17 @@ Namespace Web.Client
                 Me.BuildOutput(Me.m_recievedData, 0, BytesRead)
 
             Catch ex As System.Exception
-                Me.m_disconnect = True
-                RaiseEvent SocketDisconnected(Me)
+                If Not Me.m_disconnect Then
+                    Me.m_disconnect = True
+                    RaiseEvent SocketDisconnected(Me)
+                End If
 
             Finally
                 ' After a disconnect, no further read is started.
                 If Not Me.m_disconnect Then
-                    SyncLock Me.m_clientStream
+                    SyncLock Me.m_clientSocket
                         Try
-                            Me.m_clientStream = New NetworkStream(Me.m_clientSocket)
-                            Me.m_clientStream.BeginRead(Me.m_recievedData, 0, 4096, AddressOf DoStreamReceive, Nothing)
+                            Me.m_clientSocket.BeginReceive(Me.m_recievedData, 0, Me.m_recievedData.Length, SocketFlags.None, AddressOf DoStreamReceive, Nothing)
                         Catch ex As System.Exception
                             Me.m_disconnect = True
                             RaiseEvent SocketDisconnected(Me)
@@ -87,7 +89,7 @@ Namespace Web.Client
 
         Public Sub Disconnect()
             Me.m_disconnect = True
-            If Me.m_clientSocket.Connected Then
+            If Me.m_clientSocket IsNot Nothing Then
                 Me.m_clientSocket.Close()
             End If
             RaiseEvent SocketDisconnected(Me)
