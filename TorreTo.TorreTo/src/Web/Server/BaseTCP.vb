@@ -61,6 +61,7 @@ Namespace Web.Server
                 Catch ex As System.Exception
                     If Err.Number = 5 Then Exit Do
                     X += 1
+                    If Not Me.m_serverListener Is Nothing Then Me.m_serverListener.Stop()
 
                 End Try
             Loop
@@ -93,6 +94,7 @@ Namespace Web.Server
             ' Finds the lowest free index starting at 1. A missing key returns Nothing, so C.Index
             ' throws and that number is taken. For example, with keys "1" and "3" the new client
             ' gets 2.
+            SyncLock Me.m_Clients
             X = 0
             Do
                 X += 1
@@ -106,13 +108,16 @@ Namespace Web.Server
             Loop
 
             Me.m_Clients.Add(CStr(t.Index), t)
+            End SyncLock
 
         End Sub
 
         Private Sub SocketDisconnect(ByVal Sender As ITCPClient)
 
             ' Must use the same CStr(Index) key that was used in AcceptSocket.
+            SyncLock Me.m_Clients
             Me.m_Clients.Remove(CStr(Sender.Index))
+            End SyncLock
 
             Me.TCPDisconnect(Sender)
 
