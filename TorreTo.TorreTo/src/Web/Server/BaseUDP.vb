@@ -68,6 +68,7 @@ Namespace Web.Server
                     Loop Until 1 = 5
 
                 Catch ex As System.Exception
+                    If Me.m_serverListener IsNot Nothing Then Me.m_serverListener.Close()
                     If Err.Number = 5 Then Exit Do
                     X += 1
 
