@@ -137,6 +137,8 @@ Public Class BaseWorkItem : Inherits WorkItem
     Private Sub ItemMaintenance_Clicked(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
+            If m_CurrentConcept.CurrentConcept Is Nothing Then Exit Sub
+
             ' Items are loaded before the dialog and again after it, so the concept reflects
             ' edits made there. The dialog opens only when the concept has at least one item.
             m_CurrentConcept.CurrentConcept.LoadItems(False)
@@ -239,6 +241,8 @@ Public Class BaseWorkItem : Inherits WorkItem
     End Sub
 
     Private Sub DBMaintClicked(ByVal sender As Object, ByVal e As EventArgs)
+        If m_CurrentConcept.CurrentConcept Is Nothing Then Exit Sub
+
         ' Records are reloaded here so the list of applied task numbers reflects the database
         ' now, not when the concept was loaded.
         m_CurrentConcept.CurrentConcept.LoadConceptMaintenanceRecords()
