@@ -83,10 +83,10 @@ Imports TorreTo.Data
             Dim dr As DataRow
             For Each dr In dt.Rows
                 With Items.Add(dr("Name").ToString())
-                    .SubItems.Add(dr("Description"))
-                    .SubItems.Add(dr("Type"))
-                    .SubItems.Add(dr("Item"))
-                    .SubItems.Add(dr("Project"))
+                    .SubItems.Add(dr("Description").ToString())
+                    .SubItems.Add(dr("Type").ToString())
+                    .SubItems.Add(dr("Item").ToString())
+                    .SubItems.Add(dr("Project").ToString())
                     .Tag = dr
                 End With
             Next

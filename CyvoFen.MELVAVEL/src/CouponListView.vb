@@ -104,7 +104,7 @@ Imports CyvoFen.MELVAVEL.Wizards.Resources
 				' Note: Choose a Field for the main entry point to the listview
 				Dim i As ListViewItem = Me.Items.Add(dr("Name").ToString)
 				i.SubItems.Add(dr("Item"))
-				i.SubItems.Add(dr("Description"))
+				i.SubItems.Add(dr("Description").ToString)
 				i.SubItems.Add(dr("Type"))
 				i.SubItems.Add(dr("Project"))
 				i.SubItems.Add(dr("StartDate"))

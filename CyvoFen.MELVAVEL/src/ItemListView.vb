@@ -99,7 +99,7 @@ Imports CyvoFen.MELVAVEL.Wizards.Resources
 
 				' Note: Choose a Field for the main entry point to the listview
 				Dim i As ListViewItem = Me.Items.Add(dr("Name").ToString)
-				i.SubItems.Add(dr("Description"))
+				i.SubItems.Add(dr("Description").ToString)
 				i.SubItems.Add(dr("Number"))
 				i.SubItems.Add(dr("Major"))
 				i.SubItems.Add(dr("Minor"))

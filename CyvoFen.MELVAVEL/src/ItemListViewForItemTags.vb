@@ -74,7 +74,7 @@ Partial Public Class ItemListViewForItemTags
         If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
             For Each dr In dt.Rows
                 Item = Me.Items.Add(dr.Item("Name").ToString)
-                Item.SubItems.Add(dr.Item("Description"))
+                Item.SubItems.Add(dr.Item("Description").ToString)
                 Item.SubItems.Add(dr.Item("Number"))
                 Item.SubItems.Add(dr.Item("Major"))
                 Item.SubItems.Add(dr.Item("Minor"))

@@ -69,7 +69,7 @@ Public Class ItemListViewForPriceTierGroup
             For Each dr As DataRow In dt.Rows
                 Dim lvi As ListViewItem = Me.Items.Add(dr.Item("Name").ToString)
 
-                lvi.SubItems.Add(dr.Item("Description"))
+                lvi.SubItems.Add(dr.Item("Description").ToString)
                 lvi.SubItems.Add(dr.Item("Number"))
                 lvi.SubItems.Add(dr.Item("Major"))
                 lvi.SubItems.Add(dr.Item("Minor"))

@@ -152,4 +152,17 @@ Public Class JobTests
         Assert.Equal({"Cost change", "6", "7.25"}, log.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
     End Sub
 
+    <Fact>
+    Public Sub ButtonListShowsAButtonWithoutDescription()
+        Behind.Concepts.CurrentConcept = Alpha()
+        Dim button As DataObjects.Button = Alpha().CreateButton("Cheese")
+        button.ButtonType = DataObjects.Button.ButtonTypes.Modifier
+        button.ItemID = Seed.Item.ID
+        button.Project = Seed.Project
+        button.Save(True)
+        TorreTo.Data.Authentication.Security.Connection.ExecuteScalar("UPDATE [MELVAVEL.Buttons] SET ButtonDescription = NULL WHERE ButtonId = @Id", New SqlClient.SqlParameter("@Id", button.ID))
+        Behind.Execute("SmartPart.ShowButtonList", Seed.Project.ID.ToString, DataObjects.Button.ButtonTypes.Modifier)
+        Assert.Equal("Cheese", Behind.View("MELVAVEL.ButtonListView").Items.Cast(Of ListViewItem).Single().Text)
+    End Sub
+
 End Class
