@@ -92,7 +92,7 @@ Public Class ConceptDBMaintenance
             'Save the concept maintenance record.  
             Return SaveConceptMaintenanceRecord("All Modify and ModifyMay tags need to default to a N unless changed by the wizard.", _
                                                 "Sets button properties HideAutoModifierPopUp and HideMaySelectPopUp to N where the button modifiers are null.", _
-                                                m_CurrentConcept.ID, "481", "09/19/2011", True)
+                                                m_CurrentConcept.ID, "481", #9/19/2011#, True)
         Catch ex As Exception
             Throw ex
         Finally
@@ -168,7 +168,7 @@ Public Class ConceptDBMaintenance
             'Save the concept maintenance record.  
             Return SaveConceptMaintenanceRecord("When adding buttons to the screen, it will not follow the site prep sequence override and site prep category override.",
                                                 "Applies site prep category and prep sequence override to screen buttons.",
-                                                m_CurrentConcept.ID, "227", "09/08/2011", True)
+                                                m_CurrentConcept.ID, "227", #9/8/2011#, True)
         Catch ex As Exception
             Throw ex
         Finally
@@ -219,7 +219,7 @@ Public Class ConceptDBMaintenance
             m_CurrentConcept.LoadButtons(False)
 
             'Save the concept maintenance record. 
-            Return SaveConceptMaintenanceRecord("Shared Property Records", "When adding new buttons, the buttons share one property record.", m_CurrentConcept.ID, "4465", "12/19/2009", True)
+            Return SaveConceptMaintenanceRecord("Shared Property Records", "When adding new buttons, the buttons share one property record.", m_CurrentConcept.ID, "4465", #12/19/2009#, True)
         Catch ex As Exception
             ' Unlike the other repairs, a failure here returns False instead of rethrowing. No
             ' maintenance record is saved, so the caller sees only False.
@@ -264,12 +264,13 @@ Public Class ConceptDBMaintenance
                     Next
                 Next
                 If dupItems.Count > 0 Then
-                    Dim resolveItemMaint As New CyvoFen.MELVAVEL.Wizards.ItemMaintenance()
-                    resolveItemMaint.Items = dupItems
-                    resolveItemMaint.CurrentConcept = m_CurrentConcept
-                    resolveItemMaint.ShowDuplicatesMessage = True
-                    ' Modal: the method waits here until the user closes the duplicate wizard.
-                    resolveItemMaint.ShowDialog()
+                    Using resolveItemMaint As New CyvoFen.MELVAVEL.Wizards.ItemMaintenance()
+                        resolveItemMaint.Items = dupItems
+                        resolveItemMaint.CurrentConcept = m_CurrentConcept
+                        resolveItemMaint.ShowDuplicatesMessage = True
+                        ' Modal: the method waits here until the user closes the duplicate wizard.
+                        resolveItemMaint.ShowDialog()
+                    End Using
                 End If
             End If
             ' Reloads after the wizard so the concept reflects any changes made there.
@@ -318,7 +319,7 @@ Public Class ConceptDBMaintenance
             m_CurrentConcept.LoadSites(False)
 
             'Save the concept maintenance record. 
-            Return SaveConceptMaintenanceRecord("Miscellaneous Price Tiers", "Removes miscellaneous Price Tiers associated to a Site.", m_CurrentConcept.ID, "107", "04/06/2011", True)
+            Return SaveConceptMaintenanceRecord("Miscellaneous Price Tiers", "Removes miscellaneous Price Tiers associated to a Site.", m_CurrentConcept.ID, "107", #4/6/2011#, True)
         Catch ex As Exception
             Throw ex
         Finally
@@ -343,7 +344,7 @@ Public Class ConceptDBMaintenance
             m_CurrentConcept.DeleteDuplicateCompButtons()
 
             'Save the concept maintenance record. 
-            Return SaveConceptMaintenanceRecord("Ghost Comp button appears in Screen Designer.", "Removes miscellaneous comp buttons in Screen Designer..", m_CurrentConcept.ID, "134", "05/19/2011", True)
+            Return SaveConceptMaintenanceRecord("Ghost Comp button appears in Screen Designer.", "Removes miscellaneous comp buttons in Screen Designer..", m_CurrentConcept.ID, "134", #5/19/2011#, True)
         Catch ex As Exception
             Throw ex
         End Try
@@ -393,6 +394,7 @@ Public Class ConceptDBMaintenance
                 strBuilderMessage.AppendLine("Note: Press Ctrl-C to copy the list of screens to the clipboard.")
                 MessageBox.Show(strBuilderMessage.ToString, "Database Maintenance", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
+            Return True
 
         Catch ex As Exception
             Throw ex
@@ -415,7 +417,7 @@ Public Class ConceptDBMaintenance
             'Corrects the colors on the screen buttons.  
             m_CurrentConcept.SetLayoutButtonColorsToConceptColors()
             'Save the concept maintenance record. 
-            Return SaveConceptMaintenanceRecord("Color in the restaurant concepts do not match what is in the colors in adding sales buttons and modifiers.", "Sets button colors to concept colors", m_CurrentConcept.ID, "183", "09/25/2012", True)
+            Return SaveConceptMaintenanceRecord("Color in the restaurant concepts do not match what is in the colors in adding sales buttons and modifiers.", "Sets button colors to concept colors", m_CurrentConcept.ID, "183", #9/25/2012#, True)
         Catch ex As Exception
             Throw ex
         End Try
