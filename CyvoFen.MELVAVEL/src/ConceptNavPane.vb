@@ -94,6 +94,7 @@ Public Class ConceptNavPane
 
                     ' A new strip is built on every right-click and replaces the previous one in
                     ' the field.
+                    DisposeMenu(m_ItemMenu)
                     m_ItemMenu = New ContextMenuStrip
                     With m_ItemMenu
 
@@ -115,6 +116,7 @@ Public Class ConceptNavPane
                     End With
 
                 ElseIf e.Node.Tag.[GetType]() Is GetType(Site) Then
+                    DisposeMenu(m_SiteMenu)
                     m_SiteMenu = New ContextMenuStrip
                     With m_SiteMenu
                         .Items.Add(New ToolStripMenuItem("Manage Site", Wizards.Resources.Sites.Images.sites_settings_48x48, New EventHandler(AddressOf LaunchSiteWizard)))
@@ -125,6 +127,7 @@ Public Class ConceptNavPane
 
                 ElseIf e.Node.Tag.[GetType]() Is GetType(Menu) Then
 
+                    DisposeMenu(m_Menu)
                     m_Menu = New ContextMenuStrip
                     With m_Menu
                         .Items.Add(New ToolStripMenuItem("Manage Menu", Wizards.Resources.Menu.Images.Menu_48x48, New EventHandler(AddressOf LaunchMenuWizard)))
@@ -135,6 +138,7 @@ Public Class ConceptNavPane
 
 
                 ElseIf e.Node.Tag.[GetType]() Is GetType(Screen) Then
+                    DisposeMenu(m_ScreenMenu)
                     m_ScreenMenu = New ContextMenuStrip
                     With m_ScreenMenu
                         ' Site screens get only the settings wizard. Other screens get the
@@ -158,6 +162,7 @@ Public Class ConceptNavPane
 
                 ElseIf e.Node.Tag.[GetType]() Is GetType(ScreenButton) Then
 
+                    DisposeMenu(m_ButtonMenu)
                     m_ButtonMenu = New ContextMenuStrip
                     With m_ButtonMenu
                         .Items.Add(New ToolStripMenuItem("Manage Button", Wizards.Resources.Buttons.Images.Button_Settings_48x48, New EventHandler(AddressOf LaunchButtonWizard)))
@@ -169,6 +174,7 @@ Public Class ConceptNavPane
 
                 ElseIf e.Node.Tag.[GetType]() Is GetType(Project) Then
                     ' The project menu reuses the m_ButtonMenu field.
+                    DisposeMenu(m_ButtonMenu)
                     m_ButtonMenu = New ContextMenuStrip
                     With m_ButtonMenu
                         ' Refresh uses the (sender, e) overload of RefreshTreeView, so this item
@@ -265,6 +271,14 @@ Public Class ConceptNavPane
             m_InnerRootWorkItem.Commands("SmartPart.ShowButtonList").Execute(ProjectId.ToString, ButtonType)
         End If
 
+    End Sub
+
+    Private Sub DisposeMenu(ByVal menu As ContextMenuStrip)
+        If menu IsNot Nothing Then
+            Dim boldFont As Drawing.Font = menu.Items(0).Font
+            menu.Dispose()
+            boldFont.Dispose()
+        End If
     End Sub
 
     ''' <summary>
