@@ -78,10 +78,13 @@ Public Class ItemListViewForPriceTier
             For Each dr In dt.Rows
                 Item = Me.Items.Add(dr.Item("Name").ToString)
                 Item.SubItems.Add(dr.Item("Number"))
-                ' One cell is added per price level, read from the row's Price<n> column, so the
-                ' table needs a column for each level's PriceNumber.
+                ' Each price level fills the cell under its PriceNumber's column, read from the row's
+                ' Price<n> column, so the table needs a column for each level's PriceNumber.
+                For x As Integer = 1 To 10
+                    Item.SubItems.Add("")
+                Next
                 For Each pl As PriceLevel In m_InnerRootWorkItem.Services.Get(Of ConceptService).CurrentConcept.PriceLevels
-                    Item.SubItems.Add(dr.Item("Price" + pl.PriceNumber.ToString))
+                    Item.SubItems(pl.PriceNumber + 1).Text = dr.Item("Price" + pl.PriceNumber.ToString).ToString
                 Next
                 Item.Tag = dr
                 Item = Nothing
