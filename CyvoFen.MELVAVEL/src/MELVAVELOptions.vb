@@ -143,13 +143,14 @@ Public Class MELVAVELOptions
     Private Sub cmdTestNSCSURI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTestNSCSURI.Click
 
         Dim wsb As WSHttpBinding = GenerateWSHttpBinding()
+        Dim pxy As FileServerServiceClient = Nothing
 
         Try
             'Open Proxy Connection back to the remoting service and return the objects            
             Me.Cursor = Cursors.WaitCursor
             ' A single GetConcepts round trip serves as the connection test. The cursor is
             ' restored on both the success and failure paths.
-            Dim pxy As New FileServerServiceClient(wsb, New EndpointAddress(txtDIFSWebServiceURI.Text))
+            pxy = New FileServerServiceClient(wsb, New EndpointAddress(txtDIFSWebServiceURI.Text))
             pxy.Open()
             pxy.GetConcepts(New GetConceptsRequest)
             pxy.Close()
@@ -158,6 +159,7 @@ Public Class MELVAVELOptions
 
             MsgBox("Test Successful!", MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "Test Successful")
         Catch ex As Exception
+            If pxy IsNot Nothing Then pxy.Abort()
             Me.Cursor = Cursors.Default
             MsgBox("Test Connection Failed, error=" & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly, "Test Failed")
         End Try
