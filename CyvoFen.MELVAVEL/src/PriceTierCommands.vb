@@ -35,7 +35,7 @@ Public Class PriceTierCommands
                 .Title = "Price Tier Group"
                 .HeaderImage = Wizards.Resources.PriceTiers.Images.sign_dollar_48
 
-                If StartPage Is GetType(Wizards.PriceTierSelectPriceTier) Then .Frame.WizardSession("WizardMode") = Wizards.WizardUtilities.WizardMode.Manage
+                If StartPage Is GetType(Wizards.PriceTierSelectPriceTierGroup) Then .Frame.WizardSession("WizardMode") = Wizards.WizardUtilities.WizardMode.Manage
 
                 ' Without a current concept, no ConceptRef is stored here. The concept picker runs
                 ' first, and "NextPage" holds the requested start page.
