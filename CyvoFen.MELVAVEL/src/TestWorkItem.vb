@@ -51,6 +51,7 @@ Public Class TestWorkItem
         dt = m_CurrentConcept.CurrentConcept.GetItemTable("", "433E2098-3899-4A47-9CEF-F89ABFECD9F3")
         CType(f.Controls(0), DataGrid).DataSource = dt
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
 End Class
