@@ -104,14 +104,14 @@ Public Class VistaListView
                 Dim strValY As String = String.Empty
                 If IsNumeric(DirectCast(x, ListViewItem).SubItems(col).Text) Then
                     dblValX = CDbl(DirectCast(x, ListViewItem).SubItems(col).Text)
-                    ' Numbers are padded to a fixed text form so that a string comparison orders
-                    ' them. For example, 7 becomes "00007.00" and sorts before 12, which becomes
+                    ' Numbers are padded to a fixed text form for comparison against text values.
+                    ' For example, 7 becomes "00007.00" and sorts before 12, which becomes
                     ' "00012.00".
                     strValX = dblValX.ToString("00000.00")
                 Else
                     strValX = DirectCast(x, ListViewItem).SubItems(col).Text
                 End If
-                If DirectCast(y, ListViewItem).SubItems.Count < col Then
+                If DirectCast(y, ListViewItem).SubItems.Count <= col Then
                     Return 1
                 End If
                 If IsNumeric(DirectCast(y, ListViewItem).SubItems(col).Text) Then
@@ -120,9 +120,13 @@ Public Class VistaListView
                 Else
                     strValY = DirectCast(y, ListViewItem).SubItems(col).Text
                 End If
-                ' Numeric and text values are both compared as strings, using a culture-sensitive
-                ' comparison.
-                returnVal = [String].Compare(strValX, strValY)
+                ' Two numeric values are compared as numbers; otherwise values are compared as
+                ' strings, using a culture-sensitive comparison.
+                If IsNumeric(strValX) AndAlso IsNumeric(strValY) Then
+                    returnVal = dblValX.CompareTo(dblValY)
+                Else
+                    returnVal = [String].Compare(strValX, strValY)
+                End If
                 ' Determine whether the sort order is descending.
                 If order = SortOrder.Descending Then
                     ' Descending order only flips the sign of the ascending result.
