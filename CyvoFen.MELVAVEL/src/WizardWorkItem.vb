@@ -271,7 +271,7 @@ Public Class WizardWorkItem : Inherits WorkItem
                     .Go(GetType(Wizards.Deployment.DeploymentSelectPrerequisite))
                     With .CurrentPage
                         .Title = "Deployment Prerequisites: You must complete the following prerequisite steps prior to deployment."
-                        .NextPage = GetType(Wizards.SiteSelectSite)
+                        .NextPage = GetType(Wizards.Deployment.DeploymentSelectSiteGroups)
                         .MustValidateForm = True
                         DeploymentLaunched = True
                     End With
