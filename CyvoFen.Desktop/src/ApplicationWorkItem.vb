@@ -102,7 +102,7 @@ Public Class ApplicationWorkItem
                 DropDownItems(itmIndex).Tag = rpt.Report
         Next
 
-        Reports.DropDownItems.Add(New ToolStripSeparator)
+        If Reports.DropDownItems.Count > 0 Then Reports.DropDownItems.Add(New ToolStripSeparator)
 
         ' Add Multiple Report Menu Items
 
