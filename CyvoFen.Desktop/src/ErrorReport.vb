@@ -33,21 +33,23 @@ Public Class ErrorReport
     ''' </summary>
     Public ReadOnly Property ScreenCapture() As Image
         Get
-            ' The size is the sum of every screen's width by the sum of every screen's height,
-            ' copied from the desktop origin. For example, two 1920x1080 screens give a 3840x2160
+            ' The size is the rectangle that bounds every screen, copied from its top-left corner.
+            ' For example, two 1920x1080 screens side by side give a 3840x1080
             ' bitmap.
             Dim Width As Integer = 0
             Dim Height As Integer = 0
+            Dim bounds As Rectangle = Screen.PrimaryScreen.Bounds
 
             For Each scr As Screen In Screen.AllScreens
-                Width += scr.Bounds.Width
-                Height += scr.Bounds.Height
+                bounds = Rectangle.Union(bounds, scr.Bounds)
+                Width = bounds.Width
+                Height = bounds.Height
             Next
 
             Dim bm As New Bitmap(Width, Height)
 
             Using g As Graphics = Graphics.FromImage(bm)
-                g.CopyFromScreen(0, 0, 0, 0, bm.Size)
+                g.CopyFromScreen(bounds.X, bounds.Y, 0, 0, bm.Size)
             End Using
 
             Return bm
@@ -224,7 +226,9 @@ Public Class ErrorReport
         ' The number is the count of existing files of that kind. With ErrorReport0.jpg and
         ' ErrorReport1.jpg present, the next file is ErrorReport2.jpg.
         fileName = String.Format(System.IO.Path.GetDirectoryName(Application.ExecutablePath) + "/ErrorReport{0}.jpg", ErrorReportCount)
-        Me.ScreenCapture.Save(fileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        Using capture As Image = Me.ScreenCapture
+            capture.Save(fileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
 
         '------------------------------------------------------------
         'Create XML
