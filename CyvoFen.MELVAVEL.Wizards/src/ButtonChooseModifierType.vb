@@ -23,7 +23,7 @@ Public Class ButtonChooseModifierType
     End Property
     Private ReadOnly Property ButtonName() As String
         Get
-            Return If(Not (Me.Frame Is Nothing), Me.Frame.GetSession(Of Button)("ButtonRef").Name, Nothing)
+            Return If(Not (Me.Button Is Nothing), Me.Button.Name, Nothing)
         End Get
     End Property
     Private ReadOnly Property ButtonProperties() As ButtonProperties
