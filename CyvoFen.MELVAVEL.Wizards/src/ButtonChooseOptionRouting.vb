@@ -127,6 +127,9 @@ Public Class ButtonChooseOptionRouting
             Me.NextPage = GetType(Cyvofen.MELVAVEL.Wizards.ButtonSelectPrepCategory)
         ElseIf Me.Concept.PrepSequences.Count > 0 Then
             Me.NextPage = GetType(Cyvofen.MELVAVEL.Wizards.ButtonSelectPrepSequence)
+        ElseIf Me.Frame.GetSession(Of Button)("ButtonRef") Is Nothing Then
+            ' A screen button goes to advanced options, as on the prep category and sequence pages.
+            Me.NextPage = GetType(Cyvofen.MELVAVEL.Wizards.ButtonSelectAdvancedOptions)
         ElseIf Me.Frame.GetSession(Of Button)("ButtonRef").ButtonType = Button.ButtonTypes.SpecialFunction OrElse Me.Frame.GetSession(Of Button)("ButtonRef").ButtonType = Button.ButtonTypes.ItemLookup Then
             Me.NextPage = GetType(Cyvofen.MELVAVEL.Wizards.ButtonSelectProject)
         Else
