@@ -70,13 +70,16 @@ Public Class ButtonChooseRequiresManager
     Private Sub SetPropertiesFromResource()
         Me.Title = "Do you want managers to only have access?"
         ' Only Add and Modify set HeaderTitle; any other mode leaves it as it was. The name comes
-        ' from ButtonRef alone, with no ScreenButtonRef fallback.
-        Select Case Me.WizardMode
-            Case WizardUtilities.WizardMode.WizardAdd
-                Me.HeaderTitle = String.Format("Adding '{0}'", Me.Button.Name)
-            Case WizardUtilities.WizardMode.WizardModify
-                Me.HeaderTitle = String.Format("Managing '{0}'", Me.Button.Name)
-        End Select
+        ' from ButtonRef alone, with no ScreenButtonRef fallback; without a ButtonRef the title
+        ' is left as it was.
+        If Me.Button IsNot Nothing Then
+            Select Case Me.WizardMode
+                Case WizardUtilities.WizardMode.WizardAdd
+                    Me.HeaderTitle = String.Format("Adding '{0}'", Me.Button.Name)
+                Case WizardUtilities.WizardMode.WizardModify
+                    Me.HeaderTitle = String.Format("Managing '{0}'", Me.Button.Name)
+            End Select
+        End If
         With Me.optManagerOnly
             .Text = "Yes, only managers can access this feature"
             .ImageType = VistaRadioButton.ImageTypes.Custom
