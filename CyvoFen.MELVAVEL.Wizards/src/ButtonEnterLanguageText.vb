@@ -88,6 +88,11 @@ Public Class ButtonEnterLanguageText
             ' empty adds no entry, so clearing a name in the grid removes that language's
             ' translation.
             Button.LanguageStrings.Clear()
+            If ButtonItemList IsNot Nothing Then
+                For Each item As Button In ButtonItemList.Values
+                    item.LanguageStrings.Clear()
+                Next
+            End If
             'copies text from the grid to the LanguageStrings dictionary
             For Each row As DataGridViewRow In dgvLanguageStrings.Rows
                 If row.Cells(clmnItemName.Index).Value.ToString().Length > 0 Then
@@ -110,12 +115,23 @@ Public Class ButtonEnterLanguageText
             ' ScreenButton path: one entry per non-empty row, keyed by language, with an empty
             ' Description.
             ScreenButton.LanguageStrings.Clear()
+            If ButtonItemList IsNot Nothing Then
+                For Each item As Button In ButtonItemList.Values
+                    item.LanguageStrings.Clear()
+                Next
+            End If
             'copies text from the grid to the LanguageStrings dictionary
             For Each row As DataGridViewRow In dgvLanguageStrings.Rows
                 If row.Cells(clmnItemName.Index).Value.ToString().Length > 0 Then
-                    ScreenButton.LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
-                    ScreenButton.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
-                    ScreenButton.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
+                    If ButtonItemList IsNot Nothing Then
+                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
+                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
+                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
+                    Else
+                        ScreenButton.LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
+                        ScreenButton.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
+                        ScreenButton.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
+                    End If
                 End If
             Next
 
@@ -151,19 +167,19 @@ Public Class ButtonEnterLanguageText
                         ' an entry for it.
                         If Not obj.IsDefault Then
                             If Button IsNot Nothing Then
-                                If Not Button.LanguageStrings.ContainsKey(obj.ID) Then
+                                If Not cap.LanguageStrings.ContainsKey(obj.ID) Then
                                     ' Rows.Add values follow the column order set in the designer:
                                     ' ItemId, ButtonName, LanguageId, Language, Name, Description.
                                     ' Reordering the columns means changing every Rows.Add call.
                                     dgvLanguageStrings.Rows.Add(cap.ItemID, cap.Name.ToString, obj.ID, obj.Name, String.Empty, Button.Description)
                                 Else
-                                    dgvLanguageStrings.Rows.Add(cap.ItemID, cap.Name.ToString, obj.ID, obj.Name, Button.LanguageStrings(obj.ID)("Name"), Button.Description)
+                                    dgvLanguageStrings.Rows.Add(cap.ItemID, cap.Name.ToString, obj.ID, obj.Name, cap.LanguageStrings(obj.ID)("Name"), Button.Description)
                                 End If
                             Else
-                                If Not ScreenButton.LanguageStrings.ContainsKey(obj.ID) Then
+                                If Not cap.LanguageStrings.ContainsKey(obj.ID) Then
                                     dgvLanguageStrings.Rows.Add(cap.ItemID, cap.Name.ToString, obj.ID, obj.Name, String.Empty, ScreenButton.Button.Description)
                                 Else
-                                    dgvLanguageStrings.Rows.Add(cap.ItemID, cap.Name.ToString, obj.ID, obj.Name, ScreenButton.LanguageStrings(obj.ID)("Name"), ScreenButton.Button.Description)
+                                    dgvLanguageStrings.Rows.Add(cap.ItemID, cap.Name.ToString, obj.ID, obj.Name, cap.LanguageStrings(obj.ID)("Name"), ScreenButton.Button.Description)
                                 End If
                             End If
                         End If
