@@ -72,7 +72,7 @@ Public Class ButtonFunctionChooseAlternateButtonType2
         End If
     End Sub
 
-    Private Sub option_CheckChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optReopenHighlight.CheckChanged
+    Private Sub option_CheckChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optReopenHighlight.CheckChanged, optCompAlt.CheckChanged
         ' See if page is loading
         If Not Me.PageLoading Then
             ' Page has completed loading, do any processing based on changes in radio button selection
