@@ -123,37 +123,49 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         End Select
 
 
+        Dim oldImage As System.Drawing.Image
+
         With optNone
             .ImageType = VistaRadioButton.ImageTypes.Custom
+            oldImage = .Image
             .Image = Me.NoneImage
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "None"
             .Description = ""
         End With
 
         With optGreen
             .ImageType = VistaRadioButton.ImageTypes.Custom
+            oldImage = .Image
             .Image = Me.GreenImage
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Green"
             .Description = ""
         End With
 
         With optYellow
             .ImageType = VistaRadioButton.ImageTypes.Custom
+            oldImage = .Image
             .Image = Me.YellowImage
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Yellow"
             .Description = ""
         End With
 
         With optRed
             .ImageType = VistaRadioButton.ImageTypes.Custom
+            oldImage = .Image
             .Image = Me.RedImage
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Red"
             .Description = ""
         End With
 
         With optMagenta
             .ImageType = VistaRadioButton.ImageTypes.Custom
+            oldImage = .Image
             .Image = Me.MagentaImage
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Magenta"
             .Description = ""
         End With
@@ -169,6 +181,8 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         Dim objGraphics As System.Drawing.Graphics = _
            System.Drawing.Graphics.FromImage(objBmp)
         objGraphics.DrawEllipse(objBrush, 0, 0, 24, 24)
+        objGraphics.Dispose()
+        objBrush.Dispose()
 
         Return objBmp
     End Function
@@ -180,6 +194,8 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         Dim objGraphics As System.Drawing.Graphics = _
            System.Drawing.Graphics.FromImage(objBmp)
         objGraphics.FillEllipse(objBrush, 0, 0, 24, 24)
+        objGraphics.Dispose()
+        objBrush.Dispose()
 
         Return objBmp
     End Function
@@ -191,6 +207,8 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         Dim objGraphics As System.Drawing.Graphics = _
            System.Drawing.Graphics.FromImage(objBmp)
         objGraphics.FillEllipse(objBrush, 0, 0, 24, 24)
+        objGraphics.Dispose()
+        objBrush.Dispose()
 
         Return objBmp
     End Function
@@ -202,6 +220,8 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         Dim objGraphics As System.Drawing.Graphics = _
            System.Drawing.Graphics.FromImage(objBmp)
         objGraphics.FillEllipse(objBrush, 0, 0, 24, 24)
+        objGraphics.Dispose()
+        objBrush.Dispose()
 
         Return objBmp
     End Function
@@ -213,6 +233,8 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         Dim objGraphics As System.Drawing.Graphics = _
            System.Drawing.Graphics.FromImage(objBmp)
         objGraphics.FillEllipse(objBrush, 0, 0, 24, 24)
+        objGraphics.Dispose()
+        objBrush.Dispose()
 
         Return objBmp
     End Function
