@@ -181,7 +181,7 @@ Partial Public Class ButtonFunctionChoosePayment
 
             End Using
         End If
-        lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0
+        lblErrorMessage.Visible = (Not IsFormValid) AndAlso lblErrorMessage.Text.Length > 0
         Return IsFormValid
     End Function
 #End Region
