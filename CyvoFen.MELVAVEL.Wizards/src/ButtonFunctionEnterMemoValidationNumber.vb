@@ -75,7 +75,11 @@ Public Class ButtonFunctionEnterMemoValidationNumber
             End If
         Else
             If (ScreenButton.Button.Item.Prices.Count > 0) Then
-                txtMemoValidationNumber.Text = CStr(Convert.ToInt32(ScreenButton.Button.Item.Prices.Item(0).Price))
+                Try
+                    txtMemoValidationNumber.Text = CStr(Convert.ToInt32(ScreenButton.Button.Item.Prices.Where(Function(x) x.Number = 10).ToList().FirstOrDefault().Price))
+                Catch ex As Exception
+                    txtMemoValidationNumber.Text = CStr(0)
+                End Try
             End If
             ' A screen button only shows the value; page leave stores prices only when Button is
             ' set.
@@ -97,7 +101,7 @@ Public Class ButtonFunctionEnterMemoValidationNumber
                 For i As Integer = 1 To 9
                     Button.Item.Prices.Add(New Price(i, 0, Concept.GetAllPriceTiers()(0).ID))
                 Next
-                Button.Item.Prices.Add(New Price(10, CDec(txtMemoValidationNumber.Text), Concept.GetAllPriceTiers()(0).ID))
+                Button.Item.Prices.Add(New Price(10, CDec(CInt(Double.Parse(txtMemoValidationNumber.Text))), Concept.GetAllPriceTiers()(0).ID))
             End If
         End If
     End Sub

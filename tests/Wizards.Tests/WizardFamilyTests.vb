@@ -530,4 +530,21 @@ Public Class WizardFamilyTests
         Assert.Equal({1, 0, 1}, sites.Select(Function(site) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Groups.Sites] s INNER JOIN [MELVAVEL.Groups] g ON g.GroupId = s.GroupId WHERE g.GroupName = @p0 AND s.SiteId = @p1", "Bay", site.ID)))
     End Sub
 
+    <Fact>
+    Public Sub MemoValidationNumberIsStoredAsAWholeNumber()
+        Dim root = WizardDriver.Start("WizardsMemoNumber")
+        Dim concept = WizardDriver.NewConcept(root, "Memo concept")
+        Dim button = concept.CreateButton("Gift card")
+        button.Item = WizardDriver.PricedItem(concept, "Gift card", 8)
+
+        WizardDriver.Run(GetType(ButtonFunctionEnterMemoValidationNumber), New Hashtable From {{"ConceptRef", concept}, {"ButtonRef", button}, {"ButtonPropertiesRef", button.Properties}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w)
+                w.Type("txtMemoValidationNumber", "2.6")
+                w.Next()
+                Assert.IsType(Of ButtonChooseModifierType)(w.Page)
+            End Sub)
+
+        Assert.Equal(3D, button.Item.Prices.Single(Function(p) p.Number = 10).Price)
+    End Sub
+
 End Class
