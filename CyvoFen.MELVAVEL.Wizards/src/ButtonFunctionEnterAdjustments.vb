@@ -143,6 +143,9 @@ Public Partial Class ButtonFunctionEnterAdjustments
         Dim _valid As Boolean = True
         Dim _message As New Text.StringBuilder
 
+        ' A screen button's amounts are display-only and are not stored, so they are not checked.
+        If Button Is Nothing Then Return True
+
         'Validate Pay Type Amount
         If (Not Me.ValidateDoubleValue(txtAmount.Text)) Then
             _message.AppendLine("* The sales amount must be a positive numeric value.")

@@ -133,7 +133,9 @@ Public Class ButtonFunctionEnterMemoValidationNumber
         ' 2.5 becomes 2.
         validationFileNumber = CInt(parsedNumber)
 
-        If (Not isNumber) Then
+        If Button Is Nothing Then
+            ' A screen button's number is display-only and is not stored, so it is not checked.
+        ElseIf (Not isNumber) Then
             errorMessage.AppendLine("* Validation file number must be a numeric value.")
             isValid = False
         Else

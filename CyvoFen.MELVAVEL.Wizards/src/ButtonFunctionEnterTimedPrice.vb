@@ -128,7 +128,9 @@ Public Class ButtonFunctionEnterTimedPrice
 
         ' TryParse uses the current culture, as does CDec on page leave, so both read the same
         ' text the same way.
-        If Not (Double.TryParse(txtTimedPrice.Text, priceAmount)) Then
+        If Button Is Nothing Then
+            ' A screen button's price is display-only and is not stored, so it is not checked.
+        ElseIf Not (Double.TryParse(txtTimedPrice.Text, priceAmount)) Then
             errorMessage.AppendLine("* Timed price amount must be a numeric value.")
             isValid = False
         Else

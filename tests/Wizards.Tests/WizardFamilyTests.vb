@@ -64,6 +64,21 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub TimedPricePageOfAScreenButtonWhoseItemHasNoPriceLetsTheUserGoOn()
+        Dim root = WizardDriver.Start("WizardsTimedScreenButton")
+        Dim concept = WizardDriver.NewConcept(root, "Timed concept")
+        Dim button = concept.CreateButton("Happy hour")
+        button.Item = WizardDriver.NewItem(concept, "Happy hour", 7)
+        Dim placed As New DataObjects.ScreenButton With {.Name = "Happy hour", .Button = button}
+
+        WizardDriver.Run(GetType(ButtonFunctionEnterTimedPrice), New Hashtable From {{"ConceptRef", concept}, {"ScreenButtonRef", placed}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+            Sub(w)
+                WizardDriver.MouseNext(w.Wizard)
+                Assert.IsType(Of ButtonSelectProject)(w.Page)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ShiftTierWizardSavesTierAndShiftsRefusingAnEmptyDescription()
         Dim root = WizardDriver.Start("WizardsShiftTier")
         WizardDriver.NewConcept(root, "Shift concept")
