@@ -105,8 +105,6 @@ Public Class ButtonFunctionSelectAdvancedOptions
                 Me.HeaderTitle = String.Format("Adding '{0}'", ButtonName)
         End Select
 
-        ' The link text and the help dialog text come from the same resource.
-        Me.lnkWhatDoTheseSettingsDo.Text = CyvoFen.MELVAVEL.Wizards.Resources.Buttons.Text.ButtonAdvancedProperties_HelpText
         Frame.HelpDialog.Title = "More Information"
         Frame.HelpDialog.HelpText = CyvoFen.MELVAVEL.Wizards.Resources.Buttons.Text.ButtonAdvancedProperties_HelpText
     End Sub

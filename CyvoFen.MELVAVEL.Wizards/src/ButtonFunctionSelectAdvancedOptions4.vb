@@ -108,7 +108,6 @@ Public Class ButtonFunctionSelectAdvancedOptions4
       Case Else
         Me.HeaderTitle = String.Format("Adding '{0}'", ButtonName)
     End Select
-    lnkWhatDoTheseSettingsDo.Text = Resources.Buttons.Text.ButtonAdvancedProperties_HelpText
     ' The help dialog belongs to the frame, so this page sets its own title and text each time it
     ' is entered.
     Me.Frame.HelpDialog.Title = "More Information"
