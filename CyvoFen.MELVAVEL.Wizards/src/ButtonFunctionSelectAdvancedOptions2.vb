@@ -120,7 +120,6 @@ Public Class ButtonFunctionSelectAdvancedOptions2
             Case Else : HeaderTitle = String.Format("Adding '{0}'", ButtonName)
         End Select
 
-        lnkWhatDoTheseSettingsDo.Text = CyvoFen.MELVAVEL.Wizards.Resources.Buttons.Text.ButtonAdvancedProperties_HelpText
         Frame.HelpDialog.Title = "More Information"
         Frame.HelpDialog.HelpText = CyvoFen.MELVAVEL.Wizards.Resources.Buttons.Text.ButtonAdvancedProperties_HelpText
     End Sub
