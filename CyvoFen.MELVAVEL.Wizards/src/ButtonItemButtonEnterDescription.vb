@@ -1,5 +1,6 @@
 Imports TorreTo.Shell.Wizard
 Imports System.Text
+Imports System.Globalization
 Imports TorreTo.Data
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports CyvoFen.MELVAVEL.Wizards.WizardUtilities
@@ -217,10 +218,14 @@ Public Class ButtonItemButtonEnterDescription
             HeaderTitle = "Adding a new Button"
         End If
 
-        ' The bitmap field is filled only when a Button session exists. Otherwise it keeps its
-        ' previous text, initially empty, which ValidateForm rejects.
+        ' The bitmap field is filled from the Button session, or else from the coupon's or
+        ' screen button's button.
         If Button IsNot Nothing Then
             txtBitmapNumber.Text = Button.BitmapNumber.ToString
+        ElseIf Coupon IsNot Nothing Then
+            txtBitmapNumber.Text = Coupon.Button.BitmapNumber.ToString
+        Else
+            txtBitmapNumber.Text = ScreenButton.Button.BitmapNumber.ToString
         End If
 
     End Sub
@@ -311,7 +316,8 @@ Public Class ButtonItemButtonEnterDescription
     End Function
 
     Private Function IsValidBitmapNumber(ByVal StringToValidate) As Boolean
-        Return IsNumeric(StringToValidate)
+        Dim result As Integer
+        Return Integer.TryParse(CStr(StringToValidate), NumberStyles.Integer Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, result)
     End Function
 
     ''' <summary>
