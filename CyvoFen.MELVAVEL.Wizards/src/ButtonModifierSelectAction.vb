@@ -163,13 +163,9 @@ Partial Public Class ButtonModifierSelectAction
             End With
         End Using
 
-        ' Here the next page depends only on whether the grid has rows after the sub-wizard
-        ' closes, not on the button type as it does in SetNextPage.
-        If dgvButtonModifiers.Rows.Count > 0 Then
-            NextPage = GetType(ButtonSelectPopupType)
-        Else
-            NextPage = GetType(ButtonSelectProject)
-        End If
+        ' After the sub-wizard closes, the next page is chosen again from the button type, as in
+        ' SetNextPage.
+        SetNextPage()
     End Sub
 
     ''' <summary>
@@ -539,7 +535,7 @@ Partial Public Class ButtonModifierSelectAction
 
         If Concept.ModifierGroups.Count = 0 Then
             lblErrorMessage.Text = "There are no existing modifier groups. Please create one."
-        ElseIf Button.Modifiers.Count > 15 Then
+        ElseIf Button.Modifiers.Count >= 15 Then
             lblErrorMessage.Text = "* The maximum amount of modifiers have been created."
         ElseIf Button.Modifiers.Count = 0 Then
             lblErrorMessage.Text = String.Empty
