@@ -87,7 +87,7 @@ Public Class ButtonModifierSelectModifierGroup
 
   Private Sub cmdRefreshList_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdRefreshList.LinkClicked
     Cursor = Cursors.WaitCursor
-    LoadData(False)
+    LoadData(True)
     Cursor = Cursors.Default
   End Sub
 
