@@ -191,7 +191,9 @@ Partial Public Class ButtonModifierSelectModifierGroupButton
         imageList.Images.Add("ModifierGroup", CyvoFen.MELVAVEL.Wizards.Resources.ModifierGroup.Images.Modifier_48x48)
         imageList.Images.Add("ModifierGroupButton", CyvoFen.MELVAVEL.Wizards.Resources.ButtonBlue.Button_Blue_48x48)
         imageList.Images.Add("Modifier", CyvoFen.MELVAVEL.Wizards.Resources.ButtonGreen.Button_Green_48x48)
+        Dim oldImageList As ImageList = tvModifierGroups.ImageList
         tvModifierGroups.ImageList = imageList
+        If oldImageList IsNot Nothing Then oldImageList.Dispose()
     End Sub
 
     Private Sub LoadStateImageList()
@@ -202,7 +204,9 @@ Partial Public Class ButtonModifierSelectModifierGroupButton
         ' unchecked, and every StateImageIndex assignment in this class relies on that.
         imageList.Images.Add("Checked", CyvoFen.MELVAVEL.Wizards.Resources.Generic.Images.CheckBoxChecked)
         imageList.Images.Add("Unchecked", CyvoFen.MELVAVEL.Wizards.Resources.Generic.Images.CheckBoxUnchecked)
+        Dim oldStateImageList As ImageList = tvModifierGroups.StateImageList
         tvModifierGroups.StateImageList = imageList
+        If oldStateImageList IsNot Nothing Then oldStateImageList.Dispose()
     End Sub
 
     Private Sub SetNextPage()

@@ -286,7 +286,9 @@ Public Class ModifierGroupModifyButtonSubscribers
         imagelist.Images.Add("PlaceHolder", CyvoFen.MELVAVEL.Wizards.Resources.ModifierGroup.Images.Modifier_48x48)
 
         'Assign image list to tree view
+        Dim oldImageList As ImageList = tvModifierGroup.ImageList
         tvModifierGroup.ImageList = imagelist
+        If oldImageList IsNot Nothing Then oldImageList.Dispose()
 
     End Sub
 
@@ -303,7 +305,9 @@ Public Class ModifierGroupModifyButtonSubscribers
         imagelist.Images.Add("Unchecked", CyvoFen.MELVAVEL.Wizards.Resources.Generic.Images.CheckBoxUnchecked)
 
         'Assign image list to tree view
+        Dim oldStateImageList As ImageList = tvModifierGroup.StateImageList
         tvModifierGroup.StateImageList = imagelist
+        If oldStateImageList IsNot Nothing Then oldStateImageList.Dispose()
 
     End Sub
 
