@@ -180,8 +180,8 @@ If Me.WizardMode = WizardUtilities.WizardMode.WizardMultiRecordChange Then
             For Each modifier As Cyvofen.MELVAVEL.DataObjects.Modifier In Me.Button.Modifiers
                 _button.Modifiers.Add(New Cyvofen.MELVAVEL.DataObjects.Modifier(modifier))
             Next
-            Me.Button.Properties.HideAutoModifierPopUp = _button.Properties.HideAutoModifierPopUp
-            Me.Button.Properties.HideMaySelectPopUp = _button.Properties.HideMaySelectPopUp
+            _button.Properties.HideAutoModifierPopUp = Me.Button.Properties.HideAutoModifierPopUp
+            _button.Properties.HideMaySelectPopUp = Me.Button.Properties.HideMaySelectPopUp
         End If
         ' NotProcessModifierFlag is set for project and advanced-option changes but not
         ' for modifier changes.
