@@ -117,8 +117,8 @@ Public Partial Class ButtonSelectAdvancedModifierOptions
                 ' DO NOT DISPLAY 0.0
                 If .Covers = 0 Then
                     ' Zero is written out directly because ##.# has no required digits. Other
-                    ' values go through ##.# and gain ".0" when whole, e.g. 3 becomes "3.0" and
-                    ' 2.5 stays "2.5".
+                    ' values go through ##.# and gain the culture's decimal separator and "0" when
+                    ' whole, e.g. 3 becomes "3.0" and 2.5 stays "2.5".
                     Me.txtCovers.Text = "0"
                 Else
 
@@ -126,7 +126,7 @@ Public Partial Class ButtonSelectAdvancedModifierOptions
                     Me.txtCovers.Text = Format(.Covers, "##.#")
 
                     ' DOES THE STRING CONTAIN A DECIMAL
-                    If Me.txtCovers.Text <> String.Empty And Not Me.txtCovers.Text.Contains(".") Then Me.txtCovers.Text += ".0"
+                    If Me.txtCovers.Text <> String.Empty And Not Me.txtCovers.Text.Contains(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then Me.txtCovers.Text += Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "0"
 
                 End If
 

@@ -56,7 +56,7 @@ Public Class ButtonSelectAdvancedOptions
                 ' Whole values format without a decimal point, so ".0" is appended below (5 shows
                 ' as "5.0"). An empty result is left empty, and an empty box is saved back as 0.
                 txtCovers.Text = Format(.Covers, "##.#")
-                If txtCovers.Text <> String.Empty And Not txtCovers.Text.Contains(".") Then txtCovers.Text += ".0"
+                If txtCovers.Text <> String.Empty And Not txtCovers.Text.Contains(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then txtCovers.Text += Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "0"
             End If
         End With
 

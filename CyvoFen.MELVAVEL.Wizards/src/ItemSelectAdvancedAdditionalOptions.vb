@@ -78,7 +78,7 @@ Public Class ItemSelectAdvancedAdditionalOptions
 
             ' Only concepts without ExportCoversPre64x get a trailing ".0", so 2 shows as "2.0".
             ' Blank text stays blank.
-            If Not Me.Frame.GetSession(Of DataObjects.Concept)("ConceptRef").ExportCoversPre64x AndAlso (txtCovers.Text <> String.Empty And Not txtCovers.Text.Contains(".")) Then txtCovers.Text &= ".0"
+            If Not Me.Frame.GetSession(Of DataObjects.Concept)("ConceptRef").ExportCoversPre64x AndAlso (txtCovers.Text <> String.Empty And Not txtCovers.Text.Contains(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)) Then txtCovers.Text &= Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "0"
 
             ' As with covers, zero points format to empty text.
             txtPoints.Text = Format(.Points, "##.##")

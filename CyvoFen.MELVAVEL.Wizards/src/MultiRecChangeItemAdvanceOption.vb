@@ -160,8 +160,8 @@ Public Class MultiRecChangeItemAdvanceOption
             ' ".0" to give "3.0".
             Me.txtCovers.Text = Format(.Covers, "##.#")
             If Me.Frame.GetSession(Of DataObjects.Concept)("ConceptRef").ExportCoversPre64x = True Then
-                If Not Me.txtCovers.Text = String.Empty And Not Me.txtCovers.Text.Contains(".") Then
-                    Me.txtCovers.Text &= ".0"
+                If Not Me.txtCovers.Text = String.Empty And Not Me.txtCovers.Text.Contains(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then
+                    Me.txtCovers.Text &= Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "0"
                 End If
             End If
             Me.txtPoints.Text = Format(.Points, "##.##")
