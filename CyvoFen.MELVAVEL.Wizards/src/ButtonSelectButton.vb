@@ -285,7 +285,7 @@ Public Class ButtonSelectButton
         If Not FormLoading Then
 
             If Not cmbPriceTiers.SelectedItem Is Nothing Then
-                ' A new tier recomputes prices only for the rows currently visible.
+                ' A new tier recomputes prices for all rows, including those hidden by the filter.
                 CurrentPriceTierId = CType(cmbPriceTiers.SelectedItem, PriceTier).ID
             Else
                 ' With no tier, lookups use Guid.Empty and fall through to the first tier.
@@ -501,7 +501,7 @@ Public Class ButtonSelectButton
         Dim SearchResults As DataRowView()
         ' Populate with current price tier's info
 
-        For Each row As DataRowView In CType(dgvSearchResults.DataSource, DataView)
+        For Each row As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
 
             ' Keys must follow the Sort order set on PriceView in LoadData (ButtonId, ItemId,
             ' PriceTierId). Reordering either side breaks every lookup.

@@ -660,7 +660,7 @@ Public Class ButtonSelectButtons
     ''' </summary>
     Private Sub PopulatePrices()
 
-        For Each Row As DataRowView In DirectCast(dgvSearchResults.DataSource, DataView)
+        For Each Row As DataRow In DirectCast(dgvSearchResults.DataSource, DataView).Table.Rows
             ' FindRows keys must follow the PriceView sort order set in LoadData: ButtonId, then
             ' ItemId, then PriceTierId. Reordering either the sort or these keys stops every
             ' lookup from matching.

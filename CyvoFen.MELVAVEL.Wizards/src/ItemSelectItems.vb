@@ -644,13 +644,13 @@ Public Class ItemSelectItems
 
     Private Sub PopulatePrices()
         Dim rowPrice() As DataRowView
-        Dim dgvRow As DataRowView
+        Dim dgvRow As DataRow
 
         ' Each row's price comes from the chosen tier, then from the first tier, then 0. For
         ' example, an item priced only in the first tier at 2.50 shows 2.50 under any other tier.
         ' PriceView must be sorted "ItemId, PriceTierId" so that FindRows can match the two keys
         ' in that order.
-        For Each dgvRow In DirectCast(dgvSearchResults.DataSource, DataView)
+        For Each dgvRow In DirectCast(dgvSearchResults.DataSource, DataView).Table.Rows
             rowPrice = PriceView.FindRows(New Object() {dgvRow.Item("ItemId").ToString, CurrentPriceTierId.ToString}) 'string of correct aitem/price tier
             If rowPrice.Length > 0 Then
                 dgvRow.Item("ItemPrice") = rowPrice(0).Item("ItemPrice")

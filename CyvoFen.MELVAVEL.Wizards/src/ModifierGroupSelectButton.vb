@@ -593,7 +593,7 @@ Public Class ModifierGroupSelectButton
     Private Sub PopulatePrices()
 
         Dim rows() As DataRowView
-        For Each dr As DataRowView In CType(dgvSearchResults.DataSource, DataView)
+        For Each dr As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
 
 
             ' Key values must follow the view's sort order of ItemId, ButtonId, PriceTierId. The

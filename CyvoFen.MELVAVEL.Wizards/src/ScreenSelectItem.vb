@@ -308,7 +308,7 @@ Public Class ScreenSelectItem
     End Sub
 
     Private Sub PopulatePrices()
-        For Each drwTmp As DataRowView In CType(dgvSearchResults.DataSource, DataView)
+        For Each drwTmp As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
             ' The lookup order is the selected tier's price, then the first tier's price, then 0.
             ' For example, an item priced only in the first tier shows that price under any tier.
             Dim aFoundRows() As DataRowView = PriceView.FindRows(New Object(1) {drwTmp("ItemId").ToString, CurrentPriceTierId.ToString})
