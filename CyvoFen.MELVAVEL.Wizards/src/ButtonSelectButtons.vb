@@ -266,9 +266,9 @@ Public Class ButtonSelectButtons
         ButtonsSize = cmbBtnSizes.SelectedIndex
 
         For Each row As DataGridViewRow In dgvSearchResults.SelectedRows
-            ' Dictionary.Add throws if this ButtonId is already in the dictionary. The dictionary
+            ' Assigning by key replaces any entry already stored for this ButtonId. The dictionary
             ' lives in the wizard session, so it keeps buttons added earlier in the same session.
-            Buttons.Add(CType(row.Cells("ButtonId").Value, Guid), Concept.Buttons(New Guid(row.Cells("ButtonId").Value.ToString)))
+            Buttons(CType(row.Cells("ButtonId").Value, Guid)) = Concept.Buttons(New Guid(row.Cells("ButtonId").Value.ToString))
             Buttons(CType(row.Cells("ButtonId").Value, Guid)).Properties.DefaultSize = cmbBtnSizes.SelectedIndex
         Next
 
@@ -328,9 +328,9 @@ Public Class ButtonSelectButtons
                     ' session.
                     buttonName = .Frame.GetSession(Of Button)("ButtonRef").Name
                     Concept.LoadButtons(False)
-                    ' LoadData clears the filter. It is restored only through
-                    ' txtSearchWords.TextChanged when the search text is set below.
+                    ' LoadData clears the filter, so it is applied again right after.
                     LoadData()
+                    ApplyFilter()
                     ' If several buttons were created, the search text is left as it is.
                     If Not buttonName = "Multiple Buttons" Then
                         txtSearchWords.Text = buttonName
@@ -475,7 +475,7 @@ Public Class ButtonSelectButtons
         Dim ds As New DataSet
 
         ' Get the buttons available for the concept with the unique prices
-        ds = Concept.GetButtonsWithPricesDataset(False)
+        ds = Concept.GetButtonsWithPricesDataset(RefreshData)
 
         'add image column with default values into the Buttons table.
         ds.Tables("Buttons").Columns.Add("Image", GetType(Bitmap))
