@@ -140,6 +140,7 @@ Public Class ButtonSelectModifyAction
 
         ' A disabled button is offered "turn on". An enabled button is offered "turn off" unless a
         ' screen uses it.
+        cmdOnOff.Enabled = True
         If Button.Disabled Then
             'If this button is currently disabled
             cmdOnOff.Text = "Turn on this button"

@@ -196,6 +196,7 @@ Public Class ItemSelectModifyAction
             Me.cmdManageItemTags.Visible = False
         End If
 
+        Me.cmdOnOff.Enabled = True
         If Me.Item.Disabled Then
             Me.cmdOnOff.Text = "Turn on this item"
             Me.cmdOnOff.Description = "Enable this item."
