@@ -114,6 +114,15 @@
     ''' skip project selection during a multi-record change.
     ''' </summary>
     Private Sub SetNextPage()
+        If Button Is Nothing Then
+            If Me.WizardMode = WizardUtilities.WizardMode.WizardMultiRecordChange Then
+                NextPage = GetType(ButtonSaveExit)
+            Else
+                NextPage = GetType(ButtonSelectProject)
+            End If
+            Exit Sub
+        End If
+
         Select Case Button.ButtonType
             Case Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.Coupon
                 ' HANDLE COUPONS HERE.
