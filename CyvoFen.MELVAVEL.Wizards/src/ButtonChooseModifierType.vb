@@ -274,10 +274,10 @@ Public Class ButtonChooseModifierType
         ' columns contains the text, ignoring case.
         If newFilter.Length > 0 Then
             For Each row As DataGridViewRow In dgvModifierTypeOverride.Rows
-                If row.Cells("SiteName").Value.ToString().ToLower().Contains(newFilter.ToLower()) _
-                   OrElse row.Cells("SiteDescription").Value.ToString().ToLower().Contains(newFilter.ToLower()) _
-                  OrElse row.Cells("SiteGroupNumber").Value.ToString().ToLower().Contains(newFilter.ToLower()) _
-                   OrElse row.Cells("SiteGroupName").Value.ToString().ToLower().Contains(newFilter.ToLower()) Then
+                If Convert.ToString(row.Cells("SiteName").Value).ToLower().Contains(newFilter.ToLower()) _
+                   OrElse Convert.ToString(row.Cells("SiteDescription").Value).ToLower().Contains(newFilter.ToLower()) _
+                  OrElse Convert.ToString(row.Cells("SiteGroupNumber").Value).ToLower().Contains(newFilter.ToLower()) _
+                   OrElse Convert.ToString(row.Cells("SiteGroupName").Value).ToLower().Contains(newFilter.ToLower()) Then
                     row.Visible = True
                 Else
                     row.Visible = False

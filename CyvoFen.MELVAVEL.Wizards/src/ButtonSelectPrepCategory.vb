@@ -73,6 +73,10 @@ Public Class ButtonSelectPrepCategory
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         SetPropertiesFromResources()
 
+        If ScreenButton IsNot Nothing Then
+            ButtonProperties = ScreenButton.ButtonProperties
+        End If
+
         If Concept.UseSitePrepCategories = True Then
             ' Site categories replace the description column, and the combo header then names the
             ' concept-level choice.
@@ -519,10 +523,10 @@ Public Class ButtonSelectPrepCategory
         'Set visiblity of rows based on search
         If newFilter.Length > 0 Then
             For Each row As System.Windows.Forms.DataGridViewRow In dgvPrepOverride.Rows
-                If row.Cells("SiteName").Value.ToString.ToLower.Contains(newFilter.ToLower) _
-                OrElse row.Cells("SiteDescription").Value.ToString.ToLower.Contains(newFilter.ToLower) _
-                OrElse row.Cells("SiteGroupNumber").Value.ToString.ToLower.Contains(newFilter.ToLower) _
-                OrElse row.Cells("SiteGroupName").Value.ToString.ToLower.Contains(newFilter.ToLower) Then
+                If Convert.ToString(row.Cells("SiteName").Value).ToLower.Contains(newFilter.ToLower) _
+                OrElse Convert.ToString(row.Cells("SiteDescription").Value).ToLower.Contains(newFilter.ToLower) _
+                OrElse Convert.ToString(row.Cells("SiteGroupNumber").Value).ToLower.Contains(newFilter.ToLower) _
+                OrElse Convert.ToString(row.Cells("SiteGroupName").Value).ToLower.Contains(newFilter.ToLower) Then
                     row.Visible = True
                 Else
                     row.Visible = False

@@ -78,6 +78,10 @@ Public Class ButtonSelectPrepSequence
 
         SetPropertiesFromResources()
 
+        If ScreenButton IsNot Nothing Then
+            ButtonProperties = ScreenButton.ButtonProperties
+        End If
+
         ' Prep sequences are loaded before both the default list and the grid combo are filled
         ' from them.
         Concept.LoadPrepSequences()
@@ -275,9 +279,9 @@ Public Class ButtonSelectPrepSequence
             For Each row As System.Windows.Forms.DataGridViewRow In dgvPrepOverride.Rows
                 ' A row is hidden only when none of name, description, group IDs or group names
                 ' contains the filter. The match ignores case.
-                If Not (row.Cells("SiteName").Value.ToString().ToLower().Contains(newFilter.ToLower()) OrElse row.Cells("SiteDescription").Value.ToString().ToLower().Contains(newFilter.ToLower())) AndAlso _
-                    Not row.Cells("SiteGroupNumber").Value.ToString().ToLower().Contains(newFilter.ToLower()) AndAlso _
-                    Not row.Cells("SiteGroupName").Value.ToString().ToLower().Contains(newFilter.ToLower()) Then
+                If Not (Convert.ToString(row.Cells("SiteName").Value).ToLower().Contains(newFilter.ToLower()) OrElse Convert.ToString(row.Cells("SiteDescription").Value).ToLower().Contains(newFilter.ToLower())) AndAlso _
+                    Not Convert.ToString(row.Cells("SiteGroupNumber").Value).ToLower().Contains(newFilter.ToLower()) AndAlso _
+                    Not Convert.ToString(row.Cells("SiteGroupName").Value).ToLower().Contains(newFilter.ToLower()) Then
                     row.Visible = False
                 Else
                     row.Visible = True
@@ -298,8 +302,7 @@ Public Class ButtonSelectPrepSequence
         If Not ScreenButton Is Nothing Then
             NextPage = GetType(ButtonSelectAdvancedOptions)
             ' Screen buttons replace ButtonPropertiesRef with the screen button's own properties.
-            ' This runs after the page has already filled its lists from the previous session
-            ' value.
+            ' Page entry has already set the same value before the lists were filled.
             Me.Frame.WizardSession("ButtonPropertiesRef") = Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.ScreenButton)("ScreenButtonRef").ButtonProperties
         Else
             Select Case b.ButtonType
