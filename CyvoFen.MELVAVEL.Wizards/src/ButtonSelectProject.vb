@@ -201,7 +201,7 @@ Imports TorreTo.Shell.Wizard
         Get
             ' Mass-action buttons always go straight to save and exit, whatever ButtonNextPage
             ' holds.
-            If [Button].Properties.FunctionType = ButtonProperties.FunctionTypes.MassAction Then
+            If [Button] IsNot Nothing AndAlso [Button].Properties.FunctionType = ButtonProperties.FunctionTypes.MassAction Then
                 Return GetType(ButtonSaveExit)
             End If
 
