@@ -211,7 +211,10 @@ Partial Public Class ConceptEnterMajorCategoryRanges
                         If i >= dr("InventoryStart") AndAlso _
                            i <= dr("InventoryEnd") Then
 
-                            sbError.AppendLine(String.Format("* The '{0}' category has a item range that is either within or overlaps the '{1}' category.", mc.Name, dr("Name").ToString))
+                            Dim overlapMessage As String = String.Format("* The '{0}' category has a item range that is either within or overlaps the '{1}' category.", mc.Name, dr("Name").ToString)
+                            If Not sbError.ToString.Contains(overlapMessage) Then
+                                sbError.AppendLine(overlapMessage)
+                            End If
                             ValidateItemRanges = False
                         End If
                     End If
