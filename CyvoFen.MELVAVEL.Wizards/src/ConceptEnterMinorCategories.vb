@@ -300,7 +300,7 @@ Public Class ConceptEnterMinorCategories
         Dim isValid As Boolean = True
 
         For Each majorCategory As Cyvofen.MELVAVEL.DataObjects.MajorCategory In Concept.MajorCategories
-            If majorCategory.MinorCategories.Count < 1 Then
+            If Not majorCategory.MinorCategories.Any(Function(m) m IsNot Nothing) Then
                 sbError.AppendLine(String.Format("* '{0}' major category requires at least one minor category to be defined.", majorCategory.Name))
                 isValid = False
             End If
