@@ -98,10 +98,17 @@ Public Class ConceptEnterMinorCategoryRanges
         End If
     End Sub
 
+    Private deletingRowIndex As Integer = -1
+
+    Private Sub dgvMinorRanges_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvMinorRanges.UserDeletingRow
+        deletingRowIndex = e.Row.Index
+    End Sub
+
     Private Sub dgvMinorRanges_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvMinorRanges.UserDeletedRow
         If Not cmbMajorCategory.SelectedItem Is Nothing Then
-            DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).MinorCategories.RemoveAt(e.Row.Index)
+            DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).MinorCategories.RemoveAt(deletingRowIndex)
         End If
+        deletingRowIndex = -1
     End Sub
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
