@@ -109,7 +109,7 @@ Public Class ConceptEnterPrepCategories
             Me.dgvPrepCategories.Rows.Add(New Object() {objPrepCategory.Number, objPrepCategory.Name})
         Next
 
-        If Me.dgvPrepCategories.Rows.Count > Me.MaxPrepCategoryCount Then
+        If Me.Concept.PrepCategories.Count >= Me.MaxPrepCategoryCount Then
             Me.dgvPrepCategories.AllowUserToAddRows = False
         Else
             Me.dgvPrepCategories.AllowUserToAddRows = True
@@ -121,11 +121,11 @@ Public Class ConceptEnterPrepCategories
         Dim idx As Integer = 0
 
         ' Only when editing row index Max - 2 (62 with the limit of 64) is the row index compared
-        ' with the limit; otherwise the row count, placeholder included, is used.
+        ' with the limit; otherwise the row count, placeholder excluded, is used.
         If e.RowIndex + 1 = Me.MaxPrepCategoryCount - 1 Then
             idx = e.RowIndex
         Else
-            idx = Me.dgvPrepCategories.Rows.Count
+            idx = Me.dgvPrepCategories.Rows.Count - CInt(IIf(Me.dgvPrepCategories.AllowUserToAddRows, 1, 0))
         End If
 
         Me.dgvPrepCategories.AllowUserToAddRows = idx < Me.MaxPrepCategoryCount

@@ -56,7 +56,7 @@ Public Class SiteEnterPrepCategories
         Next
 
         ' Turn off the ability to add rows if we already have THE MAX (i.e. 64)
-        If dgvPrepCategories.Rows.Count > Me.MaxPrepCategoryCount Then
+        If Me.Site.PrepCategories.Count >= Me.MaxPrepCategoryCount Then
             dgvPrepCategories.AllowUserToAddRows = False
         Else
             dgvPrepCategories.AllowUserToAddRows = True
@@ -68,12 +68,11 @@ Public Class SiteEnterPrepCategories
         ' turn off the ability for the user to add more
         Dim rowCount As Integer = 0
         ' When the edited row is index 62 (the 63rd row), that index is used as the count.
-        ' Otherwise Rows.Count is used, which includes the new-row placeholder while adding is
-        ' allowed.
+        ' Otherwise Rows.Count is used, less the new-row placeholder while adding is allowed.
         If (e.RowIndex + 1 = (Me.MaxPrepCategoryCount - 1)) Then
             rowCount = e.RowIndex
         Else
-            rowCount = dgvPrepCategories.Rows.Count
+            rowCount = dgvPrepCategories.Rows.Count - CInt(IIf(dgvPrepCategories.AllowUserToAddRows, 1, 0))
         End If
 
         ' With 64 rows counted, adding is turned off; with 63 it stays on.

@@ -79,6 +79,24 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ConceptPrepCategoryPageKeepsItsAddRowAfterARenameAt63Categories()
+        Dim root = WizardDriver.Start("WizardsPrep64")
+        Dim concept = WizardDriver.NewConcept(root, "Prep concept")
+        For number = 1 To 63
+            concept.PrepCategories.Add(concept.CreatePrepCategory("Station " & number, number))
+        Next
+
+        WizardDriver.Run(GetType(ConceptEnterPrepCategories), New Hashtable From {{"ConceptRef", concept}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+            Sub(w)
+                w.Edit("dgvPrepCategories", 0, 1, "Grill")
+                ' The 64th category is still allowed, so the add row stays.
+                Assert.Equal(63, w.Find(Of DataGridView)("dgvPrepCategories").NewRowIndex)
+            End Sub)
+
+        Assert.Equal("Grill", concept.PrepCategories.ItemByNumber(1).Name)
+    End Sub
+
+    <Fact>
     Public Sub ShiftTierWizardSavesTierAndShiftsRefusingAnEmptyDescription()
         Dim root = WizardDriver.Start("WizardsShiftTier")
         WizardDriver.NewConcept(root, "Shift concept")
