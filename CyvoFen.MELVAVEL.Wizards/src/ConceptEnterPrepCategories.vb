@@ -50,9 +50,9 @@ Public Class ConceptEnterPrepCategories
         Me.Frame.WizardSession("PrepCategoryNumbers") = New Hashtable
 
         If Me.Concept.PrepCategories.Count > 0 Then
-            ' Uses the last category's number as the highest in use; numbers 1 through it start as
-            ' free and are then marked True when a category holds them.
-            intLastCategoryNumber = Me.Concept.PrepCategories.Item(Me.Concept.PrepCategories.Count - 1).Number
+            ' Uses the highest category number in use; numbers 1 through it start as free and are
+            ' then marked True when a category holds them.
+            intLastCategoryNumber = Me.Concept.PrepCategories.Max(Function(pc) pc.Number)
 
             For intCategoryAvailable = 1 To intLastCategoryNumber
                 hshCategoryNumbers.Add(intCategoryAvailable, False)

@@ -26,8 +26,8 @@ Public Class ConceptEnterPrepSequence
         Me.Frame.WizardSession("PrepSequenceNumbers") = New Hashtable
         With Concept
             If .PrepSequences.Count > 0 Then
-                ' Only numbers up to the number of the last list entry are tracked.
-                Dim lastPrepSequenceNumber As Integer = .PrepSequences.Item(.PrepSequences.Count - 1).Number
+                ' Only numbers up to the highest number in the list are tracked.
+                Dim lastPrepSequenceNumber As Integer = .PrepSequences.Max(Function(ps) ps.Number)
                 For iNextPrepSequenceNumber = 1 To lastPrepSequenceNumber
                     hshPrepSequenceNumbersAvailable.Add(iNextPrepSequenceNumber, False)
                 Next

@@ -31,9 +31,13 @@ Public Class ConceptEnterPriceLevels
         Me.Frame.WizardSession("PriceLevelNumbers") = New Hashtable
         With Concept
             If .PriceLevels.Count > 0 Then
-                ' Keys run from 1 to the last level's number. Numbers no level uses stay False so
+                ' Keys run from 1 to the highest level number. Numbers no level uses stay False so
                 ' they can be reused, e.g. levels 1 and 3 give {1:True, 2:False, 3:True}.
-                For cntr = 1 To .PriceLevels(.PriceLevels.Count - 1).PriceNumber
+                Dim maxNumber As Integer = 0
+                For Each level As PriceLevel In .PriceLevels
+                    If level.PriceNumber > maxNumber Then maxNumber = level.PriceNumber
+                Next
+                For cntr = 1 To maxNumber
                     priceNumbers.Add(cntr, False)
                 Next
 
@@ -129,7 +133,7 @@ Public Class ConceptEnterPriceLevels
         Dim priceNumbers As Hashtable = CType(Me.Frame.WizardSession("PriceLevelNumbers"), Hashtable)
 
         With Concept
-            If Not priceNumbers Is Nothing Then
+            If Not priceNumbers Is Nothing AndAlso e.Row.Index < .PriceLevels.Count Then
                 ' This must run before RemoveAt, because it reads the number of the level still at
                 ' this index. Marking it False lets the next added row reuse it.
                 priceNumbers(.PriceLevels(e.Row.Index).PriceNumber) = False
@@ -229,7 +233,7 @@ Public Class ConceptEnterPriceLevels
 
         ElseIf Me.Concept.PriceLevels.Count > 10 Then
             blnValid = False
-            lblErrorMessage.Text &= "* "
+            lblErrorMessage.Text &= "* No more than 10 price levels can be entered."
         Else
             If DuplicatePriceLevelExists(strError) Then
                 blnValid = False
