@@ -168,8 +168,8 @@ Public Class CouponChooseMinimumCheckAmount
                     Me.NextPage = GetType(CouponEnterMinimumCheckAmount)
                 Else
                     ' percent deduction comp/coupon, without minimum check amount, 
-                    ' goes directly to amount deduction page.
-                    Me.NextPage = GetType(CouponEnterAmount)
+                    ' goes directly to percent discount page.
+                    Me.NextPage = GetType(CouponEnterPercent)
                 End If
 
             Case Coupon.CouponTypes.CheckFee
