@@ -164,9 +164,9 @@ Public Class CouponEnterPercent
         End If
 
         ' This check runs even after a failed parse, but dblValue is then 0, so it adds no second
-        ' message. 100.01 itself passes and 100.02 fails.
-        If CDbl(dblValue) > 100.01 Then
-            message.AppendLine(" * The amount must be less than 100.01")
+        ' message. 100 itself passes and 100.01 fails.
+        If CDbl(dblValue) > 100 Then
+            message.AppendLine(" * The amount must not be more than 100.")
             txtPercent.Focus()
             result = False
         End If
