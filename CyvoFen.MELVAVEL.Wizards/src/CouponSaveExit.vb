@@ -28,7 +28,7 @@ Public Class CouponSaveExit
             Dim tsb As ScreenButton
             For Each tsb In Coupon.Button.TieredScreenButtons
                 ' Tiered buttons are listed only when their screen and tier are both found.
-                If Not Concept.Screen(tsb.ScreenID) Is Nothing And Not Concept.Screen(tsb.ScreenID).ScreenTierGroup.ScreenTiers(tsb.ScreenTierID) Is Nothing Then
+                If Not Concept.Screen(tsb.ScreenID) Is Nothing AndAlso Not Concept.Screen(tsb.ScreenID).ScreenTierGroup.ScreenTiers(tsb.ScreenTierID) Is Nothing Then
                     Me.dgvScreenButtons.Rows.Add(New String() {True.ToString, Concept.Screen(tsb.ScreenID).Name, Concept.Screen(tsb.ScreenID).ScreenTierGroup.ScreenTiers(tsb.ScreenTierID).Name, tsb.Name.ToString, tsb.ID.ToString, True.ToString})
                 End If
             Next
