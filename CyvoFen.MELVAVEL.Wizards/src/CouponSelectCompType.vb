@@ -158,8 +158,9 @@ Public Class CouponSelectCompType
 				Me.Frame.WizardSession("SelectCouponItemMode") = True
 				Me.Frame.WizardSession("SelectCouponItemNextPage") = GetType(ButtonItemButtonEnterDescription)
 				Me.Frame.WizardSession("ButtonType") = Button.ButtonTypes.Button
-				' This forced-recreate branch leaves the existing item prices in place.
+				' This forced-recreate branch clears the existing item prices, like the other handlers.
 				If Me.Frame.WizardSession("ForceRecreateCoupon") IsNot Nothing Then
+					Me.Coupon.Button.Item.Prices.Clear(True)
 					Me.Frame.Go(GetType(ButtonItemButtonEnterDescription))
 				Else
 					Me.Frame.go(GetType(ItemSelectItem))
