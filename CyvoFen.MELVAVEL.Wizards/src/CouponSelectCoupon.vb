@@ -132,11 +132,11 @@ Imports Cyvofen.MELVAVEL.DataObjects
                     Buffer = .Frame.GetSession(Of Coupon)("CouponRef").Name
                     With Concept
                         ' Coupons are reloaded and the grid rebuilt so the new coupon shows up.
-                        ' Setting the text then raises TextChanged, which filters the grid down to
-                        ' the new name.
+                        ' The search text is then set to the new name and the grid filtered by it.
                         .LoadCoupons(False)
                         LoadData()
                         txtSearchWords.Text = Buffer
+                        ApplyFilter()
                     End With
                 End If
             End With

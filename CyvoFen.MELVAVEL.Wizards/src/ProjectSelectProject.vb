@@ -114,10 +114,11 @@ Public Class ProjectSelectProject
                     With Concept
                         'projects
                         .LoadProjects(False)
-                        ' Reload so the new project appears. Setting the text then fires
-                        ' TextChanged, which narrows the grid to the new project's name.
+                        ' Reload so the new project appears. The search text is then set to the
+                        ' new project's name and the grid filtered by it.
                         LoadData()
                         txtSearchWords.Text = ProjectName
+                        ApplyFilter()
                     End With
                 End If
             End With

@@ -135,12 +135,13 @@ Public Class ScreenSelectItem
                 .Frame.WizardSession.Add("ConceptRef", Me.Concept)
                 .Frame.Go(GetType(ItemSelectCreateAction))
                 If .ShowDialog(Me.ParentForm) = System.Windows.Forms.DialogResult.OK Then
-                    ' Reloading the items and the grid makes the new item searchable. Setting the
-                    ' search text then fires TextChanged, which filters the grid to that item.
+                    ' Reloading the items and the grid makes the new item searchable. The search
+                    ' text is then set to its name and the grid filtered by it.
                     Me.Concept.LoadItems(False)
                     LoadData()
                     sName = .Frame.GetSession(Of Item)("ItemRef").Name
                     Me.txtSearchWords.Text = sName
+                    Me.ApplyFilter()
                 End If
             End With
         End Using

@@ -143,6 +143,7 @@ Partial Public Class ScreenSelectScreen
                         .LoadScreens(False)
                         LoadData()
                         txtSearchWords.Text = l_ScreenName
+                        ApplyFilter()
                     End With
                 End If
 
