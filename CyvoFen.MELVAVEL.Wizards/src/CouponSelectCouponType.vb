@@ -191,11 +191,11 @@ Public Class CouponSelectCouponType
                 ' and modify filter on PriceReduction with the same flag.
                 Coupon.CouponType = Coupon.CouponTypes.PriceReduction
                 Coupon.IsOpenDollar = True
-                Coupon.CompQuantity = 1
                 Frame.WizardSession.Item("IsOpenDollar") = True
                 ' ClearSettings empties the qualifiers, so it must run before the single qualifier
                 ' below is added.
                 ClearSettings()
+                Coupon.CompQuantity = 1
 
                 cq = New CouponQualifier
                 cq.SequenceNumber = 1

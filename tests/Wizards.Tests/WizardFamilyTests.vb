@@ -425,6 +425,28 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub CouponWizardSavesAnOpenDollarCouponWithQuantityOne()
+        Dim root = WizardDriver.Start("WizardsOpenDollar")
+        Dim concept = WizardDriver.NewConcept(root, "Open dollar concept")
+        WizardDriver.PricedItem(concept, "Any amount", 900)
+
+        WizardDriver.Run(New CouponWizardCommand("LaunchCouponWizard", root),
+            Sub(w)
+                Array.ForEach({"cmdAddCoupon", "cmdCreateNewCoupon", "cmdOpenDollarCoupon"}, AddressOf w.Click)
+                w.DoubleClick("dgvSearchResults", 0)
+                For pages = 1 To 12
+                    If TypeOf w.Page Is CouponSaveExit Then Exit For
+                    If TypeOf w.Page Is CouponEnterAmount Then w.Type("txtReductionAmount", "3")
+                    w.Next()
+                Next
+                Assert.IsType(Of CouponSaveExit)(w.Page)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Coupons] WHERE CouponName = @p0 AND CouponIsOpenDollar = 1 AND CouponCompQuantity = 1", "Any amount"))
+    End Sub
+
+    <Fact>
     Public Sub CompInAConceptWithPrepCategoriesPassesThemAndIsSavedWithOrWithoutPrepSequences()
         Dim root = WizardDriver.Start("WizardsCompPrep")
         Dim concept = WizardDriver.NewConcept(root, "Comp prep concept")
