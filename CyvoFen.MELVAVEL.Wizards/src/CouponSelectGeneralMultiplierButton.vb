@@ -64,9 +64,9 @@ Public Class CouponSelectGeneralMultiplierButton
             ' grid and reapplies the search filter, so the user never sees it.
             CType(dgvButtons.DataSource, DataView).RowFilter = String.Format("Checked = 'True'")
             For Each Row As DataRowView In CType(dgvButtons.DataSource, DataView)
-                ' A checked row is saved only if its ScreenName matches a Transaction screen, even
-                ' though the grid lists every active screen.
-                For Each Screen As Screen In Me.Concept.Screens(Screen.ScreenTypes.Transaction)
+                ' A checked row is saved when its ScreenName matches an active screen, the same
+                ' set of screens the grid lists.
+                For Each Screen As Screen In Me.Concept.Screens.GetActive
                     If Screen.Name = Row.Item("ScreenName") Then
                         For Each ScreenButton As ScreenButton In Screen.MasterScreenButtons
                             If ScreenButton.ID = CType(Row.Item("ScreenButtonId"), Guid) Then
@@ -197,7 +197,7 @@ Public Class CouponSelectGeneralMultiplierButton
             .Columns("ScreenTierName").HeaderText = "Screen Tier Name"
             .Columns("ScreenName").HeaderText = "Screen"
             .Columns("ButtonName").HeaderText = "Button"
-            .Columns("ButtonDescription").HeaderText = "Button"
+            .Columns("ButtonDescription").HeaderText = "Description"
             .Columns("Checked").HeaderText = "Select"
 
             .Columns("ScreenName").ReadOnly = True
