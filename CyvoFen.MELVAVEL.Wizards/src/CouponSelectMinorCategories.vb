@@ -274,6 +274,8 @@ Public Class CouponSelectMinorCategories
       dt.Rows.Add(New Object() {"Group Qualifier " & (index + 1).ToString, index})
     Next
     'Now fill the combo
+    ' Binding the data source selects row 0 and stores it, so the stored group is read first.
+    Dim storedGroup As Integer = CInt(Frame.WizardSession("QualifierGroup"))
     With cmbQualifierGroup
       .Visible = True
       ' The members are set before DataSource so the rows show names and return numbers from the
@@ -283,7 +285,7 @@ Public Class CouponSelectMinorCategories
       .DataSource = dt
       ' The row position equals the stored group index, since row N holds QualifierNumber N. An
       ' index beyond the qualifier count throws.
-      .SelectedIndex = CInt(Frame.WizardSession("QualifierGroup"))
+      .SelectedIndex = storedGroup
     End With
 
   End Sub
