@@ -100,7 +100,7 @@ Public Class CouponSelectModifier
         ' The coupon is written only when a tick changed, and the flag is cleared on both entering
         ' and leaving the page.
         If ButtonsModified Then
-            If ViewAllFeatures Then
+            If ViewAllFeatures OrElse WizardMode = WizardMode.WizardModify Then
                 ' The range is inclusive, so 0 to Count - 1 saves every group. With no qualifiers
                 ' nothing is saved.
                 SaveQualifierGroup(0, Coupon.Qualifiers.Count - 1)
@@ -135,7 +135,7 @@ Public Class CouponSelectModifier
     ''' category page.
     ''' </summary>
     Private Sub cmdChangeSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdChangeSettings.Click
-        If ViewAllFeatures Then
+        If ViewAllFeatures OrElse WizardMode = WizardMode.WizardModify Then
             SaveQualifierGroup(0, Coupon.Qualifiers.Count - 1)
         Else
             SaveQualifierGroup(QualifierGroup, QualifierGroup)
@@ -232,6 +232,7 @@ Public Class CouponSelectModifier
             Next
         End With
         If Coupon.Qualifiers.Count > 0 Then
+            Dim intStoredGroup As Integer = CType(Frame.WizardSession("QualifierGroup"), Integer)
             With cmbQualifierGroup
                 .Visible = True
                 .DataSource = dt
@@ -239,7 +240,7 @@ Public Class CouponSelectModifier
                 .ValueMember = "QualifierNumber"
                 ' The stored group is restored here. This raises SelectedIndexChanged, which
                 ' writes the same value back and reapplies the filter.
-                .SelectedIndex = CType(Frame.WizardSession("QualifierGroup"), Integer)
+                .SelectedIndex = intStoredGroup
             End With
         End If
     End Sub
