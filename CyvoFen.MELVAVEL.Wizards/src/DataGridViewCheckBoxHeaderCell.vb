@@ -213,11 +213,14 @@ Public Class DataGridViewCheckBoxHeaderCell
                 clickLocation.Y <= m_CheckBoxLocation.Y + m_CheckBoxSize.Height Then
 
             ' A click on a mixed or unchecked box gives True, and only True gives False. The field
-            ' is written directly, so no InvalidateCell runs on this path.
+            ' is written directly, and the cell is then repainted.
             If m_IsChecked = Microsoft.VisualBasic.TriState.True Then
                 m_IsChecked = Microsoft.VisualBasic.TriState.False
             Else
                 m_IsChecked = Microsoft.VisualBasic.TriState.True
+            End If
+            If Me.DataGridView IsNot Nothing Then
+                Me.DataGridView.InvalidateCell(Me)
             End If
 
             Me.OnCheckBoxClicked()
