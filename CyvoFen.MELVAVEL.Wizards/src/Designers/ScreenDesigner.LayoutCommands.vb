@@ -240,8 +240,8 @@ Partial Public Class ScreenDesigner
             End If
         End If
         lblScreenStatus.Text = "Availble Button Space: [Single High Single Wide] - " & screenLayout.GetAvailableCellCount(ButtonProperties.ButtonSizes.SingleHighSingleWide) & _
-                                                              " [Double High Single Wide] - " & screenLayout.GetAvailableCellCount(ButtonProperties.ButtonSizes.SingleHighDoubleWide) & _
-                                                              " [Single High Double Wide] - " & screenLayout.GetAvailableCellCount(ButtonProperties.ButtonSizes.DoubleHighSingleWide) & _
+                                                              " [Double High Single Wide] - " & screenLayout.GetAvailableCellCount(ButtonProperties.ButtonSizes.DoubleHighSingleWide) & _
+                                                              " [Single High Double Wide] - " & screenLayout.GetAvailableCellCount(ButtonProperties.ButtonSizes.SingleHighDoubleWide) & _
                                                               " [Double High Double Wide] - " & screenLayout.GetAvailableCellCount(ButtonProperties.ButtonSizes.DoubleHighDoubleWide)
         LoadingControls = False
     End Sub
