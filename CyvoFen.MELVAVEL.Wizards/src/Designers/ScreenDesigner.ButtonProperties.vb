@@ -72,17 +72,18 @@ Namespace Designers
             For Each ButtonGUID As Guid In GetSortedListOfButtons(m_ScreenDesignerWizardObject.Frame.GetSession(Of Dictionary(Of Guid, DataObjects.Button))("ButtonsRef"))
               ' The open-cell count is read again for each button, since each AddButton call takes
               ' cells.
-              If screenLayout.GetAvailableCellCount(m_ScreenDesignerWizardObject.Frame.GetSession(Of ButtonProperties.ButtonSizes)("ButtonsSizeRef")) >= 0 Then
+              If screenLayout.GetAvailableCellCount(m_ScreenDesignerWizardObject.Frame.GetSession(Of ButtonProperties.ButtonSizes)("ButtonsSizeRef")) > 0 Then
                 screenLayout.AddButton(m_ScreenDesignerWizardObject.Frame.GetSession(Of Dictionary(Of Guid, DataObjects.Button))("ButtonsRef")(ButtonGUID))
               End If
             Next
+            PendingChanges = True
             Me.Cursor = Cursors.Default
           End If
         Else
           'Add new buttons to the form.
           Me.Cursor = Cursors.WaitCursor
           For Each ButtonGUID As Guid In GetSortedListOfButtons(m_ScreenDesignerWizardObject.Frame.GetSession(Of Dictionary(Of Guid, DataObjects.Button))("ButtonsRef"))
-            If screenLayout.GetAvailableCellCount(m_ScreenDesignerWizardObject.Frame.GetSession(Of ButtonProperties.ButtonSizes)("ButtonsSizeRef")) >= 0 Then
+            If screenLayout.GetAvailableCellCount(m_ScreenDesignerWizardObject.Frame.GetSession(Of ButtonProperties.ButtonSizes)("ButtonsSizeRef")) > 0 Then
               screenLayout.AddButton(m_ScreenDesignerWizardObject.Frame.GetSession(Of Dictionary(Of Guid, DataObjects.Button))("ButtonsRef")(ButtonGUID))
             End If
           Next
