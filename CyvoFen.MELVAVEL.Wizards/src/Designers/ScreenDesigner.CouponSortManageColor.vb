@@ -171,7 +171,7 @@ Partial Public Class ScreenDesigner
 #Region "Managing Button"
 
 	Private Sub cmdManageItem_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdManageItem.LinkClicked
-		' Any exception, including a null POSiButton, ends the handler with nothing shown.
+		' Any exception, including a null POSiButton, ends the handler and its message is shown.
 		Try
 			If POSiButton.Button.Button.Item IsNot Nothing Then
 				Dim wizParams As New Dictionary(Of String, Object)
@@ -192,12 +192,13 @@ Partial Public Class ScreenDesigner
 				End If
 			End If
 		Catch ex As Exception
+			System.Windows.Forms.MessageBox.Show(Me, ex.Message)
 		End Try
 	End Sub
 
 	Private Sub cmdManageButton_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdManageButton.LinkClicked
 		Dim success As Boolean
-		' A failure in a wizard or a reload ends the handler silently, leaving the UI as it was.
+		' A failure in a wizard or a reload ends the handler with its message shown, leaving the UI as it was.
 		Try
 			If POSiButton.Button.Button IsNot Nothing Then
 				Dim wizParams As New Dictionary(Of String, Object)
@@ -247,7 +248,8 @@ Partial Public Class ScreenDesigner
 					RefreshButtonUIProperties()
 				End If
 			End If
-		Catch
+		Catch ex As Exception
+			System.Windows.Forms.MessageBox.Show(Me, ex.Message)
 		End Try
 
 	End Sub
