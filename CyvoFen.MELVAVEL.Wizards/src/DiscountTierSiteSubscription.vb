@@ -141,7 +141,7 @@ Public Class DiscountTierSiteSubscription
         ' passes.
         If ViewSubscriptionPage = False Then
             For Each site As Site In DiscountTier.Sites
-                If Sites.ContainsKey(site.SiteNumber) = False Then
+                If Sites.ContainsKey(site.SiteNumber) = False OrElse site.DiscountTierID = DiscountTier.Id Then
                     sError.AppendLine(String.Format("* {0} needs to be changed to a different discount tier.", site.Name))
                     bReturn = False
                 End If

@@ -101,9 +101,9 @@ Public Class ShiftTierSelectSiteSubscription
             ' cycle through each site and make sure that the hash table has a shift tier associated to it. If not, it could 
             ' be a mistake on the user's part and they should be forced to review their selection.
             For Each tierSite As Site In ShiftTier.Sites
-                ' This checks only that a site was edited at least once, not that its tier
-                ' actually changed. The check runs only when turning a tier off.
-                If Sites.ContainsKey(tierSite.SiteNumber) = False Then
+                ' A site must have been edited and moved off this tier. The check runs only when
+                ' turning a tier off.
+                If Sites.ContainsKey(tierSite.SiteNumber) = False OrElse tierSite.ShiftTierID = ShiftTier.ID Then
                     sb.AppendLine(String.Format("* The '{0}' site needs to be changed to a different shift tier.", tierSite.Name))
                     valid = False
                 End If

@@ -154,7 +154,7 @@ Public Class TaxTierSiteSubscription
             ' When turning a tier off, every site on it needs an entry in htSites. This page adds
             ' one whenever a tier cell changes. Subscription mode always passes.
             For Each oSite As Site In TaxTier.Sites
-                If Not Sites.ContainsKey(oSite.SiteNumber) Then
+                If Not Sites.ContainsKey(oSite.SiteNumber) OrElse oSite.TaxTierID = TaxTier.ID Then
                     SitesNotAssignedToTaxTierSB.AppendLine(String.Format("* {0} needs to be changed to a different tax tier.", oSite.Name))
                     bIsValid = False
                 End If

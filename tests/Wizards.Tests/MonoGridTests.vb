@@ -360,6 +360,23 @@ Public Class MonoGridTests
     End Sub
 
     <Fact>
+    Public Sub NextIsRefusedWhileASiteIsPickedBackOntoTheDiscountTierBeingTurnedOff()
+        Dim concept As Concept = Nothing, site As Site = Nothing
+        Dim tiers = TwoTiersAndASite("BackDiscountTier", Function(c, name) c.CreateDiscountTier(name, True), Sub(s, t) s.DiscountTierID = t.ID, concept, site)
+        concept.LoadDiscountTiers(False)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"DiscountTierRef", concept.DiscountTiers(tiers(0).ID)}, {"ViewSubscriptionPage", False}}
+
+        WizardDriver.Run(GetType(DiscountTierSiteSubscription), session,
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSites")
+                w.Pick("dgvSites", "cboDiscountTier", EntryIndex(grid, "cboDiscountTier", "Second"))
+                w.Pick("dgvSites", "cboDiscountTier", EntryIndex(grid, "cboDiscountTier", "First"))
+                WizardDriver.MouseNext(w.Wizard)
+                Assert.IsType(Of DiscountTierSiteSubscription)(w.Page)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SourceTierPickedByMouseAfterAnEmptyCellIsLeftWithoutAPickMovesTheItemsPrices()
         Dim root = WizardDriver.Start("ComboMoveItems")
         Dim concept = WizardDriver.NewConcept(root, "Move concept")
