@@ -75,15 +75,19 @@ Public Class GlobalItemSaveExit
                     oItem.Save(False)
                 Next
             End If
-            For Each oGlobalItem As GlobalItem In NewGlobalItems
-                oGlobalItem.Save(True)
-            Next
-            For Each oItem As Item In ConceptItems
-                ' Runs after the new global items are saved, so each item takes its global item's
-                ' ID as it stands after that save.
-                oItem.GlobalItemID = oItem.GlobalItem.ID
-                oItem.Save(True)
-            Next
+            If Not NewGlobalItems Is Nothing Then
+                For Each oGlobalItem As GlobalItem In NewGlobalItems
+                    oGlobalItem.Save(True)
+                Next
+            End If
+            If Not ConceptItems Is Nothing Then
+                For Each oItem As Item In ConceptItems
+                    ' Runs after the new global items are saved, so each item takes its global item's
+                    ' ID as it stands after that save.
+                    oItem.GlobalItemID = oItem.GlobalItem.ID
+                    oItem.Save(True)
+                Next
+            End If
         Else
             If WizardMode = WizardUtilities.WizardMode.WizardAdd Then
                 For Each oRow As DataRow In GlobalItemsTable.Rows
@@ -184,7 +188,7 @@ Public Class GlobalItemSaveExit
     End Sub
     Private Sub SetPropertiesFromResources()
         If Not NewGlobalItems Is Nothing OrElse Not ConceptItems Is Nothing Then
-            Title = String.Format("Generated {0} new global item(s), save changes?", NewGlobalItems.Count)
+            Title = String.Format("Generated {0} new global item(s), save changes?", If(NewGlobalItems Is Nothing, 0, NewGlobalItems.Count))
             HeaderTitle = "Saving new global Items"
         Else
             Title = "Set up is complete, save changes to global item list?"
