@@ -379,6 +379,7 @@ Public Class ImportItemPrices
             '
         Catch ex As Exception
             _ErrorTable.Rows.Add("Error validating CSV data.", String.Format("{0}", ex.Message))
+            success = False
         End Try
         Return success
     End Function
