@@ -107,9 +107,13 @@ Public Class ItemEnterDiscounts
 
       Dim DiscountTier As DiscountTier = CType(Me.cmbDiscountTiers.SelectedItem, DiscountTier)
 
+      For count As Integer = 1 To 15
+         Me.flpDiscountFlags.Controls("ckDiscount" & count).Visible = False
+      Next
+
       For Each DiscountLevel As DiscountLevel In DiscountTier.DiscountLevels
          ' Depends on each check box being named "ckDiscount" plus its number inside
-         ' flpDiscountFlags. Boxes with no level in this tier keep their previous text.
+         ' flpDiscountFlags. Boxes with no level in this tier are hidden above.
          With CType(Me.flpDiscountFlags.Controls("ckDiscount" & DiscountLevel.DiscountNumber.ToString()), CheckBox)
             .Text = DiscountLevel.Name
             .Visible = True
