@@ -42,7 +42,7 @@ Partial Class CouponEnterAmount
         '
         Me.txtReductionAmount.Border.Class = "TextBoxBorder"
         Me.txtReductionAmount.Location = New System.Drawing.Point(3, 18)
-        Me.txtReductionAmount.MaxLength = 6
+        Me.txtReductionAmount.MaxLength = 7
         Me.txtReductionAmount.Name = "txtReductionAmount"
         Me.txtReductionAmount.Size = New System.Drawing.Size(384, 23)
         Me.txtReductionAmount.TabIndex = 1

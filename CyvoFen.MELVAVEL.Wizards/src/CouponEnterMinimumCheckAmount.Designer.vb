@@ -33,7 +33,7 @@ Partial Class CouponEnterMinimumCheckAmount
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtMinimumCheckAmount.Border.Class = "TextBoxBorder"
         Me.txtMinimumCheckAmount.Location = New System.Drawing.Point(3, 18)
-        Me.txtMinimumCheckAmount.MaxLength = 6
+        Me.txtMinimumCheckAmount.MaxLength = 7
         Me.txtMinimumCheckAmount.Name = "txtMinimumCheckAmount"
         Me.txtMinimumCheckAmount.Size = New System.Drawing.Size(384, 23)
         Me.txtMinimumCheckAmount.TabIndex = 1

@@ -47,7 +47,7 @@ Partial Class ItemEnterPriceSinglePrice
         '
         Me.txtItemNumber.Border.Class = "TextBoxBorder"
         Me.txtItemNumber.Location = New System.Drawing.Point(3, 18)
-        Me.txtItemNumber.MaxLength = 6
+        Me.txtItemNumber.MaxLength = 32767
         Me.txtItemNumber.Name = "txtItemNumber"
         Me.txtItemNumber.Size = New System.Drawing.Size(494, 23)
         Me.txtItemNumber.TabIndex = 1
