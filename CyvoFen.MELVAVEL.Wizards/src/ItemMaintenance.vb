@@ -163,8 +163,8 @@ Public Class ItemMaintenance
 
         ' Range yields theEnd - theStart values starting at theStart, so theEnd itself is never
         ' offered: start 100, end 105 gives 100 to 104, and with 100, 101 and 103 taken the result
-        ' is 102. If none is free, Min throws InvalidOperationException.
-        Dim available = Enumerable.Range(theStart, theEnd - theStart).Except(CurConceptItemNumList).Min
+        ' is 102. If none is free, the item keeps its current number.
+        Dim available = Enumerable.Range(theStart, theEnd - theStart).Except(CurConceptItemNumList).DefaultIfEmpty(item.Number).Min
 
         Return CInt(available)
 
