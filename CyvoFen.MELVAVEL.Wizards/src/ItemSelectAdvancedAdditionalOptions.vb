@@ -96,11 +96,11 @@ Public Class ItemSelectAdvancedAdditionalOptions
             ' ValidateForm accepted.
             If txtFoodCost.Text.Length > 0 Then .FoodCost = Decimal.Parse(txtFoodCost.Text) Else .FoodCost = 0
 
-            ' The value is rounded to one decimal through "##.#" before it is stored. Blank text
-            ' stores 0.
-            If txtCovers.Text.Length > 0 Then .Covers = Format(Decimal.Parse(txtCovers.Text), "##.#") Else .Covers = 0
+            ' The value is rounded to one decimal, as "##.#" would show it, before it is stored.
+            ' Blank text stores 0.
+            If txtCovers.Text.Length > 0 Then .Covers = Decimal.Round(Decimal.Parse(txtCovers.Text), 1, MidpointRounding.AwayFromZero) Else .Covers = 0
 
-            If txtPoints.Text.Length > 0 Then .Points = Format(Decimal.Parse(txtPoints.Text), "##.##") Else .Points = 0
+            If txtPoints.Text.Length > 0 Then .Points = Decimal.Round(Decimal.Parse(txtPoints.Text), 2, MidpointRounding.AwayFromZero) Else .Points = 0
 
             If txtBatchMultiplier.Text.Length > 0 Then .BatchMultiplier = CDec(txtBatchMultiplier.Text) Else .BatchMultiplier = 0
 
@@ -171,6 +171,11 @@ Public Class ItemSelectAdvancedAdditionalOptions
                 End If
             End If
 
+        End If
+
+        If txtBatchMultiplier.Text.Length > 0 AndAlso Not IsNumeric(txtBatchMultiplier.Text) Then
+            msg.AppendLine("* Batch multiplier must be numeric")
+            isValid = False
         End If
 
         lblErrorMessage.Text = msg.ToString

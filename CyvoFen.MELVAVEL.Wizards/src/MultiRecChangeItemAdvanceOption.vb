@@ -201,16 +201,16 @@ Public Class MultiRecChangeItemAdvanceOption
             .FoodCostFromRecipe = Me.ckFoodCostFromRecipe.Checked
 
             If Me.txtCovers.Text.Length > 0 Then
-                ' Decimal.Parse throws on text that is not a number. Formatting with "##.#" rounds
-                ' to one decimal place, e.g. "2.46" becomes 2.5.
-                .Covers = CDec(Format(Decimal.Parse(Me.txtCovers.Text), "##.#"))
+                ' Decimal.Parse throws on text that is not a number. The value is rounded to one
+                ' decimal place, as "##.#" would show it, e.g. "2.46" becomes 2.5.
+                .Covers = Decimal.Round(Decimal.Parse(Me.txtCovers.Text), 1, MidpointRounding.AwayFromZero)
             Else
                 .Covers = Nothing
             End If
 
             If Me.txtPoints.Text.Length > 0 Then
                 ' Rounds to two decimal places, e.g. "3.456" becomes 3.46.
-                .Points = CDec(Format(Decimal.Parse(Me.txtPoints.Text), "##.##"))
+                .Points = Decimal.Round(Decimal.Parse(Me.txtPoints.Text), 2, MidpointRounding.AwayFromZero)
             Else
                 .Points = Nothing
             End If

@@ -397,6 +397,24 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ItemCoversChangedToZeroAreKept()
+        Dim root = WizardDriver.Start("WizardsItemCovers")
+        Dim concept = WizardDriver.NewConcept(root, "Covers concept")
+        Dim item = WizardDriver.NewItem(concept, "Burger", 100)
+        item.Covers = 2D
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"ItemRef", item}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}}
+
+        WizardDriver.Run(GetType(ItemSelectAdvancedAdditionalOptions), session,
+            Sub(w)
+                w.Type("txtCovers", "0")
+                w.Next()
+                Assert.IsType(Of ItemSelectAdvancedAdditionalOptions2)(w.Page)
+            End Sub)
+
+        Assert.Equal(0D, item.Covers)
+    End Sub
+
+    <Fact>
     Public Sub CouponWizardSavesPriceReductionRefusingAZeroAmount()
         Dim root = WizardDriver.Start("WizardsCoupon")
         Dim concept = WizardDriver.NewConcept(root, "Comp concept")
