@@ -693,8 +693,8 @@ Public Class ItemSelectItem
     ''' any-tier fallback.
     ''' </summary>
     Private Overloads Sub PopulatePrices()
-        ' Enumerating the DataView walks only the rows that pass its current RowFilter.
-        For Each RowView As DataRowView In CType(dgvSearchResults.DataSource, DataView)
+        ' Enumerating the underlying table walks every row, whatever the view's current RowFilter.
+        For Each RowView As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
             Dim foundPrice() As DataRowView = Me.PriceView.FindRows(New Object() {RowView("ItemId").ToString, Me.CurrentPriceTierId.ToString})
             If foundPrice.Length > 0 Then
                 RowView("ItemPrice") = foundPrice(0)("ItemPrice")
