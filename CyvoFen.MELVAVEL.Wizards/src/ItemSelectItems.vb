@@ -527,7 +527,9 @@ Public Class ItemSelectItems
 
     Private Sub ApplyFilter()
         'ensure the search words don't include apostrophes or percentage signs
-        If IsNumeric(Me.txtSearchWords.Text) Then
+        ' Only whole numbers are compared with the integer ItemOverrideNumber column; other text,
+        ' such as "1.5", would make the filter invalid.
+        If Integer.TryParse(Me.txtSearchWords.Text, Nothing) Then
             ' Numeric text also matches ItemOverrideNumber exactly. For example, "123" finds names
             ' or descriptions containing 123 or the item numbered exactly 123.
             ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') ", StringUtilities.GetSQLSafeString(Me.txtSearchWords.Text)))
