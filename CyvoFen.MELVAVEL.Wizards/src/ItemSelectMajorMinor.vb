@@ -61,7 +61,7 @@ Public Class ItemSelectMajorMinor
                 .MajorCategory = cmbMajorCategories.SelectedItem
                 .MinorCategory = cmbMinorCategories.SelectedItem
                 .Number = Integer.Parse(txtItemNumber.Text)
-                .AlternateNumber = Integer.Parse(txtAlternateNumber.Text)
+                If txtAlternateNumber.Text.Length <> 0 Then .AlternateNumber = Integer.Parse(txtAlternateNumber.Text) Else .AlternateNumber = 0
             End With
         End If
     End Sub
@@ -94,12 +94,12 @@ Public Class ItemSelectMajorMinor
             Else
 
 
-                cmbMinorCategories.SelectedIndex = 0
+                If cmbMinorCategories.Items.Count > 0 Then cmbMinorCategories.SelectedIndex = 0
 
             End If
 
             ' Falls back to the first entry when no loaded minor category matches the saved ID.
-            If (cmbMinorCategories.SelectedItem Is Nothing) Then
+            If (cmbMinorCategories.SelectedItem Is Nothing AndAlso cmbMinorCategories.Items.Count > 0) Then
                 cmbMinorCategories.SelectedIndex = 0
             End If
 
@@ -118,7 +118,7 @@ Public Class ItemSelectMajorMinor
         i.MinorCategory = cmbMinorCategories.SelectedItem
 
 
-        If (Concept.MajorCategories(0).MinorCategories(0).InventoryStart <> Concept.MajorCategories(0).MinorCategories(0).InventoryEnd And Concept.GlobalItemListEnabled = False) Then
+        If (cmbMinorCategories.SelectedItem IsNot Nothing AndAlso CType(cmbMinorCategories.SelectedItem, Category).InventoryStart <> CType(cmbMinorCategories.SelectedItem, Category).InventoryEnd And Concept.GlobalItemListEnabled = False) Then
             lblMinorCategory.Text = String.Format("Select a minor category (item range between {0} and {1})", CType(cmbMinorCategories.SelectedItem, Category).InventoryStart, CType(cmbMinorCategories.SelectedItem, Category).InventoryEnd)
         End If
 
