@@ -127,6 +127,7 @@ Public Class ItemSelectModifyAction
                 ' button is changed.
                 If Item.ID = DirectCast(wiz.Frame.WizardSession.Item("ItemRef"), Item).ID Then
                     MsgBox("You cannot link the item you are unlinking. Please select a different item.", MsgBoxStyle.Exclamation, "Error")
+                    wiz.Dispose()
                     Exit Sub
                 End If
                 ' Verify that the link should be made in the database.
@@ -155,6 +156,7 @@ Public Class ItemSelectModifyAction
                     Me.Frame.Finish()
                 End If
             End If
+            wiz.Dispose()
         End If
 
     End Sub
