@@ -85,7 +85,7 @@ Public Class ItemSelectPriceTierGroup
     Private Sub ItemSelectPriceTierGroup_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
 
         ' Only update the item if there was a change
-        If Item.PriceTierGroupId <> CType(cmbPriceTierGroups.SelectedItem, DataObjects.PriceTierGroup).ID Then
+        If cmbPriceTierGroups.SelectedIndex >= 0 AndAlso Item.PriceTierGroupId <> CType(cmbPriceTierGroups.SelectedItem, DataObjects.PriceTierGroup).ID Then
 
             ' Collect the tier mappings
             Dim mappings As New Dictionary(Of DataObjects.PriceTier, DataObjects.PriceTier)
@@ -133,8 +133,8 @@ Public Class ItemSelectPriceTierGroup
         ' Clear rows
         If Not (dgvPriceTierGroupAssignments.DataSource Is Nothing) Then CType(dgvPriceTierGroupAssignments.DataSource, DataTable).Rows.Clear()
 
-        ' In Add mode the grid is always hidden, so no source tiers can be picked.
-        If WizardMode <> WizardUtilities.WizardMode.WizardAdd Or WizardMode = WizardUtilities.WizardMode.WizardCopy Then
+        ' In Add and Copy modes the grid is always hidden, so no source tiers can be picked.
+        If WizardMode <> WizardUtilities.WizardMode.WizardAdd AndAlso WizardMode <> WizardUtilities.WizardMode.WizardCopy Then
 
             ' The SelectedIndex check stops a missing selection from being cast and read.
             If cmbPriceTierGroups.SelectedIndex >= 0 AndAlso Item.PriceTierGroupId <> CType(cmbPriceTierGroups.SelectedItem, DataObjects.PriceTierGroup).ID Then
