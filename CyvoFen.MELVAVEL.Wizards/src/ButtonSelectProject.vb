@@ -131,13 +131,14 @@ Imports TorreTo.Shell.Wizard
             End With
 
             ' The project dialog may add or remove projects, so the list is reloaded and the
-            ' selection restored by ID. A button with no project is left with no selection.
+            ' selection restored by ID. A button with no project gets the first one, as on page
+            ' entry.
             With Concept
                 .LoadProjects(False)
                 cmbProjects.Items.Clear()
                 cmbProjects.Items.AddRange(.Projects.ToArray)
 
-                If Not Me.Button Is Nothing Then
+                If Not Me.Button Is Nothing AndAlso Not Me.Button.Project Is Nothing Then
                     For Each project As DataObjects.Project In cmbProjects.Items
                         If Not Me.Button.Project Is Nothing AndAlso project.ID = Me.Button.Project.ID Then
                             cmbProjects.SelectedIndex = cmbProjects.Items.IndexOf(project)

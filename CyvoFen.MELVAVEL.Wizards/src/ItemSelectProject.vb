@@ -65,7 +65,7 @@
                 End If
             Next
 
-        Else
+        ElseIf cmbProjects.Items.Count > 0 Then
 
             cmbProjects.SelectedIndex = 0
 
@@ -107,14 +107,14 @@
             End With
 
             Dim Concept = Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef")
-            ' Reloaded after the dialog closes to pick up added or changed projects; this list is
-            ' not filtered to active projects.
+            ' Reloaded after the dialog closes to pick up added or changed projects; as on page
+            ' entry, only active projects are listed.
             Concept.LoadProjects(False)
             cmbProjects.Items.Clear()
-            cmbProjects.Items.AddRange(Concept.Projects.ToArray())
+            cmbProjects.Items.AddRange(Concept.Projects.GetActive.ToArray())
 
             ' Now do the Selection...
-            If Item IsNot Nothing Then
+            If Item.Project IsNot Nothing Then
 
                 For Each objProject As Cyvofen.MELVAVEL.DataObjects.Project In cmbProjects.Items
                     If Item.Project IsNot Nothing Then
@@ -124,7 +124,7 @@
                     End If
                 Next
 
-            Else
+            ElseIf cmbProjects.Items.Count > 0 Then
 
                 cmbProjects.SelectedIndex = 0
 

@@ -119,12 +119,11 @@ Public Class ProjectSelectProjectSubscription
             cn = Frame.GetSession(Of DataObjects.Concept)("ConceptRef")
             cn.LoadProjects(False) 'Force a trip to the database to reload the list.
             cmbProjects.Items.Clear()
-            ' Unlike page entry, this lists every project in Concept.Projects, not only
-            ' GetActive().
-            cmbProjects.Items.AddRange(cn.Projects.ToArray())
+            ' As on page entry, only active projects are listed.
+            cmbProjects.Items.AddRange(cn.Projects.GetActive().ToArray())
 
             'Preselect the project if one passed in
-            If Not Deployable Is Nothing Then
+            If Not Deployable.Project Is Nothing Then
 
                 Dim cjItem As DataObjects.Project
                 For Each cjItem In cmbProjects.Items

@@ -71,7 +71,7 @@ Public Class ScreenSelectProject
                         If (prj.ID = Screen.Project.ID) Then .SelectedIndex = .Items.IndexOf(prj)
                     End If
                 Next
-            Else
+            ElseIf .Items.Count > 0 Then
                 .SelectedIndex = 0
             End If
 
@@ -132,13 +132,13 @@ Public Class ScreenSelectProject
                 cmbProjects.Items.Clear()
                 cmbProjects.Items.AddRange(.Projects.GetActive.ToArray)
                 ' Set value based on other fields
-                If Not Screen Is Nothing Then
+                If Not Screen.Project Is Nothing Then
                     For Each prj As Project In cmbProjects.Items
                         If Not Screen.Project Is Nothing Then
                             If (prj.ID = Screen.Project.ID) Then cmbProjects.SelectedIndex = cmbProjects.Items.IndexOf(prj)
                         End If
                     Next
-                Else
+                ElseIf cmbProjects.Items.Count > 0 Then
                     cmbProjects.SelectedIndex = 0
                 End If
             End With
