@@ -188,6 +188,7 @@ Public Class ItemSelectStartEndDate
             Case Item.DateUsageTypes.AlwaysAvailable, Item.DateUsageTypes.ActiveOnDeploy
                 Item.DateUsageType = Item.DateUsageTypes.AlwaysAvailable
                 optAlways.Checked = True
+                Call UpdateUI()
             Case Item.DateUsageTypes.EndDateOnly
                 optEndDateOnly.Checked = True
             Case Item.DateUsageTypes.EndDateAndStartDate
