@@ -98,10 +98,8 @@ Public Class ItemTagEnterItemTagTypes
         ' Clear and recreate Item tag collections in order
         Concept.ItemTagTypes.Clear(True)
         ' Re-adds the types in ascending number order so the collection follows the grid rows.
-        For i As Integer = 1 To itemTagTypesToSave.Count + 1
-            If itemTagTypesToSave.ContainsKey(i) Then
-                Concept.ItemTagTypes.Add(itemTagTypesToSave(i))
-            End If
+        For Each itt As ItemTagType In itemTagTypesToSave.Values
+            Concept.ItemTagTypes.Add(itt)
         Next
 
         ' Make sure there are at least 10 empty rows.

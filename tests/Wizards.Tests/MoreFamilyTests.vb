@@ -225,6 +225,31 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ItemTagTypeTypedInALowerRowIsSaved()
+        Dim root = WizardDriver.Start("WizardsItemTagTypeRow")
+        Dim concept = WizardDriver.NewConcept(root, "Tag type row concept")
+        concept.EnableItemTags = True
+
+        WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagsWizard", root),
+            Sub(w)
+                w.Click("cmdManageItemTags")
+                w.Next()
+                w.Edit("dgvItemTagTypes", 0, 1, "Diet")
+                w.Edit("dgvItemTagTypes", 3, 1, "Allergen")
+                w.Next()
+                w.Find(Of ComboBox)("cmbItemTagType").SelectedIndex = 0
+                w.Edit("dgvItemTags", 0, 1, "Vegan")
+                w.Find(Of ComboBox)("cmbItemTagType").SelectedIndex = 1
+                w.Edit("dgvItemTags", 0, 1, "Nuts")
+                w.Next()
+                Assert.IsType(Of ItemTagSaveExit)(w.Page)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTags] t INNER JOIN [MELVAVEL.ItemTagTypes] y ON y.ItemTagTypeId = t.ItemTagTypeId WHERE y.ItemTagTypeName = @p0 AND t.ItemTagName = @p1", "Allergen", "Nuts"))
+    End Sub
+
+    <Fact>
     Public Sub ItemTagAssignmentSavesTheBoxesTickedAndUntickedByMouse()
         Assert.Equal({0, 1, 0}, ItemTagsSavedAfter("WizardsItemTagItems",
             Sub(w, grid)
