@@ -67,18 +67,18 @@ Public Class ItemTagEnterItemTags
                 Dim itemTagType As ItemTagType = DirectCast(Me.cmbItemTagType.SelectedItem, ItemTagType)
                 With Me.dgvItemTags
                     .Rows.Clear()
-                    ' Rows are numbered from 1, with ten blank rows after the existing tags. Three
-                    ' tags give rows 1 to 13.
-                    For i As Integer = 1 To itemTagType.ItemTags.Count + 10
+                    ' Rows are numbered from 1, with ten blank rows after the existing tags or the
+                    ' highest tag number, whichever is larger. Three tags give rows 1 to 13.
+                    Dim lastRow As Integer = Math.Max(itemTagType.ItemTags.Count, itemTagType.ItemTags.Where(Function(t) t IsNot Nothing).Select(Function(t) t.Number).DefaultIfEmpty(0).Max())
+                    For i As Integer = 1 To lastRow + 10
                         .Rows.Add(i, "")
                     Next
                     'Populate up to ten extra item tags than we currently have defined.
                     Dim itemTagList As New NamedTimestampedObjectList(Of ItemTag)
                     If itemTagType.ItemTags.Count < .RowCount Then
-                        ' VB sizes an array by its upper bound, so this holds Count + 1 empty
-                        ' slots. With tags numbered 1 to 3 you get four slots, and slot 3 stays
-                        ' Nothing.
-                        Dim tempTags(itemTagType.ItemTags.Count) As ItemTag
+                        ' VB sizes an array by its upper bound, so this holds one empty slot per
+                        ' grid row. Slots without a tag stay Nothing.
+                        Dim tempTags(.RowCount - 1) As ItemTag
                         itemTagList.AddRange(tempTags)
                         For Each itemTag As ItemTag In itemTagType.ItemTags
                             If itemTag IsNot Nothing AndAlso itemTag.Number > 0 Then

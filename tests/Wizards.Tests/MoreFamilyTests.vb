@@ -250,6 +250,28 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ItemTagTypedInALowerRowIsSaved()
+        Dim root = WizardDriver.Start("WizardsItemTagRow")
+        Dim concept = WizardDriver.NewConcept(root, "Tag row concept")
+        concept.EnableItemTags = True
+
+        WizardDriver.Run(New ItemTagWizardCommand("LaunchItemTagsWizard", root),
+            Sub(w)
+                w.Click("cmdManageItemTags")
+                w.Next()
+                w.Edit("dgvItemTagTypes", 0, 1, "Diet")
+                w.Next()
+                w.Find(Of ComboBox)("cmbItemTagType").SelectedIndex = 0
+                w.Edit("dgvItemTags", 2, 1, "Vegan")
+                w.Next()
+                Assert.IsType(Of ItemTagSaveExit)(w.Page)
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.ItemTags] t INNER JOIN [MELVAVEL.ItemTagTypes] y ON y.ItemTagTypeId = t.ItemTagTypeId WHERE y.ItemTagTypeName = @p0 AND t.ItemTagName = @p1", "Diet", "Vegan"))
+    End Sub
+
+    <Fact>
     Public Sub ItemTagAssignmentSavesTheBoxesTickedAndUntickedByMouse()
         Assert.Equal({0, 1, 0}, ItemTagsSavedAfter("WizardsItemTagItems",
             Sub(w, grid)
