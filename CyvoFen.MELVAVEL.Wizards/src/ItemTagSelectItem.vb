@@ -121,6 +121,13 @@ Public Class ItemTagSelectItem
 
     Private Sub bw_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bw.RunWorkerCompleted
         ' Update the UI
+        If e.Error IsNot Nothing Then
+            Cursor = Cursors.Default
+            dgvSearchResults.Visible = True
+            MessageBox.Show(e.Error.Message, Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
+
         If dgvSearchResults.DataSource IsNot Nothing Then
             ' The previous view is disposed before rebinding, so entering the page again does not
             ' leave old views behind.
@@ -404,15 +411,20 @@ Public Class ItemTagSelectItem
     End Sub
 
     Private Sub ApplyFilter()
-        ' Determine which filter to apply
-        If IsNumeric(txtSearchWords.Text) Then
+        ' Determine which filter to apply. Only whole numbers are compared with the integer
+        ' ItemOverrideNumber column; other text, such as "1.5", would make the filter invalid.
+        If Integer.TryParse(txtSearchWords.Text, Nothing) Then
             'Include number
             If Not rbDisabled.Checked Then
-                ' Worked example: with Active ticked this becomes "Disabled = False OR Disabled =
-                ' False", so only active items show. With All ticked it becomes "Disabled = True
-                ' OR Disabled = False", so every item shows. In this numeric branch the Selected
-                ' option gets the same active-only filter.
-                ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') AND (Disabled = {1} OR Disabled = {2}) ", StringUtilities.GetSQLSafeString(txtSearchWords.Text), rbAll.Checked.ToString(), rbDisabled.Checked.ToString()))
+                If rbSelected.Checked Then
+                    ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') AND (ItemTag = true) AND (Disabled = 0) ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
+                Else
+                    ' Worked example: with Active ticked this becomes "Disabled = False OR Disabled =
+                    ' False", so only active items show. With All ticked it becomes "Disabled = True
+                    ' OR Disabled = False", so every item shows. The Selected option is handled
+                    ' above and keeps only active items carrying the tag.
+                    ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') AND (Disabled = {1} OR Disabled = {2}) ", StringUtilities.GetSQLSafeString(txtSearchWords.Text), rbAll.Checked.ToString(), rbDisabled.Checked.ToString()))
+                End If
             Else
                 ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') AND (Disabled = 1) ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
             End If
