@@ -110,7 +110,7 @@ Public Class ItemTagSort
             End If
 
             lvItemTags.Focus()
-            lvItemTags.FocusedItem.Focused = False
+            If lvItemTags.FocusedItem IsNot Nothing Then lvItemTags.FocusedItem.Focused = False
         End If
     End Sub
 
@@ -127,7 +127,7 @@ Public Class ItemTagSort
             End If
 
             lvItemTags.Focus()
-            lvItemTags.FocusedItem.Focused = False
+            If lvItemTags.FocusedItem IsNot Nothing Then lvItemTags.FocusedItem.Focused = False
         End If
     End Sub
 
@@ -255,7 +255,7 @@ Public Class ItemTagSort
         lvItemTags.Items.Clear()
         ' The combo box was just cleared, so setting index 0 raises SelectedIndexChanged, which
         ' fills the list.
-        cmbItemTagType.SelectedIndex = 0
+        If cmbItemTagType.Items.Count > 0 Then cmbItemTagType.SelectedIndex = 0
 
         cmbItemTagType.Focus()
     End Sub
@@ -270,7 +270,9 @@ Public Class ItemTagSort
         Dim imageList As New ImageList()
         imageList.Images.Add(ItemTags.Image.itemtag_24x24)
         'assign imagelist to listview
+        Dim oldImageList As ImageList = lvItemTags.SmallImageList
         lvItemTags.SmallImageList = imageList
+        If oldImageList IsNot Nothing Then oldImageList.Dispose()
     End Sub
 
 End Class
