@@ -249,9 +249,9 @@ Public Class ItemTagTypeSort
         Me.lvItemTagTypes.AutoResizeColumn(0, ColumnHeaderAutoResizeStyle.HeaderSize)
         Me.lvItemTagTypes.Focus()
 
-        Me.lvItemTagTypes.FocusedItem.Focused = False
+        If Me.lvItemTagTypes.FocusedItem IsNot Nothing Then Me.lvItemTagTypes.FocusedItem.Focused = False
         ' The first row starts selected so the move buttons work at once.
-        Me.lvItemTagTypes.Items(0).Selected = True
+        If Me.lvItemTagTypes.Items.Count > 0 Then Me.lvItemTagTypes.Items(0).Selected = True
 
     End Sub
 
@@ -263,7 +263,9 @@ Public Class ItemTagTypeSort
         Dim itemTagImages As New ImageList
         itemTagImages.Images.Add(CyvoFen.MELVAVEL.Wizards.Resources.ItemTags.Image.itemtag_24x24)
 
+        Dim oldImages As ImageList = Me.lvItemTagTypes.SmallImageList
         Me.lvItemTagTypes.SmallImageList = itemTagImages
+        If oldImages IsNot Nothing Then oldImages.Dispose()
     End Sub
 
 End Class
