@@ -54,9 +54,11 @@ Public Class LanguageEnterLanguageString
   End Sub
 
   Private Sub LanguageEnterLanguageString_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
-    ' The dictionary is rebuilt from scratch, so a name erased in the grid drops that language's
-    ' entry.
-    Me.DeployableObject.LanguageStrings.Clear() 'Recreate the language string dictionary
+    ' The entries of the grid's languages are rebuilt from scratch, so a name erased in the grid
+    ' drops that language's entry.
+    For Each Row As DataGridViewRow In dgvLanguageStrings.Rows 'Recreate the grid languages' strings
+      Me.DeployableObject.LanguageStrings.Remove(New Guid(Row.Cells(clmnLanguageId.Index).Value.ToString))
+    Next
 
     For Each Row As DataGridViewRow In dgvLanguageStrings.Rows
       ' Rows left blank or empty get no entry at all.
