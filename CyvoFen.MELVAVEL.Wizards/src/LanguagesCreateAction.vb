@@ -4,6 +4,10 @@ Imports CyvoFen.MELVAVEL.DataObjects
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class LanguagesCreateAction
 
+  ' Wizard mode that was in the session before the copy path replaced it.
+  Private _modeBeforeCopy As Object
+  Private _copyModeSet As Boolean
+
   Private Sub LanguagesCreateAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Me.Dock = DockStyle.Fill
 
@@ -29,14 +33,22 @@ Public Class LanguagesCreateAction
   End Sub
 
   Private Sub cmdCreateBlankLanguage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCreateBlankLanguage.Click
+    If _copyModeSet Then
+      Me.Frame.WizardSession("WizardMode") = _modeBeforeCopy
+      _copyModeSet = False
+    End If
     Me.Frame.WizardSession("LanguageRef") = Me.Frame.GetSession(Of Concept)("ConceptRef").CreateLanguage()
     Me.Frame.GetSession(Of Concept)("ConceptRef").Languages.Add(Me.Frame.GetSession(Of Language)("LanguageRef"))
     Me.Frame.Go(GetType(Wizards.LanguagesEnterName))
   End Sub
 
   Private Sub cmdCopyExistingLanguage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCopyExistingLanguage.Click
-    ' Only the copy path sets the wizard mode. The blank path leaves the mode that is already in
-    ' the session.
+    ' Only the copy path sets the wizard mode. The blank path restores the mode that was in
+    ' the session before.
+    If Not _copyModeSet Then
+      _modeBeforeCopy = Me.Frame.WizardSession("WizardMode")
+      _copyModeSet = True
+    End If
     Me.Frame.WizardSession("WizardMode") = WizardUtilities.WizardMode.WizardCopy
     Me.Frame.Go(GetType(Wizards.LanguagesSelectLanguage))
   End Sub
