@@ -33,7 +33,7 @@ Public Class LanguagesEnterBulkLanguageStringScreen
             .Add(Language.Name)
         End With
 
-        Concept.LoadMenus(False)
+        Concept.LoadScreens(False)
 
         For Each screen As Screen In Concept.Screens.GetActive
 
