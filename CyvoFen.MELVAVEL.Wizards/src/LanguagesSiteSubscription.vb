@@ -150,7 +150,7 @@ Public Class LanguagesSiteSubscription
 
         If Not Me.ViewSubscriptionPage Then
             For Each site As Site In Language.Sites
-                If Not Sites.ContainsKey(site.SiteNumber) Then
+                If Not Sites.ContainsKey(site.SiteNumber) OrElse site.Language.Id = Language.Id Then
                     sb.AppendLine(String.Format("* {0} needs to be changed to a different language tier.", site.Name))
                     blValid = False
                 End If
