@@ -44,12 +44,14 @@ Public Class MenuEnterAdvancedProperties5
         Try
             If cmbBackgroundColor.Items.Count = 0 Then LoadPosiColors()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         With Menu
             ' The menu stores list positions, not colors, and a value outside the list throws.
-            cmbBackgroundColor.SelectedIndex = .KitchenVideoMenuHeaderBackgroundColor
-            cmbForegroundColor.SelectedIndex = .KitchenVideoMenuHeaderFontColor
+            If cmbBackgroundColor.Items.Count > 0 Then
+                cmbBackgroundColor.SelectedIndex = .KitchenVideoMenuHeaderBackgroundColor
+                cmbForegroundColor.SelectedIndex = .KitchenVideoMenuHeaderFontColor
+            End If
             txtStationNumber.Text = CStr(.StationNumber)
             ckOverridePoints.Checked = .DisableAssignPointsToCheck
         End With
@@ -59,8 +61,10 @@ Public Class MenuEnterAdvancedProperties5
         ' Nothing is written to the menu unless the station number passes ValidateForm.
         If ValidateForm() Then
             With Menu
-                .KitchenVideoMenuHeaderBackgroundColor = cmbBackgroundColor.SelectedIndex
-                .KitchenVideoMenuHeaderFontColor = cmbForegroundColor.SelectedIndex
+                If cmbBackgroundColor.Items.Count > 0 Then
+                    .KitchenVideoMenuHeaderBackgroundColor = cmbBackgroundColor.SelectedIndex
+                    .KitchenVideoMenuHeaderFontColor = cmbForegroundColor.SelectedIndex
+                End If
                 ' CInt cannot fail here because ValidateForm already confirmed the text parses.
                 .StationNumber = CInt(txtStationNumber.Text)
                 .DisableAssignPointsToCheck = ckOverridePoints.Checked
