@@ -28,8 +28,7 @@ Public Class MenuEnterAdvancedProperties6
     Private Sub MenuEnterAdvancedProperties6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Set the docking style so the page fills the screen
         Me.Dock = DockStyle.Fill
-        ' Called only from Load, so the next page is chosen once, from the session values present
-        ' when this page first loads.
+        ' Also called on each page entry, so the next page follows the current session values.
         Me.SetNextPage()
     End Sub
 
@@ -39,6 +38,7 @@ Public Class MenuEnterAdvancedProperties6
     ''' </summary>
     Private Sub MenuEnterAdvancedProperties6_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Me.SetPropertiesFromResources()
+        Me.SetNextPage()
         ' Disable Error Label
         Me.lblErrorMessage.Visible = False
 
