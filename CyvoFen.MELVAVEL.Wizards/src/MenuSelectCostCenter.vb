@@ -41,7 +41,7 @@ Public Class MenuSelectCostCenter
                     cmbFastOrderCostCenter.SelectedIndex = cmbFastOrderCostCenter.Items.IndexOf(c)
                 End If
             Next
-        Else
+        ElseIf cmbFastOrderCostCenter.Items.Count > 0 Then
             cmbFastOrderCostCenter.SelectedIndex = 0
         End If
 
@@ -55,7 +55,7 @@ Public Class MenuSelectCostCenter
                     cmbMiscTableCostCenter.SelectedIndex = cmbMiscTableCostCenter.Items.IndexOf(c)
                 End If
             Next
-        Else
+        ElseIf cmbMiscTableCostCenter.Items.Count > 0 Then
             cmbMiscTableCostCenter.SelectedIndex = 0
         End If
 

@@ -17,4 +17,19 @@ Public Class MenuPageTests
         Assert.Equal(DataMenu.FastFoodOrderTypes.FastOrder, m.FastFoodOrderType)
         Assert.Equal(DataMenu.HandHeldSendOptions.SendSessionEnd, m.HandHeldSendOption)
     End Sub
+
+    ''' <summary>Adding a menu in a concept whose only cost center is turned off, the cost center page opens, and Next asks for a fast order cost center.</summary>
+    <Fact>
+    Public Sub CostCenterPageOpensWithNoActiveCostCenter()
+        Dim root = WizardDriver.Start("WizardsMenuCostCenters")
+        Dim concept = WizardDriver.NewConcept(root, "No cost center")
+        For Each c As Cyvofen.MELVAVEL.DataObjects.CostCenter In concept.CostCenters : c.Disabled = True : Next
+        Dim m As DataMenu = concept.CreateMenu("Lunch")
+        WizardDriver.Run(GetType(MenuSelectCostCenter), New Hashtable From {{"MenuRef", m}, {"ConceptRef", concept}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w)
+                w.Next()
+                Assert.IsType(Of MenuSelectCostCenter)(w.Page)
+                Assert.Contains("Fast order cost center", w.Find(Of Label)("lblErrorMessage").Text)
+            End Sub)
+    End Sub
 End Class
