@@ -324,7 +324,7 @@ Public Class GlobalItemEnterMultiple
     Private Sub ApplyFilter()
         ' Number comparisons are added only for numeric text, because comparing the Integer
         ' columns to other text makes the filter expression fail.
-        If IsNumeric(txtSearchWords.Text) Then
+        If Integer.TryParse(txtSearchWords.Text, Nothing) Then
             If chkShowDuplicates.CheckState = CheckState.Checked Then
                 ' Single quotes are doubled to stay inside the filter literal. For example, O'Neil
                 ' becomes 'O''Neil'.

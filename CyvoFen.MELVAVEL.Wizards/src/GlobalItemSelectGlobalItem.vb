@@ -202,7 +202,7 @@ Public Class GlobalItemSelectGlobalItem
 
 #Region "Search and Filter Logic"
   Private Sub ApplyFilter()
-    If IsNumeric(txtSearchWords.Text) Then
+    If Integer.TryParse(txtSearchWords.Text, Nothing) Then
       ' The number columns are compared only when the text is numeric, because a non-numeric
       ' literal cannot compare with an Integer column. Quotes are doubled so a typed apostrophe
       ' cannot end the literal.

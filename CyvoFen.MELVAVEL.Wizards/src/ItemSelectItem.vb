@@ -621,7 +621,7 @@ Public Class ItemSelectItem
     ''' "Disabled = 1" branch.
     ''' </summary>
     Private Sub ApplyFilter()
-        If IsNumeric(txtSearchWords.Text) Then
+        If Integer.TryParse(txtSearchWords.Text, Nothing) Then
             'Item Number search added
             If Not rbDisabled.Checked Then
                 ' Numeric text such as "1234" also matches an item whose number is exactly '1234'.

@@ -72,8 +72,8 @@ Public Class MenuSelectMenu
   End Sub
 
   Private Sub MenuSelectMenu_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
-    ' With no menus loaded there is no row to read, so the selected menu is left as it was.
-    If Concept.Menus.Count <> 0 Then
+    ' With no menus loaded or no row selected there is no row to read, so the selected menu is left as it was.
+    If Concept.Menus.Count <> 0 AndAlso dgvMenus.SelectedRows.Count <> 0 Then
       'Create the selected menu object.
       Select Case WizardMode
 
@@ -147,7 +147,8 @@ Public Class MenuSelectMenu
   Private Sub txtSearchWords_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSearchWords.TextChanged
     Try
 
-      If IsNumeric(txtSearchWords.Text) Then
+      Dim searchNumber As Integer
+      If Integer.TryParse(txtSearchWords.Text, searchNumber) Then
         ' Numeric text also matches the menu number exactly: "12" shows names containing "12" as
         ' well as menu number 12.
         CType(dgvMenus.DataSource, DataView).RowFilter = String.Format("(MenuName LIKE '%{0}%' OR MenuNumber = '{0}') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text))

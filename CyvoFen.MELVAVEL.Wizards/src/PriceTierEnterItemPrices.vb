@@ -440,7 +440,7 @@ Public Class PriceTierEnterItemPrices
     Private Sub ApplyFilter()
         ' Numeric text also matches an exact item number, e.g. "12" finds number 12 as well as
         ' names containing 12.
-        If IsNumeric(txtSearchWords.Text) Then
+        If Integer.TryParse(txtSearchWords.Text, Nothing) Then
             ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
         Else
             ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))

@@ -291,7 +291,7 @@ Public Class ScreenSelectItem
     Private Sub ApplyFilter()
         ' Numeric text also matches the item number exactly. Single quotes are doubled so that
         ' O'Neil becomes O''Neil inside the filter literal.
-        If IsNumeric(txtSearchWords.Text) Then
+        If Integer.TryParse(txtSearchWords.Text, Nothing) Then
             ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') ", txtSearchWords.Text.Replace("'", "''")))
         Else
             ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%') ", txtSearchWords.Text.Replace("'", "''")))
