@@ -265,6 +265,8 @@ Public Class MenuSelectScreen
             Else
                 Me.NextPage = GetType(MenuEnterFastOrderMiscTableProperties)
             End If
+        Else
+            SetNextPage()
         End If
 
         lblErrorMessage.Visible = Not _result

@@ -32,4 +32,30 @@ Public Class MenuPageTests
                 Assert.Contains("Fast order cost center", w.Find(Of Label)("lblErrorMessage").Text)
             End Sub)
     End Sub
+
+    ''' <summary>Adding a menu, Next with no screen ticked goes on to the fast order page; back on the screen page with a screen ticked (double-clicked, then another row clicked), Next goes on to sorting the screens.</summary>
+    <Fact>
+    Public Sub ScreenPageGoesToSortingOnceAScreenIsTicked()
+        Dim root = WizardDriver.Start("WizardsMenuScreens")
+        Dim concept = WizardDriver.NewConcept(root, "Menu screens")
+        MoreFamilyTests.SaveTiers(concept)
+        For Each name As String In {"Lunch", "Sides"}
+            Dim screen = concept.CreateScreen(name, If(name = "Lunch", 1, 2))
+            screen.ScreenTierGroup = concept.ScreenTierGroups(0)
+            screen.Project = concept.Projects(0)
+            screen.Save(True)
+        Next
+        Dim m As DataMenu = concept.CreateMenu("Dinner")
+        WizardDriver.Run(GetType(MenuSelectScreen), New Hashtable From {{"MenuRef", m}, {"ConceptRef", concept}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w)
+                w.Next()
+                Assert.IsType(Of MenuEnterFastOrderMiscTableProperties)(w.Page)
+                w.Back()
+                Dim grid = w.Find(Of DataGridView)("dgvScreens")
+                w.DoubleClick("dgvScreens", 0)
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("ScreenName").Index, 1, False))
+                w.Next()
+                Assert.IsType(Of MenuSortScreens)(w.Page)
+            End Sub)
+    End Sub
 End Class

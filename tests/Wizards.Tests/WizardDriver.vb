@@ -207,6 +207,11 @@ Public Class WizardDriver
         All(Wizard).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "Next" OrElse b.Text = "Finish").PerformClick()
     End Sub
 
+    ''' <summary>Clicks the wizard's Back button.</summary>
+    Public Sub Back()
+        All(Wizard).OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "Back").PerformClick()
+    End Sub
+
     ''' <summary>Clicks a wizard's Next button by mouse, as a user does.</summary>
     Public Shared Sub MouseNext(ByVal wizard As Form)
         Dim button = wizard.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = "Next")
