@@ -59,7 +59,8 @@ Public Class MenuSetScreenNumbers
             createDataTable()
 
         Catch ex As Exception
-
+            lblErrorText.Text = ex.Message
+            MessageBox.Show(ex.Message, Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
