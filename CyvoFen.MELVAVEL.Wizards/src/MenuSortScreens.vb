@@ -204,8 +204,8 @@ Public Class MenuSortScreens
 
         lvScreens.AutoResizeColumn(1, ColumnHeaderAutoResizeStyle.HeaderSize)
         lvScreens.Focus()
-        lvScreens.FocusedItem.Focused = False
-        lvScreens.Items(0).Selected = True
+        If lvScreens.FocusedItem IsNot Nothing Then lvScreens.FocusedItem.Focused = False
+        If lvScreens.Items.Count > 0 Then lvScreens.Items(0).Selected = True
 
     End Sub
 
