@@ -79,9 +79,10 @@ Public Class ModifierGroupModifyButtonSubscribers
 
         'If they've asked to turn off modifier grouup then we'll lock them in until
         If Not Me.Frame.WizardSession("TurnOff") Is Nothing Then
-            ' Nothing shown resets this to False, so validation stays on for this page once
-            ' TurnOff was seen.
+            ' Validation is on for this page only while TurnOff is set.
             Me.MustValidateForm = True
+        Else
+            Me.MustValidateForm = False
         End If
 
     End Sub
@@ -103,9 +104,9 @@ Public Class ModifierGroupModifyButtonSubscribers
                         If nodeModGroupButton.Checked Then
 
                             ' Adds when this modifier lacks the group button, and also whenever
-                            ' the group button's ID is Guid.Empty, even if an entry with the empty
-                            ' ID is already present.
-                            If Not (Me.ButtonList(New Guid(nodeButton.Name)).Modifiers(New Guid(nodeModGroupButton.Name)).ModifierGroupButtons.Contains(New Guid(nodeConceptChild.Name)) AndAlso New Guid(nodeConceptChild.Name) <> Guid.Empty) Then
+                            ' the group button's ID is Guid.Empty, unless this same group button
+                            ' object is already present.
+                            If Not (Me.ButtonList(New Guid(nodeButton.Name)).Modifiers(New Guid(nodeModGroupButton.Name)).ModifierGroupButtons.Contains(New Guid(nodeConceptChild.Name)) AndAlso New Guid(nodeConceptChild.Name) <> Guid.Empty) AndAlso Not HasGroupButton(Me.ButtonList(New Guid(nodeButton.Name)).Modifiers(New Guid(nodeModGroupButton.Name)), nodeConceptChild.Tag) Then
                                 'Here's the deal.  The original records in the modifier group always have the name of the concept owner
                                 'in them where [Modifier Group] - [Concept Owner].  However, when a new button appears, the name of
                                 'is place holder referring to the owner concept, where [Modifier Group] - <owner concept>.  This is a problem
@@ -444,6 +445,15 @@ Public Class ModifierGroupModifyButtonSubscribers
 
     End Sub
 
+    Private Function HasGroupButton(ByVal modifier As Modifier, ByVal groupButton As Object) As Boolean
+        For Each mgb As ModifierGroupButton In modifier.ModifierGroupButtons
+            If mgb Is groupButton Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
     ''' <summary>
     ''' The node itself counts among the siblings. A node without a parent is reported as uniform.
     ''' </summary>
@@ -566,7 +576,7 @@ Public Class ModifierGroupModifyButtonSubscribers
     End Sub
 
     ''' <summary>
-    ''' Only the group button nodes directly under the root are checked. Turning off is allowed only
+    ''' The group button nodes under the root and the modifier nodes beneath them are checked. Turning off is allowed only
     ''' when every one of them is unchecked.
     ''' </summary>
     Public Overrides Function ValidateForm() As Boolean
@@ -579,6 +589,18 @@ Public Class ModifierGroupModifyButtonSubscribers
             'If any node is checked then form is invalid
             If nodeConceptChild.Checked Then
                 flag = False
+                Exit For
+            End If
+
+            For Each nodeButton As TreeNode In nodeConceptChild.Nodes
+                For Each nodeModifier As TreeNode In nodeButton.Nodes
+                    If nodeModifier.Checked Then
+                        flag = False
+                    End If
+                Next
+            Next
+
+            If Not flag Then
                 Exit For
             End If
 
