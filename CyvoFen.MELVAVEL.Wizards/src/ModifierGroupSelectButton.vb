@@ -366,7 +366,7 @@ Public Class ModifierGroupSelectButton
                 'Load the wiz session data
                 .Frame.WizardSession.Add("ConceptRef", Concept)
                 .Frame.WizardSession.Add("WizardMode", WizardUtilities.WizardMode.WizardModify)
-                Frame.WizardSession("ClearButtonType") = True
+                .Frame.WizardSession("ClearButtonType") = True
 
 
                 'Go straight to the Default Info
@@ -649,10 +649,10 @@ Public Class ModifierGroupSelectButton
         Dim atLeastOneSelected As Boolean = False
 
         'Loop thru the rows and make sure there is at least on select ( not visible )
-        For Each row As DataGridViewRow In Me.dgvSearchResults.Rows
-            ' Only the grid rows that pass the current search filter are looked at here. The limit
-            ' check below counts the whole table.
-            If row.Cells("Select").Value = True Then
+        For Each row As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
+            ' Every row of the table is looked at here, whether or not it passes the current
+            ' search filter. The limit check below also counts the whole table.
+            If CBool(row("Select")) Then
                 atLeastOneSelected = True
                 Exit For
             End If
