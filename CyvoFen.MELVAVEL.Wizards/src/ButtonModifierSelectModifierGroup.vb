@@ -88,6 +88,7 @@ Public Class ButtonModifierSelectModifierGroup
   Private Sub cmdRefreshList_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdRefreshList.LinkClicked
     Cursor = Cursors.WaitCursor
     LoadData(True)
+    ApplyFilter()
     Cursor = Cursors.Default
   End Sub
 

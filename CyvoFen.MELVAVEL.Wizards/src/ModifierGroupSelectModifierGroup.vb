@@ -90,6 +90,7 @@ Public Class ModifierGroupSelectModifierGroup
     Private Sub cmdRefreshList_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles cmdRefreshList.LinkClicked
         Me.Cursor = Cursors.WaitCursor
         LoadData(True)
+        ApplyFilter()
         Me.Cursor = Cursors.Default
     End Sub
 
