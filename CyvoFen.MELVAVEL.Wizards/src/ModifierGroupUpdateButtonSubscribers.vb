@@ -204,7 +204,7 @@ Imports Cyvofen.MELVAVEL.Wizards.Resources
         For Each lModifierButton In m_ButtonList
             ' Every entry of the modifier button whose rows are currently shown gets the header
             ' checkbox state, not just the visible rows.
-            If lModifierButton.ModifierGroupButtonId = m_ModifierGroupButtonId Then
+            If lModifierButton.ModifierGroupButtonId = m_ModifierGroupButtonId And lModifierButton.UniqueNo = m_UniqueNo Then
                 lModifierButton.IsActive = lValue
             End If
         Next
@@ -232,9 +232,9 @@ Imports Cyvofen.MELVAVEL.Wizards.Resources
             m_ButtonId = dgvButton.Rows(e.RowIndex).Cells("ButtonId").Value
 
             For Each lModifierButton In m_ButtonList
-                ' The entry is matched on modifier button, button and button modifier ids, and
-                ' only the first match is changed.
-                If lModifierButton.ModifierGroupButtonId = m_ModifierGroupButtonId And _
+                ' The entry is matched on modifier button, button and button modifier ids and the
+                ' unique number, and only the first match is changed.
+                If lModifierButton.ModifierGroupButtonId = m_ModifierGroupButtonId And lModifierButton.UniqueNo = m_UniqueNo And _
                     lModifierButton.ButtonId = m_ButtonId And lModifierButton.ButtonModifierId = m_ButtonModifierId Then
                     lModifierButton.IsActive = lStatus
                     Exit For
