@@ -114,14 +114,16 @@ Public Class MultiRecChangeButtonAdvanceOption1
                 ' The "##.#" format leaves no trailing decimal on whole numbers (3 becomes "3",
                 ' then "3.0") and gives an empty string for 0, which is left blank and is read
                 ' back as 0.
-                If txtCovers.Text <> String.Empty And Not txtCovers.Text.Contains(".") Then
-                    txtCovers.Text &= ".0"
+                If txtCovers.Text <> String.Empty And Not txtCovers.Text.Contains(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) Then
+                    txtCovers.Text &= Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "0"
                 End If
             End If
         End With
     End Sub
 
     Private Sub GuiToButtonProperties(ByVal Properties As D.ButtonProperties)
+        Dim numberCustomers As Integer
+        Dim covers As Decimal
         With Properties
             .ExcludeFromServiceCharge = Not ckExcludeFromServiceCharge.Checked
             .ExcludeFromServiceCharge2 = Not ckExcludeFromServiceCharge2.Checked
@@ -129,13 +131,13 @@ Public Class MultiRecChangeButtonAdvanceOption1
             .CoversFromItemPrice = ckCoversFromItemPrice.Checked
             ' An empty box stores 0 rather than failing the conversion.
             If txtNumberCustomers.Text.Length > 0 Then
-                .NumberCustomers = CType(txtNumberCustomers.Text, Integer)
+                If Integer.TryParse(txtNumberCustomers.Text, numberCustomers) Then .NumberCustomers = numberCustomers
             Else
                 .NumberCustomers = 0
             End If
             ' An empty box stores 0, the same value that ButtonPropertiesToGui shows as blank.
             If txtCovers.Text.Length > 0 Then
-                .Covers = CType(txtCovers.Text, Decimal)
+                If Decimal.TryParse(txtCovers.Text, covers) Then .Covers = covers
             Else
                 .Covers = 0
             End If
