@@ -178,12 +178,14 @@ Public Class MultiRecChangeButtonColor
             Next
 
             ' With a single row, the session Button is renamed to match the grid as well.
-            If dgvButtonList.Rows.Count = 1 Then
+            If dgvButtonList.Rows.Count = 1 AndAlso Button IsNot Nothing Then
                 Button.Name = dgvButtonList.Rows(0).Cells("ButtonName").Value
             End If
-            ' This line runs only after ValidateForm passed. IsNumeric accepts decimals, and CInt
-            ' rounds half to even, so "2.5" stores 2. MaxLength 3 caps the value at 999.
-            Button.BitmapNumber = CInt(txtBitmapNumber.Text)
+            ' This line runs only after ValidateForm passed, which accepts only whole numbers.
+            ' MaxLength 3 caps the value at 999.
+            If Button IsNot Nothing Then
+                Button.BitmapNumber = CInt(txtBitmapNumber.Text)
+            End If
 
             lblErrorMessage.Visible = False
         Else
@@ -313,7 +315,8 @@ Public Class MultiRecChangeButtonColor
     ''' </summary>
     ''' <param name="StringToValidate"></param>
     Private Function IsValidBitmapNumber(ByVal StringToValidate As Object) As Boolean
-        Return IsNumeric(StringToValidate)
+        Dim iParsed As Integer
+        Return Integer.TryParse(CStr(StringToValidate), iParsed)
     End Function
 
     Private Sub SetNextPage()
