@@ -31,7 +31,6 @@ Public Class MultiRecChangeButtonSalesModifiersAdvanceOption1
 
     Private Sub MultiRecChangeButtonSalesModifiersAdvanceOption1_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         SetPropertiesFromResources()
-        grpModifierPopup.Enabled = False
         Dim controller As MultiRecChangeWizardController = WizardController
         ' Only arriving from the "Advanced Options" command (ButtonModifiers) creates a fresh
         ' Status, Button and ButtonProperties. Any other change type keeps the objects already on
@@ -45,6 +44,9 @@ Public Class MultiRecChangeButtonSalesModifiersAdvanceOption1
         End If
         ButtonPropertiesToGui(controller.ButtonProperties)
         controller = Nothing
+        ' The checkboxes keep their state between visits, so the group and the Status flags,
+        ' which may have just been made anew, are set from them again.
+        enableExcludeFromServiceCharge2_CheckedChanged(Nothing, Nothing)
     End Sub
     Private Sub MultiRecChangeButtonSalesModifiersAdvanceOption1_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         Dim ButtonProperties As Cyvofen.MELVAVEL.DataObjects.ButtonProperties = WizardController.ButtonProperties
