@@ -533,7 +533,7 @@ Public Class MultiRecChangeWizardController
                 .Frame.WizardSession.Add("ItemsRef", Items)
                 .Frame.WizardSession.Add("WizardMode", WizardMode)
 
-                .Frame.WizardSession.Add("ItemChangeType", WizardMode)
+                .Frame.WizardSession.Add("ItemChangeType", ItemChangeType)
                 .Frame.Go(GetType(ItemSelectProject))
                 If .ShowDialog(ParentForm) = DialogResult.OK Then
 
