@@ -172,8 +172,10 @@ Public Class POSiButtonColors
     Public Shared Function ToImage(ByVal ColorToDraw As System.Drawing.Color, ByVal ImageSize As System.Drawing.Size) As System.Drawing.Image
         Dim Bmp As Bitmap = New Bitmap(ImageSize.Width, ImageSize.Height)
         Using g As Graphics = Graphics.FromImage(Bmp)
-            g.FillRectangle(New Pen(ColorToDraw).Brush, New Rectangle(0, 0, ImageSize.Width, ImageSize.Height))
-            g.DrawRectangle(New Pen(System.Drawing.Color.FromArgb(125, 0, 0, 0)), New Rectangle(0, 0, ImageSize.Width, ImageSize.Height))
+            Using fillBrush As New SolidBrush(ColorToDraw), outlinePen As New Pen(System.Drawing.Color.FromArgb(125, 0, 0, 0))
+                g.FillRectangle(fillBrush, New Rectangle(0, 0, ImageSize.Width, ImageSize.Height))
+                g.DrawRectangle(outlinePen, New Rectangle(0, 0, ImageSize.Width - 1, ImageSize.Height - 1))
+            End Using
         End Using
         Return Bmp
     End Function
