@@ -89,7 +89,7 @@ Public Class POSiButtonConfig
         For Each cColor As KeyValuePair(Of Color, String) In ConceptColors
             cmbPosiColors.Items.Add(New POSButtonComboBox.POSButtonComboItem(cColor.Key, cColor.Value))
         Next
-        If ConceptColors.Count > (CellColor - 1) Then cmbPosiColors.SelectedIndex = CellColor
+        If ConceptColors.Count > CellColor Then cmbPosiColors.SelectedIndex = CellColor
     End Sub
 
     Private Sub OnTextUpdated()
@@ -127,14 +127,21 @@ Public Class POSiButtonConfig
         cmbPosiColors.Width = Me.Width
     End Sub
 
+    Private m_PreviewFont As Font = Nothing
+
     Private Sub POSiButtonConfig_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        Dim oldFont As Font = m_PreviewFont
         If Me.Font IsNot Nothing Then
             ' Each time visibility changes, the previews get new bold fonts based on this
             ' control's font.
-            OnFontUpdated(New Font(Me.Font, FontStyle.Bold))
+            m_PreviewFont = New Font(Me.Font, FontStyle.Bold)
         Else
-            OnFontUpdated(New Font(Control.DefaultFont, FontStyle.Bold))
+            m_PreviewFont = New Font(Control.DefaultFont, FontStyle.Bold)
         End If
+        OnFontUpdated(m_PreviewFont)
+        ' .NET keeps a control's font when the new one is equal to it, so the old font may still be
+        ' in use.
+        If oldFont IsNot Nothing AndAlso oldFont IsNot posiButtonNormal1.Font Then oldFont.Dispose()
         POSiButtonConfig_SizeChanged(Nothing, Nothing)
     End Sub
 
