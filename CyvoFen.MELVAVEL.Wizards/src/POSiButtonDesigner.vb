@@ -29,7 +29,7 @@ Public Class POSiButtonDesigner
         Get
             ' Returns Nothing when the control is hosted anywhere else, such as in a
             ' FlowLayoutPanel. DeleteSelect and the clone handler look one level further up for
-            ' that case, but the keyboard and size handlers call Parent directly.
+            ' that case, and the keyboard handler and the Size menu check for Nothing first.
             If TypeOf MyBase.Parent Is POSiScreenDesigner Then
                 Return MyBase.Parent
             Else
@@ -97,6 +97,7 @@ Public Class POSiButtonDesigner
             Select Case e.KeyCode
                 Case Keys.Add
                     If e.Control = False Then
+                        If Parent Is Nothing Then Exit Select
                         Select Case ButtonSize
                             Case ButtonProperties.ButtonSizes.SingleHighSingleWide
 
@@ -130,6 +131,7 @@ Public Class POSiButtonDesigner
                     End If
                 Case Keys.Subtract
                     If e.Control = False Then
+                        If Parent Is Nothing Then Exit Select
                         Select Case ButtonSize
                             ' Shrinking is not checked with CanExpand. SingleHighSingleWide has no
                             ' case and cannot shrink further.
@@ -147,13 +149,13 @@ Public Class POSiButtonDesigner
                         ChangeColor(-1)
                     End If
                 Case Keys.Up
-                    Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Up)
+                    If Parent IsNot Nothing Then Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Up)
                 Case Keys.Down
-                    Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Down)
+                    If Parent IsNot Nothing Then Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Down)
                 Case Keys.Left
-                    Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Left)
+                    If Parent IsNot Nothing Then Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Left)
                 Case Keys.Right
-                    Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Right)
+                    If Parent IsNot Nothing Then Parent.MoveButton(Me, POSiScreenDesigner.ExpandDirection.Right)
                 Case Keys.Delete
                     DeleteSelect(Me, System.EventArgs.Empty)
             End Select
