@@ -343,8 +343,8 @@ Partial Public Class ButtonModifierSelectModifierGroupButton
         Dim column As Integer = 0
 
         ' The preview is rebuilt from scratch on each change. Rows and columns are reassigned in
-        ' tree order, so unchecking a button moves the later buttons up.
-        modDesigner.Controls.Clear()
+        ' tree order, so unchecking a button moves the later buttons up. PerformButtonLayout
+        ' disposes the old designers.
 
         For Each node As TreeNode In tvModifierGroups.Nodes(Modifier.ModifierGroupId.ToString).Nodes
 

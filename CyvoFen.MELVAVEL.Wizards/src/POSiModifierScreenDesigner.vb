@@ -251,6 +251,7 @@ Sub New()
         Dim CellSize As System.Drawing.Size = CalcCellSize()
 
         pnGrid = New Pen(System.Drawing.Color.FromArgb(87, 87, 87), 1)
+        pnGrid.Dispose()
 
         pnGrid = New Pen(TorreTo.Shell.Common.Functions.Office2007ColorScheme.PanelBorder, 1)
         pnOutter = New Pen(System.Drawing.Color.FromArgb(87, 87, 87))
@@ -273,6 +274,10 @@ Sub New()
         For intRow As Integer = 1 To RowCount
             e.Graphics.DrawLine(pnGrid, Me.Padding.Left, intRow * CellSize.Height, CellSize.Width * m_ScreenSize, intRow * CellSize.Height)
         Next intRow
+
+        pnGrid.Dispose()
+        pnOutter.Dispose()
+        lgbBackground.Dispose()
     End Sub
 
 
@@ -294,6 +299,9 @@ Sub New()
     Public Sub PerformButtonLayout()
         ' All existing designers are removed first, so each call rebuilds the panel from
         ' VisibleButtons.
+        For intIndex As Integer = Controls.Count - 1 To 0 Step -1
+            Controls(intIndex).Dispose()
+        Next intIndex
         Controls.Clear()
         If Not UsePOSitouchButtonLayout Then
             'add buttons according to where they are stored
@@ -403,7 +411,7 @@ Sub New()
                 Case ButtonSizes.TwoByFour
                     blnDoesFit = Not btnLookup.Contains(newCell)
                     If blnDoesFit Then
-                        blnDoesFit = (newCell.Column + 1 < ColumnCount)
+                        blnDoesFit = (newCell.Column + 1 < ScreenSize)
                     End If
                     If blnDoesFit Then
                         blnDoesFit = Not btnLookup.Contains(newCell.Row, newCell.Column + 1)
@@ -424,7 +432,7 @@ Sub New()
                         blnDoesFit = Not btnLookup.Contains(newCell.Row + 1, newCell.Column)
                     End If
                     If blnDoesFit Then
-                        blnDoesFit = (newCell.Row + 1 < RowCount)
+                        blnDoesFit = (newCell.Row + 1 < 11)
                     End If
                     If blnDoesFit Then
                         If Not GetControlFromPosition(newCell.Column, newCell.Row) Is Nothing And Not GetControlFromPosition(newCell.Column, newCell.Row) Is Button Then
@@ -444,7 +452,7 @@ Sub New()
                         blnDoesFit = Not btnLookup.Contains(newCell.Row + 1, newCell.Column)
                     End If
                     If blnDoesFit Then
-                        blnDoesFit = ((newCell.Column + 1) < ColumnCount And (newCell.Row + 1) < RowCount)
+                        blnDoesFit = ((newCell.Column + 1) < ScreenSize And (newCell.Row + 1) < 11)
                     End If
 
 
@@ -497,13 +505,14 @@ Sub New()
 
     Friend Sub SwapButton(ByVal Button1 As POSiButtonDesigner, ByVal Button2 As POSiButtonDesigner)
 
-        ' Each button's new cell is read from the other's Row and Column on its data object, so
-        ' those must still match the real cells when this runs; they are only rewritten after all
-        ' three moves. Button1 is parked at (-1, -1) first so its cell is free before Button2
-        ' takes it.
+        ' Each button's new cell is the other's current cell, read before any move; the data
+        ' objects are only rewritten after all three moves. Button1 is parked at (-1, -1) first
+        ' so its cell is free before Button2 takes it.
+        Dim tlpCell1 As TableLayoutPanelCellPosition = GetCellPosition(Button1)
+        Dim tlpCell2 As TableLayoutPanelCellPosition = GetCellPosition(Button2)
         SetCellPosition(Button1, New TableLayoutPanelCellPosition(-1, -1))
-        SetCellPosition(Button2, New TableLayoutPanelCellPosition(Button1.Button.Column, Button1.Button.Row))
-        SetCellPosition(Button1, New TableLayoutPanelCellPosition(Button2.Button.Column, Button2.Button.Row))
+        SetCellPosition(Button2, tlpCell1)
+        SetCellPosition(Button1, tlpCell2)
         Button1.Button.Row = GetCellPosition(Button1).Row
         Button1.Button.Column = GetCellPosition(Button1).Column
         Button2.Button.Row = GetCellPosition(Button2).Row
