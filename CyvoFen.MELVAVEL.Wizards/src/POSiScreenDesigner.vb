@@ -275,12 +275,14 @@ Public Class POSiScreenDesigner
         Dim grbrush As System.Drawing.Drawing2D.LinearGradientBrush
         Dim selectbrush As System.Drawing.Drawing2D.LinearGradientBrush
         Dim PaintPen As New Pen(Color.FromArgb(87, 87, 87), 1)
+        PaintPen.Dispose()
         'Modified to support both Office 2003 & Office 2007 color themes
         PaintPen = New Pen(TorreTo.Shell.Common.Functions.Office2007ColorScheme.PanelBorder, 1)
 
         Dim StartPen As Pen = New Pen(Color.FromArgb(87, 87, 87))
         grbrush = New Drawing2D.LinearGradientBrush(New Rectangle(Me.Padding.Left, Me.Padding.Top, CellSize.Width * CInt(Me.m_ScreenSize), (CellSize.Height * Me.RowCount)), TorreTo.Shell.Common.Functions.Office2007ColorScheme.PanelBackground, TorreTo.Shell.Common.Functions.Office2007ColorScheme.PanelBackground2, TorreTo.Shell.Common.Functions.Office2007ColorScheme.PanelBackgroundGradientAngle)
         e.Graphics.FillRectangle(grbrush, grbrush.Rectangle)
+        grbrush.Dispose()
 
         If Me.m_SelectedButton IsNot Nothing Then
             Dim ButtonPosition As TableLayoutPanelCellPosition = GetPositionFromControl(Me.m_SelectedButton)
@@ -289,6 +291,7 @@ Public Class POSiScreenDesigner
             ' many cells as its ButtonSize.
             selectbrush = New Drawing2D.LinearGradientBrush(Me.GetBackgroundRectangle(New Drawing.Point(ButtonPosition.Column * CellSize.Width, ButtonPosition.Row * CellSize.Height), Me.m_SelectedButton), TorreTo.Shell.Common.Functions.Office2007ColorScheme.ItemPressedBackground, TorreTo.Shell.Common.Functions.Office2007ColorScheme.ItemPressedBackground2, TorreTo.Shell.Common.Functions.Office2007ColorScheme.ItemPressedBackgroundGradientAngle)
             e.Graphics.FillRectangle(selectbrush, selectbrush.Rectangle)
+            selectbrush.Dispose()
         End If
 
         'If not master, populate with locks
@@ -299,7 +302,9 @@ Public Class POSiScreenDesigner
                 For r As Integer = 0 To Me.RowCount - 1
                     For c As Integer = 0 To Me.ColumnCount - 1
                         If Me.IsNonMasterButtonAtPosition(New System.Windows.Forms.TableLayoutPanelCellPosition(c, r)) Then
-                            e.Graphics.DrawImage(New System.Drawing.Bitmap(CyvoFen.MELVAVEL.Wizards.Resources.PNG_eVista_48x48.lock_48x48, 32, 32), New Drawing.PointF(CellSize.Width * c, CellSize.Height * r))
+                            Using lockImage As New System.Drawing.Bitmap(CyvoFen.MELVAVEL.Wizards.Resources.PNG_eVista_48x48.lock_48x48, 32, 32)
+                                e.Graphics.DrawImage(lockImage, New Drawing.PointF(CellSize.Width * c, CellSize.Height * r))
+                            End Using
                         End If
                     Next
                 Next
@@ -318,6 +323,8 @@ Public Class POSiScreenDesigner
         For r As Integer = 1 To Me.RowCount
             e.Graphics.DrawLine(PaintPen, Me.Padding.Left, r * CellSize.Height, CellSize.Width * CInt(Me.m_ScreenSize), r * CellSize.Height)
         Next
+        PaintPen.Dispose()
+        StartPen.Dispose()
 
     End Sub
 
@@ -560,8 +567,7 @@ Public Class POSiScreenDesigner
 
             Debug.WriteLine(String.Format("Save Master Screen Buttons Start: {0} ", Date.Now.ToString))
             For Each btn As Cyvofen.MELVAVEL.DataObjects.ScreenButton In Screen.MasterScreenButtons
-                ' Each button's save is wrapped, so a failure skips only that button and the error
-                ' is swallowed.
+                ' A failing save stops the layout save and is reported, as for the tiered buttons.
                 Try
                     'If the coupon (DTC) changed, save it before saving the button...
                     If btn.Button.Coupon IsNot Nothing Then
@@ -570,6 +576,7 @@ Public Class POSiScreenDesigner
                     btn.Button.Properties.SavePrepCategoryOverrides()
                     btn.Button.Properties.SavePrepSequenceOverrides()
                 Catch
+                    Throw
                 End Try
             Next
             Debug.WriteLine(String.Format("Save Master Screen Buttons End: {0} ", Date.Now.ToString))
@@ -585,6 +592,7 @@ Public Class POSiScreenDesigner
                     btn.Button.Properties.SavePrepSequenceOverrides()
 
                 Catch
+                    Throw
                 End Try
             Next
             Debug.WriteLine(String.Format("Save Tiered Screen Buttons End: {0} ", Date.Now.ToString))
@@ -912,7 +920,7 @@ Public Class POSiScreenDesigner
         If Me.ScreenTier IsNot Nothing Then
 
         Else
-            If Me.Screen.IsTiered Then
+            If Me.Screen IsNot Nothing AndAlso Me.Screen.IsTiered Then
                 ' Coverage uses each button's DefaultSize and anchors at its stored Row and Column
                 ' as the top-left cell.
                 For Each btn As Cyvofen.MELVAVEL.DataObjects.ScreenButton In Me.Screen.TieredScreenButtons
