@@ -206,6 +206,13 @@ Public Class PriceTierChangeItemPriceTierGroup
             Return
         End If
 
+        If e.Error IsNot Nothing Then
+            Me.pgUpdatingItems.Visible = False
+            cmdSaveChangesYes.Enabled = True
+            MessageBox.Show(e.Error.Message, "Price Tier Group Change", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
+
         Frame.Finish()
 
     End Sub
@@ -260,7 +267,7 @@ Public Class PriceTierChangeItemPriceTierGroup
                 paramCategoryId.Value = DirectCast(Me.cmbMajorCategory.SelectedItem, MajorCategory).ID
             End If
 
-            Dim itemsPerPriceTierGroupSorted As New SortedList(Of Integer, Guid)
+            Dim itemsPerPriceTierGroupSorted As New Dictionary(Of Guid, Integer)
 
             Using dataTable As DataTable = CType(Me.Concept, TorreTo.Data.DataObject).Connection.ExecuteDataTable(builder.GetSelectQuery(), paramCategoryId)
 
@@ -271,10 +278,9 @@ Public Class PriceTierChangeItemPriceTierGroup
                         ' The target group is excluded so a tier can't copy prices from its own
                         ' group.
                         If CType(row("PriceTierGroupId"), Guid) <> Me.PriceTierGroup.ID Then
-                            ' The SortedList is keyed by item count, so groups come out in
-                            ' ascending order of how many items use them, and each count keeps
-                            ' only the last group seen with it.
-                            itemsPerPriceTierGroupSorted(CInt(row("ItemsInSamePriceTierGroup"))) = CType(row("PriceTierGroupId"), Guid)
+                            ' Each group is kept once with its item count, and is read back
+                            ' below in ascending order of how many items use it.
+                            itemsPerPriceTierGroupSorted(CType(row("PriceTierGroupId"), Guid)) = CInt(row("ItemsInSamePriceTierGroup"))
                         End If
 
                     Next
@@ -289,7 +295,7 @@ Public Class PriceTierChangeItemPriceTierGroup
             possiblePriceTierGroups.Items.Clear()
 
             ''Ordered by usage
-            For Each priceTierGroupId As Guid In itemsPerPriceTierGroupSorted.Values
+            For Each priceTierGroupId As Guid In (From kv In itemsPerPriceTierGroupSorted Order By kv.Value Select kv.Key)
 
                 If priceTierGroupId <> Me.PriceTierGroup.ID Then
                     ' Disabled tiers are left out of the source choices.
