@@ -142,10 +142,10 @@ Public Class PriceTierEnterItemPrices
                             oItemPrices.Prices(e.ColumnIndex - 8).Price = CType((dgvPriceTierLevel.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), Decimal)
                             oItemPrices.IsDirty = True
                         Else
-                            ' Both the number and the key of the new price are Prices.Count + 1,
-                            ' e.g. an item holding two prices gets key 3.
-                            Dim newPrice As New Price(oItemPrices.Prices.Count + 1, CType((dgvPriceTierLevel.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), Decimal))
-                            oItemPrices.Prices.Add(oItemPrices.Prices.Count + 1, newPrice)
+                            ' Both the number and the key of the new price are the edited level,
+                            ' e.g. an edit in the level 3 column gets key 3.
+                            Dim newPrice As New Price(e.ColumnIndex - 8, CType((dgvPriceTierLevel.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), Decimal))
+                            oItemPrices.Prices.Add(e.ColumnIndex - 8, newPrice)
                             oItemPrices.IsDirty = True
                         End If
                     End If
@@ -472,11 +472,19 @@ Public Class PriceTierEnterItemPrices
 
     Private Sub LoadAssociatedData()
         ' Runs on the worker thread through bwLoadData.
-        Me.ParentForm.UseWaitCursor = True
+        SetWaitCursor(True)
 
         Me.Concept.LoadItems(False)
 
-        Me.ParentForm.UseWaitCursor = False
+        SetWaitCursor(False)
+    End Sub
+
+    Private Sub SetWaitCursor(ByVal value As Boolean)
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of Boolean)(AddressOf SetWaitCursor), value)
+        Else
+            Me.ParentForm.UseWaitCursor = value
+        End If
     End Sub
 
     Private Sub CancelAsync()
