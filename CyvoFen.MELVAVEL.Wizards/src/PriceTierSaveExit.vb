@@ -75,6 +75,7 @@ Public Class PriceTierSaveExit
     Private Sub PriceTierSaveExit_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageEnter
         Me.SetPropertiesFromResources()
         Dim frm As AeroWizard = CType(Me.FindForm(), AeroWizard)
+        RemoveHandler frm.FormClosed, AddressOf CancelEventHandler
         AddHandler frm.FormClosed, AddressOf CancelEventHandler
     End Sub
 
