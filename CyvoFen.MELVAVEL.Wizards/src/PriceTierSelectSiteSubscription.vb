@@ -135,8 +135,8 @@ Public Class PriceTierSelectSiteSubscription
         If newFilter.Length > 0 Then
             For Each row As DataGridViewRow In dgvSites.Rows
                 ' The SiteGroup cell holds the site's group IDs as comma-separated text, so the
-                ' match is a case-insensitive substring test on that text.
-                If row.Cells("SiteGroup").Value.ToString().ToLower.Contains(newFilter.ToLower) Then
+                ' match is a case-insensitive test for a whole ID entry in that text.
+                If (", " & row.Cells("SiteGroup").Value.ToString().Trim().ToLower & ",").Contains(", " & newFilter.ToLower & ",") Then
                     row.Visible = True
                 Else
                     row.Visible = False
@@ -230,10 +230,11 @@ Public Class PriceTierSelectSiteSubscription
 
         If Not ViewSubscriptionPage Then
             ' In turn-off mode, every site still on PriceTier must have been edited on this page.
-            ' A site counts even if it was set back to the same tier.
+            ' A site set back to the same tier does not count.
             For Each site As Cyvofen.MELVAVEL.DataObjects.Site In PriceTier.Sites
+                Dim current As PriceTier = Me.PriceTierGroup.GetSiteTier(site)
                 ' The key is SiteNumber, the same key AddSiteToHashtable uses.
-                If Not Sites.ContainsKey(site.SiteNumber) Then
+                If Not Sites.ContainsKey(site.SiteNumber) OrElse (current IsNot Nothing AndAlso current.ID = PriceTier.ID) Then
                     errors.AppendLine(String.Format("* {0} needs to be changed to a different price tier.", site.Name))
                     result = False
                 End If
