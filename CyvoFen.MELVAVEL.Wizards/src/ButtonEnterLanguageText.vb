@@ -83,59 +83,30 @@ Public Class ButtonEnterLanguageText
         ' Button and ScreenButton are mutually exclusive here: when the session holds a Button,
         ' its strings are written; otherwise the ScreenButton's are. LoadData uses the same test,
         ' so rows load from and save to the same object.
-        If Me.Button IsNot Nothing Then
-            ' The dictionary is rebuilt from the grid on every leave. A row whose Name cell is
-            ' empty adds no entry, so clearing a name in the grid removes that language's
-            ' translation.
-            Button.LanguageStrings.Clear()
-            If ButtonItemList IsNot Nothing Then
-                For Each item As Button In ButtonItemList.Values
-                    item.LanguageStrings.Clear()
-                Next
-            End If
-            'copies text from the grid to the LanguageStrings dictionary
-            For Each row As DataGridViewRow In dgvLanguageStrings.Rows
-                If row.Cells(clmnItemName.Index).Value.ToString().Length > 0 Then
-                    If ButtonItemList IsNot Nothing Then
-                        ' With an item list, each row's text goes to the Button in ButtonItemList
-                        ' whose key matches the row's ItemId, not to the session Button. The
-                        ' ItemId and LanguageId cells must hold Guid text because they are parsed
-                        ' back with New Guid.
-                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
-                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
-                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
-                    Else
-                        Button.LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
-                        Button.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
-                        Button.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
-                    End If
-                End If
+        Dim ownerStrings As Dictionary(Of System.Guid, Dictionary(Of String, String)) = If(Me.Button IsNot Nothing, Button.LanguageStrings, ScreenButton.LanguageStrings)
+        ' The dictionaries are rebuilt from the grid on every leave. A row whose Name cell is
+        ' empty adds no entry, so clearing a name in the grid removes that language's
+        ' translation.
+        ownerStrings.Clear()
+        If ButtonItemList IsNot Nothing Then
+            For Each item As Button In ButtonItemList.Values
+                item.LanguageStrings.Clear()
             Next
-        Else
-            ' ScreenButton path: one entry per non-empty row, keyed by language, with an empty
-            ' Description.
-            ScreenButton.LanguageStrings.Clear()
-            If ButtonItemList IsNot Nothing Then
-                For Each item As Button In ButtonItemList.Values
-                    item.LanguageStrings.Clear()
-                Next
-            End If
-            'copies text from the grid to the LanguageStrings dictionary
-            For Each row As DataGridViewRow In dgvLanguageStrings.Rows
-                If row.Cells(clmnItemName.Index).Value.ToString().Length > 0 Then
-                    If ButtonItemList IsNot Nothing Then
-                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
-                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
-                        ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
-                    Else
-                        ScreenButton.LanguageStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
-                        ScreenButton.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
-                        ScreenButton.LanguageStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
-                    End If
-                End If
-            Next
-
         End If
+        'copies text from the grid to the LanguageStrings dictionary
+        For Each row As DataGridViewRow In dgvLanguageStrings.Rows
+            If row.Cells(clmnItemName.Index).Value.ToString().Length > 0 Then
+                ' With an item list, each row's text goes to the Button in ButtonItemList whose
+                ' key matches the row's ItemId, not to the session Button or ScreenButton. The
+                ' ItemId and LanguageId cells must hold Guid text because they are parsed back
+                ' with New Guid. Each entry is keyed by language, with an empty Description.
+                Dim rowStrings As Dictionary(Of System.Guid, Dictionary(Of String, String)) = ownerStrings
+                If ButtonItemList IsNot Nothing Then rowStrings = ButtonItemList.Item(New System.Guid(row.Cells(clmnItemId.Index).Value.ToString)).LanguageStrings
+                rowStrings.Add(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString()), New Dictionary(Of String, String))
+                rowStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Name", row.Cells(clmnItemName.Index).Value.ToString())
+                rowStrings.Item(New System.Guid(row.Cells(clmnLanguageId.Index).Value.ToString())).Add("Description", String.Empty)
+            End If
+        Next
 
     End Sub
 
