@@ -31,7 +31,8 @@ Public Class ButtonModifierSelectModifier
 
         ' The page can be entered more than once, so earlier buttons are cleared to avoid
         ' duplicates.
-        ClearButtons()
+        WizardUtilities.DisposeControls(Me.flpButtonModifier)
+        Me.flpButtonModifier.Controls.Clear()
 
         ' The combo is rebuilt on every entry, so its first row, "<Show All>", matches the
         ' unfiltered list built below.
@@ -49,7 +50,8 @@ Public Class ButtonModifierSelectModifier
     End Sub
 
     Private Sub cmbButtonModifierType_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbButtonModifierType.SelectionChangeCommitted
-        ClearButtons()
+        WizardUtilities.DisposeControls(Me.flpButtonModifier)
+        Me.flpButtonModifier.Controls.Clear()
 
         If Me.Button.Modifiers.Count > 0 Then
             ' The "<Show All>" row carries -1, which no modifier type uses, so this branch lists
@@ -80,15 +82,6 @@ Public Class ButtonModifierSelectModifier
         Else
             Me.HeaderTitle = String.Format("Adding '{0}' ", Button.Name)
         End If
-    End Sub
-
-    Private Sub ClearButtons()
-        Dim old(Me.flpButtonModifier.Controls.Count - 1) As Control
-        Me.flpButtonModifier.Controls.CopyTo(old, 0)
-        Me.flpButtonModifier.Controls.Clear()
-        For Each c As Control In old
-            c.Dispose()
-        Next
     End Sub
 
     Private Sub LoadCombo()

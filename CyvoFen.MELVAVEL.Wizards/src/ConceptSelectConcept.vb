@@ -21,9 +21,7 @@ Public Class ConceptSelectConcept
         Dim builder As TorreTo.Data.QueryBuilder = New Concept().QueryBuilder
         Dim query As String = builder.GetSelectQuery
         ' Emptied on each entry so returning to the page does not add the buttons twice.
-        For i As Integer = flpConcepts.Controls.Count - 1 To 0 Step -1
-            flpConcepts.Controls(i).Dispose()
-        Next
+        WizardUtilities.DisposeControls(flpConcepts)
         flpConcepts.Controls.Clear()
 
         ' With an empty query the list stays empty and the title is not changed.

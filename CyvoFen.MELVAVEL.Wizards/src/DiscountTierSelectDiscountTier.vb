@@ -22,11 +22,8 @@ Public Class DiscountTierSelectDiscountTier
         End Select
         ' WizardPageEnter runs on every visit, so old buttons are removed before rebuilding to
         ' avoid duplicates.
-        Dim oldButtons As Control() = flpDiscountTier.Controls.Cast(Of Control)().ToArray()
+        WizardUtilities.DisposeControls(flpDiscountTier)
         flpDiscountTier.Controls.Clear()
-        For Each oldButton As Control In oldButtons
-            oldButton.Dispose()
-        Next
         Dim db As DiscountTier
         Dim conceptRef As Concept = Me.Frame.GetSession(Of Concept)("ConceptRef")
         conceptRef.LoadDiscountTiers(False)

@@ -28,9 +28,7 @@ Public Class LanguagesSelectLanguage
         End Select
 
         ' Page enter runs on every visit, so the old buttons are cleared to avoid duplicates.
-        For i As Integer = flpLanguages.Controls.Count - 1 To 0 Step -1
-            flpLanguages.Controls(i).Dispose()
-        Next
+        WizardUtilities.DisposeControls(flpLanguages)
         flpLanguages.Controls.Clear()
         Dim objConcept As Concept = Frame.GetSession(Of Concept)("ConceptRef")
         Dim objLanguage As Language

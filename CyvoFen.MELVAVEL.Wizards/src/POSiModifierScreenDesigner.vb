@@ -299,9 +299,7 @@ Sub New()
     Public Sub PerformButtonLayout()
         ' All existing designers are removed first, so each call rebuilds the panel from
         ' VisibleButtons.
-        For intIndex As Integer = Controls.Count - 1 To 0 Step -1
-            Controls(intIndex).Dispose()
-        Next intIndex
+        WizardUtilities.DisposeControls(Me)
         Controls.Clear()
         If Not UsePOSitouchButtonLayout Then
             'add buttons according to where they are stored

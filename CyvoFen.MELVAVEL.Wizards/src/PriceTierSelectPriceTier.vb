@@ -87,9 +87,7 @@ Public Class PriceTierSelectPriceTier
         End If
 
         'Create command buttons for each price tier
-        For i As Integer = Me.flpPriceTier.Controls.Count - 1 To 0 Step -1
-            Me.flpPriceTier.Controls(i).Dispose()
-        Next
+        WizardUtilities.DisposeControls(Me.flpPriceTier)
         Me.flpPriceTier.Controls.Clear()
         ' The old buttons are cleared and the tiers reloaded on every entry, so the list is
         ' rebuilt instead of appended to.

@@ -67,9 +67,7 @@ Public Class PriceTierSelectPriceTierGroup
         End If
 
         'Create command buttons for each price tier in the oncept
-        For i As Integer = Me.flpPriceTier.Controls.Count - 1 To 0 Step -1
-            Me.flpPriceTier.Controls(i).Dispose()
-        Next
+        WizardUtilities.DisposeControls(Me.flpPriceTier)
         Me.flpPriceTier.Controls.Clear()
         ' ConceptRef must be in session before this page is entered. Groups are reloaded on every
         ' entry after the old buttons are cleared, so the list never holds duplicates.

@@ -24,9 +24,7 @@ Public Class TaxRateTierSelectTaxRateTier
         End Select
 
         ' Cleared on every page entry so revisiting the page does not stack duplicate buttons.
-        For i As Integer = flpTaxRateTier.Controls.Count - 1 To 0 Step -1
-            flpTaxRateTier.Controls(i).Dispose()
-        Next
+        WizardUtilities.DisposeControls(flpTaxRateTier)
         flpTaxRateTier.Controls.Clear()
 
         Dim _concept As Cyvofen.MELVAVEL.DataObjects.Concept = _

@@ -42,9 +42,7 @@ Public Class TaxTierSelectTaxTier
         End Select
         ' The page can be entered more than once, so the old buttons are removed first to avoid
         ' duplicates.
-        For i As Integer = flpTaxTier.Controls.Count - 1 To 0 Step -1
-            flpTaxTier.Controls(i).Dispose()
-        Next
+        WizardUtilities.DisposeControls(flpTaxTier)
         flpTaxTier.Controls.Clear()
         Dim oConcept As Concept = Me.Frame.GetSession(Of Concept)("ConceptRef")
         oConcept.LoadTaxTiers(False)
