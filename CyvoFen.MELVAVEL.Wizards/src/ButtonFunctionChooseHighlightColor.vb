@@ -123,52 +123,47 @@ Partial Public Class ButtonFunctionChooseHighlightColor
         End Select
 
 
-        Dim oldImage As System.Drawing.Image
+        ' The images from an earlier entry are disposed once the options hold their new ones.
+        Dim oldImages() As System.Drawing.Image = {optNone.Image, optGreen.Image, optYellow.Image, optRed.Image, optMagenta.Image}
 
         With optNone
             .ImageType = VistaRadioButton.ImageTypes.Custom
-            oldImage = .Image
             .Image = Me.NoneImage
-            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "None"
             .Description = ""
         End With
 
         With optGreen
             .ImageType = VistaRadioButton.ImageTypes.Custom
-            oldImage = .Image
             .Image = Me.GreenImage
-            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Green"
             .Description = ""
         End With
 
         With optYellow
             .ImageType = VistaRadioButton.ImageTypes.Custom
-            oldImage = .Image
             .Image = Me.YellowImage
-            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Yellow"
             .Description = ""
         End With
 
         With optRed
             .ImageType = VistaRadioButton.ImageTypes.Custom
-            oldImage = .Image
             .Image = Me.RedImage
-            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Red"
             .Description = ""
         End With
 
         With optMagenta
             .ImageType = VistaRadioButton.ImageTypes.Custom
-            oldImage = .Image
             .Image = Me.MagentaImage
-            If oldImage IsNot Nothing Then oldImage.Dispose()
             .Text = "Magenta"
             .Description = ""
         End With
+
+        For Each oldImage As System.Drawing.Image In oldImages
+            If oldImage IsNot Nothing Then oldImage.Dispose()
+        Next
     End Sub
 
     ''' <summary>
