@@ -114,16 +114,8 @@
     ''' skip project selection during a multi-record change.
     ''' </summary>
     Private Sub SetNextPage()
-        If Button Is Nothing Then
-            If Me.WizardMode = WizardUtilities.WizardMode.WizardMultiRecordChange Then
-                NextPage = GetType(ButtonSaveExit)
-            Else
-                NextPage = GetType(ButtonSelectProject)
-            End If
-            Exit Sub
-        End If
-
-        Select Case Button.ButtonType
+        ' With no Button in the session (a screen button only), the Case Else route is taken.
+        Select Case If(Button Is Nothing, Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.None, Button.ButtonType)
             Case Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.Coupon
                 ' HANDLE COUPONS HERE.
                 If Not (Frame.WizardSession("CurrentCoupon") Is Nothing) Then
