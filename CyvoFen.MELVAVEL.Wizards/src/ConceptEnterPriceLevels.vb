@@ -33,11 +33,7 @@ Public Class ConceptEnterPriceLevels
             If .PriceLevels.Count > 0 Then
                 ' Keys run from 1 to the highest level number. Numbers no level uses stay False so
                 ' they can be reused, e.g. levels 1 and 3 give {1:True, 2:False, 3:True}.
-                Dim maxNumber As Integer = 0
-                For Each level As PriceLevel In .PriceLevels
-                    If level.PriceNumber > maxNumber Then maxNumber = level.PriceNumber
-                Next
-                For cntr = 1 To maxNumber
+                For cntr = 1 To .PriceLevels.Max(Function(level) level.PriceNumber)
                     priceNumbers.Add(cntr, False)
                 Next
 
