@@ -9,7 +9,6 @@ Namespace Web.Client
     Public MustInherit Class BaseUDP
 
         Private m_clientSocket As Socket
-        Private m_clientStream As NetworkStream
         Private m_remoteEndPoint As System.Net.IPEndPoint
         Private m_recievedData(1024) As Byte
         Private m_remoteAddress As String = "localhost"
