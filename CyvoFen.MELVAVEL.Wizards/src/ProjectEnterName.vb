@@ -94,7 +94,7 @@ Public Class ProjectEnterName
             rGood = False
         End If
 
-        If txtProjectName.Text.Length = 0 Then
+        If txtProjectName.Text.Trim.Length = 0 Then
             sb.AppendLine("* Project name is required.")
             txtProjectName.Focus()
             rGood = False
