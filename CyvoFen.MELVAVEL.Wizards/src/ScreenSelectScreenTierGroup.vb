@@ -103,15 +103,19 @@ Public Class ScreenSelectScreenTierGroup
                 ' newly added group shows up in the list.
                 .LoadScreenTierGroups(False)
 
+                ' Remember the current choice, falling back to the stored group
+                Dim currentGroup As ScreenTierGroup = CType(cmbScreenTierGroups.SelectedItem, ScreenTierGroup)
+                If currentGroup Is Nothing Then currentGroup = Screen.ScreenTierGroup
+
                 ' Reset the screen tier group list
                 cmbScreenTierGroups.Items.Clear()
 
                 ' Transfer the Screen Tier Groups to the combo.
                 cmbScreenTierGroups.Items.AddRange(Concept.ScreenTierGroups.ToArray)
-                If (cmbScreenTierGroups.Items.Count > 0) AndAlso (Not Screen.ScreenTierGroup Is Nothing) Then
+                If (cmbScreenTierGroups.Items.Count > 0) AndAlso (Not currentGroup Is Nothing) Then
                     ' The selection is looked up by ID in the reloaded collection instead of using
                     ' the stored object directly.
-                    cmbScreenTierGroups.SelectedItem = .ScreenTierGroups(Screen.ScreenTierGroup.ID)
+                    cmbScreenTierGroups.SelectedItem = .ScreenTierGroups(currentGroup.ID)
                 End If
             End With
         End Using

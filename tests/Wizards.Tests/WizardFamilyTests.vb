@@ -347,6 +347,25 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ScreenTierGroupPickedStaysPickedAfterTheAddGroupWizardCloses()
+        Dim root = WizardDriver.Start("WizardsScreenGroupPick")
+        Dim concept = WizardDriver.NewConcept(root, "Screen group pick concept")
+        For Each name In {"Breakfast parts", "Dinner parts"}
+            Dim group = concept.CreateScreenTierGroup(name)
+            group.Description = name
+            group.Save(True)
+        Next
+
+        WizardDriver.Run(GetType(ScreenSelectScreenTierGroup), New Hashtable From {{"ConceptRef", concept}, {"ScreenRef", concept.CreateScreen("Lunch", 1)}},
+            Sub(w)
+                Dim groups = w.Find(Of ComboBox)("cmbScreenTierGroups")
+                groups.SelectedIndex = 1
+                WizardDriver.Run(Sub() w.Click("cmdGroup"), Sub(add) Assert.IsType(Of ScreenTierGroupSelectAction)(add.Page))
+                Assert.Equal(1, groups.SelectedIndex)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MenuWizardSavesMenuRefusingAMissingProject()
         Dim root = WizardDriver.Start("WizardsMenu")
         Dim concept = WizardDriver.NewConcept(root, "Menu concept")
