@@ -16,6 +16,7 @@ Public Class ScreenTierGroupConfigureSites
 
     Private Sub Me_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         ' Subscribe to the screen tier group changed event
+        RemoveHandler Controller.ScreenTierGroupChanged, AddressOf ClearDgvSitesGrid
         AddHandler Controller.ScreenTierGroupChanged, AddressOf ClearDgvSitesGrid
 
         ' Set Title
