@@ -133,7 +133,6 @@ Public Class ScreenSelectScreenTierGroup
 
         If (cmbScreenTierGroups.SelectedIndex > -1) Then
             Screen.ScreenTierGroup = CType(cmbScreenTierGroups.SelectedItem, ScreenTierGroup)
-            isValid = True
         Else
             sb.AppendLine("* You must select a screen tier group.")
             cmbScreenTierGroups.Focus()

@@ -47,7 +47,6 @@ Public Class ScreenTierGroupEnterNameDescription
             ' the page and the form is reported invalid.
             Controller.ValidateNameAndDescription(txtName.Text, txtDescription.Text)
             lblErrorMessage.Text = String.Empty
-            isValid = True
         Catch ex As Exception
             lblErrorMessage.Text = ex.Message
             isValid = False

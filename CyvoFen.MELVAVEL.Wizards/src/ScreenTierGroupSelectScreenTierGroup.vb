@@ -64,7 +64,6 @@ Public Class ScreenTierGroupSelectScreenTierGroup
             ' With no row selected the page is invalid. Only the first selected row is used, and
             ' its hidden ID cell must hold a Guid.
             Controller.SetActiveScreenTierGroup(CType(dgvGroups.SelectedRows(0).Cells("clmnId").Value, Guid))
-            ValidateForm = True
         Else
             ValidateForm = False
         End If
