@@ -65,6 +65,11 @@ Public Class ShiftTierEnterPriceLevels
         ' This hides an error left over from an earlier visit to this page.
         lblErrorMessage.Visible = False
 
+        For i As Integer = 1 To 8
+            pnlShifts.Controls("lblShift" & i.ToString).Visible = False
+            pnlShifts.Controls("cmbShiftMapToPrice" & i.ToString).Visible = False
+        Next
+
         'populate the label/combo for the stated number of shifts
         For Each shift As ShiftLevel In ShiftTier.Shifts
             CType(pnlShifts.Controls("lblShift" & shift.ShiftNumber.ToString), Label).Text = shift.Name

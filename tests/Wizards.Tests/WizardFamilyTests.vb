@@ -128,6 +128,30 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub ShiftDeletedAfterGoingBackIsNoLongerShownForAPriceLevel()
+        Dim root = WizardDriver.Start("WizardsShiftDeleted")
+        Dim concept = WizardDriver.NewConcept(root, "Shift deleted concept")
+
+        WizardDriver.Run(GetType(ShiftTierEnterShiftLevels), New Hashtable From {{"ConceptRef", concept}, {"ShiftTierRef", concept.CreateShiftTier("Day parts")}},
+            Sub(w)
+                For Each name In {"Lunch", "Dinner"}
+                    w.AddRow("dgvShiftLevels", 1, name)
+                Next
+                w.Next()
+                Assert.True(w.Find(Of Label)("lblShift2").Visible)
+                w.Back()
+                ' The grid has no row headers: a click in Dinner's row, then Shift+Space selects it and Delete deletes it.
+                Dim grid = w.Find(Of DataGridView)("dgvShiftLevels")
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(0, 1, False))
+                WizardDriver.Key(grid, Keys.Shift Or Keys.Space)
+                WizardDriver.Key(grid, Keys.Delete)
+                w.Next()
+                Assert.IsType(Of ShiftTierEnterPriceLevels)(w.Page)
+                Assert.Equal({True, False, False}, {"lblShift1", "lblShift2", "cmbShiftMapToPrice2"}.Select(Function(name) w.Find(Of Control)(name).Visible))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ShiftTierTurnedOffFromManage()
         Dim root = WizardDriver.Start("WizardsShiftTierOff")
         Dim concept = WizardDriver.NewConcept(root, "Shift off concept")
