@@ -59,7 +59,7 @@ Public Class SiteEnterName
         Dim wrappedMode As WizardUtilities.WizardMode = Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode")
 
         If wrappedMode = WizardUtilities.WizardMode.WizardModify Then
-            If Concept.Sites.Count > 0 Then
+            If Concept.Sites.Count > 0 AndAlso SiteRef IsNot Nothing Then
                 Me.HeaderTitle = String.Format("Managing '{0}'", SiteRef.Name)
             Else
                 HeaderTitle = ("Adding a new Site")

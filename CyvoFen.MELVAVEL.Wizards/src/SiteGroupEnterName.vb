@@ -60,7 +60,7 @@ Public Class SiteGroupEnterName
         Dim mode As WizardUtilities.WizardMode = Me.Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode")
 
         If mode = WizardUtilities.WizardMode.WizardModify Then
-            If Concept.Groups.Count > 0 Then
+            If Concept.Groups.Count > 0 AndAlso SiteGroup IsNot Nothing Then
                 Me.HeaderTitle = String.Format("Managing '{0}'", SiteGroup.Name)
             Else
                 Me.HeaderTitle = "Adding a new Site Group"
