@@ -46,7 +46,7 @@ Public Class SiteGroupSelectModifyAction
           cmdTurnSiteGroupOff.Description = "Disable this site group. I do not want to manage this site group with NCM anymore."
           cmdTurnSiteGroupOff.Image = Resources.SiteGroup.Images.group_shield_delete_48x48
           cmdChangeSettings.Enabled = True
-          cmdDeploySiteGroup.Enabled = True
+          cmdDeploySiteGroup.Enabled = (.Sites.Count > 0)
 
         ' A disabled group offers only turning it back on, so the off button is relabelled and the
         ' other two actions are switched off.
