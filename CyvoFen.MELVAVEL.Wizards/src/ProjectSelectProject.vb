@@ -114,9 +114,9 @@ Public Class ProjectSelectProject
                     With Concept
                         'projects
                         .LoadProjects(False)
-                        ' Reload so the new project appears. The search text is then set to the
-                        ' new project's name and the grid filtered by it.
-                        LoadData()
+                        ' Reload so the new project appears, keeping the Member ticks. The search
+                        ' text is then set to the new project's name and the grid filtered by it.
+                        WizardUtilities.ReloadKeepingTicks(dgvSearchResults, "ProjectId", "AssociateSite", AddressOf LoadData)
                         txtSearchWords.Text = ProjectName
                         ApplyFilter()
                     End With

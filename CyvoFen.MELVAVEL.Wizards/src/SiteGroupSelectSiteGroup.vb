@@ -123,9 +123,9 @@ Public Class SiteGroupSelectSiteGroup
             End With
         Else
             ' Set the selected site group.
-            If Not AssociateSiteGroupNextPage Is Nothing Then
-                ' Reads the single selected row (MultiSelect is off), so a row must be selected
-                ' when the page is left this way.
+            If Not AssociateSiteGroupNextPage Is Nothing AndAlso dgvSearchResults.SelectedRows.Count > 0 Then
+                ' Reads the single selected row (MultiSelect is off); nothing is set when no row
+                ' is selected.
                 Frame.WizardSession.Item("SiteGroupRef") = Concept.Groups.Item(New Guid(dgvSearchResults.SelectedRows.Item(0).Cells("SiteGroupId").Value.ToString))
             End If
         End If
@@ -151,7 +151,7 @@ Public Class SiteGroupSelectSiteGroup
                         .LoadGroups(False)
                         ' The grid is rebuilt, then setting the search text to the new group's
                         ' name filters it into view through TextChanged.
-                        LoadData()
+                        WizardUtilities.ReloadKeepingTicks(dgvSearchResults, "SiteGroupId", "AssociateSiteGroup", AddressOf LoadData)
                         txtSearchWords.Text = SearchWords
                     End With
                 End If

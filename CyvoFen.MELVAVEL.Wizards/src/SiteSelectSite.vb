@@ -195,7 +195,7 @@ Public Class SiteSelectSite
                     SearchFilter = .Frame.GetSession(Of Site)("SiteRef").Name
                     With Me.Concept
                         .LoadSites(False)
-                        LoadData()
+                        WizardUtilities.ReloadKeepingTicks(Me.dgvSearchResults, "SiteId", If(Me.AssociateSiteSiteGroup IsNot Nothing, "AssociateSiteGroup", "AssociateProject"), AddressOf LoadData)
                         ' Set after LoadData so the resulting TextChanged filters the new view
                         ' down to the added site.
                         Me.txtSearchWords.Text = SearchFilter
@@ -286,8 +286,8 @@ Public Class SiteSelectSite
 #Region "Private Methods"
 
     Private Sub LoadData()
-        ' A fresh table on every call, so ticks not yet written back on page leave are lost when
-        ' the grid is rebuilt.
+        ' A fresh table on every call; the add button keeps the ticks not yet written back on
+        ' page leave.
         Dim dt As New DataTable
 
         'Setup up the columns for the first time...

@@ -148,6 +148,21 @@ Public Class WizardUtilities
     End Sub
 
     ''' <summary>
+    ''' Runs reload, which binds the grid to a new DataView, then puts back the ticks its check
+    ''' column held, matched by the ID column, so ticks not yet written back are kept.
+    ''' </summary>
+    Public Shared Sub ReloadKeepingTicks(ByVal grid As DataGridView, ByVal idColumn As String, ByVal tickColumn As String, ByVal reload As Action)
+        Dim ticks As New Hashtable
+        For Each row As DataRow In DirectCast(grid.DataSource, DataView).Table.Rows
+            ticks(row(idColumn).ToString) = row(tickColumn)
+        Next
+        reload()
+        For Each row As DataRow In DirectCast(grid.DataSource, DataView).Table.Rows
+            If ticks.ContainsKey(row(idColumn).ToString) Then row(tickColumn) = ticks(row(idColumn).ToString)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The error line for the first blank or repeated name (case ignored), or "" if there is none.
     ''' </summary>
     Public Shared Function CheckNames(ByVal names As List(Of String), ByVal noun As String) As String

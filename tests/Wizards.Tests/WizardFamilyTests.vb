@@ -647,6 +647,32 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub SiteGroupTickedForASiteStaysTickedAfterAGroupIsAdded()
+        Dim root = WizardDriver.Start("WizardsSiteGroupTick")
+        Dim concept = WizardDriver.NewConcept(root, "Site group tick concept")
+        Dim site = WizardDriver.NewSite(concept)
+        concept.CreateGroup("North").Save(True)
+        Dim session As New Hashtable From {{"ConceptRef", concept}, {"SiteRef", site}, {"AssociateSiteGroupMode", True}, {"AssociateSiteGroupNextPage", GetType(SiteSaveExit)}}
+
+        WizardDriver.Run(GetType(SiteGroupSelectSiteGroup), session,
+            Sub(w)
+                Dim table = CType(w.Find(Of DataGridView)("dgvSearchResults").DataSource, DataView).Table
+                table.Rows(0)("AssociateSiteGroup") = True
+                WizardDriver.Run(Sub() w.Click("cmdAddSiteGroup"),
+                    Sub(add)
+                        add.Click("cmdCreateBlankSiteGroup")
+                        add.Type("txtSiteGroupName", "South")
+                        add.Type("txtSiteGroupDescription", "South sites")
+                        add.Next()
+                        add.Next()
+                        add.Click("cmdSave")
+                    End Sub)
+                table = CType(w.Find(Of DataGridView)("dgvSearchResults").DataSource, DataView).Table
+                Assert.Equal({True, False}, {"North", "South"}.Select(Function(name) CBool(table.Select("SiteGroupName = '" & name & "'").Single()("AssociateSiteGroup"))))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MemoValidationNumberIsStoredAsAWholeNumber()
         Dim root = WizardDriver.Start("WizardsMemoNumber")
         Dim concept = WizardDriver.NewConcept(root, "Memo concept")
