@@ -126,7 +126,10 @@ Public Class SiteManageWorkstations
                     ' The workstation chosen in the child wizard is read from the child's session
                     ' after OK and appended to this site.
                     SiteRef.Workstations.Add(.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Workstation)("WorkstationRef"))
+                    Dim CurrentSort As String = CType(dgvSearchResults.DataSource, DataView).Sort
                     LoadData()
+                    CType(dgvSearchResults.DataSource, DataView).Sort = CurrentSort
+                    ApplyFilter()
                 End If
             End With
         End Using
@@ -166,7 +169,10 @@ Public Class SiteManageWorkstations
                         ' and reloads its associated objects before the grid is rebuilt.
                         SiteRef.Workstations.Item(.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Workstation)("WorkstationRef").ID).LoadAssociatedObjects()
 
+                        Dim CurrentSort As String = CType(dgvSearchResults.DataSource, DataView).Sort
                         LoadData()
+                        CType(dgvSearchResults.DataSource, DataView).Sort = CurrentSort
+                        ApplyFilter()
                     End If
 
                 End With
@@ -218,9 +224,9 @@ Public Class SiteManageWorkstations
 
                 'Assigned Y/N
                 If objNic.Assigned Then
-                    objAssigned = "Y:"
+                    objAssigned += "Y:"
                 Else
-                    objAssigned = "N:"
+                    objAssigned += "N:"
                 End If
 
                 If strMacAddress <> "" Then strMacAddress += ", "
@@ -232,8 +238,8 @@ Public Class SiteManageWorkstations
             If strMacAddress <> "" Then strMacAddress = Mid(strMacAddress, 1, strMacAddress.Length - 2)
 
             If strIPAddress <> "" Then strIPAddress = Mid(strIPAddress, 1, strIPAddress.Length - 2)
-            ' objAssigned is overwritten on every NIC rather than appended, so the column shows
-            ' only the last NIC's flag, e.g. "Y:" becomes "Y".
+            ' objAssigned gets one flag per NIC, each followed by ":", so the trailing ":" is
+            ' trimmed, e.g. "Y:N:" becomes "Y:N".
             If objAssigned <> "" Then objAssigned = Mid(objAssigned, 1, objAssigned.Length - 1)
 
             ' The values must stay in the same order as the columns added above.
@@ -364,6 +370,7 @@ Public Class SiteManageWorkstations
     Private Sub dgvSearchResults_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvSearchResults.CellMouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If e.RowIndex >= 0 Then
+                If m_ItemMenu IsNot Nothing Then m_ItemMenu.Dispose()
                 m_ItemMenu = New ContextMenuStrip
                 m_ItemMenu.Items.Add("Remove workstation", Nothing, AddressOf RemoveWorkstation)
                 m_ItemMenu.Items(0).Tag = e.RowIndex     'The tag element contains a custom value that can be accessed from the click handler
@@ -386,7 +393,8 @@ Public Class SiteManageWorkstations
         index = SiteRef.Workstations.IndexOf(SiteRef.Workstations.Item(New Guid(SelectedRowGUID)))
         ' The Concept's copy of the workstation loses its site link (SiteID set to Guid.Empty)
         ' before it leaves the site list.
-        Concept.Workstations.Item(New Guid(SelectedRowGUID)).SiteID = Guid.Empty
+        Dim ConceptWorkstation As Cyvofen.MELVAVEL.DataObjects.Workstation = Concept.Workstations.Item(New Guid(SelectedRowGUID))
+        If ConceptWorkstation IsNot Nothing Then ConceptWorkstation.SiteID = Guid.Empty
         SiteRef.Workstations.RemoveAt(index)
         ' This removes the bound row in place rather than calling LoadData, so the current name
         ' filter is kept. LoadData would replace the DataView and drop it.
