@@ -118,9 +118,13 @@ Public Class SiteSelectPrepSequences
         If (Me.isLoadingDone) Then
             Dim PrepSequenceId As Guid = New Guid(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceId").Value.ToString)
             Dim PrepSequence As SitePrepSequence
-            ' The cell text is converted to Int32, so non-numeric input makes the conversion
-            ' throw.
-            Dim PrepSequenceNumber As Int32 = CType(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceNumber").Value.ToString, Int32)
+            ' The cell text is converted to Int32; input that is not a number is not stored,
+            ' and the grid is refilled with the stored numbers.
+            Dim PrepSequenceNumber As Int32
+            If Not Int32.TryParse(Convert.ToString(dgvPrepSequences.Rows(e.RowIndex).Cells("PrepSequenceNumber").Value), PrepSequenceNumber) Then
+                Me.BeginInvoke(New MethodInvoker(AddressOf LoadData))
+                Return
+            End If
             For Each PrepSequence In SiteObject.PrepSequences
                 If PrepSequence.PrepSequenceId = PrepSequenceId Then
                     PrepSequence.PrepSequenceNumber = PrepSequenceNumber
@@ -128,7 +132,7 @@ Public Class SiteSelectPrepSequences
                 End If
             Next
             ' The grid is rebuilt from the site's list, so it always shows the stored numbers.
-            LoadData()
+            Me.BeginInvoke(New MethodInvoker(AddressOf LoadData))
         End If
     End Sub
 
