@@ -83,6 +83,7 @@ Public Partial Class CouponChooseCouponReportingDiscount
     End Sub
     Private Sub LoadData()
         Dim conceptRef As Concept
+        WizardUtilities.DisposeControls(pnlDiscountTiers)
         pnlDiscountTiers.Controls.Clear()
         lblErrorMessage.Text = ""
         lblErrorMessage.Visible = False

@@ -25,6 +25,7 @@ Public Class ModifierGroupDesignModifierScreen
             HeaderTitle = String.Format("Adding '{0}'", ModifierGroup.Name)
         End If
 
+        WizardUtilities.DisposeControls(flpModifierScreen)
         flpModifierScreen.Controls.Clear()
         Dim modifiers As New List(Of ModifierGroupButton)(ModifierGroup.Modifiers)
         modifiers.Sort(Function(a, b) a.SequenceNumber.CompareTo(b.SequenceNumber))

@@ -138,6 +138,7 @@ Public Class SiteSelectPriceTiers
 
         ' Rebuilds every dropdown, so a choice not yet written to DataSite.PriceTiers is lost;
         ' choices are only written on leave.
+        WizardUtilities.DisposeControls(flpSiteTiers)
         flpSiteTiers.Controls.Clear()
 
         lblErrorMessage.Text = ""

@@ -106,6 +106,7 @@ Public Class SiteSelectScreenTiers
         Dim objScreenTier As ScreenTier
         Dim lstScreenTiers As New List(Of ScreenTier)
 
+        WizardUtilities.DisposeControls(flpSiteTiers)
         flpSiteTiers.Controls.Clear()
 
         '' set error label
