@@ -132,10 +132,11 @@ Public Class SiteSelectSite
         If Me.AssociateSiteMode = True Then
             'We are going to add multiple records
             If (Not Me.AssociateSiteSiteGroup Is Nothing) Then
-                Me.AssociateSiteSiteGroup.Sites.Clear(True)
+                ' Disabled members are not listed here, so only the active ones are removed.
+                Me.AssociateSiteSiteGroup.Sites.RemoveAll(Function(memberSite) Not memberSite.Disabled)
                 ' Iterates the underlying table, not the view, so rows hidden by the search text
-                ' or the Selected filter still count. Clear(True) first means any unticked site is
-                ' dropped from the group.
+                ' or the Selected filter still count. Removing first means any unticked listed
+                ' site is dropped from the group.
                 For Each dr As DataRow In DirectCast(Me.dgvSearchResults.DataSource, DataView).Table.Rows
                     If dr("AssociateSiteGroup") = True Then
                         ' Each ticked row is looked up in Concept.Sites by its parsed SiteId.
@@ -144,7 +145,7 @@ Public Class SiteSelectSite
                 Next
 
             ElseIf (Not Me.AssociateSiteProject Is Nothing) Then
-                Me.AssociateSiteProject.Sites.Clear(True)
+                Me.AssociateSiteProject.Sites.RemoveAll(Function(memberSite) Not memberSite.Disabled)
 
                 For Each dr As DataRow In DirectCast(Me.dgvSearchResults.DataSource, DataView).Table.Rows
                     If dr("AssociateProject") = True Then
@@ -156,7 +157,9 @@ Public Class SiteSelectSite
 
         ElseIf WizardMode <> WizardUtilities.WizardMode.WizardCopy Then
             'WE set the Session DataObject to the site selected
-            Me.Frame.WizardSession("SiteRef") = Me.Concept.Sites(New Guid(Me.dgvSearchResults.SelectedRows(0).Cells("SiteId").Value.ToString))
+            If Me.dgvSearchResults.SelectedRows.Count > 0 Then
+                Me.Frame.WizardSession("SiteRef") = Me.Concept.Sites(New Guid(Me.dgvSearchResults.SelectedRows(0).Cells("SiteId").Value.ToString))
+            End If
 
         End If
     End Sub
@@ -630,11 +633,10 @@ Public Class SiteSelectSite
     Private Sub UpdateCheckBoxHeader()
         Dim col As DataGridViewColumn = Me.dgvSearchResults.Columns(_CheckBoxColumnIndex)
         ' The header cell is replaced on every load, and its state is taken from the current rows.
-        Using ch As New DataGridViewCheckBoxHeaderCell(System.Windows.Forms.HorizontalAlignment.Left)
-            col.HeaderCell = ch
-            ch.UpdateState(Me.dgvSearchResults, col.Index)
-            AddHandler ch.CheckBoxClicked, AddressOf dgvCheckBoxHeader_CheckBoxClicked
-        End Using
+        Dim ch As New DataGridViewCheckBoxHeaderCell(System.Windows.Forms.HorizontalAlignment.Left)
+        col.HeaderCell = ch
+        ch.UpdateState(Me.dgvSearchResults, col.Index)
+        AddHandler ch.CheckBoxClicked, AddressOf dgvCheckBoxHeader_CheckBoxClicked
     End Sub
 
     ''' <summary>

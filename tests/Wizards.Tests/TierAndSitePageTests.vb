@@ -9,6 +9,45 @@ Imports Cyvofen.MELVAVEL.DataObjects
 Public Class TierAndSitePageTests
 
     <Fact>
+    Public Sub DisabledSitesStayInTheSiteGroupAndProjectSavedWithoutThem()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("TierSiteDisabledMember"), "Member concept")
+        Dim closed = ClosedSite(concept)
+        Dim group = concept.CreateGroup("Downtown")
+        Dim project = concept.CreateProject("Spring menu")
+        For Each owner As Object In {group, project}
+            owner.Description = owner.Name
+            owner.Sites.Add(closed)
+            owner.Save(True)
+        Next
+
+        For Each start In {({GetType(SiteGroupEnterName), "SiteGroupRef", group}), ({GetType(ProjectEnterName), "ProjectRef", project})}
+            WizardDriver.Run(start(0), New Hashtable From {{"ConceptRef", concept}, {start(1), start(2)}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+                Sub(w)
+                    w.Next()
+                    w.Next()
+                    w.Click("cmdSave")
+                End Sub)
+        Next
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Groups.Sites] WHERE SiteId = @p0", closed.ID))
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Projects.Sites] WHERE SiteId = @p0", closed.ID))
+    End Sub
+
+    <Fact>
+    Public Sub SiteListLeftBackWhileItsSearchFindsNoSite()
+        Dim root = WizardDriver.Start("TierSiteSearchBack")
+        WizardDriver.NewSite(WizardDriver.NewConcept(root, "Site list concept"))
+
+        WizardDriver.Run(New SiteWizardCommand("LaunchSiteWizard", root),
+            Sub(w)
+                w.Click("cmdManageSite")
+                w.Type("txtSearchWords", "Harbour")
+                w.Back()
+                Assert.IsType(Of SiteSelectAction)(w.Page)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WorkstationAddedThisVisitIsRemovedFromItsRowMenu()
         Dim concept = WizardDriver.NewConcept(WizardDriver.Start("TierSiteWorkstation"), "Workstation concept")
         Dim site = WizardDriver.NewSite(concept)
@@ -26,5 +65,14 @@ Public Class TierAndSitePageTests
                 WizardDriver.WaitFor(Function() site.Workstations.Count = 0)
             End Sub)
     End Sub
+
+    ''' <summary>Saves a disabled site, number 2, with no tiers; the concept's sites are read again.</summary>
+    Private Shared Function ClosedSite(ByVal concept As Concept) As Site
+        Dim closed = concept.CreateSite("Closed corner", "2")
+        closed.Disabled = True
+        closed.Save(True)
+        concept.LoadSites(False)
+        Return closed
+    End Function
 
 End Class
