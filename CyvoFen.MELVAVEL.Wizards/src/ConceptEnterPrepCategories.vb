@@ -120,13 +120,8 @@ Public Class ConceptEnterPrepCategories
         ' Disable the Add Category row unless we have exactly one remaining available category to add.
         Dim idx As Integer = 0
 
-        ' Only when editing row index Max - 2 (62 with the limit of 64) is the row index compared
-        ' with the limit; otherwise the row count, placeholder excluded, is used.
-        If e.RowIndex + 1 = Me.MaxPrepCategoryCount - 1 Then
-            idx = e.RowIndex
-        Else
-            idx = Me.dgvPrepCategories.Rows.Count - CInt(IIf(Me.dgvPrepCategories.AllowUserToAddRows, 1, 0))
-        End If
+        ' The row count, placeholder excluded, is compared with the limit.
+        idx = Me.dgvPrepCategories.Rows.Count - CInt(IIf(Me.dgvPrepCategories.AllowUserToAddRows, 1, 0))
 
         Me.dgvPrepCategories.AllowUserToAddRows = idx < Me.MaxPrepCategoryCount
 

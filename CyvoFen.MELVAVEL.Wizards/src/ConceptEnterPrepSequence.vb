@@ -62,7 +62,8 @@ Public Class ConceptEnterPrepSequence
 
     Private Sub dgvPrepSequences_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPrepSequences.CellValueChanged
         Dim count As Integer = 0
-        If (e.RowIndex + 1) = 9 Then count = e.RowIndex Else count = dgvPrepSequences.Rows.Count
+        count = dgvPrepSequences.Rows.Count
+        If dgvPrepSequences.NewRowIndex >= 0 Then count -= 1
         dgvPrepSequences.AllowUserToAddRows = count < 10
         Try
             If Concept IsNot Nothing Then

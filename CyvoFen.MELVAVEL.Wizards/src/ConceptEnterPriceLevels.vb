@@ -63,11 +63,8 @@ Public Class ConceptEnterPriceLevels
         If Not Me.Frame Is Nothing Then
             Dim intMaxRows As Integer = 0
             'Bug #1381- Set "AllowUserToAddRows" property to false if 10 price levels are added in datagridview.
-            If e.RowIndex + 1 = 9 Then
-                intMaxRows = e.RowIndex
-            Else
-                intMaxRows = dgvPriceLevels.Rows.Count
-            End If
+            intMaxRows = dgvPriceLevels.Rows.Count
+            If dgvPriceLevels.NewRowIndex >= 0 Then intMaxRows -= 1
             dgvPriceLevels.AllowUserToAddRows = intMaxRows < 10
 
             Try

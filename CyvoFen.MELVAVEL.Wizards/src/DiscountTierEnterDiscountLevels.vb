@@ -108,13 +108,10 @@ Public Class DiscountTierEnterDiscountLevels
     Private Sub dgvDiscountType_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDiscountType.CellValueChanged
         If Frame IsNot Nothing Then
             Dim intRowIndex As Integer = 0
-            ' On the row at index 13, its index decides. Otherwise Rows.Count decides, which
-            ' includes the new-row line while it shows. Example: 14 levels plus that line give 15,
-            ' which turns adding off.
-            If (e.RowIndex + 1).Equals(14) Then
-                intRowIndex = e.RowIndex
-            Else
-                intRowIndex = dgvDiscountType.Rows.Count
+            ' Only level rows are counted; the new-row line is left out.
+            intRowIndex = dgvDiscountType.Rows.Count
+            If dgvDiscountType.NewRowIndex >= 0 Then
+                intRowIndex -= 1
             End If
 
             If intRowIndex < 15 Then

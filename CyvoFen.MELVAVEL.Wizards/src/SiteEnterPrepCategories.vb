@@ -67,13 +67,8 @@ Public Class SiteEnterPrepCategories
         ' If the last row is populated with the max number of prep categories,
         ' turn off the ability for the user to add more
         Dim rowCount As Integer = 0
-        ' When the edited row is index 62 (the 63rd row), that index is used as the count.
-        ' Otherwise Rows.Count is used, less the new-row placeholder while adding is allowed.
-        If (e.RowIndex + 1 = (Me.MaxPrepCategoryCount - 1)) Then
-            rowCount = e.RowIndex
-        Else
-            rowCount = dgvPrepCategories.Rows.Count - CInt(IIf(dgvPrepCategories.AllowUserToAddRows, 1, 0))
-        End If
+        ' Rows.Count is used, less the new-row placeholder while adding is allowed.
+        rowCount = dgvPrepCategories.Rows.Count - CInt(IIf(dgvPrepCategories.AllowUserToAddRows, 1, 0))
 
         ' With 64 rows counted, adding is turned off; with 63 it stays on.
         dgvPrepCategories.AllowUserToAddRows = (rowCount < Me.MaxPrepCategoryCount)

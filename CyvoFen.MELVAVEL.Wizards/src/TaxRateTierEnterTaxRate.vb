@@ -98,12 +98,10 @@ Public Class TaxRateTierEnterTaxRate
         If Frame IsNot Nothing Then
             Dim numrows As Integer = 0
 
-            ' When the third row (index 2) is edited, its index (2) is counted instead of the row
-            ' total, so adding stays on.
-            If (e.RowIndex + 1) = 3 Then
-                numrows = e.RowIndex
-            Else
-                numrows = dgvTaxRate.Rows.Count
+            ' Only rate rows are counted; the new-row placeholder is left out.
+            numrows = dgvTaxRate.Rows.Count
+            If dgvTaxRate.NewRowIndex >= 0 Then
+                numrows -= 1
             End If
 
             dgvTaxRate.AllowUserToAddRows = (numrows < 4)
@@ -213,7 +211,7 @@ Public Class TaxRateTierEnterTaxRate
     ''' gives 4.
     ''' </summary>
     Public Function NumberOfDecimalPlaces(ByVal number As Double) As Integer
-        Dim s As String = number.ToString()
+        Dim s As String = number.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Dim dp As Integer = s.IndexOf(".")
         If dp = -1 Then
             Return 0 'integer
@@ -238,9 +236,15 @@ Public Class TaxRateTierEnterTaxRate
         Dim TaxRateNumbers As New Dictionary(Of Integer, Boolean)
 
         If TaxRateTier.TaxRates.Count > 0 Then
-            ' Keys run from 1 to the last rate's number, all free at first; e.g. rates 1 and 3
+            ' Keys run from 1 to the highest rate number, all free at first; e.g. rates 1 and 3
             ' give {1:True, 2:False, 3:True}. With no rates the dictionary stays empty.
-            For TaxRateLevel As Integer = 1 To TaxRateTier.TaxRates(TaxRateTier.TaxRates.Count - 1).TaxRateNumber
+            Dim maxNumber As Integer = 0
+            For Each tax As TaxRate In TaxRateTier.TaxRates
+                If tax.TaxRateNumber > maxNumber Then
+                    maxNumber = tax.TaxRateNumber
+                End If
+            Next
+            For TaxRateLevel As Integer = 1 To maxNumber
                 TaxRateNumbers.Add(TaxRateLevel, False)
             Next
             For Each tax As TaxRate In TaxRateTier.TaxRates

@@ -66,6 +66,41 @@ Public Class TierAndSitePageTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TaxRatePageKeepsItsAddRowWhenARateIsEditedAtThreeRates()
+        Dim tier = RateTier("TierSiteThreeRates", 1, 2, 3)
+
+        RunRatePage(tier,
+            Sub(w)
+                w.Edit("dgvTaxRate", 0, 3, "State sales tax")
+                Assert.Equal(3, w.Find(Of DataGridView)("dgvTaxRate").NewRowIndex)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TaxRateAddedAfterAReusedNumberGetsAFreeNumber()
+        Dim tier = RateTier("TierSiteRateNumber", 2, 1)
+
+        RunRatePage(tier, Sub(w) w.AddRow("dgvTaxRate", 1, "City"))
+
+        Assert.Equal({2, 1, 3}, tier.TaxRates.Select(Function(rate) rate.TaxRateNumber))
+    End Sub
+
+    <Fact>
+    Public Sub DiscountLevelPageKeepsItsAddRowWhenALevelIsRenamedAtFourteenLevels()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("TierSiteDiscountLevels"), "Discount concept")
+        Dim tier = concept.CreateDiscountTier("Staff")
+        For number = 1 To 14
+            tier.DiscountLevels.Add(New DiscountLevel("Level " & number, number))
+        Next
+
+        WizardDriver.Run(GetType(DiscountTierEnterDiscountLevels), New Hashtable From {{"ConceptRef", concept}, {"DiscountTierRef", tier}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+            Sub(w)
+                w.Edit("dgvDiscountType", 0, 1, "Employee")
+                Assert.Equal(14, w.Find(Of DataGridView)("dgvDiscountType").NewRowIndex)
+            End Sub)
+    End Sub
+
     ''' <summary>Saves a disabled site, number 2, with no tiers; the concept's sites are read again.</summary>
     Private Shared Function ClosedSite(ByVal concept As Concept) As Site
         Dim closed = concept.CreateSite("Closed corner", "2")
@@ -74,5 +109,18 @@ Public Class TierAndSitePageTests
         concept.LoadSites(False)
         Return closed
     End Function
+
+    ''' <summary>An unsaved tax rate tier of a new concept with a rate for each number, in the order given.</summary>
+    Private Shared Function RateTier(ByVal database As String, ByVal ParamArray numbers() As Integer) As TaxRateTier
+        Dim tier = WizardDriver.NewConcept(WizardDriver.Start(database), "Tax rate concept").CreateTaxRateTier("County")
+        For Each number In numbers
+            tier.TaxRates.Add(New TaxRate("Rate " & number, number) With {.TaxRateValue = 1D, .Description = "Rate " & number})
+        Next
+        Return tier
+    End Function
+
+    Private Shared Sub RunRatePage(ByVal tier As TaxRateTier, ByVal steps As Action(Of WizardDriver))
+        WizardDriver.Run(GetType(TaxRateTierEnterTaxRate), New Hashtable From {{"TaxRateTierRef", tier}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}}, steps)
+    End Sub
 
 End Class
