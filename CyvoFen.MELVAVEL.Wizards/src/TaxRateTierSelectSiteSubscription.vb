@@ -4,8 +4,8 @@ Imports TorreTo.Shell.Wizard
 
 
 ''' <summary>
-''' Assigns a tax rate tier to each active site. Next is blocked until every site in the concept has
-''' a tier.
+''' Assigns a tax rate tier to each active site. Next is blocked until every active site in the concept
+''' has a tier.
 ''' </summary>
 Public Class TaxRateTierSelectSiteSubscription
     Inherits SegoeUIWizardPage
@@ -67,7 +67,7 @@ Public Class TaxRateTierSelectSiteSubscription
         ' Rows are rebuilt on every entry, so edits survive only in the Site objects.
         dgvSites.Rows.Clear()
 
-        ' ValidateForm checks every site in Concept.Sites, not only the active ones shown here.
+        ' ValidateForm checks the same active sites that are shown here.
         For Each currentSite In Concept.Sites.GetActive()
 
             dgvSites.Rows.Add(currentSite.ID, currentSite.SiteNumber, currentSite.Name, currentSite.TaxRateTierID)
@@ -127,7 +127,7 @@ Public Class TaxRateTierSelectSiteSubscription
 
         lblErrorMessage.Text = String.Empty
 
-        For Each currentSite As Site In Concept.Sites
+        For Each currentSite As Site In Concept.Sites.GetActive()
             ' Guid.Empty means no tier. Each unassigned site adds one line; for example, two such
             ' sites give two lines and a False result.
             If currentSite.TaxRateTierID = Guid.Empty Then

@@ -101,6 +101,25 @@ Public Class TierAndSitePageTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TaxRateSubscriptionsGoOnWhileADisabledSiteHasNoTier()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("TierSiteRateSubscription"), "Subscription concept")
+        Dim rates = concept.CreateTaxRateTier("Rates", True)
+        rates.Description = "Rates"
+        rates.Save(True)
+        Dim site = WizardDriver.NewSite(concept)
+        site.TaxRateTierID = rates.ID
+        site.Save(True)
+        ClosedSite(concept)
+        concept.LoadTaxRateTiers(False)
+
+        WizardDriver.Run(GetType(TaxRateTierSelectSiteSubscription), New Hashtable From {{"ConceptRef", concept}},
+            Sub(w)
+                w.Next()
+                Assert.IsType(Of TaxRateTierSelectSiteSubscriptionSaveExit)(w.Page)
+            End Sub)
+    End Sub
+
     ''' <summary>Saves a disabled site, number 2, with no tiers; the concept's sites are read again.</summary>
     Private Shared Function ClosedSite(ByVal concept As Concept) As Site
         Dim closed = concept.CreateSite("Closed corner", "2")
