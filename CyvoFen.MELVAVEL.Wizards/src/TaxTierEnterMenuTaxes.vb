@@ -194,11 +194,10 @@ Public Class TaxTierEnterMenuTaxes
         For Each taxlevel As TaxLevel In TaxTier.TaxLevels
             ' change edit control to checkbox
             taxColumn = Me.dgvMenuTax.Columns(taxColumnIndex)
-            Using checkBoxHeader As New DataGridViewCheckBoxHeaderCell(HorizontalAlignment.Left)
-                taxColumn.HeaderCell = checkBoxHeader
-                checkBoxHeader.UpdateState(Me.dgvMenuTax, taxColumn.Index)
-                AddHandler checkBoxHeader.CheckBoxClicked, New DataGridViewCheckBoxHeaderCell.CheckBoxClickedEventHandler(AddressOf dgvCheckBoxHeader_CheckBoxClicked)
-            End Using
+            Dim checkBoxHeader As New DataGridViewCheckBoxHeaderCell(HorizontalAlignment.Left)
+            taxColumn.HeaderCell = checkBoxHeader
+            checkBoxHeader.UpdateState(Me.dgvMenuTax, taxColumn.Index)
+            AddHandler checkBoxHeader.CheckBoxClicked, New DataGridViewCheckBoxHeaderCell.CheckBoxClickedEventHandler(AddressOf dgvCheckBoxHeader_CheckBoxClicked)
             ' HeaderText is held by the header cell, so it must be set after the new cell is
             ' assigned or the text would be lost.
             taxColumn.HeaderText = taxlevel.Name

@@ -1,0 +1,28 @@
+Imports CyvoFen.MELVAVEL.Wizards
+Imports Cyvofen.MELVAVEL.DataObjects
+
+''' <summary>
+''' Tax tier and workstation pages opened on their own with a session, driven as a user drives them.
+''' </summary>
+Public Class TaxAndWorkstationPageTests
+
+    <Fact>
+    Public Sub MenuTaxTickedInTheFirstTaxColumnIsStoredOnTheFirstTax()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("PagesMenuTax"), "Menu tax concept")
+        Dim menu = concept.CreateMenu("Dinner")
+        menu.Number = 5
+        menu.Save(True)
+        Dim tier = concept.CreateTaxTier("State", True)
+
+        WizardDriver.Run(GetType(TaxTierEnterMenuTaxes), New Hashtable From {{"ConceptRef", concept}, {"TaxTierRef", tier}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvMenuTax")
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("TaxTier1").Index, 0, False))
+                WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("MenuName").Index, 0, False))
+            End Sub)
+
+        Assert.True(tier.GetMenuTax(menu.ID, 1))
+        Assert.False(tier.GetMenuTax(menu.ID, 2))
+    End Sub
+
+End Class
