@@ -82,6 +82,7 @@ Public Class TaxTierEnterMinorCategoryTaxes
                     If ColHeader.Index > 3 Then
                         Dim headerCell As DataGridViewCheckBoxHeaderCell = DirectCast(ColHeader.HeaderCell, DataGridViewCheckBoxHeaderCell)
                         headerCell.UpdateState(dgvTaxMinor, ColHeader.Index)
+                        RemoveHandler headerCell.CheckBoxClicked, New DataGridViewCheckBoxHeaderCell.CheckBoxClickedEventHandler(AddressOf dgvCheckBoxHeader_CheckBoxClicked)
                         AddHandler headerCell.CheckBoxClicked, New DataGridViewCheckBoxHeaderCell.CheckBoxClickedEventHandler(AddressOf dgvCheckBoxHeader_CheckBoxClicked)
                     End If
                 Next
@@ -200,9 +201,13 @@ Public Class TaxTierEnterMinorCategoryTaxes
                 Next
             End If
 
-            ' This needs a selected major category. PopulateMajorCombo runs first, but if the
-            ' concept has no major categories, SelectedItem is Nothing here.
-            dgvTaxMinor.DataSource = New DataView(TaxTable, String.Format("MajorId = '{0}'", DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).ID), String.Empty, DataViewRowState.CurrentRows)
+            ' The filter needs a selected major category. PopulateMajorCombo runs first, but if the
+            ' concept has no major categories, SelectedItem is Nothing here and the view is unfiltered.
+            If cmbMajorCategory.SelectedItem IsNot Nothing Then
+                dgvTaxMinor.DataSource = New DataView(TaxTable, String.Format("MajorId = '{0}'", DirectCast(cmbMajorCategory.SelectedItem, MajorCategory).ID), String.Empty, DataViewRowState.CurrentRows)
+            Else
+                dgvTaxMinor.DataSource = New DataView(TaxTable)
+            End If
 
             Dim iDelta As Integer = 0
             For Each tl As TaxLevel In .TaxLevels

@@ -25,4 +25,14 @@ Public Class TaxAndWorkstationPageTests
         Assert.False(tier.GetMenuTax(menu.ID, 2))
     End Sub
 
+    <Fact>
+    Public Sub MinorCategoryTaxPageOpensForAConceptWithNoMajorCategories()
+        WizardDriver.Start("PagesNoMajor")
+        Dim concept As New Concept With {.Name = "No majors", .Description = "No majors"}
+        concept.Save(True)
+
+        WizardDriver.Run(GetType(TaxTierEnterMinorCategoryTaxes), New Hashtable From {{"ConceptRef", concept}, {"TaxTierRef", concept.CreateTaxTier("State", True)}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w) Assert.IsType(Of TaxTierEnterMinorCategoryTaxes)(w.Page))
+    End Sub
+
 End Class
