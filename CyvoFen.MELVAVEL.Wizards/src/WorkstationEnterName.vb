@@ -135,6 +135,9 @@ Public Class WorkstationEnterName
                         WorkstationRef.Nics.Add(Nic)
 
                     End If
+                ElseIf WorkstationRef.Nics.Count > 0 Then
+                    ' A blank mask clears the stored address of the first NIC.
+                    WorkstationRef.Nics(0).MacAddress = String.Empty
                 End If
             End If
 

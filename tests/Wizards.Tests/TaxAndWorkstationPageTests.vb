@@ -35,4 +35,22 @@ Public Class TaxAndWorkstationPageTests
             Sub(w) Assert.IsType(Of TaxTierEnterMinorCategoryTaxes)(w.Page))
     End Sub
 
+    <Fact>
+    Public Sub MacAddressErasedOnAnUnassignedCardIsCleared()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("PagesMacErased"), "Mac concept")
+        Dim till = concept.CreateWorkstation("Till 1")
+        till.Description = "Front till"
+        till.Nics.Add(New Nic With {.MacAddress = "00-11-22-33-44-55"})
+
+        WizardDriver.Run(GetType(WorkstationEnterName), New Hashtable From {{"ConceptRef", concept}, {"WorkstationRef", till}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+            Sub(w)
+                Assert.Equal("00-11-22-33-44-55", w.Find(Of MaskedTextBox)("txtMacAddress").Text)
+                w.Type("txtMacAddress", "")
+                w.Next()
+                Assert.IsType(Of WorkstationSelectApplication)(w.Page)
+            End Sub)
+
+        Assert.Equal("", till.Nics(0).MacAddress)
+    End Sub
+
 End Class
