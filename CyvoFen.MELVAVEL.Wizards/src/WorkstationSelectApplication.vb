@@ -119,6 +119,8 @@ Partial Public Class WorkstationSelectApplication
 
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim strNewApplicationName As String = String.Empty
+        ' Current ticks are stored on the workstation first, so the rebuilt grid shows them again.
+        Me.Form_WizardPageLeave(Me, Nothing)
         'open an application wizard to allow the user to add an application
         ' setup the init options for the wizard
         Using objWizard As New TorreTo.Shell.Wizard.AeroWizard
@@ -142,7 +144,10 @@ Partial Public Class WorkstationSelectApplication
                 If .ShowDialog(Me.ParentForm) = DialogResult.OK Then
                     strNewApplicationName = .Frame.GetSession(Of Application)("ApplicationRef").Name
                     With Me.WorkstationRef
+                        Dim strSort As String = CType(Me.dgvSearchResults.DataSource, DataView).Sort
                         Me.LoadData()
+                        CType(Me.dgvSearchResults.DataSource, DataView).Sort = strSort
+                        Me.ApplyFilter()
                     End With
                 End If
             End With
@@ -158,6 +163,8 @@ Partial Public Class WorkstationSelectApplication
             Me.ApplicationRef = Me.Concept.Applications(New Guid(row.Cells("ApplicationId").Value.ToString))
 
             Dim strEditedApplicationName As String = String.Empty
+            ' Current ticks are stored on the workstation first, so the rebuilt grid shows them again.
+            Me.Form_WizardPageLeave(Me, Nothing)
             ' open an application wizard to allow the user to manage the application 
             Using objWizard As New TorreTo.Shell.Wizard.AeroWizard
                 With objWizard
@@ -181,14 +188,19 @@ Partial Public Class WorkstationSelectApplication
 
                         With .Frame.GetSession(Of Application)("ApplicationRef")
                             ' The edited values are copied onto the workstation's entry with the
-                            ' same ID, so it matches what the sub-wizard saved.
-                            Me.WorkstationRef.Applications(.ID).Name = .Name
-                            Me.WorkstationRef.Applications(.ID).Description = .Description
-                            Me.WorkstationRef.Applications(.ID).CreatedDate = .CreatedDate
-                            Me.WorkstationRef.Applications(.ID).ModifiedDate = .ModifiedDate
+                            ' same ID, when it holds one, so it matches what the sub-wizard saved.
+                            If Me.WorkstationRef.Applications.Contains(.ID) Then
+                                Me.WorkstationRef.Applications(.ID).Name = .Name
+                                Me.WorkstationRef.Applications(.ID).Description = .Description
+                                Me.WorkstationRef.Applications(.ID).CreatedDate = .CreatedDate
+                                Me.WorkstationRef.Applications(.ID).ModifiedDate = .ModifiedDate
+                            End If
                             ' The grid is rebuilt from the reloaded concept, so ticks come again
                             ' from the workstation's current list.
+                            Dim strSort As String = CType(Me.dgvSearchResults.DataSource, DataView).Sort
                             Me.LoadData()
+                            CType(Me.dgvSearchResults.DataSource, DataView).Sort = strSort
+                            Me.ApplyFilter()
                         End With
                     End If
                 End With

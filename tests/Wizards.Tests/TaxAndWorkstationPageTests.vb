@@ -53,4 +53,31 @@ Public Class TaxAndWorkstationPageTests
         Assert.Equal("", till.Nics(0).MacAddress)
     End Sub
 
+    <Fact>
+    Public Sub ApplicationNotTickedIsEditedKeepingTheTicksMadeBefore()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("PagesApplicationEdit"), "Application concept")
+        For Each name In {"POS", "KDS"}
+            Dim app = concept.CreateApplication(name)
+            app.Description = name
+            app.Save(True)
+        Next
+
+        WizardDriver.Run(GetType(WorkstationSelectApplication), New Hashtable From {{"ConceptRef", concept}, {"WorkstationRef", concept.CreateWorkstation("Till 1")}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                Dim rowOf = Function(name As String) grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ApplicationName").Value.Equals(name)).Index
+                Dim click = Sub(column As String) WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns(column).Index, rowOf("POS"), False))
+                ' Mono's grid makes the box current on the first click, ticks it on the second and commits it on a click beside it.
+                click("AssociateApplication") : click("AssociateApplication") : click("ApplicationName")
+                WizardDriver.Run(Sub() w.DoubleClick("dgvSearchResults", rowOf("KDS")),
+                    Sub(app)
+                        app.Type("txtDescription", "Kitchen screens")
+                        app.Next()
+                        app.Click("cmdSave")
+                    End Sub)
+                Assert.True(CBool(grid.Rows(rowOf("POS")).Cells("AssociateApplication").Value))
+                Assert.False(CBool(grid.Rows(rowOf("KDS")).Cells("AssociateApplication").Value))
+            End Sub)
+    End Sub
+
 End Class
