@@ -172,9 +172,9 @@ Public Class WorkstationSelectWorkstation
                     aBuffer += currentNic.MacAddress.ToString
                     nBuffer += currentNic.IPAddress.ToString
                     If currentNic.Assigned Then
-                        tBuffer = "Y:"
+                        tBuffer += "Y:"
                     Else
-                        tBuffer = "N:"
+                        tBuffer += "N:"
                     End If
                     If aBuffer <> "" Then
                         aBuffer += ", "
@@ -258,7 +258,7 @@ Public Class WorkstationSelectWorkstation
 
         ' The search text goes through StringUtilities.GetSQLSafeString before it is placed inside
         ' the quoted LIKE pattern. An empty search gives '%%'.
-        ApplyFilter(String.Format("(WorkstationName LIKE '%{0}%' OR WorkstationDescription LIKE '%{0}%')", StringUtilities.GetSQLSafeString(Me.txtSearchWords.Text)))
+        ApplyFilter(String.Format("(WorkstationName LIKE '%{0}%')", StringUtilities.GetSQLSafeString(Me.txtSearchWords.Text)))
 
     End Sub
 

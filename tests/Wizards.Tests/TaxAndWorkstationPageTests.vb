@@ -80,4 +80,25 @@ Public Class TaxAndWorkstationPageTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub WorkstationSearchFiltersByNameAndListsTheFlagOfEachCard()
+        Dim concept = WizardDriver.NewConcept(WizardDriver.Start("PagesWorkstationSearch"), "Workstation concept")
+        Dim site = WizardDriver.NewSite(concept)
+        For Each name In {"Till 1", "Bar"}
+            Dim ws = concept.CreateWorkstation(name)
+            ws.Description = name
+            ws.Nics.Add(New Nic With {.MacAddress = name & " A", .Assigned = True})
+            ws.Nics.Add(New Nic With {.MacAddress = name & " B"})
+            ws.Save(True)
+        Next
+
+        WizardDriver.Run(GetType(WorkstationSelectWorkstation), New Hashtable From {{"ConceptRef", concept}, {"SiteRef", site}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+            Sub(w)
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                w.Type("txtSearchWords", "Bar")
+                Assert.Equal({"Bar"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("WorkstationName").Value)))
+                Assert.Equal("Y:N", grid.Rows(0).Cells("DIFSAssigned").Value)
+            End Sub)
+    End Sub
+
 End Class
