@@ -37,6 +37,11 @@ Public Class DeploymentDIFSSelectApplications
         MustValidateForm = True
     End Sub
 
+    Private Sub DeploymentDIFSSelectApplications_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
     Private Sub DeploymentDIFSSelectApplications_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Title = "Select the application that uses this configuration"
         LoadData()

@@ -90,11 +90,11 @@ Public Class DeploymentProcessSave
         ' No warnings are read for tax rates.
         If Frame.WizardSession.Contains("TaxRateExporter") Then
             For Each message In CType(Frame.WizardSession("TaxRateExporter"), TaxRateExport).Messages
-                dgvMessages.Rows.Add(CyvoFen.MELVAVEL.Wizards.Resources.Shields.secure_green_16x16, message)
+                dgvMessages.Rows.Add(m_secure_green_16x16, message)
             Next message
 
             For Each err As String In CType(Frame.WizardSession("TaxRateExporter"), TaxRateExport).Errors
-                dgvMessages.Rows.Add(CyvoFen.MELVAVEL.Wizards.Resources.Shields.secure_red_16x16, err)
+                dgvMessages.Rows.Add(m_secure_red_16x16, err)
             Next err
 
             CType(Frame.WizardSession("TaxRateExporter"), TaxRateExport).Dispose()
@@ -114,6 +114,12 @@ Public Class DeploymentProcessSave
             Case "sitegroup"
         End Select
 
+    End Sub
+
+    Private Sub DeploymentProcessSave_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+        m_secure_red_16x16.Dispose()
     End Sub
 
     Private Sub cmdFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFinish.Click

@@ -39,6 +39,11 @@ Public Class DeploymentSelectSiteGroups
         Me.Dock = DockStyle.Fill
     End Sub
 
+    Private Sub DeploymentSelectSiteGroups_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
     ''' <summary>
     ''' LoadData must run before ApplyFilter, which does nothing until the grid has a DataView as
     ''' its source.

@@ -36,6 +36,11 @@ Public Class DeploymentSelectSites
         Me.NextPage = GetType(DeploymentSelectExportMethod)
     End Sub
 
+    Private Sub DeploymentSelectSites_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
     ''' <summary>
     ''' The table is rebuilt on every entry, and ticks are restored from SiteList. The filter is
     ''' applied after the rebuild so the current search text holds for the new view.

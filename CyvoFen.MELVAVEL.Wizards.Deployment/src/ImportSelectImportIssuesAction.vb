@@ -87,4 +87,9 @@ Public Class ImportSelectImportIssuesAction
             bwPopulateErrors.CancelAsync()
         End If
     End Sub
+
+    Private Sub ImportSelectImportIssuesAction_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_yellow_16x16.Dispose()
+        m_secure_red_16x16.Dispose()
+    End Sub
 End Class

@@ -713,4 +713,9 @@ Public Class ItemSelectItem
 
 #End Region
 
+    Private Sub ItemSelectItem_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
 End Class

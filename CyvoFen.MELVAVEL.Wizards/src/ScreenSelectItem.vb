@@ -329,4 +329,9 @@ Public Class ScreenSelectItem
 
 #End Region
 
+    Private Sub ScreenSelectItem_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
 End Class

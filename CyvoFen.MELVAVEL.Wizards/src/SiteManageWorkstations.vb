@@ -403,4 +403,9 @@ Public Class SiteManageWorkstations
 
 #End Region
 
+    Private Sub SiteManageWorkstations_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
 End Class

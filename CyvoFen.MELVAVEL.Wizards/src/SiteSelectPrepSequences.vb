@@ -231,4 +231,9 @@ Public Class SiteSelectPrepSequences
         Return Valid
     End Function
 
+    Private Sub SiteSelectPrepSequences_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
 End Class

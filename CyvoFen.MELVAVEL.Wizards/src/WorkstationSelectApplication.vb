@@ -347,4 +347,9 @@ Partial Public Class WorkstationSelectApplication
 
 #End Region
 
+    Private Sub WorkstationSelectApplication_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
 End Class

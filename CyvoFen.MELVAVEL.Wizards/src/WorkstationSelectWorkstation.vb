@@ -290,4 +290,9 @@ Public Class WorkstationSelectWorkstation
 
 #End Region
 
+    Private Sub WorkstationSelectWorkstation_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        m_secure_green_16x16.Dispose()
+        m_secure_yellow_16x16.Dispose()
+    End Sub
+
 End Class
