@@ -140,6 +140,7 @@ Public Class DeploymentSelectExportMethod
     Private Sub DeploymentSelectExportMethod_WizardPageEnter(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Frame.WizardSession("ExportAllModifiers") = True
         Dim oParentWiz As AeroWizard = CType(Me.FindForm(), AeroWizard)
+        RemoveHandler oParentWiz.BackButtonClicked, AddressOf BackButtonClickEventHandler
         AddHandler oParentWiz.BackButtonClicked, AddressOf BackButtonClickEventHandler
 
         cmdExportLandingPad.Image = CyvoFen.MELVAVEL.Wizards.Resources.Sites.Images.sites_shield_blue_48x48
@@ -172,11 +173,11 @@ Public Class DeploymentSelectExportMethod
         ' option on.
         If CType(Frame.WizardSession("ConceptRef"), Concept).DIFSEnabled = False Then
             cmdDIFS.Enabled = False
-            cmdDIFS.Text = cmdDIFS.Text & " [To enable direct deployment go to Tools->Options]"
+            If Not cmdDIFS.Text.EndsWith(" [To enable direct deployment go to Tools->Options]") Then cmdDIFS.Text = cmdDIFS.Text & " [To enable direct deployment go to Tools->Options]"
         End If
 
         If oConcept Is Nothing Or oConcept.IsiWayDeployEnabled = False Then
-            cmdExportIWay.Text = cmdExportIWay.Text & " [To enable go to Tools->Options]"
+            If Not cmdExportIWay.Text.EndsWith(" [To enable go to Tools->Options]") Then cmdExportIWay.Text = cmdExportIWay.Text & " [To enable go to Tools->Options]"
             cmdExportIWay.Enabled = False
         End If
 
