@@ -22,6 +22,7 @@ Public Class DeploymentSelectPrerequisite
         If Me.Frame.WizardSession("DeploymentPrerequisites") IsNot Nothing Then
 
             For Each cb As CommandButton In CType(Me.Frame.WizardSession("DeploymentPrerequisites"), List(Of CommandButton))
+                RemoveHandler cb.Click, AddressOf ClickHandler
                 AddHandler cb.Click, AddressOf ClickHandler
                 flpPrereqs.Controls.Add(cb)
                 flpPrereqs.Controls(i).Width = flpPrereqs.Width
@@ -128,6 +129,7 @@ Public Class DeploymentSelectPrerequisite
         ' break the For Each.
         For Each toRemoveButton As CommandButton In buttonsToRemove
             flpPrereqs.Controls.Remove(toRemoveButton)
+            CType(Me.Frame.WizardSession("DeploymentPrerequisites"), List(Of CommandButton)).Remove(toRemoveButton)
         Next
     End Sub
 
