@@ -37,6 +37,7 @@ Public Class DeploymentSelectSiteGroups
 
     Private Sub DeploymentSelectSiteGroups_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
+        Me.MustValidateForm = True
     End Sub
 
     Private Sub DeploymentSelectSiteGroups_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
@@ -55,9 +56,11 @@ Public Class DeploymentSelectSiteGroups
     End Sub
 
     ''' <summary>
-    ''' Needs a selected row. MultiSelect is off, so SelectedRows(0) is the only one.
+    ''' MultiSelect is off, so SelectedRows(0) is the only one. Leaving (Back) with no selected row
+    ''' keeps the site group already in the session.
     ''' </summary>
     Private Sub DeploymentSelectSiteGroups_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+        If dgvSearchResults.SelectedRows.Count = 0 Then Return
         'Set the selected site group
         Me.Frame.WizardSession("SiteGroupRef") = Concept.Groups.Item(New Guid(dgvSearchResults.SelectedRows(0).Cells("SiteGroupId").Value.ToString))
     End Sub
@@ -150,6 +153,13 @@ Public Class DeploymentSelectSiteGroups
             End Try
         End If
     End Sub
+
+    ''' <summary>
+    ''' Next needs a selected row; the search text may have filtered every row out.
+    ''' </summary>
+    Public Overrides Function ValidateForm() As Boolean
+        Return dgvSearchResults.SelectedRows.Count > 0
+    End Function
 
     Private Sub SetPropertiesFromResource()
         lblHeaderText.Text = "Search by site group or description"

@@ -17,4 +17,21 @@ Public Class DeploymentGridTests
         Next
     End Sub
 
+    ''' <summary>Deploying a site group, Next with search text that lists no group stays on the page.</summary>
+    <Fact>
+    Public Sub SiteGroupNextWithNoGroupListedStaysOnThePage()
+        Dim root = WizardDriver.Start("DeployNoGroup")
+        Dim concept = WizardDriver.NewConcept(root, "Deploy concept")
+        Dim group = concept.CreateGroup("North")
+        group.Sites.Add(WizardDriver.NewSite(concept))
+        Assert.True(group.Save(True))
+        Dim items = root.WorkItems.AddNew(Of WizardWorkItem)("MELVAVEL.WizardWorkItem")
+        WizardDriver.Run(Sub() items.DeployBySiteGroup(Nothing, EventArgs.Empty),
+            Sub(w)
+                w.Type("txtSearchWords", "South")
+                w.Next()
+                Assert.IsType(Of CyvoFen.MELVAVEL.Wizards.Deployment.DeploymentSelectSiteGroups)(w.Page)
+            End Sub)
+    End Sub
+
 End Class
