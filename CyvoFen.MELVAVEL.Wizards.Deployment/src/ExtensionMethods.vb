@@ -51,7 +51,7 @@ Friend Module ExtensionMethods
             ' The serializer is built for the declared type T, so a derived instance that T does
             ' not declare fails to serialize.
             Dim xs As New XmlSerializer(GetType(T))
-            Dim xswr As New XmlTextWriter(memoryStream, Encoding.UTF8)
+            Dim xswr As New XmlTextWriter(memoryStream, New UTF8Encoding(False))
             xs.Serialize(xswr, ToSerialize)
             strex = UTF8ByteArrayToString(memoryStream.ToArray())
         End Using
