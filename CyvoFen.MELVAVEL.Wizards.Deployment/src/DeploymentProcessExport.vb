@@ -145,7 +145,7 @@ Public Class DeploymentProcessExport
 
     Private Sub bwProcessing_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwProcessing.RunWorkerCompleted
         If Not m_CancelAsync Then
-            If (e.Result IsNot Nothing) Then
+            If e.Error Is Nothing AndAlso e.Result IsNot Nothing Then
                 If (Not bwComplete.IsBusy) Then
                     bwComplete.RunWorkerAsync()
                 End If
@@ -164,7 +164,7 @@ Public Class DeploymentProcessExport
     Private Sub bwComplete_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwComplete.RunWorkerCompleted
         If Not m_CancelAsync Then
             If Concept.EnableDeploymentHistory Then
-                If (e.Result IsNot Nothing) Then
+                If e.Error Is Nothing AndAlso e.Result IsNot Nothing Then
                     If Not bwHistory.IsBusy Then
                         If Not bwHistory.IsBusy Then
                             bwHistory.RunWorkerAsync()

@@ -36,7 +36,7 @@ Public Class ImportProcessImport
         pgImportingItems.Style = ProgressBarStyle.Blocks
         pgImportingItems.Value = pgImportingItems.Maximum
         Me.ParentForm.UseWaitCursor = False
-        If e.Result = True Then
+        If e.Error Is Nothing AndAlso e.Result = True Then
             'check for errors
 
             'if no errors, go to summary
