@@ -31,7 +31,7 @@ Public Class ImportProcessSaveToDatabase
     End Sub
 
     ''' <summary>
-    ''' Runs on the UI thread after Save returns or throws, and the wizard finishes in both cases.
+    ''' Runs on the UI thread after Save returns or throws, and the wizard finishes only when Save succeeded.
     ''' </summary>
     Private Sub bwSave_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSave.RunWorkerCompleted
         ' Marquee style ignores Value, so it switches to Blocks to show a full bar.
@@ -39,6 +39,12 @@ Public Class ImportProcessSaveToDatabase
         pgImportingItems.Value = pgImportingItems.Maximum
 
         Me.Parent.UseWaitCursor = False
+
+        If e.Error IsNot Nothing Then
+            lblStatusText.Text = "Saving items failed: " & e.Error.Message
+            lblStatusText.ForeColor = System.Drawing.Color.Red
+            Return
+        End If
 
         Me.Frame.Finish()
     End Sub
