@@ -37,6 +37,7 @@ Public Class ImportSelectProject
 
         Dim Concept As Concept = CType(Frame.WizardSession.Item("Importer"), ItemImport).Concept
 
+        cmbProjects.Items.Clear()
         For Each Project As Project In Concept.Projects
             cmbProjects.Items.Add(Project)
         Next
