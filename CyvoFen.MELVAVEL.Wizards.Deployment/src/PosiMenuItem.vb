@@ -1,6 +1,7 @@
 Imports Cyvofen.MELVAVEL.DataObjects
 Imports System.Xml
 Imports System.Xml.Serialization
+Imports System.Globalization
 Imports System.ComponentModel
 
 ''' <summary>
@@ -72,8 +73,8 @@ Public Class PosiMenuItem
             Cost = CDbl(XNode.SelectSingleNode("Cost").InnerText)
         End If
         If XNode.SelectSingleNode("CostFromRecipe") IsNot Nothing Then
-            ' Presence alone sets this to the string "True"; the element's text is not read.
-            CostFromRecipe = True
+            ' The element's text is kept as written.
+            CostFromRecipe = XNode.SelectSingleNode("CostFromRecipe").InnerText
         End If
         If XNode.SelectSingleNode("Barcode") IsNot Nothing Then
             BarCode = XNode.SelectSingleNode("Barcode").InnerText
@@ -104,19 +105,19 @@ Public Class PosiMenuItem
         Next i
         For i As Integer = 1 To 15
             Discounts.Add(False)
-            ' Only the presence of the element counts and its text is ignored, so a
-            ' DiscountFlag that SaveToNode wrote as "False" reads back here as "True". A
-            ' missing element gives the string "False", because the list holds strings.
+            ' The element's text is kept as written, so a DiscountFlag that SaveToNode
+            ' wrote as "False" reads back here as "False". A missing element gives the
+            ' string "False", because the list holds strings.
             If XNode.SelectSingleNode("DiscountFlag" & i) IsNot Nothing Then
-                Discounts(i - 1) = True
+                Discounts(i - 1) = XNode.SelectSingleNode("DiscountFlag" & i).InnerText
             End If
         Next i
         For i As Integer = 1 To 4
             Taxes.Add(False)
-            ' The four tax flags follow the same presence-only rule: any TaxFlag element,
-            ' whatever its text, yields "True".
+            ' The four tax flags follow the same rule: a TaxFlag element's text is kept as
+            ' written.
             If XNode.SelectSingleNode("TaxFlag" & i) IsNot Nothing Then
-                Taxes(i - 1) = True
+                Taxes(i - 1) = XNode.SelectSingleNode("TaxFlag" & i).InnerText
             End If
         Next i
     End Sub
@@ -154,8 +155,7 @@ Public Class PosiMenuItem
         ' only the prices-only subset for items built with this constructor.
         m_PricesOnly = True
         ' A missing column, or a value that cannot convert, ends the fill at that point and
-        ' the Catch swallows it. Fields after it keep their defaults, and a list cleared just
-        ' before may be left short of its count.
+        ' the Catch passes the exception on to the caller.
         Try
 
 
@@ -211,14 +211,15 @@ Public Class PosiMenuItem
             StartDate = Item("StartDate")
             EndDate = Item("EndDate")
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub New(ByVal Item As System.Data.DataRow, ByVal Site As Cyvofen.MELVAVEL.DataObjects.Site, Optional ByVal PricesOnly As Boolean = False)
         m_PricesOnly = PricesOnly
         If Not PricesOnly Then
 
-            ' The same rule applies here: the first failing column ends the fill silently, and
-            ' any fields or lists not yet filled keep what they held.
+            ' The same rule applies here: the first failing column ends the fill and its
+            ' exception is passed on to the caller.
             Try
                 ItemId = Item.Item("ItemId")
                 Description = Site.Language.GetString(Item.Item("ItemId"), "Name", Item("Description"))
@@ -272,7 +273,7 @@ Public Class PosiMenuItem
                 StartDate = Item("StartDate")
                 EndDate = Item("EndDate")
             Catch ex As Exception
-
+                Throw
             End Try
         Else
             ' Only the number, the date usage type and the prices are read. Description stays
@@ -295,7 +296,7 @@ Public Class PosiMenuItem
                 Prices.Add(Item("Price9"))
                 Prices.Add(Item("Price10"))
             Catch ex As Exception
-
+                Throw
             End Try
         End If
 
@@ -672,11 +673,10 @@ Public Class PosiMenuItem
             ' constructor set them.
             If ItemDateUsageType <> 4 Then 'No Start or End Date(Flag)
 
-                ' In a custom date format "/" stands for the culture's date separator. The
-                ' character between month, day and year therefore follows the current culture
-                ' and is not always a slash.
-                sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("StartDate")).InnerText = Format(StartDate, "MM/dd/yyyy")
-                sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("EndDate")).InnerText = Format(EndDate, "MM/dd/yyyy")
+                ' In a custom date format "/" stands for the culture's date separator, so the
+                ' invariant culture is used to keep a slash between month, day and year.
+                sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("StartDate")).InnerText = StartDate.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture)
+                sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("EndDate")).InnerText = EndDate.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture)
             End If
             ' ItemPriceType is set only by the DataRow constructors and stays 0 otherwise, so
             ' items from other sources always write all ten prices.

@@ -15,6 +15,19 @@ Partial Public Class DeploymentTests
         Return importer
     End Function
 
+    <Fact>
+    Public Sub ImportKeepsTheCostFromRecipeFlagOfTheFile()
+        Dim c As Concept = NewConcept("Import recipe cost", "0109")
+        Dim importer As ItemImport = ImportFile(c,
+            "<MenuItem><ItemNumber>102</ItemNumber><Description>Fries</Description><MajorCategory>1</MajorCategory><MinorCategory>3</MinorCategory><CostFromRecipe>Y</CostFromRecipe></MenuItem>",
+            "<MenuItem><ItemNumber>103</ItemNumber><Description>Salad</Description><MajorCategory>1</MajorCategory><MinorCategory>3</MinorCategory><CostFromRecipe>N</CostFromRecipe></MenuItem>")
+        Assert.True(importer.Save())
+        Dim back As New Concept(c.ID)
+        back.Load(True)
+        Assert.True(back.Items(102).FoodCostFromRecipe)
+        Assert.False(back.Items(103).FoodCostFromRecipe)
+    End Sub
+
     ''' <summary>
     ''' Item numbers run from 1 to 60,000, so saving item 70000 throws.
     ''' </summary>
