@@ -147,15 +147,17 @@ Public Class TaxRateExport
 
         Dim StreamWriter As TextWriter = New StreamWriter(String.Format("{0}\{1}\FldsFlgs.xml", BuildPath, site.SiteNumber))
 
-        Dim poDataFile As New poSiItemMaintenance(site, dateTimeStamp)
         Try
+            Dim poDataFile As New poSiItemMaintenance(site, dateTimeStamp)
             Dim XmlStream As New CyvoFen.MELVAVEL.Wizards.Deployment.XmlFragmentWriter(StreamWriter)
             Dim oSerializer As New System.Xml.Serialization.XmlSerializer(poDataFile.GetType)
             oSerializer.Serialize(XmlStream, poDataFile)
             ' Close the file.
             XmlStream.Close()
         Catch
-            Errors.Add("An error occurred with the fldsflgs.xml file.")
+            Errors.Add("Site " & site.SiteNumber & "; An error occurred with the fldsflgs.xml file.")
+        Finally
+            StreamWriter.Close()
         End Try
 
         ' Errors is shared across all sites of one Export call, so any earlier failure suppresses
@@ -179,7 +181,7 @@ Public Class TaxRateExport
                 Errors.Add("Verify the SITE NUMBER in change management and UNIT NUMBER in mission control match and try again.")
                 Saved = False
             Else
-                If Not Errors.Contains(Site.SiteNumber) Then
+                If Not Errors.Exists(Function(e) e.StartsWith("Site " & Site.SiteNumber & ";")) Then
                     ' The trailing backslash makes GetDirectoryName return lpath itself, and it
                     ' lets file names be appended directly.
                     Dim siteDirectory As String = String.Format("{0}\", lpath)
