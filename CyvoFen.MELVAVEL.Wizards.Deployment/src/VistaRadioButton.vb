@@ -16,6 +16,7 @@ Public Class VistaRadioButton
     Dim m_Image As Image = Nothing
     Dim m_Checked As Boolean = False
     Dim m_ImageType As ImageTypes = ImageTypes.Custom
+    Dim m_Thumbnail As Image = Nothing
 
     ''' <summary>
     ''' Gets or Sets the Controls Text
@@ -75,8 +76,6 @@ Public Class VistaRadioButton
         Set(ByVal value As Boolean)
             m_Checked = value
             optValue.Checked = value
-            ' Passing False raises CheckChanged without clearing siblings.
-            OnCheckChanged(False)
         End Set
     End Property
 
@@ -113,8 +112,8 @@ Public Class VistaRadioButton
                 For Each objFormcontrols As Control In Me.Parent.Controls
                     If objFormcontrols.GetType Is Me.GetType Then
                         If objFormcontrols IsNot Me Then
-                            ' Checked is True here, so this assigns False. Going through the
-                            ' property passes IsMe False, so the sibling does not clear others in
+                            ' Checked is True here, so this assigns False. The sibling ends up
+                            ' unchecked, so it does not clear others in
                             ' turn.
                             DirectCast(objFormcontrols, VistaRadioButton).Checked = Not Checked
                         End If
@@ -144,13 +143,18 @@ Public Class VistaRadioButton
     End Sub
 
     Protected Overridable Sub OnImageChanged(ByVal e As EventArgs)
+        Dim oldThumbnail As Image = m_Thumbnail
+        m_Thumbnail = Nothing
         If m_ImageType = ImageTypes.Custom Then
             If Not m_Image Is Nothing Then
                 If m_Image.Width > 32 Or m_Image.Height > 32 Then
                     ' Larger images are scaled to exactly 32x32 without keeping their aspect, e.g.
                     ' 64x48 becomes 32x32. Smaller ones are shown as is, centered by the picture
                     ' box.
-                    pctImage.Image = New Bitmap(m_Image).GetThumbnailImage(32, 32, Nothing, IntPtr.Zero)
+                    Using bmpSource As New Bitmap(m_Image)
+                        m_Thumbnail = bmpSource.GetThumbnailImage(32, 32, Nothing, IntPtr.Zero)
+                    End Using
+                    pctImage.Image = m_Thumbnail
                 Else
                     pctImage.Image = m_Image
                 End If
@@ -172,6 +176,9 @@ Public Class VistaRadioButton
                 Case Else
                     pctImage.Image = Nothing
             End Select
+        End If
+        If oldThumbnail IsNot Nothing Then
+            oldThumbnail.Dispose()
         End If
     End Sub
 

@@ -25,6 +25,7 @@ Public Class VistaRadioButton
     Private m_Image As Image = Nothing
     Private m_Checked As Boolean = False
     Private m_ImageType As ImageTypes = ImageTypes.Custom
+    Private m_Thumbnail As Image = Nothing
 #End Region
 
 #Region "Public Events"
@@ -169,12 +170,17 @@ Public Class VistaRadioButton
     End Sub
 
     Protected Overridable Sub OnImageChanged(ByVal e As EventArgs)
+        Dim oldThumbnail As Image = m_Thumbnail
+        m_Thumbnail = Nothing
         If m_ImageType = ImageTypes.Custom Then
             If Not m_Image Is Nothing Then
                 ' An image over 32 in either dimension is scaled to exactly 32x32 without keeping
                 ' its aspect ratio. Smaller images are shown as they are, centred.
                 If m_Image.Width > 32 Or m_Image.Height > 32 Then
-                    pctImage.Image = CType(New Bitmap(m_Image), Bitmap).GetThumbnailImage(32, 32, Nothing, Nothing)
+                    Using bmpSource As New Bitmap(m_Image)
+                        m_Thumbnail = bmpSource.GetThumbnailImage(32, 32, Nothing, Nothing)
+                    End Using
+                    pctImage.Image = m_Thumbnail
                 Else
                     pctImage.Image = m_Image
                 End If
@@ -195,6 +201,9 @@ Public Class VistaRadioButton
                 Case Else
                     pctImage.Image = Nothing
             End Select
+        End If
+        If oldThumbnail IsNot Nothing Then
+            oldThumbnail.Dispose()
         End If
     End Sub
 
