@@ -334,9 +334,9 @@ Public Class GlobalItemEnterMultiple
             End If
         Else
             If chkShowDuplicates.CheckState = CheckState.Checked Then
-                ApplyFilter(String.Format("HasDuplicateNamedItem = True AND (GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%') ", txtSearchWords.Text.Replace("'", "''")))
+                ApplyFilter(String.Format("HasDuplicateNamedItem = True AND (GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
             Else
-                ApplyFilter(String.Format("(GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%') ", txtSearchWords.Text.Replace("'", "''")))
+                ApplyFilter(String.Format("(GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
             End If
         End If
     End Sub

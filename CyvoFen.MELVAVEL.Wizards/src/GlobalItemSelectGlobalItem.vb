@@ -209,7 +209,7 @@ Public Class GlobalItemSelectGlobalItem
       ApplyFilter(String.Format(" (GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%' OR GlobalItemNumber = '{0}' OR GlobalItemAlternateNumber = '{0}' ) ", txtSearchWords.Text.Replace("'", "''")))
     Else
       ' Empty text gives LIKE '%%', which matches every row whose name or description is set.
-      ApplyFilter(String.Format(" (GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%') ", txtSearchWords.Text.Replace("'", "''")))
+      ApplyFilter(String.Format(" (GlobalItemName LIKE '%{0}%' OR GlobalItemDescription LIKE '%{0}%') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
     End If
 
   End Sub

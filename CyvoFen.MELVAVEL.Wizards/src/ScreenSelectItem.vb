@@ -294,7 +294,7 @@ Public Class ScreenSelectItem
         If Integer.TryParse(txtSearchWords.Text, Nothing) Then
             ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%' OR ItemOverrideNumber = '{0}') ", txtSearchWords.Text.Replace("'", "''")))
         Else
-            ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%') ", txtSearchWords.Text.Replace("'", "''")))
+            ApplyFilter(String.Format("(ItemName LIKE '%{0}%' OR ItemDescription LIKE '%{0}%') ", StringUtilities.GetSQLSafeString(txtSearchWords.Text)))
         End If
     End Sub
 
