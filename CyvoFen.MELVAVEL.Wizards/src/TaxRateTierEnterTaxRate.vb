@@ -238,13 +238,7 @@ Public Class TaxRateTierEnterTaxRate
         If TaxRateTier.TaxRates.Count > 0 Then
             ' Keys run from 1 to the highest rate number, all free at first; e.g. rates 1 and 3
             ' give {1:True, 2:False, 3:True}. With no rates the dictionary stays empty.
-            Dim maxNumber As Integer = 0
-            For Each tax As TaxRate In TaxRateTier.TaxRates
-                If tax.TaxRateNumber > maxNumber Then
-                    maxNumber = tax.TaxRateNumber
-                End If
-            Next
-            For TaxRateLevel As Integer = 1 To maxNumber
+            For TaxRateLevel As Integer = 1 To TaxRateTier.TaxRates.Max(Function(tax) tax.TaxRateNumber)
                 TaxRateNumbers.Add(TaxRateLevel, False)
             Next
             For Each tax As TaxRate In TaxRateTier.TaxRates
