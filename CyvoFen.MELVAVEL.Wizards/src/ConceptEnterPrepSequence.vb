@@ -62,8 +62,7 @@ Public Class ConceptEnterPrepSequence
 
     Private Sub dgvPrepSequences_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPrepSequences.CellValueChanged
         Dim count As Integer = 0
-        count = dgvPrepSequences.Rows.Count
-        If dgvPrepSequences.NewRowIndex >= 0 Then count -= 1
+        count = dgvPrepSequences.Rows.Count - CInt(IIf(dgvPrepSequences.AllowUserToAddRows, 1, 0))
         dgvPrepSequences.AllowUserToAddRows = count < 10
         Try
             If Concept IsNot Nothing Then

@@ -63,8 +63,7 @@ Public Class ConceptEnterPriceLevels
         If Not Me.Frame Is Nothing Then
             Dim intMaxRows As Integer = 0
             'Bug #1381- Set "AllowUserToAddRows" property to false if 10 price levels are added in datagridview.
-            intMaxRows = dgvPriceLevels.Rows.Count
-            If dgvPriceLevels.NewRowIndex >= 0 Then intMaxRows -= 1
+            intMaxRows = dgvPriceLevels.Rows.Count - CInt(IIf(dgvPriceLevels.AllowUserToAddRows, 1, 0))
             dgvPriceLevels.AllowUserToAddRows = intMaxRows < 10
 
             Try

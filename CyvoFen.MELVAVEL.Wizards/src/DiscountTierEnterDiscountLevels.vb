@@ -109,10 +109,7 @@ Public Class DiscountTierEnterDiscountLevels
         If Frame IsNot Nothing Then
             Dim intRowIndex As Integer = 0
             ' Only level rows are counted; the new-row line is left out.
-            intRowIndex = dgvDiscountType.Rows.Count
-            If dgvDiscountType.NewRowIndex >= 0 Then
-                intRowIndex -= 1
-            End If
+            intRowIndex = dgvDiscountType.Rows.Count - CInt(IIf(dgvDiscountType.AllowUserToAddRows, 1, 0))
 
             If intRowIndex < 15 Then
                 dgvDiscountType.AllowUserToAddRows = True

@@ -99,10 +99,7 @@ Public Class TaxRateTierEnterTaxRate
             Dim numrows As Integer = 0
 
             ' Only rate rows are counted; the new-row placeholder is left out.
-            numrows = dgvTaxRate.Rows.Count
-            If dgvTaxRate.NewRowIndex >= 0 Then
-                numrows -= 1
-            End If
+            numrows = dgvTaxRate.Rows.Count - CInt(IIf(dgvTaxRate.AllowUserToAddRows, 1, 0))
 
             dgvTaxRate.AllowUserToAddRows = (numrows < 4)
 
