@@ -19,9 +19,7 @@ Public Class DeploymentSelectConcept
 
         ' This runs on every page entry, so the panel is emptied first; otherwise returning to the
         ' page would duplicate the buttons.
-        For i As Integer = flpConcepts.Controls.Count - 1 To 0 Step -1
-            flpConcepts.Controls(i).Dispose()
-        Next
+        ModuleExtender.DisposeControls(flpConcepts)
         flpConcepts.Controls.Clear()
 
         ' An empty query or zero rows leaves the panel with no buttons and no way to pick a

@@ -13,9 +13,7 @@ Public Class DeploymentSelectProject
         If Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef") IsNot Nothing Then
 
             ' Cleared first so that entering the page again does not add a second set of buttons.
-            While flpProjects.Controls.Count > 0
-                flpProjects.Controls(0).Dispose()
-            End While
+            ModuleExtender.DisposeControls(flpProjects)
             flpProjects.Controls.Clear()
 
             For Each projectItem As Cyvofen.MELVAVEL.DataObjects.Project In Me.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Concept)("ConceptRef").Projects

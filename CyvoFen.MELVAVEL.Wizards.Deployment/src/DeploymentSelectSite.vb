@@ -34,9 +34,7 @@ Public Class DeploymentSelectSite
 
     End Sub
     Private Sub cmbSiteGroups_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbSiteGroups.SelectedIndexChanged
-        For i As Integer = flpSites.Controls.Count - 1 To 0 Step -1
-            flpSites.Controls(i).Dispose()
-        Next
+        ModuleExtender.DisposeControls(flpSites)
 
         ' Empty text and "<All Sites>" both show every site of the concept; a group named "<All
         ' Sites>" would be shown the same way.

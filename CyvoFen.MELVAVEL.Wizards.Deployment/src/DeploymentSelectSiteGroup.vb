@@ -20,9 +20,7 @@ Public Class DeploymentSelectSiteGroup
 
             Dim gGroup As SiteGroup
             'Create new buttons for each group record
-            For i As Integer = flpSiteGroups.Controls.Count - 1 To 0 Step -1
-                flpSiteGroups.Controls(i).Dispose()
-            Next
+            ModuleExtender.DisposeControls(flpSiteGroups)
             flpSiteGroups.Controls.Clear()
             For Each gGroup In Frame.GetSession(Of Concept)("ConceptRef").Groups
                 ModuleExtender.CreateCommandButton(gGroup.Name, _

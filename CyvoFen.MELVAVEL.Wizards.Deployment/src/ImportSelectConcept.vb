@@ -22,9 +22,7 @@ Public Class ImportSelectConcept
         Dim sql As String = qb.GetSelectQuery()
         ' Cleared before refilling so that re-entering the page does not add a second set of
         ' buttons.
-        For i As Integer = Me.flpConcepts.Controls.Count - 1 To 0 Step -1
-            Me.flpConcepts.Controls(i).Dispose()
-        Next
+        ModuleExtender.DisposeControls(Me.flpConcepts)
         Me.flpConcepts.Controls.Clear()
         ' An empty query leaves the panel empty, with no concept to pick.
         If sql.Length > 0 Then

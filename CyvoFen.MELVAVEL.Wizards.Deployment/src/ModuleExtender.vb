@@ -69,6 +69,16 @@ Public Class ModuleExtender
 
         Return CB
     End Function
+
+    ''' <summary>
+    ''' Disposes every control the container holds, such as the command buttons a page rebuilds on
+    ''' each entry. A disposed control leaves its container, so the list is walked from the end.
+    ''' </summary>
+    Public Shared Sub DisposeControls(ByVal container As Control)
+        For i As Integer = container.Controls.Count - 1 To 0 Step -1
+            container.Controls(i).Dispose()
+        Next
+    End Sub
 #End Region
 
 #Region " classes "
