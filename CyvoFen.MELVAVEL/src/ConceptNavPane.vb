@@ -367,8 +367,8 @@ Public Class ConceptNavPane
     ''' <remarks></remarks>
     Private Sub RefreshTreeView()
         Dim node As TreeNode
-        Dim nmajor As TreeNode
-        Dim nminor As TreeNode
+        Dim nproject As TreeNode
+        Dim ngroup As TreeNode
         Dim ncategory As TreeNode
         Dim nsubcategory As TreeNode
         Dim nscreen As TreeNode
@@ -405,22 +405,22 @@ Public Class ConceptNavPane
             ' Only projects returned by GetActive are listed, ordered by name.
             For Each projit As Project In m_ActiveConcept.Projects.GetActive.OrderBy(Function(p1 As Project) p1.Name)
 
-                nmajor = node.Nodes.Add(projit.Name)
-                nmajor.Tag = projit
-                nmajor.ImageKey = "Project"
-                nmajor.SelectedImageKey = "Project"
+                nproject = node.Nodes.Add(projit.Name)
+                nproject.Tag = projit
+                nproject.ImageKey = "Project"
+                nproject.SelectedImageKey = "Project"
 
                 'project items
-                nminor = nmajor.Nodes.Add("Items", "Items")
+                ngroup = nproject.Nodes.Add("Items", "Items")
                 ' A Nothing Tag keeps the "Items" node inert on click. The minor-category lookup
                 ' relies on this node sitting between the project and the major category.
-                nminor.Tag = Nothing
-                nminor.ImageKey = "Item"
-                nminor.SelectedImageKey = "Item"
+                ngroup.Tag = Nothing
+                ngroup.ImageKey = "Item"
+                ngroup.SelectedImageKey = "Item"
 
                 ' Update the treeview, add the major categories, sorted alphabetically
                 For Each majit As MajorCategory In m_ActiveConcept.MajorCategories.OrderBy(Function(p1 As MajorCategory) p1.Name)
-                    ncategory = nminor.Nodes.Add(majit.Name, majit.Name)
+                    ncategory = ngroup.Nodes.Add(majit.Name, majit.Name)
                     ncategory.Tag = majit
                     ncategory.ImageKey = "Major"
                     ncategory.SelectedImageKey = "Major"
@@ -433,14 +433,14 @@ Public Class ConceptNavPane
                     Next
                     ncategory = Nothing
                 Next
-                nminor = Nothing
+                ngroup = Nothing
                 'buttons
-                nminor = nmajor.Nodes.Add("Buttons", "Buttons")
-                nminor.Tag = Nothing
-                nminor.ImageKey = "Buttons"
-                nminor.SelectedImageKey = "Buttons"
+                ngroup = nproject.Nodes.Add("Buttons", "Buttons")
+                ngroup.Tag = Nothing
+                ngroup.ImageKey = "Buttons"
+                ngroup.SelectedImageKey = "Buttons"
 
-                nscreen = nminor.Nodes.Add("Sales", "Sales")
+                nscreen = ngroup.Nodes.Add("Sales", "Sales")
                 ' The boxed enum value is what tvConcept_NodeMouseClick matches with
                 ' GetType(Button.ButtonTypes).
                 nscreen.Tag = Button.ButtonTypes.Sales
@@ -448,35 +448,35 @@ Public Class ConceptNavPane
                 nscreen.SelectedImageKey = "SalesButton"
                 nscreen = Nothing
 
-                nscreen = nminor.Nodes.Add("Modifiers", "Modifiers")
+                nscreen = ngroup.Nodes.Add("Modifiers", "Modifiers")
                 nscreen.Tag = Button.ButtonTypes.Modifier
                 nscreen.ImageKey = "ModifierButton"
                 nscreen.SelectedImageKey = "ModifierButton"
                 nscreen = Nothing
 
-                nscreen = nminor.Nodes.Add("Functions", "Functions")
+                nscreen = ngroup.Nodes.Add("Functions", "Functions")
                 nscreen.Tag = Button.ButtonTypes.[Function]
                 nscreen.ImageKey = "FunctionButton"
                 nscreen.SelectedImageKey = "FunctionButton"
                 nscreen = Nothing
 
-                nscreen = nminor.Nodes.Add("Modifier Functions", "Modifier Functions")
+                nscreen = ngroup.Nodes.Add("Modifier Functions", "Modifier Functions")
                 nscreen.Tag = Button.ButtonTypes.ModifierFunction
                 nscreen.ImageKey = "FunctionButton"
                 nscreen.SelectedImageKey = "FunctionButton"
                 nscreen = Nothing
 
-                nscreen = nminor.Nodes.Add("Coupons", "Coupons")
+                nscreen = ngroup.Nodes.Add("Coupons", "Coupons")
                 nscreen.Tag = Button.ButtonTypes.Coupon
                 nscreen.ImageKey = "Coupon"
                 nscreen.SelectedImageKey = "Coupon"
                 nscreen = Nothing
-                nminor = Nothing
+                ngroup = Nothing
 
                 'screens nodes
                 'with screens
                 If projit.Screens.Count > 0 Then
-                    nmscreens = nmajor.Nodes.Add("Screens")
+                    nmscreens = nproject.Nodes.Add("Screens")
                     nmscreens.ImageKey = "Screens"
                     nmscreens.SelectedImageKey = "Screens"
                     For Each screenit As Screen In projit.Screens.OrderBy(Function(p1 As Screen) p1.Name)
@@ -490,7 +490,7 @@ Public Class ConceptNavPane
                 End If
 
                 If projit.Menus.Count > 0 Then
-                    nmenu = nmajor.Nodes.Add("Menus")
+                    nmenu = nproject.Nodes.Add("Menus")
                     nmenu.ImageKey = "Menu"
                     nmenu.SelectedImageKey = "Menu"
                     For Each menuit As Menu In projit.Menus.OrderBy(Function(p1 As Menu) p1.Name)
@@ -509,7 +509,7 @@ Public Class ConceptNavPane
 
                 ' Update the treeview, add the detached sites, sorted alphabetically
                 If projit.Sites.Count > 0 Then
-                    nsiteg = nmajor.Nodes.Add("Sites")
+                    nsiteg = nproject.Nodes.Add("Sites")
                     nsiteg.ImageKey = "Sites"
                     nsiteg.SelectedImageKey = "Sites"
                     ' Project sites are listed without a Disabled check, unlike the sites under a
@@ -524,7 +524,7 @@ Public Class ConceptNavPane
                     nsiteg = Nothing
                 End If
 
-                nmajor = Nothing
+                nproject = Nothing
 
             Next
             node = Nothing
