@@ -28,7 +28,7 @@ Public Class BaseWorkItem : Inherits WorkItem
     Private m_ConceptSelectSeperator As ToolStripSeparator = Nothing
     Private m_ConceptSelectMasterConcept As ToolStripMenuItem = Nothing
     Private m_ConceptSelectMasterConceptSeperator As ToolStripSeparator = Nothing
-    Private WithEvents m_CurrentConcept As ConceptService = Nothing
+    Private WithEvents m_CurrentConceptService As ConceptService = Nothing
     Private m_NavPane As NavigationPaneElement = Nothing
 
     Private m_ButtonListView As ButtonListView = Nothing
@@ -49,7 +49,7 @@ Public Class BaseWorkItem : Inherits WorkItem
     <ServiceDependency()> _
     Public WriteOnly Property CurrentConceptService() As ConceptService
         Set(ByVal value As ConceptService)
-            m_CurrentConcept = value
+            m_CurrentConceptService = value
         End Set
     End Property
 
@@ -103,7 +103,7 @@ Public Class BaseWorkItem : Inherits WorkItem
 
         ' Import and export entries depend on the concept active at startup only;
         ' ConceptChanged does not add or remove them when the concept changes later.
-        If Not m_CurrentConcept.CurrentConcept Is Nothing AndAlso m_CurrentConcept.CurrentConcept.EnableItemPriceImportExport = True Then
+        If Not m_CurrentConceptService.CurrentConcept Is Nothing AndAlso m_CurrentConceptService.CurrentConcept.EnableItemPriceImportExport = True Then
             m_ConceptImportItemPrices = UIExtensionSites("ToolMenuItem").Add(New ToolStripMenuItem("Import Item Prices"), i) : i += 1
             AddHandler m_ConceptImportItemPrices.Click, AddressOf ImportItemPrices_Clicked
 
@@ -121,8 +121,8 @@ Public Class BaseWorkItem : Inherits WorkItem
         m_ConceptSelectMenu.DropDownItems.Add("Filler")
         ' With one concept or none there is nothing to switch to, so the menu and its
         ' separator are hidden.
-        m_ConceptSelectMenu.Visible = (m_CurrentConcept.Concepts.Count > 1)
-        m_ConceptSelectSeperator.Visible = (m_CurrentConcept.Concepts.Count > 1)
+        m_ConceptSelectMenu.Visible = (m_CurrentConceptService.Concepts.Count > 1)
+        m_ConceptSelectSeperator.Visible = (m_CurrentConceptService.Concepts.Count > 1)
 
         RegisterHelpFile("Change Management Help", _
                          "ncm.chm", _
@@ -137,18 +137,18 @@ Public Class BaseWorkItem : Inherits WorkItem
     Private Sub ItemMaintenance_Clicked(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
-            If m_CurrentConcept.CurrentConcept Is Nothing Then Exit Sub
+            If m_CurrentConceptService.CurrentConcept Is Nothing Then Exit Sub
 
             ' Items are loaded before the dialog and again after it, so the concept reflects
             ' edits made there. The dialog opens only when the concept has at least one item.
-            m_CurrentConcept.CurrentConcept.LoadItems(False)
+            m_CurrentConceptService.CurrentConcept.LoadItems(False)
 
-            If Not m_CurrentConcept.CurrentConcept.Items Is Nothing Then
-                If m_CurrentConcept.CurrentConcept.Items.Count <> 0 Then
+            If Not m_CurrentConceptService.CurrentConcept.Items Is Nothing Then
+                If m_CurrentConceptService.CurrentConcept.Items.Count <> 0 Then
                     Dim ims As New Cyvofen.MELVAVEL.Wizards.ItemMaintenance
                     With ims
-                        .Items = m_CurrentConcept.CurrentConcept.Items.ToList
-                        .CurrentConcept = m_CurrentConcept.CurrentConcept
+                        .Items = m_CurrentConceptService.CurrentConcept.Items.ToList
+                        .CurrentConcept = m_CurrentConceptService.CurrentConcept
 
                         .ShowDialog()
 
@@ -156,7 +156,7 @@ Public Class BaseWorkItem : Inherits WorkItem
                 End If
             End If
 
-            m_CurrentConcept.CurrentConcept.LoadItems(False)
+            m_CurrentConceptService.CurrentConcept.LoadItems(False)
 
         Catch ex As Exception
             Throw ex
@@ -191,7 +191,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             If filePath <> String.Empty Then
                 Dim ims As New Cyvofen.MELVAVEL.Wizards.ImportItemPrices
                 With ims
-                    .CurrentConcept = m_CurrentConcept.CurrentConcept
+                    .CurrentConcept = m_CurrentConceptService.CurrentConcept
                     .CsvFileFolderPath = filePath
                     .ShowDialog()
 
@@ -208,7 +208,7 @@ Public Class BaseWorkItem : Inherits WorkItem
 
             Dim ims As New Cyvofen.MELVAVEL.Wizards.ExportItemPrices
             With ims
-                .CurrentConcept = m_CurrentConcept.CurrentConcept
+                .CurrentConcept = m_CurrentConceptService.CurrentConcept
                 .ShowDialog()
 
             End With
@@ -241,22 +241,22 @@ Public Class BaseWorkItem : Inherits WorkItem
     End Sub
 
     Private Sub DBMaintClicked(ByVal sender As Object, ByVal e As EventArgs)
-        If m_CurrentConcept.CurrentConcept Is Nothing Then Exit Sub
+        If m_CurrentConceptService.CurrentConcept Is Nothing Then Exit Sub
 
         ' Records are reloaded here so the list of applied task numbers reflects the database
         ' now, not when the concept was loaded.
-        m_CurrentConcept.CurrentConcept.LoadConceptMaintenanceRecords()
+        m_CurrentConceptService.CurrentConcept.LoadConceptMaintenanceRecords()
 
         Dim database As ConceptDBMaintenance
         Dim performedMaintenanceList As List(Of String) = New List(Of String)
         Dim performMaintenance As Boolean
 
-        For Each maintenanceRecord As ConceptMaintenance In m_CurrentConcept.CurrentConcept.ConceptMaintenanceRecords
+        For Each maintenanceRecord As ConceptMaintenance In m_CurrentConceptService.CurrentConcept.ConceptMaintenanceRecords
             ' Task numbers are compared as strings against the entries in queryList.
             performedMaintenanceList.Add(maintenanceRecord.TestTrackNumber.ToString)
         Next
 
-        database = New ConceptDBMaintenance(m_CurrentConcept.CurrentConcept)
+        database = New ConceptDBMaintenance(m_CurrentConceptService.CurrentConcept)
 
         ' The order of this list is the order the tasks run; the order of the Case branches
         ' below does not matter. A task runs only when its number is not yet among the
@@ -316,7 +316,7 @@ Public Class BaseWorkItem : Inherits WorkItem
                     Next
 
                     '--- Reload maintenance records
-                    m_CurrentConcept.CurrentConcept.LoadConceptMaintenanceRecords()
+                    m_CurrentConceptService.CurrentConcept.LoadConceptMaintenanceRecords()
 
                     MsgBox("Database maintenance complete.", MsgBoxStyle.ApplicationModal + MsgBoxStyle.Information, "Success")
                 End If
@@ -341,7 +341,7 @@ Public Class BaseWorkItem : Inherits WorkItem
         Next
         m_ConceptSelectMenu.DropDownItems.Clear()
 
-        tmpConcepts = m_CurrentConcept.Concepts
+        tmpConcepts = m_CurrentConceptService.Concepts
 
         For Each tmpConcept As Concept In tmpConcepts
             ' Add returns the new index, which is used to fetch the item back and attach the
@@ -351,7 +351,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             With CType(m_ConceptSelectMenu.DropDownItems(m_ConceptSelectMenu.DropDownItems.Add(New ToolStripMenuItem(tmpConcept.Name, Nothing, AddressOf ConceptMenuClick))), ToolStripMenuItem)
                 .Tag = tmpConcept
                 If Not tmpConcept.Disabled Then
-                    .Checked = m_CurrentConcept.CurrentConcept Is tmpConcept
+                    .Checked = m_CurrentConceptService.CurrentConcept Is tmpConcept
                 Else
                     .Enabled = False
                 End If
@@ -361,10 +361,10 @@ Public Class BaseWorkItem : Inherits WorkItem
 
     Private Sub ConceptMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         If Not sender Is Nothing AndAlso Not CType(sender, ToolStripMenuItem).Tag Is Nothing Then
-            m_CurrentConcept.CurrentConcept = CType(CType(sender, ToolStripMenuItem).Tag, Concept)
+            m_CurrentConceptService.CurrentConcept = CType(CType(sender, ToolStripMenuItem).Tag, Concept)
             With m_StatusLabel
-                If Not m_CurrentConcept.CurrentConcept Is Nothing Then
-                    .Text = String.Format("Active Concept: {0}", m_CurrentConcept.CurrentConcept.Name)
+                If Not m_CurrentConceptService.CurrentConcept Is Nothing Then
+                    .Text = String.Format("Active Concept: {0}", m_CurrentConceptService.CurrentConcept.Name)
                 Else
                     .Text = String.Format("No Active Concept")
                 End If
@@ -379,7 +379,7 @@ Public Class BaseWorkItem : Inherits WorkItem
     ''' the visibility of the concept menu and the navigation pane in step with the active
     ''' concept.
     ''' </summary>
-    Private Sub ConceptChanged(ByVal NewConcept As Concept) Handles m_CurrentConcept.ConceptChanged
+    Private Sub ConceptChanged(ByVal NewConcept As Concept) Handles m_CurrentConceptService.ConceptChanged
         With m_StatusLabel
             If Not NewConcept Is Nothing Then
                 .Text = String.Format("Active Concept: {0}", NewConcept.Name)
@@ -389,8 +389,8 @@ Public Class BaseWorkItem : Inherits WorkItem
             .AutoSize = True
         End With
 
-        m_ConceptSelectMenu.Visible = (m_CurrentConcept.Concepts.Count > 1)
-        m_ConceptSelectSeperator.Visible = (m_CurrentConcept.Concepts.Count > 1)
+        m_ConceptSelectMenu.Visible = (m_CurrentConceptService.Concepts.Count > 1)
+        m_ConceptSelectSeperator.Visible = (m_CurrentConceptService.Concepts.Count > 1)
 
         ExtendNavigationPane()
     End Sub
@@ -406,8 +406,8 @@ Public Class BaseWorkItem : Inherits WorkItem
         m_StatusLabel = UIExtensionSites("MainStatus").Add(New ToolStripLabel)
 
         With m_StatusLabel
-            If Not m_CurrentConcept.CurrentConcept Is Nothing Then
-                .Text = String.Format("Active Concept: {0}", m_CurrentConcept.CurrentConcept.Name)
+            If Not m_CurrentConceptService.CurrentConcept Is Nothing Then
+                .Text = String.Format("Active Concept: {0}", m_CurrentConceptService.CurrentConcept.Name)
             Else
                 .Text = String.Format("No Active Concept")
             End If
@@ -450,10 +450,10 @@ Public Class BaseWorkItem : Inherits WorkItem
             ' must exist in the concept, for the title to be built.
             If c.Arguments.Length = 1 Then
                 Dim tmpTable As DataTable = Nothing
-                tmpTable = m_CurrentConcept.CurrentConcept.GetCouponTable(c.Arguments(0))
+                tmpTable = m_CurrentConceptService.CurrentConcept.GetCouponTable(c.Arguments(0))
                 m_CouponListView.SetData(tmpTable)
                 m_CouponListView.Text = String.Format("Coupon List - Project '{0}'", _
-                                                       m_CurrentConcept.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
+                                                       m_CurrentConceptService.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_CouponListView, New SmartPartInfo("Coupon List", "Coupon List"))
             Else
                 Throw New InvalidOperationException("This method requires 1 parameters, Project Id")
@@ -475,10 +475,10 @@ Public Class BaseWorkItem : Inherits WorkItem
             If c.Arguments.Length = 2 Then
                 Dim tmpTable As DataTable = Nothing
                 ' The second argument is converted to Integer as the button type.
-                tmpTable = m_CurrentConcept.CurrentConcept.GetButtonTable(c.Arguments(0), CInt(c.Arguments(1)))
+                tmpTable = m_CurrentConceptService.CurrentConcept.GetButtonTable(c.Arguments(0), CInt(c.Arguments(1)))
                 m_ButtonListView.SetData(tmpTable)
                 m_ButtonListView.Text = String.Format("Button List - Project '{0}'", _
-                                                       m_CurrentConcept.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
+                                                       m_CurrentConceptService.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_ButtonListView, New SmartPartInfo("Button List", "Button List"))
             Else
                 Throw New InvalidOperationException("This method requires 2 parameters, Project Id and Button Type")
@@ -499,10 +499,10 @@ Public Class BaseWorkItem : Inherits WorkItem
 
             If c.Arguments.Length = 2 Then
                 Dim tmpTable As DataTable = Nothing
-                tmpTable = m_CurrentConcept.CurrentConcept.GetItemTable(c.Arguments(0), c.Arguments(1))
+                tmpTable = m_CurrentConceptService.CurrentConcept.GetItemTable(c.Arguments(0), c.Arguments(1))
                 m_ItemListView.SetData(tmpTable)
                 m_ItemListView.Text = String.Format("Item List - Project '{0}'", _
-                                                       m_CurrentConcept.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
+                                                       m_CurrentConceptService.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_ItemListView, New SmartPartInfo("Item List", "Item List"))
             Else
                 Throw New InvalidOperationException("This method requires 2 parameters, Project Id and Minor Category Id")
@@ -523,10 +523,10 @@ Public Class BaseWorkItem : Inherits WorkItem
 
             If c.Arguments.Length = 1 Then
                 Dim tmpTable As DataTable = Nothing
-                tmpTable = m_CurrentConcept.CurrentConcept.GetItemTableForPriceTierGroup(c.Arguments(0))
+                tmpTable = m_CurrentConceptService.CurrentConcept.GetItemTableForPriceTierGroup(c.Arguments(0))
                 m_ItemListViewForPriceTierGroup.SetData(tmpTable)
                 m_ItemListViewForPriceTierGroup.Text = String.Format("Item List - Price Tier Group '{0}'", _
-                                                                     m_CurrentConcept.CurrentConcept.PriceTierGroups(New Guid(c.Arguments(0).ToString)).Name)
+                                                                     m_CurrentConceptService.CurrentConcept.PriceTierGroups(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_ItemListViewForPriceTierGroup, New SmartPartInfo("Item List for Price Tier Group", "Item List for Price Tier Group"))
             Else
                 Throw New InvalidOperationException("This method requires 1 paramater, Price Tier Group Id")
@@ -545,8 +545,8 @@ Public Class BaseWorkItem : Inherits WorkItem
 
             If c.Arguments.Length = 2 Then
                 m_ItemListViewForPriceTier.CurrentPriceTierId = New Guid(c.Arguments(0).ToString)
-                m_ItemListViewForPriceTier.CurrentPriceTierName = m_CurrentConcept.CurrentConcept.PriceTierGroups(New Guid(c.Arguments(1).ToString)).PriceTiers(m_ItemListViewForPriceTier.CurrentPriceTierId).Name
-                m_ItemListViewForPriceTier.SetData(m_CurrentConcept.CurrentConcept.GetItemTableForPriceTier(c.Arguments(0)))
+                m_ItemListViewForPriceTier.CurrentPriceTierName = m_CurrentConceptService.CurrentConcept.PriceTierGroups(New Guid(c.Arguments(1).ToString)).PriceTiers(m_ItemListViewForPriceTier.CurrentPriceTierId).Name
+                m_ItemListViewForPriceTier.SetData(m_CurrentConceptService.CurrentConcept.GetItemTableForPriceTier(c.Arguments(0)))
                 m_ItemListViewForPriceTier.Text = String.Format("Item List - Price Tier '{0}'", m_ItemListViewForPriceTier.CurrentPriceTierName)
                 Workspaces("ExplorerWorkSpace").Show(m_ItemListViewForPriceTier, New SmartPartInfo("Item List for Price Tier", "Item List for Price Tier"))
             Else
@@ -573,7 +573,7 @@ Public Class BaseWorkItem : Inherits WorkItem
                 'The NavigationComponent here must've sent only the ItemTagType, and no specific ItemTag.
                 Dim tmpTable As DataTable = Nothing
                 ' Single throws when no tag type, or more than one, has this ID.
-                Dim tmpItemTagType As ItemTagType = m_CurrentConcept.CurrentConcept.ItemTagTypes.Where(Function(x) x.ID = New Guid(c.Arguments(0).ToString)).Single
+                Dim tmpItemTagType As ItemTagType = m_CurrentConceptService.CurrentConcept.ItemTagTypes.Where(Function(x) x.ID = New Guid(c.Arguments(0).ToString)).Single
                 m_ItemListViewForItemTags.CurrentItemTagType = tmpItemTagType
                 ' A Nothing tag tells the view it is showing every tag of the type.
                 m_ItemListViewForItemTags.CurrentItemTag = Nothing
@@ -586,7 +586,7 @@ Public Class BaseWorkItem : Inherits WorkItem
                 ' when the table has one; otherwise rows are appended. If the type has no
                 ' tags, tmpTable stays Nothing and is passed to SetData as it is.
                 For Each itemTag As ItemTag In tmpItemTagType.ItemTags
-                    dt = m_CurrentConcept.CurrentConcept.GetItemTableForItemTags(itemTag.ID.ToString)
+                    dt = m_CurrentConceptService.CurrentConcept.GetItemTableForItemTags(itemTag.ID.ToString)
                     dt.Columns.Add("ItemTag")
                     For Each dr As DataRow In dt.Rows
                         dr("ItemTag") = itemTag.Name
@@ -604,12 +604,12 @@ Public Class BaseWorkItem : Inherits WorkItem
             Else
                 'Get all Items for only the one ItemTag Supplied in the parameters. (ItemTagType and itemtag)
                 Dim tmpTable As DataTable = Nothing
-                Dim itemTagType As ItemTagType = m_CurrentConcept.CurrentConcept.ItemTagTypes.Where(Function(x) x.ID = New Guid(c.Arguments(0).ToString)).Single
+                Dim itemTagType As ItemTagType = m_CurrentConceptService.CurrentConcept.ItemTagTypes.Where(Function(x) x.ID = New Guid(c.Arguments(0).ToString)).Single
                 Dim itemTag As ItemTag = itemTagType.ItemTags.Where(Function(x) x.ID = New Guid(c.Arguments(1).ToString)).Single
                 m_ItemListViewForItemTags.CurrentItemTagType = itemTagType
                 m_ItemListViewForItemTags.CurrentItemTag = itemTag
 
-                tmpTable = m_CurrentConcept.CurrentConcept.GetItemTableForItemTags(itemTag.ID.ToString)
+                tmpTable = m_CurrentConceptService.CurrentConcept.GetItemTableForItemTags(itemTag.ID.ToString)
                 tmpTable.Columns.Add("ItemTag")
                 For Each dr As DataRow In tmpTable.Rows
                     dr("ItemTag") = itemTag.Name
@@ -630,7 +630,7 @@ Public Class BaseWorkItem : Inherits WorkItem
         ' The pane and list views are built once. Later calls, made from ConceptChanged, only
         ' hand the new concept to the existing pane.
         If m_NavPane Is Nothing Then
-            Dim tmpPane As New ConceptNavPane(m_CurrentConcept.CurrentConcept)
+            Dim tmpPane As New ConceptNavPane(m_CurrentConceptService.CurrentConcept)
 
             ' Each list view is registered with the root work item under a fixed ID and reused
             ' for every later list command.
@@ -655,7 +655,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             UIExtensionSites("OutlookBar").Add(tmpElement)
         Else
             ' This cast holds because the element was built around a ConceptNavPane.
-            CType(m_NavPane.Control, ConceptNavPane).SetConcept(m_CurrentConcept.CurrentConcept)
+            CType(m_NavPane.Control, ConceptNavPane).SetConcept(m_CurrentConceptService.CurrentConcept)
         End If
     End Sub
 
@@ -669,13 +669,13 @@ Public Class BaseWorkItem : Inherits WorkItem
     ''' </summary>
     Friend ReadOnly Property ActiveConcept() As Concept
         Get
-            If m_CurrentConcept.CurrentConcept Is Nothing Then
+            If m_CurrentConceptService.CurrentConcept Is Nothing Then
                 Return Nothing
             Else
-                If m_CurrentConcept.CurrentConcept.ID = Guid.Empty AndAlso Concept.Concepts.Count = 0 Then
+                If m_CurrentConceptService.CurrentConcept.ID = Guid.Empty AndAlso Concept.Concepts.Count = 0 Then
                     Return Nothing
                 Else
-                    Return Concept.Concepts(m_CurrentConcept.CurrentConcept.ID)
+                    Return Concept.Concepts(m_CurrentConceptService.CurrentConcept.ID)
                 End If
             End If
         End Get

@@ -14,7 +14,7 @@ Public Class TestWorkItem
 
     End Sub
 
-    Private WithEvents m_CurrentConcept As ConceptService = Nothing
+    Private WithEvents m_CurrentConceptService As ConceptService = Nothing
 
     ''' <summary>
     ''' Set by the container; DoTest relies on this being set before it runs.
@@ -22,7 +22,7 @@ Public Class TestWorkItem
     <ServiceDependency()> _
     Public WriteOnly Property CurrentConceptService() As ConceptService
         Set(ByVal value As ConceptService)
-            m_CurrentConcept = value
+            m_CurrentConceptService = value
         End Set
     End Property
 
@@ -35,7 +35,7 @@ Public Class TestWorkItem
     End Sub
 
     Private Sub DoTest(ByVal sender As Object, ByVal e As CommandListButton.CommandLinkClickEventArgs)
-        Dim dt As DataTable = m_CurrentConcept.CurrentConcept.GetButtonTable("", Global.Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.All)
+        Dim dt As DataTable = m_CurrentConceptService.CurrentConcept.GetButtonTable("", Global.Cyvofen.MELVAVEL.DataObjects.Button.ButtonTypes.All)
         Dim f As New Form
         f.Text = "Test Form"
         f.Icon = CType(Common.Functions.ParentForm, Office2007Form).Icon
@@ -48,7 +48,7 @@ Public Class TestWorkItem
         f.ShowDialog()
         ' The first ShowDialog only hides the form when it closes, so the same form and grid are
         ' reused here to show the item table.
-        dt = m_CurrentConcept.CurrentConcept.GetItemTable("", "433E2098-3899-4A47-9CEF-F89ABFECD9F3")
+        dt = m_CurrentConceptService.CurrentConcept.GetItemTable("", "433E2098-3899-4A47-9CEF-F89ABFECD9F3")
         CType(f.Controls(0), DataGrid).DataSource = dt
         f.ShowDialog()
         f.Dispose()
