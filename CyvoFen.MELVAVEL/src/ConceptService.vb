@@ -13,7 +13,7 @@ Public Class ConceptService
 
     Public Event ConceptChanged(ByVal NewConcept As Concept)
 
-    Private m_CurrentConceptId As Integer = -1
+    Private m_CurrentConceptIndex As Integer = -1
     Private m_Concepts As NamedObjectList(Of Concept)
 
     Public Sub New()
@@ -23,15 +23,15 @@ Public Class ConceptService
         If Data Is Nothing Then
             Data = New DataTable(ConceptSettingsName)
             Data.Columns.Add("CurrentConceptId")
-            Data.Rows.Add(m_CurrentConceptId)
+            Data.Rows.Add(m_CurrentConceptIndex)
             Settings.Save(ConceptSettingsName, Data)
         End If
-        m_CurrentConceptId = CInt(Data.Rows(0)(0))
+        m_CurrentConceptIndex = CInt(Data.Rows(0)(0))
         ' A saved position past the end of the list resets to -1 in memory only and is not saved.
-        If Concepts.Count <= m_CurrentConceptId Then
-            m_CurrentConceptId = -1
-        ElseIf m_CurrentConceptId >= 0 Then
-            Concepts(m_CurrentConceptId).LoadAssociatedObjects()
+        If Concepts.Count <= m_CurrentConceptIndex Then
+            m_CurrentConceptIndex = -1
+        ElseIf m_CurrentConceptIndex >= 0 Then
+            Concepts(m_CurrentConceptIndex).LoadAssociatedObjects()
         End If
         Data.Dispose()
         Data = Nothing
@@ -41,9 +41,9 @@ Public Class ConceptService
     <Description("Gets or Sets the Current Concept Object"), Browsable(True), Category("Default")> _
     Public Property CurrentConcept() As Concept
         Get
-            If Concept.Concepts.Count > m_CurrentConceptId And m_CurrentConceptId > -1 Then
-                If Not Concept.Concepts.Item(m_CurrentConceptId).Disabled Then
-                    Return Concept.Concepts.Item(m_CurrentConceptId)
+            If Concept.Concepts.Count > m_CurrentConceptIndex And m_CurrentConceptIndex > -1 Then
+                If Not Concept.Concepts.Item(m_CurrentConceptIndex).Disabled Then
+                    Return Concept.Concepts.Item(m_CurrentConceptIndex)
                 Else
                     For Each cpt As Concept In Concept.Concepts
                         If Not cpt.Disabled Then Return Concept.Concepts.Item(cpt.ID)
@@ -53,7 +53,7 @@ Public Class ConceptService
             ElseIf Concepts.Count > 0 Then
                 ' Reading with no valid position selects the first concept, so later reads give
                 ' that same instance instead of reloading the list each time.
-                m_CurrentConceptId = 0
+                m_CurrentConceptIndex = 0
                 Return Concept.Concepts.Item(0)
             Else
                 Return Nothing
@@ -61,11 +61,11 @@ Public Class ConceptService
         End Get
         Set(ByVal value As Concept)
             ' The setter always saves and raises ConceptChanged, even when the value is unchanged.
-            m_CurrentConceptId = Concept.Concepts.IndexOf(value)
+            m_CurrentConceptIndex = Concept.Concepts.IndexOf(value)
             Dim Data As DataTable = Settings.Load(ConceptSettingsName)
-            Data.Rows(0)(0) = m_CurrentConceptId
+            Data.Rows(0)(0) = m_CurrentConceptIndex
             Settings.Save(ConceptSettingsName, Data)
-            RaiseEvent ConceptChanged(Concept.Concepts.Item(m_CurrentConceptId))
+            RaiseEvent ConceptChanged(Concept.Concepts.Item(m_CurrentConceptIndex))
         End Set
     End Property
 
