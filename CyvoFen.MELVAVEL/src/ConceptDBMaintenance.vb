@@ -250,13 +250,13 @@ Public Class ConceptDBMaintenance
                        AndAlso m_CurrentConcept.Items.Count Then
                 ' Groups items by Number and keeps only groups with more than one member. Example:
                 ' Numbers 10, 10, 12 give one group holding both items numbered 10.
-                Dim dupItemIDs = From item In m_CurrentConcept.Items
+                Dim dupItemGroups = From item In m_CurrentConcept.Items
                     Order By item.Number
                         Group By item.Number Into dup = Group _
                             Where dup.Count > 1 _
                             Select dup
 
-                For Each group As Object In dupItemIDs
+                For Each group As Object In dupItemGroups
                     ' Every member of a duplicate group is added, including the first, so the
                     ' wizard sees all copies.
                     For Each item As DataObjects.Item In group
