@@ -205,8 +205,7 @@ Public Class ConceptDBMaintenance
                 ' Each button gets a new ButtonProperties object built from its current one before
                 ' saving. According to the record saved below, this repair addresses buttons that
                 ' share one property record.
-                Dim newProp As New ButtonProperties(item.Properties)
-                item.Properties = newProp
+                item.Properties = New ButtonProperties(item.Properties)
                 frmStatus.lblStatus.Text = String.Format("Updating button: {0}", item.Name)
                 frmStatus.Refresh()
                 ' Saves with False, unlike the other repairs, which pass True.
