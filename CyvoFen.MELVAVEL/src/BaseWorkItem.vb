@@ -449,9 +449,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             ' The single argument is the project ID; it must parse as a Guid, and the project
             ' must exist in the concept, for the title to be built.
             If c.Arguments.Length = 1 Then
-                Dim tmpTable As DataTable = Nothing
-                tmpTable = m_CurrentConceptService.CurrentConcept.GetCouponTable(c.Arguments(0))
-                m_CouponListView.SetData(tmpTable)
+                m_CouponListView.SetData(m_CurrentConceptService.CurrentConcept.GetCouponTable(c.Arguments(0)))
                 m_CouponListView.Text = String.Format("Coupon List - Project '{0}'", _
                                                        m_CurrentConceptService.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_CouponListView, New SmartPartInfo("Coupon List", "Coupon List"))
@@ -473,10 +471,8 @@ Public Class BaseWorkItem : Inherits WorkItem
             Dim c As CommandEventArgs = CType(e, CommandEventArgs)
 
             If c.Arguments.Length = 2 Then
-                Dim tmpTable As DataTable = Nothing
                 ' The second argument is converted to Integer as the button type.
-                tmpTable = m_CurrentConceptService.CurrentConcept.GetButtonTable(c.Arguments(0), CInt(c.Arguments(1)))
-                m_ButtonListView.SetData(tmpTable)
+                m_ButtonListView.SetData(m_CurrentConceptService.CurrentConcept.GetButtonTable(c.Arguments(0), CInt(c.Arguments(1))))
                 m_ButtonListView.Text = String.Format("Button List - Project '{0}'", _
                                                        m_CurrentConceptService.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_ButtonListView, New SmartPartInfo("Button List", "Button List"))
@@ -498,9 +494,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             Dim c As CommandEventArgs = CType(e, CommandEventArgs)
 
             If c.Arguments.Length = 2 Then
-                Dim tmpTable As DataTable = Nothing
-                tmpTable = m_CurrentConceptService.CurrentConcept.GetItemTable(c.Arguments(0), c.Arguments(1))
-                m_ItemListView.SetData(tmpTable)
+                m_ItemListView.SetData(m_CurrentConceptService.CurrentConcept.GetItemTable(c.Arguments(0), c.Arguments(1)))
                 m_ItemListView.Text = String.Format("Item List - Project '{0}'", _
                                                        m_CurrentConceptService.CurrentConcept.Projects(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_ItemListView, New SmartPartInfo("Item List", "Item List"))
@@ -522,9 +516,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             Dim c As CommandEventArgs = CType(e, CommandEventArgs)
 
             If c.Arguments.Length = 1 Then
-                Dim tmpTable As DataTable = Nothing
-                tmpTable = m_CurrentConceptService.CurrentConcept.GetItemTableForPriceTierGroup(c.Arguments(0))
-                m_ItemListViewForPriceTierGroup.SetData(tmpTable)
+                m_ItemListViewForPriceTierGroup.SetData(m_CurrentConceptService.CurrentConcept.GetItemTableForPriceTierGroup(c.Arguments(0)))
                 m_ItemListViewForPriceTierGroup.Text = String.Format("Item List - Price Tier Group '{0}'", _
                                                                      m_CurrentConceptService.CurrentConcept.PriceTierGroups(New Guid(c.Arguments(0).ToString)).Name)
                 Workspaces("ExplorerWorkSpace").Show(m_ItemListViewForPriceTierGroup, New SmartPartInfo("Item List for Price Tier Group", "Item List for Price Tier Group"))
