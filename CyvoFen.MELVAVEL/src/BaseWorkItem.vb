@@ -247,7 +247,7 @@ Public Class BaseWorkItem : Inherits WorkItem
         ' now, not when the concept was loaded.
         m_CurrentConceptService.CurrentConcept.LoadConceptMaintenanceRecords()
 
-        Dim database As ConceptDBMaintenance
+        Dim dbMaintenance As ConceptDBMaintenance
         Dim performedMaintenanceList As List(Of String) = New List(Of String)
         Dim performMaintenance As Boolean
 
@@ -256,7 +256,7 @@ Public Class BaseWorkItem : Inherits WorkItem
             performedMaintenanceList.Add(maintenanceRecord.TestTrackNumber.ToString)
         Next
 
-        database = New ConceptDBMaintenance(m_CurrentConceptService.CurrentConcept)
+        dbMaintenance = New ConceptDBMaintenance(m_CurrentConceptService.CurrentConcept)
 
         ' The order of this list is the order the tasks run; the order of the Case branches
         ' below does not matter. A task runs only when its number is not yet among the
@@ -295,21 +295,21 @@ Public Class BaseWorkItem : Inherits WorkItem
                         If Not performedMaintenanceList.Contains(query) Then
                             Select Case query
                                 Case "4465"
-                                    database.TT4465()
+                                    dbMaintenance.TT4465()
                                 Case "107"
-                                    database.DE107()
+                                    dbMaintenance.DE107()
                                 Case "134"
-                                    database.DE134()
+                                    dbMaintenance.DE134()
                                 Case "183"
-                                    database.DE183()
+                                    dbMaintenance.DE183()
                                 Case "227"
-                                    database.DE227()
+                                    dbMaintenance.DE227()
                                 Case "481"
-                                    database.US481()
+                                    dbMaintenance.US481()
                                 Case "216"
-                                    database.DE216()
+                                    dbMaintenance.DE216()
                                 Case "135"
-                                    database.DE135()
+                                    dbMaintenance.DE135()
 
                             End Select
                         End If
