@@ -27,16 +27,16 @@ Namespace Deployment
             Get
                 ' This stays False if reading IsNetworkDeployed throws; the error is shown and the
                 ' application is treated as not deployed.
-                Dim UpdateAvailable As Boolean
+                Dim NetworkDeployed As Boolean
                 Try
-                    UpdateAvailable = IsNetworkDeployed()
+                    NetworkDeployed = IsNetworkDeployed()
                 Catch ex As TypeLoadException
                     ' A runtime without ClickOnce (Mono) has no ApplicationDeployment: not deployed.
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 Finally
                 End Try
-                Return UpdateAvailable
+                Return NetworkDeployed
             End Get
         End Property
 
