@@ -284,8 +284,7 @@ Public Class ApplicationWorkItem
         ' An empty Value means the button itself was clicked, so the button's Name is taken as
         ' the command key. Otherwise the link's Value names the command.
         If (e.Value.Length = 0) Then
-            Dim t As CommandListButton = CType(sender, CommandListButton)
-            Commands(t.Name).Execute(New Object() {})
+            Commands(CType(sender, CommandListButton).Name).Execute(New Object() {})
         Else
             Commands(e.Value).Execute(New Object() {})
         End If
