@@ -419,7 +419,7 @@ Public Class PriceTierEnterItemPrices
             .Columns("MinorCategoryId").Visible = False
 
             ' Assumes the grid has exactly the columns PriceLevelNumber1 to PriceLevelNumber10.
-            For i As Integer = 1 To 10
+            For i As Integer = 1 To DataObjects.PriceTier.PriceLevelCount
                 ' E.g. with 3 levels, columns 4 to 10 are hidden.
                 If i > Concept.PriceLevels.Count Then
                     .Columns(String.Format("PriceLevelNumber{0}", i)).Visible = False

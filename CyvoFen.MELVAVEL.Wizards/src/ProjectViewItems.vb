@@ -40,7 +40,7 @@ Public Class ProjectViewItems
         With dgvItems.Columns
             ' Every level is hidden first so levels not in this concept stay hidden when the page
             ' is entered again.
-            For index As Integer = 1 To 10
+            For index As Integer = 1 To DataObjects.PriceTier.PriceLevelCount
                 .Item("clmnPriceLevel" & index.ToString).Visible = False
             Next
             For Each pricelevel As DataObjects.PriceLevel In Me.Frame.GetSession(Of DataObjects.Concept)("ConceptRef").PriceLevels

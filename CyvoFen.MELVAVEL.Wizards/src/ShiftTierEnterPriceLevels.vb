@@ -65,7 +65,7 @@ Public Class ShiftTierEnterPriceLevels
         ' This hides an error left over from an earlier visit to this page.
         lblErrorMessage.Visible = False
 
-        For i As Integer = 1 To 8
+        For i As Integer = 1 To DataObjects.ShiftTier.ShiftLevelCount
             pnlShifts.Controls("lblShift" & i.ToString).Visible = False
             pnlShifts.Controls("cmbShiftMapToPrice" & i.ToString).Visible = False
         Next
