@@ -61,7 +61,7 @@ Public Class TaxRateTierEnterTaxRate
             dgvTaxRate.Rows.Add(tax.TaxRateNumber, tax.Name, tax.TaxRateValue, tax.Description)
         Next
         ' Adding is switched off here only when more than four rows already exist.
-        If (dgvTaxRate.Rows.Count > 4) Then
+        If (dgvTaxRate.Rows.Count > DataObjects.TaxRateTier.TaxRateCount) Then
             dgvTaxRate.AllowUserToAddRows = False
         End If
         dgvTaxRate.Columns("clmnTaxRateValue").DefaultCellStyle.Format = "N3"
@@ -101,7 +101,7 @@ Public Class TaxRateTierEnterTaxRate
             ' Only rate rows are counted; the new-row placeholder is left out.
             numrows = dgvTaxRate.Rows.Count - CInt(IIf(dgvTaxRate.AllowUserToAddRows, 1, 0))
 
-            dgvTaxRate.AllowUserToAddRows = (numrows < 4)
+            dgvTaxRate.AllowUserToAddRows = (numrows < DataObjects.TaxRateTier.TaxRateCount)
 
             ' Value can be Nothing, or CDec can fail, mid-edit; the error is ignored and
             ' CellEndEdit writes the final value. Column indexes 1 to 3 are Name, Rate and Rate
@@ -192,7 +192,7 @@ Public Class TaxRateTierEnterTaxRate
     End Sub
     Private Sub dgvTaxRate_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvTaxRate.UserDeletedRow
         ' Rows.Count includes the new-row placeholder, so adding stays on while it is under 6.
-        dgvTaxRate.AllowUserToAddRows = (dgvTaxRate.Rows.Count - 2) < 4
+        dgvTaxRate.AllowUserToAddRows = (dgvTaxRate.Rows.Count - 2) < DataObjects.TaxRateTier.TaxRateCount
     End Sub
 
 #End Region
