@@ -215,13 +215,13 @@ Public Class SiteSelectPrepSequences
         ' The check stops at the first repeated number and reports only that one. For example,
         ' numbers 1, 2, 1 give "Duplicate Numbers are not allowed: 1".
         For i = 0 To SiteObject.PrepSequences.Count - 1
-            If PrepSequenceNumbers.Contains(CType(SiteObject.PrepSequences(i), SitePrepSequence).PrepSequenceNumber) Then
+            If PrepSequenceNumbers.Contains(SiteObject.PrepSequences(i).PrepSequenceNumber) Then
                 message.Append("Duplicate Numbers are not allowed: ")
-                message.Append(CType(SiteObject.PrepSequences(i), SitePrepSequence).PrepSequenceNumber)
+                message.Append(SiteObject.PrepSequences(i).PrepSequenceNumber)
                 Valid = False
                 Exit For
             Else
-                PrepSequenceNumbers.Add(CType(SiteObject.PrepSequences(i), SitePrepSequence).PrepSequenceNumber)
+                PrepSequenceNumbers.Add(SiteObject.PrepSequences(i).PrepSequenceNumber)
             End If
         Next
 
