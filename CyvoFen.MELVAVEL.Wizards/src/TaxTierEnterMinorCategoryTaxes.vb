@@ -96,11 +96,11 @@ Public Class TaxTierEnterMinorCategoryTaxes
 
     Private Sub dgvCheckBoxHeader_CheckBoxClicked(sender As Object, e As DataGridViewCheckBoxHeaderCellEventArgs)
         ' The header cell reports which column it heads, so one handler serves every tax column.
-        Dim m_HeaderColumnIndex As Integer = DirectCast(sender, DataGridViewCheckBoxHeaderCell).ColumnIndex
+        Dim columnIndex As Integer = DirectCast(sender, DataGridViewCheckBoxHeaderCell).ColumnIndex
         m_HeaderCheckBoxClick = True
 
         For Each row As DataGridViewRow In dgvTaxMinor.Rows
-            row.Cells(m_HeaderColumnIndex).Value = e.Checked
+            row.Cells(columnIndex).Value = e.Checked
         Next
 
         m_HeaderCheckBoxClick = False
