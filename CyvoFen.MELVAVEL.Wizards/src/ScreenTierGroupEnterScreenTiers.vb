@@ -76,9 +76,9 @@ Public Class ScreenTierGroupEnterScreenTiers
 
             For Each site As Cyvofen.MELVAVEL.DataObjects.Site In Controller.Concept.Sites
 
-                For Each screen As Cyvofen.MELVAVEL.DataObjects.ScreenTier In site.ScreenTiers.Values
+                For Each siteTier As Cyvofen.MELVAVEL.DataObjects.ScreenTier In site.ScreenTiers.Values
 
-                    If screen.ID = scr.ID Then
+                    If siteTier.ID = scr.ID Then
                         bCanDisableScreenTier = False
                         Exit For
                     End If
@@ -129,11 +129,11 @@ Public Class ScreenTierGroupEnterScreenTiers
 
                     ' A row with no ID was typed in on this visit, so it becomes a new tier. Its
                     ' description falls back to the name, and Disabled falls back to False.
-                    Dim scrtr As Cyvofen.MELVAVEL.DataObjects.ScreenTier
-                    scrtr = Controller.ScreenTierGroup.AppendScreenTier(rowScreenTier.Cells(0).Value.ToString())
-                    scrtr.Description = CStr(IIf(rowScreenTier.Cells(1).Value IsNot Nothing, rowScreenTier.Cells(1).Value, rowScreenTier.Cells(0).Value))
-                    scrtr.Disabled = CBool(IIf(rowScreenTier.Cells(2).Value IsNot Nothing, rowScreenTier.Cells(2).Value, False))
-                    scrtr = Nothing
+                    Dim newTier As Cyvofen.MELVAVEL.DataObjects.ScreenTier
+                    newTier = Controller.ScreenTierGroup.AppendScreenTier(rowScreenTier.Cells(0).Value.ToString())
+                    newTier.Description = CStr(IIf(rowScreenTier.Cells(1).Value IsNot Nothing, rowScreenTier.Cells(1).Value, rowScreenTier.Cells(0).Value))
+                    newTier.Disabled = CBool(IIf(rowScreenTier.Cells(2).Value IsNot Nothing, rowScreenTier.Cells(2).Value, False))
+                    newTier = Nothing
                 End If
             End If
         Next
