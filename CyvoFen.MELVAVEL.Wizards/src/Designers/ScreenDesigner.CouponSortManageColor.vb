@@ -113,24 +113,24 @@ Partial Public Class ScreenDesigner
 	Private Sub cmdSortAZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSortAZ.Click
 		Me.Cursor = Cursors.WaitCursor
 
-		Dim currentColumn As Integer
+		Dim positionIndex As Integer
 
 		Dim sBList As New Dictionary(Of Integer, ButtonProperties.ButtonSizes)
 		For Each sB As ScreenButton In Screen.MasterScreenButtons
 			sBList.Add(GetSequenceNumberFromRowCol(sB.Row, sB.Column), sB.ButtonProperties.DefaultSize)
 		Next
-		Dim it_Cols As New List(Of KeyValuePair(Of Integer, ButtonProperties.ButtonSizes))
+		Dim positions As New List(Of KeyValuePair(Of Integer, ButtonProperties.ButtonSizes))
 
 		For Each kvp As KeyValuePair(Of Integer, ButtonProperties.ButtonSizes) In sBList
-			it_Cols.Add(kvp)
+			positions.Add(kvp)
 		Next
 
 		' Each size stays paired with its position. If the slot sorted first held a double-size
 		' button, whichever button's name sorts first becomes double-size there.
-		it_Cols.Sort(AddressOf CompareKeysForKVPofIntButtonSizes)
+		positions.Sort(AddressOf CompareKeysForKVPofIntButtonSizes)
 
 		Dim buttonnamedic As New Dictionary(Of Guid, String)
-		Dim it As New List(Of KeyValuePair(Of Guid, String))
+		Dim names As New List(Of KeyValuePair(Of Guid, String))
 
 		For Each sB As ScreenButton In Screen.MasterScreenButtons
 			' Two buttons with the same ID throw on Add here.
@@ -138,21 +138,21 @@ Partial Public Class ScreenDesigner
 		Next
 
 		For Each kvp As KeyValuePair(Of Guid, String) In buttonnamedic
-			it.Add(kvp)
+			names.Add(kvp)
 		Next
 
-		it.Sort(AddressOf CompareValuesForKVPOfGuidString)
+		names.Sort(AddressOf CompareValuesForKVPOfGuidString)
 
-		' currentColumn is the index into it_Cols, not a screen column. Both lists come from the
+		' positionIndex is the index into positions, not a screen column. Both lists come from the
 		' same MasterScreenButtons, so it never runs past the end.
-		currentColumn = 0
-		For Each bnamekvp As KeyValuePair(Of Guid, String) In it
+		positionIndex = 0
+		For Each bnamekvp As KeyValuePair(Of Guid, String) In names
 			For Each sB As Cyvofen.MELVAVEL.DataObjects.ScreenButton In Screen.MasterScreenButtons
 				If sB.ID = bnamekvp.Key Then
-					sB.Row = GetRowFromSequenceNumber(it_Cols(currentColumn).Key)
-					sB.Column = GetColumnFromSequenceNumber(it_Cols(currentColumn).Key)
-					sB.ButtonProperties.DefaultSize = it_Cols(currentColumn).Value
-					currentColumn += 1
+					sB.Row = GetRowFromSequenceNumber(positions(positionIndex).Key)
+					sB.Column = GetColumnFromSequenceNumber(positions(positionIndex).Key)
+					sB.ButtonProperties.DefaultSize = positions(positionIndex).Value
+					positionIndex += 1
 					Exit For
 				End If
 			Next
