@@ -82,8 +82,8 @@ Public Class WorkstationSelectWorkstation
 
         Dim IncomingWorkstationName As String = String.Empty
 
-        Using that As New TorreTo.Shell.Wizard.AeroWizard
-            With that
+        Using wizard As New TorreTo.Shell.Wizard.AeroWizard
+            With wizard
                 .Title = "Add a workstation"
                 .HeaderImage = Global.CyvoFen.MELVAVEL.Wizards.Resources.PNG_eVista_48x48.computer_48x48
                 .Frame.WizardSession.Add("SiteRef", Me.SiteRef)
@@ -152,9 +152,9 @@ Public Class WorkstationSelectWorkstation
         'Create the rows and add them to the datatable
         Me.dgvSearchResults.ReadOnly = False
         Dim ws As Workstation
-        Dim nBuffer As String
-        Dim tBuffer As String
-        Dim aBuffer As String
+        Dim ipBuffer As String
+        Dim assignedBuffer As String
+        Dim macBuffer As String
 
         For Each ws In Me.Concept.Workstations
             ' Only workstations with no site, and not already listed on this site, are offered.
@@ -165,33 +165,33 @@ Public Class WorkstationSelectWorkstation
                     myEnabledImage = m_secure_green_16x16
                 End If
 
-                aBuffer = String.Empty
-                nBuffer = String.Empty
-                tBuffer = String.Empty
+                macBuffer = String.Empty
+                ipBuffer = String.Empty
+                assignedBuffer = String.Empty
                 For Each currentNic As Nic In ws.Nics
-                    aBuffer += currentNic.MacAddress.ToString
-                    nBuffer += currentNic.IPAddress.ToString
+                    macBuffer += currentNic.MacAddress.ToString
+                    ipBuffer += currentNic.IPAddress.ToString
                     If currentNic.Assigned Then
-                        tBuffer += "Y:"
+                        assignedBuffer += "Y:"
                     Else
-                        tBuffer += "N:"
+                        assignedBuffer += "N:"
                     End If
-                    If aBuffer <> "" Then
-                        aBuffer += ", "
+                    If macBuffer <> "" Then
+                        macBuffer += ", "
                     End If
-                    If nBuffer <> "" Then
-                        nBuffer += ", "
+                    If ipBuffer <> "" Then
+                        ipBuffer += ", "
                     End If
                 Next
                 ' Each NIC leaves a trailing ", " on both lists, so the last two characters are
                 ' cut. For example, two NICs with MACs A and B give "A, B, ", which becomes "A,
-                ' B". tBuffer drops its ":" instead, so "Y:" becomes "Y".
-                If (aBuffer <> "") Then aBuffer = Mid(aBuffer, 1, aBuffer.Length - 2)
-                If (nBuffer <> "") Then nBuffer = Mid(nBuffer, 1, nBuffer.Length - 2)
-                If (tBuffer <> "") Then tBuffer = Mid(tBuffer, 1, tBuffer.Length - 1)
+                ' B". assignedBuffer drops its ":" instead, so "Y:" becomes "Y".
+                If (macBuffer <> "") Then macBuffer = Mid(macBuffer, 1, macBuffer.Length - 2)
+                If (ipBuffer <> "") Then ipBuffer = Mid(ipBuffer, 1, ipBuffer.Length - 2)
+                If (assignedBuffer <> "") Then assignedBuffer = Mid(assignedBuffer, 1, assignedBuffer.Length - 1)
 
                 ' add the row and populate it
-                myGridRow = myGridTable.Rows.Add(myEnabledImage, ws.Name, ws.ID, ws.HostName, nBuffer, aBuffer, tBuffer, ws.CreatedDate.ToShortDateString, ws.CreatedDate.Year, ws.CreatedDate.Month, ws.ModifiedDate.ToShortDateString, ws.ModifiedDate.Year, ws.ModifiedDate.Month, Not ws.Disabled, Me.SiteRef.Workstations.Contains(ws.ID))
+                myGridRow = myGridTable.Rows.Add(myEnabledImage, ws.Name, ws.ID, ws.HostName, ipBuffer, macBuffer, assignedBuffer, ws.CreatedDate.ToShortDateString, ws.CreatedDate.Year, ws.CreatedDate.Month, ws.ModifiedDate.ToShortDateString, ws.ModifiedDate.Year, ws.ModifiedDate.Month, Not ws.Disabled, Me.SiteRef.Workstations.Contains(ws.ID))
             End If
         Next
 
