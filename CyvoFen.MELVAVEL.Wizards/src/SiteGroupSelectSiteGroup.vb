@@ -192,7 +192,6 @@ Public Class SiteGroupSelectSiteGroup
 
     Private Sub LoadData()
         Concept.LoadGroups(False)
-        Dim leView As DataView
         Dim table As New DataTable
         ' Typed columns make the grid show an image column and a checkbox column. The untyped
         ' columns hold strings, which is why the ID is parsed back with New Guid.
@@ -234,8 +233,7 @@ Public Class SiteGroupSelectSiteGroup
                 Next
             End With
         End If
-        leView = New DataView(table)
-        dgvSearchResults.DataSource = leView
+        dgvSearchResults.DataSource = New DataView(table)
         With dgvSearchResults
             .Columns("GroupEnabledImage").HeaderText = String.Empty
             .Columns("GroupEnabledImage").ReadOnly = True
