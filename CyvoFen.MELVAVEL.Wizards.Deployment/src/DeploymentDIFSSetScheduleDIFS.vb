@@ -206,9 +206,9 @@ Public Class DeploymentDIFSSetScheduleDIFS
 
                     For Each application In m_applications
 
-                        For Each targetApplication As Application In workstation.Applications
+                        For Each workstationApplication As Application In workstation.Applications
 
-                            If application.ID = targetApplication.ID Then
+                            If application.ID = workstationApplication.ID Then
 
                                 ' Add the workstation to our workstations list if it's not already there
                                 If Not m_workstations.Contains(workstation) Then
