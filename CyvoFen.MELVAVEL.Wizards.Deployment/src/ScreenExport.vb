@@ -1216,12 +1216,12 @@ Public Class ScreenExport
 
         Next
 
-        For Each os As Integer In dicScreens.Keys
+        For Each screenNumber As Integer In dicScreens.Keys
           'Add Screen and cell info for group type 1
           Cell.CouponGroups.Add(New Cell.CouponGroup(q.SequenceNumber))
           With Cell.CouponGroups(Cell.CouponGroups.Count - 1)
-            .ScreenNumber = os
-            .Members = dicScreens(os).Substring(0, (dicScreens(os).Length) - 1)
+            .ScreenNumber = screenNumber
+            .Members = dicScreens(screenNumber).Substring(0, (dicScreens(screenNumber).Length) - 1)
           End With
         Next
 
@@ -1946,8 +1946,8 @@ Public Class ScreenExport
   ''' <summary>
   ''' Every column read here must be present and non-null, or the cast throws.
   ''' </summary>
-  Private Sub SetMenu(ByVal cell As POSitouch.Menu, ByVal drMenu As DataRow)
-    With cell
+  Private Sub SetMenu(ByVal UpdateMenu As POSitouch.Menu, ByVal drMenu As DataRow)
+    With UpdateMenu
       .MenuId = drMenu("MenuId")
       .AlternateMenu = CType(drMenu("AlternateMenu"), Integer)
       .CheckPrinter = CType(drMenu("CheckPrinter"), Integer)
