@@ -671,7 +671,7 @@ Public Class PosiMenuItem
             ' Every other usage type, including the 0 left by the XML and catalog
             ' constructors, writes both dates. These are the 1971 and 2027 defaults unless a
             ' constructor set them.
-            If ItemDateUsageType <> 4 Then 'No Start or End Date(Flag)
+            If ItemDateUsageType <> Item.DateUsageTypes.LocallyManaged Then 'No Start or End Date(Flag)
 
                 ' In a custom date format "/" stands for the culture's date separator, so the
                 ' invariant culture is used to keep a slash between month, day and year.
@@ -680,7 +680,7 @@ Public Class PosiMenuItem
             End If
             ' ItemPriceType is set only by the DataRow constructors and stays 0 otherwise, so
             ' items from other sources always write all ten prices.
-            If ItemPriceType <> 4 Then
+            If ItemPriceType <> Item.PriceTypes.LocallyManaged Then
                 sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("Price1")).InnerText = Prices(0)
                 sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("Price2")).InnerText = Prices(1)
                 sourceNode.AppendChild(sourceNode.OwnerDocument.CreateElement("Price3")).InnerText = Prices(2)
