@@ -97,13 +97,13 @@ Public Class PosiMenuItem
         ' Each slot is first added as 0 and then overwritten, so the list always ends with
         ' exactly ten prices. The loops below likewise always give fifteen discounts and four
         ' taxes.
-        For i As Integer = 1 To 10
+        For i As Integer = 1 To PriceTier.PriceLevelCount
             Prices.Add(0)
             If XNode.SelectSingleNode("Price" & i) IsNot Nothing Then
                 Prices(i - 1) = XNode.SelectSingleNode("Price" & i).InnerText
             End If
         Next i
-        For i As Integer = 1 To 15
+        For i As Integer = 1 To DiscountTier.DiscountLevelCount
             Discounts.Add(False)
             ' The element's text is kept as written, so a DiscountFlag that SaveToNode
             ' wrote as "False" reads back here as "False". A missing element gives the
@@ -112,7 +112,7 @@ Public Class PosiMenuItem
                 Discounts(i - 1) = XNode.SelectSingleNode("DiscountFlag" & i).InnerText
             End If
         Next i
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To TaxTier.TaxLevelCount
             Taxes.Add(False)
             ' The four tax flags follow the same rule: a TaxFlag element's text is kept as
             ' written.
@@ -336,12 +336,12 @@ Public Class PosiMenuItem
         ' The tax map must hold keys 1 to 4 and the discount map keys 1 to 15. A missing key
         ' throws KeyNotFoundException out of this constructor, which has no Try.
         Dim itemTaxes As Dictionary(Of Integer, Boolean) = Site.GetItemTaxes(Item)
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To TaxTier.TaxLevelCount
             Taxes.Add(itemTaxes(i))
         Next
         Discounts.Clear()
         Dim itemDiscounts As Dictionary(Of Integer, Boolean) = Site.GetItemDiscounts(Item)
-        For i As Integer = 1 To 15
+        For i As Integer = 1 To DiscountTier.DiscountLevelCount
             Discounts.Add(itemDiscounts(i))
         Next
         m_PriceType = Item.PriceType
@@ -350,7 +350,7 @@ Public Class PosiMenuItem
         ' fewer than ten entries.
         If Item.PriceType <> Item.PriceTypes.BYFLAG Then
             Prices.Clear()
-            For i As Integer = 1 To 10
+            For i As Integer = 1 To PriceTier.PriceLevelCount
                 Select Case Item.PriceType
                     ' Slot i takes the site's i-th price, and a missing price becomes 0. With
                     ' three site prices, slots 4-10 are 0.
@@ -793,7 +793,7 @@ Public Class PosiMenuItem
                 ' 10 prices adds 20 entries, numbered 1-10 for each tier ID. A shorter Prices
                 ' list adds fewer entries per tier.
                 For Each pt As PriceTier In Concept.PriceTierGroups(0).PriceTiers
-                    For pricecount As Integer = 1 To 10
+                    For pricecount As Integer = 1 To PriceTier.PriceLevelCount
                         If Me.Prices.Count >= pricecount Then
                             ' Unqualified Prices here is this object's list, because With
                             ' applies only to members written with a leading dot.

@@ -823,7 +823,7 @@ Public Class ScreenExport
   ''' </summary>
   Private Function FlagsToString(ByVal Flags As Generic.Dictionary(Of Integer, Cyvofen.MELVAVEL.DataObjects.MenuShiftOverride)) As String
     Dim sb As New System.Text.StringBuilder
-    For flagcount As Integer = 1 To 8
+    For flagcount As Integer = 1 To ShiftTier.ShiftLevelCount
       If Flags(flagcount) IsNot Nothing Then
         sb.AppendFormat("{0},", Flags(flagcount).OverrideShiftPriceLevel.ToString)
       Else
@@ -839,7 +839,7 @@ Public Class ScreenExport
   ''' </summary>
   Private Function FlagsToString(ByVal Flags As Generic.Dictionary(Of Integer, Cyvofen.MELVAVEL.DataObjects.MenuTaxOverride)) As String
     Dim sb As New System.Text.StringBuilder
-    For flagcount As Integer = 1 To 4
+    For flagcount As Integer = 1 To TaxTier.TaxLevelCount
       If Flags(flagcount) IsNot Nothing Then
         If Flags(flagcount).OverrideTax Then
           sb.AppendFormat("Y,")
