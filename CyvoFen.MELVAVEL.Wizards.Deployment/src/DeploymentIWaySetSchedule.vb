@@ -27,14 +27,9 @@ Public Class DeploymentIWaySetSchedule
         Me.Title = "Select the date and time the deployment should occur"
     End Sub
     Private Sub DeploymentScheduleIWay_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
-        Dim iScheduleDateTimeYear As Integer = dtDate.Value.Year
-        Dim iScheduleDateTimeMonth As Integer = dtDate.Value.Month
-        Dim iScheduleDateTimeDay As Integer = dtDate.Value.Day
-        Dim iScheduleDateTimeHour As Integer = dtTime.Value.Hour
-        Dim iScheduleDateTimeMinute As Integer = dtTime.Value.Minute
         ' Date parts come from dtDate and hour, minute and second from dtTime. For example, 4:00
         ' PM in dtTime gives 16:00 on the day picked in dtDate.
-        Dim ScheduleDateTime As Object = New Date(iScheduleDateTimeYear, iScheduleDateTimeMonth, iScheduleDateTimeDay, iScheduleDateTimeHour, iScheduleDateTimeMinute, dtTime.Value.Second)
+        Dim ScheduleDateTime As Object = New Date(dtDate.Value.Year, dtDate.Value.Month, dtDate.Value.Day, dtTime.Value.Hour, dtTime.Value.Minute, dtTime.Value.Second)
         Frame.WizardSession("IWayScheduleDateTime") = ScheduleDateTime
         Dim oDeployParametersObject As DeployParametersObject = TryCast(Frame.WizardSession("DeployParameterObject"), DeployParametersObject)
         ' Without a parameters object in the session, only the combined date and time is stored,
