@@ -5,7 +5,7 @@ Partial Public Class DeploymentTests
 
     ''' <summary>
     ''' A button that goes to another screen is cell type 24: its item goes to UpdateItems.xml with
-    ''' that screen's number as price 1 (009 ScreenExport.vb SetFunctionButton, SetButton).
+    ''' that screen's number as price 1 (ScreenExport.vb SetFunctionButton, SetButton).
     ''' </summary>
     <Fact>
     Public Sub FunctionButtonToAScreenGoesToUpdateItems()

@@ -118,7 +118,7 @@ Namespace Data
     End Class
 
     ''' <summary>
-    ''' A data object as the wizards hold it in their session (004 casts an Item to it).
+    ''' A data object as the wizards hold it in their session.
     ''' </summary>
     Public Interface ICloneableObject
     End Interface
