@@ -13,7 +13,7 @@ Namespace Data.Authentication
 
         Private Shared m_QueryBuilder As QueryBuilder
         Private m_Disabled As Boolean
-        Private m_Password As String = String.Empty
+        Private m_PasswordHash As String = String.Empty
         Private m_ValidUser As Boolean
         Private m_Rights As HashSet(Of String)
         Private m_IsGlobalAdmin As Boolean
@@ -59,10 +59,10 @@ Namespace Data.Authentication
         ''' </summary>
         Friend Property PasswordHash() As String
             Get
-                Return m_Password
+                Return m_PasswordHash
             End Get
             Set(ByVal value As String)
-                m_Password = If(value, String.Empty)
+                m_PasswordHash = If(value, String.Empty)
             End Set
         End Property
 
@@ -72,7 +72,7 @@ Namespace Data.Authentication
         Public WriteOnly Property Password() As String
             Set(ByVal value As String)
                 If ID = Guid.Empty Then ID = Guid.NewGuid()
-                m_Password = HashPassword(ID, value)
+                m_PasswordHash = HashPassword(ID, value)
             End Set
         End Property
 
@@ -144,7 +144,7 @@ Namespace Data.Authentication
         ''' Checks the password against the stored hash; ValidUser tells the result.
         ''' </summary>
         Friend Function CheckPassword(ByVal Password As String) As Boolean
-            m_ValidUser = String.Equals(HashPassword(ID, Password), m_Password, StringComparison.OrdinalIgnoreCase)
+            m_ValidUser = String.Equals(HashPassword(ID, Password), m_PasswordHash, StringComparison.OrdinalIgnoreCase)
             Return m_ValidUser
         End Function
 
