@@ -7,7 +7,7 @@ Public Class LicensingTests
 
     ''' <summary>A licence folder; with sl1.dll in it the library initializes.</summary>
     Private Shared Function LicenseFolder(withLibrary As Boolean) As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "h6lic" & Guid.NewGuid().ToString("N"))
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "LicensingTests" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         If withLibrary Then File.WriteAllText(Path.Combine(dir, "sl1.dll"), "")
         Return dir
