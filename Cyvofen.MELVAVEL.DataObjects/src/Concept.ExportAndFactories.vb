@@ -96,7 +96,7 @@ Partial Public Class Concept
     ''' </summary>
     Public Function GetScreenNumberUsageDictionary() As Dictionary(Of Integer, String)
 
-        Dim logic As New Dictionary(Of Integer, String)
+        Dim screenNumberUsage As New Dictionary(Of Integer, String)
         Dim usedIndicator As Boolean = False
         Dim screenLimit As Integer = 120
 
@@ -104,7 +104,7 @@ Partial Public Class Concept
             screenLimit = 150
         End If
 
-        logic.Add(0, "Use dynamic screen number generation (default setting)")
+        screenNumberUsage.Add(0, "Use dynamic screen number generation (default setting)")
 
         For screenNum As Integer = 1 To screenLimit
             usedIndicator = False
@@ -115,7 +115,7 @@ Partial Public Class Concept
                 ' If two screens share a number, Exit For keeps only the first one in Screens
                 ' order.
                 If usedScreen.Number = screenNum Then
-                    logic.Add(usedScreen.Number, usedScreen.Number & " - used by Screen: " & usedScreen.Name & ", " & usedScreen.Description)
+                    screenNumberUsage.Add(usedScreen.Number, usedScreen.Number & " - used by Screen: " & usedScreen.Name & ", " & usedScreen.Description)
                     usedIndicator = True
                     Exit For
                 End If
@@ -125,7 +125,7 @@ Partial Public Class Concept
             ' screen. The modifier group is skipped for that number.
             For Each modGroup As ModifierGroup In ModifierGroups
                 If usedIndicator = False AndAlso modGroup.Number = screenNum Then
-                    logic.Add(modGroup.Number, modGroup.Number.ToString & " - used by Modifier Group:" & modGroup.Name & ", " & modGroup.Description)
+                    screenNumberUsage.Add(modGroup.Number, modGroup.Number.ToString & " - used by Modifier Group:" & modGroup.Name & ", " & modGroup.Description)
                     usedIndicator = True
                     Exit For
                 End If
@@ -134,12 +134,12 @@ Partial Public Class Concept
 
             ' Only numbers that matched neither loop are marked available.
             If usedIndicator = False Then
-                logic.Add(screenNum, screenNum.ToString & " - *Available")
+                screenNumberUsage.Add(screenNum, screenNum.ToString & " - *Available")
             End If
 
         Next
 
-        Return logic
+        Return screenNumberUsage
 
     End Function
 
