@@ -119,7 +119,7 @@ Partial Public Class Concept
 
             Dim Items As New Dictionary(Of Guid, ItemRecord)
             Dim dr As DataRow
-            Dim ItemsList As ItemRecord
+            Dim CurrentRecord As ItemRecord
             Dim p As Integer
 
             For Each dr In ReturnTable.Rows
@@ -128,12 +128,12 @@ Partial Public Class Concept
                 If Not Items.ContainsKey(dr("ItemId")) Then
                     Items.Add(dr("ItemId"), New ItemRecord(dr("ItemId"), dr("Name"), dr("Number")))
                 End If
-                ItemsList = Items(dr("ItemId"))
+                CurrentRecord = Items(dr("ItemId"))
                 ' The join returns one row per item per price level, so this folds them
                 ' together. Level numbers start at 1 and the array starts at 0: level 3 lands
                 ' in Prices(2).
-                ItemsList.Prices(dr("PriceLevelNumber") - 1) = dr("ItemPrice")
-                ItemsList = Nothing
+                CurrentRecord.Prices(dr("PriceLevelNumber") - 1) = dr("ItemPrice")
+                CurrentRecord = Nothing
 
             Next
 
@@ -152,17 +152,17 @@ Partial Public Class Concept
             ' ten columns created above.
             Dim PriceLevelCount = Me.PriceLevels.Count
 
-            Dim des As ItemRecord
-            For Each des In Items.Values
-                With tb.Rows.Add(New Object() {des.Name})
-                    .Item("Number") = des.Number
-                    .Item("ItemId") = des.ItemId
+            Dim ThisRecord As ItemRecord
+            For Each ThisRecord In Items.Values
+                With tb.Rows.Add(New Object() {ThisRecord.Name})
+                    .Item("Number") = ThisRecord.Number
+                    .Item("ItemId") = ThisRecord.ItemId
                     ' changed price level from constant to a variable number
                     For p = 0 To PriceLevelCount - 1
                         ' Columns are Name (0), Number (1), Price1 to Price10 (2 to 11) and
                         ' ItemId (12), so p + 2 maps level p + 1 to its column. For example, p
                         ' = 0 writes Price1. Price columns past PriceLevelCount stay DBNull.
-                        .Item(p + 2) = des.Prices(p)
+                        .Item(p + 2) = ThisRecord.Prices(p)
                     Next
                 End With
             Next
@@ -623,9 +623,9 @@ Partial Public Class Concept
             ' column keeps only the text before the first line break. For example, with
             ' modifiers Cheese and Bacon and LoadSearchStrings on, Modifiers is "Cheese",
             ' Count is 2 and SearchStrings is the full list.
-            Dim temp() As String = {mg.Disabled.ToString, mg.ID.ToString, mg.Name.ToString, mg.Description.ToString,
+            Dim RowValues() As String = {mg.Disabled.ToString, mg.ID.ToString, mg.Name.ToString, mg.Description.ToString,
                                     ModifierList.Split(System.Environment.NewLine)(0).ToString, mg.Modifiers.Count.ToString(), ModifierList}
-            m_dsModifierGroups.Tables(0).Rows.Add(temp)
+            m_dsModifierGroups.Tables(0).Rows.Add(RowValues)
         Next
 
     End Sub
