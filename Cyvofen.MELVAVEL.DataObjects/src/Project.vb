@@ -271,7 +271,7 @@ Public Class Project
 			Dim SelectQuery As String = String.Empty
 			Dim SiteObject As New Site
 			Dim qb As QueryBuilder = SiteObject.QueryBuilder
-			Dim webParam As SqlParameter = Nothing
+			Dim projectParam As SqlParameter = Nothing
 			Dim sb As New StringBuilder
 
 			' Sites use their own link table, [MELVAVEL.Projects.Sites], unlike the other content
@@ -281,10 +281,10 @@ Public Class Project
 			qb.AppendJoin(sb.ToString)
 
 			qb.AppendWhere("[MELVAVEL.Projects.Sites].ProjectId = @ProjectId")
-			webParam = New SqlParameter("@ProjectId", Me.ID)
+			projectParam = New SqlParameter("@ProjectId", Me.ID)
 
 			SelectQuery = qb.GetSelectQuery()
-			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {webParam})
+			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {projectParam})
 				For Each row As DataRow In resultTable.Rows
 					Dim ThisSite As New Site
 					ThisSite.Fill(row)
@@ -312,7 +312,7 @@ Public Class Project
 			Dim SelectQuery As String = String.Empty
 			Dim ObjectToLoad As New Item
 			Dim qb As QueryBuilder = ObjectToLoad.QueryBuilder
-			Dim webParam As SqlParameter = Nothing
+			Dim projectParam As SqlParameter = Nothing
 			Dim sb As New StringBuilder
 
 			' Items are linked through the shared [MELVAVEL.Projects.Items] table on ObjectId, not
@@ -322,10 +322,10 @@ Public Class Project
 			qb.AppendJoin(sb.ToString)
 
 			qb.AppendWhere("[MELVAVEL.Projects.Items].ProjectId = @ProjectId")
-			webParam = New SqlParameter("@ProjectId", Me.ID)
+			projectParam = New SqlParameter("@ProjectId", Me.ID)
 
 			SelectQuery = qb.GetSelectQuery()
-			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {webParam})
+			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {projectParam})
 				For Each row As DataRow In resultTable.Rows
 					Dim ThisObject As New Item
 					ThisObject.Fill(row)
@@ -346,7 +346,7 @@ Public Class Project
 			Dim SelectQuery As String = String.Empty
 			Dim ObjectToLoad As New Button
 			Dim qb As QueryBuilder = ObjectToLoad.QueryBuilder
-			Dim webParam As SqlParameter = Nothing
+			Dim projectParam As SqlParameter = Nothing
 			Dim sb As New StringBuilder
 
 			sb.Append("INNER JOIN [MELVAVEL.Projects.Items] ON [MELVAVEL.Projects.Items].ObjectId = ")
@@ -354,10 +354,10 @@ Public Class Project
 			qb.AppendJoin(sb.ToString)
 
 			qb.AppendWhere("[MELVAVEL.Projects.Items].ProjectId = @ProjectId")
-			webParam = New SqlParameter("@ProjectId", Me.ID)
+			projectParam = New SqlParameter("@ProjectId", Me.ID)
 
 			SelectQuery = qb.GetSelectQuery()
-			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {webParam})
+			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {projectParam})
 				For Each row As DataRow In resultTable.Rows
 					Dim ThisObject As New Button
 					ThisObject.Fill(row)
@@ -378,7 +378,7 @@ Public Class Project
 			Dim SelectQuery As String = String.Empty
 			Dim ObjectToLoad As New Menu
 			Dim qb As QueryBuilder = ObjectToLoad.QueryBuilder
-			Dim webParam As SqlParameter = Nothing
+			Dim projectParam As SqlParameter = Nothing
 			Dim sb As New StringBuilder
 
 			sb.Append("INNER JOIN [MELVAVEL.Projects.Items] ON [MELVAVEL.Projects.Items].ObjectId = ")
@@ -386,10 +386,10 @@ Public Class Project
 			qb.AppendJoin(sb.ToString)
 
 			qb.AppendWhere("[MELVAVEL.Projects.Items].ProjectId = @ProjectId")
-			webParam = New SqlParameter("@ProjectId", Me.ID)
+			projectParam = New SqlParameter("@ProjectId", Me.ID)
 
 			SelectQuery = qb.GetSelectQuery()
-			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {webParam})
+			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {projectParam})
 				For Each row As DataRow In resultTable.Rows
 					Dim ThisObject As New Menu
 					ThisObject.Fill(row)
@@ -410,7 +410,7 @@ Public Class Project
 			Dim SelectQuery As String = String.Empty
 			Dim ObjectToLoad As New Screen
 			Dim qb As QueryBuilder = ObjectToLoad.QueryBuilder
-			Dim webParam As SqlParameter = Nothing
+			Dim projectParam As SqlParameter = Nothing
 			Dim sb As New StringBuilder
 
 			sb.Append("INNER JOIN [MELVAVEL.Projects.Items] ON [MELVAVEL.Projects.Items].ObjectId = ")
@@ -418,10 +418,10 @@ Public Class Project
 			qb.AppendJoin(sb.ToString)
 
 			qb.AppendWhere("[MELVAVEL.Projects.Items].ProjectId = @ProjectId")
-			webParam = New SqlParameter("@ProjectId", Me.ID)
+			projectParam = New SqlParameter("@ProjectId", Me.ID)
 
 			SelectQuery = qb.GetSelectQuery()
-			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {webParam})
+			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {projectParam})
 				For Each row As DataRow In resultTable.Rows
 					Dim ThisObject As New Screen
 					ThisObject.Fill(row)
@@ -442,7 +442,7 @@ Public Class Project
 			Dim SelectQuery As String = String.Empty
 			Dim ObjectToLoad As New Coupon
 			Dim qb As QueryBuilder = ObjectToLoad.QueryBuilder
-			Dim webParam As SqlParameter = Nothing
+			Dim projectParam As SqlParameter = Nothing
 			Dim sb As New StringBuilder
 
 			sb.Append("INNER JOIN [MELVAVEL.Projects.Items] ON [MELVAVEL.Projects.Items].ObjectId = ")
@@ -450,10 +450,10 @@ Public Class Project
 			qb.AppendJoin(sb.ToString)
 
 			qb.AppendWhere("[MELVAVEL.Projects.Items].ProjectId = @ProjectId")
-			webParam = New SqlParameter("@ProjectId", Me.ID)
+			projectParam = New SqlParameter("@ProjectId", Me.ID)
 
 			SelectQuery = qb.GetSelectQuery()
-			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {webParam})
+			Using resultTable As DataTable = Connection.ExecuteDataTable(SelectQuery, New DbParameter() {projectParam})
 				For Each row As DataRow In resultTable.Rows
 					Dim ThisObject As New Coupon
 					ThisObject.Fill(row)

@@ -90,14 +90,14 @@ Public Class TaxTier
             Dim strQuery As String = String.Empty
             Dim oItem As New ItemOverrideTax
             Dim qb As QueryBuilder = oItem.QueryBuilder
-            Dim planparm As SqlClient.SqlParameter = Nothing
+            Dim taxTierParam As SqlClient.SqlParameter = Nothing
 
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierId")
-            planparm = New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID)
+            taxTierParam = New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID)
 
             strQuery = qb.GetSelectQuery()
 
-            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, planparm)
+            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, taxTierParam)
                 For Each objRow As DataRow In objData.Rows
                     Dim oItemOverrideTaxes = New ItemOverrideTax
                     oItemOverrideTaxes.Fill(objRow)
@@ -514,16 +514,16 @@ Public Class TaxTier
             Dim strQuery As String = String.Empty
             Dim oTaxLevel As New TaxLevel
             Dim qb As QueryBuilder = oTaxLevel.QueryBuilder
-            Dim planparm As SqlClient.SqlParameter = Nothing
+            Dim taxTierParam As SqlClient.SqlParameter = Nothing
             ' Ordering by TaxLevelNumber keeps TaxLevels in number order, which FillTaxSettings
             ' then follows.
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierID")
             qb.AppendOrderBy("TaxLevelNumber")
-            planparm = New System.Data.SqlClient.SqlParameter("@TaxTierID", Me.ID)
+            taxTierParam = New System.Data.SqlClient.SqlParameter("@TaxTierID", Me.ID)
 
             strQuery = qb.GetSelectQuery()
 
-            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, planparm)
+            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, taxTierParam)
                 For Each objRow As DataRow In objData.Rows
                     Dim oTaxLev As New TaxLevel
                     oTaxLev.Fill(objRow)
@@ -545,12 +545,12 @@ Public Class TaxTier
             Dim strQuery As String = String.Empty
             Dim obj As New TaxTierMajorCategory
             Dim qb As QueryBuilder = obj.QueryBuilder
-            Dim planparm As SqlClient.SqlParameter = Nothing
+            Dim taxTierParam As SqlClient.SqlParameter = Nothing
 
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierId")
-            planparm = New SqlClient.SqlParameter("@TaxTierId", MyBase.ID)
+            taxTierParam = New SqlClient.SqlParameter("@TaxTierId", MyBase.ID)
             strQuery = qb.GetSelectQuery
-            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, planparm)
+            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, taxTierParam)
                 For Each objRow As DataRow In objData.Rows
                     Dim objMajorCategoryTaxes As New TaxTierMajorCategory
                     objMajorCategoryTaxes.Fill(objRow)
@@ -575,18 +575,18 @@ Public Class TaxTier
             Dim strQuery As String = String.Empty
             Dim oMenuTaxes As New MenuTax
             Dim qb As QueryBuilder = oMenuTaxes.QueryBuilder
-            Dim planparm As SqlClient.SqlParameter = Nothing
+            Dim taxTierParam As SqlClient.SqlParameter = Nothing
             ' The empty-ID starting object means the first row always opens a new group, unless
             ' that row's MenuID is itself empty.
             Dim CurrMenuTaxObj As New TaxTierMenu(System.Guid.Empty, System.Guid.Empty)
 
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierId")
             qb.AppendOrderBy("MenuId")
-            planparm = New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID)
+            taxTierParam = New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID)
 
             strQuery = qb.GetSelectQuery()
 
-            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, planparm)
+            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, taxTierParam)
                 For Each objRow As DataRow In objData.Rows
                     Dim omenutax As New MenuTax
                     omenutax.Fill(objRow)
@@ -614,7 +614,7 @@ Public Class TaxTier
             Dim strQuery As String = String.Empty
             Dim oMenuTaxCodes As New TaxTierMenuTaxCodes
             Dim qb As QueryBuilder = oMenuTaxCodes.QueryBuilder
-            Dim planparm As New List(Of System.Data.SqlClient.SqlParameter)
+            Dim queryParams As New List(Of System.Data.SqlClient.SqlParameter)
             Dim sbJoin As New System.Text.StringBuilder
             Dim oMenuTaxCodeVals As TaxTierMenuTaxCodes
             ' Build the join statement.
@@ -631,12 +631,12 @@ Public Class TaxTier
 
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierId")
             qb.AppendWhere(qb.GetQualifiedColumn("[MELVAVEL.Menus].ConceptId") & " = @ConceptId")
-            planparm.Add(New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID))
-            planparm.Add(New System.Data.SqlClient.SqlParameter("@ConceptId", Me.Concept.ID))
+            queryParams.Add(New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID))
+            queryParams.Add(New System.Data.SqlClient.SqlParameter("@ConceptId", Me.Concept.ID))
 
             strQuery = qb.GetSelectQuery()
 
-            Using dtMenuTaxCodes = Me.Connection.ExecuteDataTable(strQuery, planparm.ToArray)
+            Using dtMenuTaxCodes = Me.Connection.ExecuteDataTable(strQuery, queryParams.ToArray)
                 For Each menutaxcodeRows As DataRow In dtMenuTaxCodes.Rows
                     oMenuTaxCodeVals = New TaxTierMenuTaxCodes()
                     oMenuTaxCodeVals.MenuID = menutaxcodeRows("MenuID")
@@ -673,16 +673,16 @@ Public Class TaxTier
                 Dim strQuery As String = String.Empty
                 Dim oMenuTaxCodes As New TaxTierMenuTaxCodes
                 Dim qb As QueryBuilder = oMenuTaxCodes.QueryBuilder
-                Dim planparms As New List(Of System.Data.SqlClient.SqlParameter)
+                Dim queryParams As New List(Of System.Data.SqlClient.SqlParameter)
                 Dim sbJoin As New System.Text.StringBuilder
                 qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierId")
                 qb.AppendWhere(qb.GetQualifiedColumn("MenuId") & " = @MenuId")
-                planparms.Add(New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID))
-                planparms.Add(New System.Data.SqlClient.SqlParameter("@MenuId", MenuId))
+                queryParams.Add(New System.Data.SqlClient.SqlParameter("@TaxTierId", Me.ID))
+                queryParams.Add(New System.Data.SqlClient.SqlParameter("@MenuId", MenuId))
 
                 strQuery = qb.GetSelectQuery()
 
-                Using dtMenuTaxCodes = Me.Connection.ExecuteDataTable(strQuery, planparms.ToArray)
+                Using dtMenuTaxCodes = Me.Connection.ExecuteDataTable(strQuery, queryParams.ToArray)
                     If dtMenuTaxCodes.Rows.Count > 0 Then
                         intTaxeCode = checkDBNull(dtMenuTaxCodes.Rows(0)("TaxCode"))
                     End If
@@ -717,14 +717,14 @@ Public Class TaxTier
             Dim strQuery As String = String.Empty
             Dim oSite As New Site
             Dim qb As QueryBuilder = oSite.QueryBuilder
-            Dim planparm As SqlClient.SqlParameter = Nothing
+            Dim taxTierParam As SqlClient.SqlParameter = Nothing
             qb.AppendWhere(qb.GetQualifiedColumn("TaxTierId") & " = @TaxTierID")
             qb.AppendOrderBy("SiteNumber")
-            planparm = New System.Data.SqlClient.SqlParameter("@TaxTierID", Me.ID)
+            taxTierParam = New System.Data.SqlClient.SqlParameter("@TaxTierID", Me.ID)
 
             strQuery = qb.GetSelectQuery()
 
-            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, planparm)
+            Using objData As DataTable = Me.Connection.ExecuteDataTable(strQuery, taxTierParam)
                 For Each objRow As DataRow In objData.Rows
                     Dim objSite As New Site
                     objSite.Fill(objRow)
