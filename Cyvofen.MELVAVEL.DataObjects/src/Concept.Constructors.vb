@@ -207,7 +207,7 @@ Partial Public Class Concept
     Public Sub CreateDefaultPriceLevels()
         PriceLevels.Clear(True)
         ' Ten levels named "Price 1" to "Price 10", numbered 1 to 10.
-        For i As Integer = 1 To 10
+        For i As Integer = 1 To PriceTier.PriceLevelCount
             PriceLevels.Add(New PriceLevel("Price " & i.ToString, i))
         Next
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class Concept
         MajorCategories.Clear(True)
         ' Twenty major categories with empty names, numbered 1 to 20, tied to this concept's
         ' ID.
-        For i As Integer = 1 To 20
+        For i As Integer = 1 To MajorCategory.MajorCategoryCount
             MajorCategories.Add(New MajorCategory(ID, String.Empty, i, True))
         Next
     End Sub

@@ -141,7 +141,7 @@ Partial Public Class Concept
                 With tb.Columns
                     .Add("Name")
                     .Add("Number")
-                    For i As Integer = 1 To 10
+                    For i As Integer = 1 To PriceTier.PriceLevelCount
                         .Add("Price" & i.ToString)
                     Next
                     .Add("ItemId", System.Type.GetType("System.Guid"))

@@ -1003,7 +1003,7 @@ Public Class Item : Inherits DeployableObject
     Public Sub CreateDefaultTaxOverrides()
         ' Replaces any loaded tax overrides with new ones keyed 1 to 4.
         m_TaxOverrides = New DataObjectDictionary(Of Integer, ItemTaxOverride)
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To TaxTier.TaxLevelCount
             m_TaxOverrides.Add(i, New ItemTaxOverride(i, False))
 
         Next
@@ -1013,7 +1013,7 @@ Public Class Item : Inherits DeployableObject
     Public Sub CreateDefaultDiscountOverrides()
         ' Replaces any loaded discount overrides with new ones keyed 1 to 15.
         m_DiscountOverrides = New DataObjectDictionary(Of Integer, ItemDiscountOverride)
-        For i As Integer = 1 To 15
+        For i As Integer = 1 To DiscountTier.DiscountLevelCount
             m_DiscountOverrides.Add(i, New ItemDiscountOverride(i, False))
         Next
     End Sub

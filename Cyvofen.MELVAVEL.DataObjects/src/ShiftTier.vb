@@ -126,7 +126,7 @@ Public Class ShiftTier
             buffer.Add(shift.PriceNumber)
         Next
 
-        For c As Integer = buffer.Count + 1 To 8
+        For c As Integer = buffer.Count + 1 To ShiftLevelCount
             buffer.Add(1)
         Next
 
@@ -141,7 +141,7 @@ Public Class ShiftTier
     Public Sub CreateDefaults()
 
         Dim shiftName As String = String.Empty
-        For c As Integer = 1 To 8
+        For c As Integer = 1 To ShiftLevelCount
             shiftName = "Shift " & c.ToString()
             Shifts.Add(New ShiftLevel(shiftName, c))
         Next

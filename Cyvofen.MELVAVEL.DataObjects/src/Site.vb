@@ -858,8 +858,8 @@ Public Class Site
        ''' key outside 1 to 4 instead of failing, so such keys show up as extra entries.
        ''' </summary>
        public Function GetItemTaxes(sourceItem As Item) As Dictionary(Of Integer, Boolean)
-           Dim rtnTaxDict As New Dictionary(Of Integer,Boolean)(4)
-           For i = 1 to 4
+           Dim rtnTaxDict As New Dictionary(Of Integer,Boolean)(DataObjects.TaxTier.TaxLevelCount)
+           For i = 1 to DataObjects.TaxTier.TaxLevelCount
                rtnTaxDict.Add(i,false)
            Next
 
@@ -915,8 +915,8 @@ Public Class Site
        ''' Example: minor {3: True} and major {1: True} give True only for key 3.
        ''' </summary>
        public Function GetItemDiscounts(sourceItem As Item) As Dictionary(Of Integer, Boolean)
-           Dim rtnDiscountDict As New Dictionary(Of Integer,Boolean)(15)
-           For i = 1 to 15
+           Dim rtnDiscountDict As New Dictionary(Of Integer,Boolean)(DataObjects.DiscountTier.DiscountLevelCount)
+           For i = 1 to DataObjects.DiscountTier.DiscountLevelCount
                rtnDiscountDict.Add(i,false)
            Next
 
@@ -965,8 +965,8 @@ Public Class Site
        End Function
 
        public Function GetMenuTaxes(sourceMenu As Menu) As Dictionary(Of Integer, Boolean)
-           Dim rtnTaxDict As New Dictionary(Of Integer, Boolean)(4)
-           For i = 1 to 4
+           Dim rtnTaxDict As New Dictionary(Of Integer, Boolean)(DataObjects.TaxTier.TaxLevelCount)
+           For i = 1 to DataObjects.TaxTier.TaxLevelCount
                rtnTaxDict.Add(i,false)
            Next
 
