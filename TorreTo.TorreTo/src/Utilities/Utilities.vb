@@ -83,7 +83,7 @@ Namespace Utilities
                         ' The masks make a logical right shift by 8 on a signed Integer. For
                         ' example, &H80000000 \ &H100 = &HFF800000, and the final And clears the
                         ' copied sign bits, giving &H00800000.
-                        Me._CRC32 = CType(((Me._CRC32 And &HFFFFFF00) \ &H100) And &HFFFFFF, Integer)   ' the \ operator is VB.Net's integer division operator
+                        Me._CRC32 = ((Me._CRC32 And &HFFFFFF00) \ &H100) And &HFFFFFF   ' the \ operator is VB.Net's integer division operator
                         Me._CRC32 = Me._CRC32 Xor Me._Table(bLookupIndex)
                     Next
                 End Sub
