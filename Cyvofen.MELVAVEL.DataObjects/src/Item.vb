@@ -965,9 +965,9 @@ Public Class Item : Inherits DeployableObject
         If SourceItem IsNot Nothing Then
             With SourceItem
                 DiscountOverrides.Clear(True)
-                For Each discountNumber As Integer In CType(SourceItem.DiscountOverrides, DataObjectDictionary(Of Integer, ItemDiscountOverride)).Keys
+                For Each discountNumber As Integer In SourceItem.DiscountOverrides.Keys
                     ' Keyed by each override's Number, not by the source key.
-                    CType(DiscountOverrides, DataObjectDictionary(Of Integer, ItemDiscountOverride)).Add(CType(SourceItem.DiscountOverrides, DataObjectDictionary(Of Integer, ItemDiscountOverride))(discountNumber).Number, New ItemDiscountOverride(CType(SourceItem.DiscountOverrides, DataObjectDictionary(Of Integer, ItemDiscountOverride))(discountNumber)))
+                    DiscountOverrides.Add(SourceItem.DiscountOverrides(discountNumber).Number, New ItemDiscountOverride(SourceItem.DiscountOverrides(discountNumber)))
                 Next
             End With
         End If
@@ -993,8 +993,8 @@ Public Class Item : Inherits DeployableObject
         If SourceItem IsNot Nothing Then
             With SourceItem
                 TaxOverrides.Clear(True)
-                For Each taxNumber As Integer In CType(SourceItem.TaxOverrides, DataObjectDictionary(Of Integer, ItemTaxOverride)).Keys
-                    CType(TaxOverrides, DataObjectDictionary(Of Integer, ItemTaxOverride)).Add(CType(SourceItem.TaxOverrides, DataObjectDictionary(Of Integer, ItemTaxOverride))(taxNumber).Number, New ItemTaxOverride(CType(SourceItem.TaxOverrides, DataObjectDictionary(Of Integer, ItemTaxOverride))(taxNumber)))
+                For Each taxNumber As Integer In SourceItem.TaxOverrides.Keys
+                    TaxOverrides.Add(SourceItem.TaxOverrides(taxNumber).Number, New ItemTaxOverride(SourceItem.TaxOverrides(taxNumber)))
                 Next
             End With
         End If

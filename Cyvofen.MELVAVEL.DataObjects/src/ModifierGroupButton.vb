@@ -242,7 +242,7 @@ Public Class ModifierGroupButton
     QI.Parameters.Add(New SqlClient.SqlParameter("@ModifierGroupID", Me.ModifierGroup.ID))
     QI.Parameters.Add(New SqlClient.SqlParameter("@ModifierGroupButtonID", Me.ID))
     Try
-      ReturnCode = Me.Connection.ExecuteTransaction(QI.Queries, CType(QI.Parameters.ToArray, Common.DbParameter()))
+      ReturnCode = Me.Connection.ExecuteTransaction(QI.Queries, QI.Parameters.ToArray)
     Catch ex As Exception
       Throw
     End Try
