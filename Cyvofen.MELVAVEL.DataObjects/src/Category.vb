@@ -98,18 +98,18 @@ Public Class Category
 #End Region
 
   Public Overrides Function DumpObject(Optional ByVal Indent As Integer = 0) As String
-    Dim TempValue As String
+    Dim IndentString As String
     Dim sb As New Text.StringBuilder
 
-    TempValue = String.Empty
+    IndentString = String.Empty
     ' An Indent of 4 prefixes each of the three lines below with four spaces. An Indent of 0 or
     ' less adds none.
-    If Indent > 0 Then TempValue = TempValue.PadLeft(Indent)
+    If Indent > 0 Then IndentString = IndentString.PadLeft(Indent)
 
     sb.Append(MyBase.DumpObject(Indent))
-    sb.AppendLine(TempValue & "CategoryNumber: " & Me.Number.ToString)
-    sb.AppendLine(TempValue & "CategoryInventoryStart:" & Me.InventoryStart.ToString)
-    sb.AppendLine(TempValue & "CategoryInventoryEnd:" & Me.InventoryEnd.ToString)
+    sb.AppendLine(IndentString & "CategoryNumber: " & Me.Number.ToString)
+    sb.AppendLine(IndentString & "CategoryInventoryStart:" & Me.InventoryStart.ToString)
+    sb.AppendLine(IndentString & "CategoryInventoryEnd:" & Me.InventoryEnd.ToString)
     Return sb.ToString
   End Function
 
