@@ -39,10 +39,10 @@ Public Class ButtonModifierSelectModifier
         LoadCombo()
 
         If Me.Button.Modifiers.Count > 0 Then
-            For Each mod1 As Modifier In Me.Button.Modifiers
+            For Each currentModifier As Modifier In Me.Button.Modifiers
                 ' The modifier goes into the button's Tag, which ClickHandler later reads back as
                 ' the wizard's "ModifierRef".
-                WizardUtilities.CreateCommandButton(mod1.ModifierGroup.Name, ModifierTypeToString(mod1.Type) & "<br>" & GetAssociatedButtons(mod1), mod1, Resources.ButtonGreen.Button_Green_Blue_Right_48x48, New System.EventHandler(AddressOf ClickHandler), Me.flpButtonModifier)
+                WizardUtilities.CreateCommandButton(currentModifier.ModifierGroup.Name, ModifierTypeToString(currentModifier.Type) & "<br>" & GetAssociatedButtons(currentModifier), currentModifier, Resources.ButtonGreen.Button_Green_Blue_Right_48x48, New System.EventHandler(AddressOf ClickHandler), Me.flpButtonModifier)
             Next
         End If
 
@@ -57,15 +57,15 @@ Public Class ButtonModifierSelectModifier
             ' The "<Show All>" row carries -1, which no modifier type uses, so this branch lists
             ' every modifier without filtering.
             If cmbButtonModifierType.SelectedValue = -1 Then
-                For Each mod1 As Modifier In Me.Button.Modifiers
-                    WizardUtilities.CreateCommandButton(mod1.ModifierGroup.Name, ModifierTypeToString(mod1.Type) & "<br>" & GetAssociatedButtons(mod1), mod1, Resources.ButtonGreen.Button_Green_Blue_Right_48x48, New System.EventHandler(AddressOf ClickHandler), Me.flpButtonModifier)
+                For Each currentModifier As Modifier In Me.Button.Modifiers
+                    WizardUtilities.CreateCommandButton(currentModifier.ModifierGroup.Name, ModifierTypeToString(currentModifier.Type) & "<br>" & GetAssociatedButtons(currentModifier), currentModifier, Resources.ButtonGreen.Button_Green_Blue_Right_48x48, New System.EventHandler(AddressOf ClickHandler), Me.flpButtonModifier)
                 Next
             Else
-                For Each mod1 As Modifier In Me.Button.Modifiers
+                For Each currentModifier As Modifier In Me.Button.Modifiers
                     ' Each row's Number holds the enum's numeric value, so this keeps only
                     ' modifiers whose selection rule matches the chosen row.
-                    If mod1.Type = cmbButtonModifierType.SelectedValue Then
-                        WizardUtilities.CreateCommandButton(mod1.ModifierGroup.Name, ModifierTypeToString(mod1.Type) & "<br>" & GetAssociatedButtons(mod1), mod1, Resources.ButtonGreen.Button_Green_Blue_Right_48x48, New System.EventHandler(AddressOf ClickHandler), Me.flpButtonModifier)
+                    If currentModifier.Type = cmbButtonModifierType.SelectedValue Then
+                        WizardUtilities.CreateCommandButton(currentModifier.ModifierGroup.Name, ModifierTypeToString(currentModifier.Type) & "<br>" & GetAssociatedButtons(currentModifier), currentModifier, Resources.ButtonGreen.Button_Green_Blue_Right_48x48, New System.EventHandler(AddressOf ClickHandler), Me.flpButtonModifier)
                     End If
                 Next
             End If
@@ -135,13 +135,13 @@ Public Class ButtonModifierSelectModifier
 
     Private Function GetAssociatedButtons(ByVal modifier As Modifier) As String
         Dim sb As New System.Text.StringBuilder
-        For Each mod1 As ModifierGroupButton In modifier.ModifierGroupButtons
+        For Each groupButton As ModifierGroupButton In modifier.ModifierGroupButtons
             ' The separator is added only between names, e.g. "Burger, Fries". A modifier with no
             ' buttons yields an empty string.
             If sb.ToString.Length > 0 Then
-                sb.Append(", " & mod1.Button.Name)
+                sb.Append(", " & groupButton.Button.Name)
             Else
-                sb.Append(mod1.Button.Name)
+                sb.Append(groupButton.Button.Name)
             End If
         Next
         Return sb.ToString

@@ -225,13 +225,13 @@ Partial Public Class ButtonModifierSelectModifierGroupButton
 
     Private m_RecursionTestList As New List(Of System.Guid)
     Private Sub GetButtonModifiers(ByVal btn As Button, ByRef node As TreeNode)
-        For Each mod1 As Modifier In btn.Modifiers
+        For Each currentModifier As Modifier In btn.Modifiers
             ' Add the modifier to container node.
-            Dim modNode As TreeNode = New TreeNode(ModifierTypeToString(mod1.Type), 0, 0)
-            modNode.Name = mod1.ID.ToString
+            Dim modNode As TreeNode = New TreeNode(ModifierTypeToString(currentModifier.Type), 0, 0)
+            modNode.Name = currentModifier.ID.ToString
 
             ' Add the modifier group buttons to modifier.
-            For Each modGroupButtons As ModifierGroupButton In mod1.ModifierGroupButtons
+            For Each modGroupButtons As ModifierGroupButton In currentModifier.ModifierGroupButtons
 
                 Dim groupBtnNode As TreeNode = New TreeNode(modGroupButtons.Button.Name, 2, 2)
                 groupBtnNode.Name = modGroupButtons.ID.ToString
