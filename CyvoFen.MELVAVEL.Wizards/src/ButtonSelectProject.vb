@@ -177,21 +177,21 @@ Imports TorreTo.Shell.Wizard
     ''' message text.
     ''' </summary>
     Public Overrides Function ValidateForm() As Boolean
-        Dim e As Boolean = True
-        Dim s As New System.Text.StringBuilder
+        Dim isValid As Boolean = True
+        Dim sb As New System.Text.StringBuilder
 
 
         If cmbProjects.SelectedIndex = -1 Then
-            s.AppendLine("* You must select a project")
-            e = False
+            sb.AppendLine("* You must select a project")
+            isValid = False
             cmbProjects.Focus()
         End If
 
 
-        lblErrorMessage.Text = s.ToString
+        lblErrorMessage.Text = sb.ToString
         lblErrorMessage.Visible = lblErrorMessage.Text.Length > 0
 
-        Return e
+        Return isValid
     End Function
 
     Private Sub SetNextPage()
