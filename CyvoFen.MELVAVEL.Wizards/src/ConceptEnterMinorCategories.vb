@@ -162,12 +162,12 @@ Public Class ConceptEnterMinorCategories
     ' Handles the CellEndEdit event of the dgvMinorCategories control.
     Private Sub dgvMinorCategories_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMinorCategories.CellEndEdit
         Dim row As DataGridViewRow
-        Dim minorCategoryName As String
+        Dim errorMessage As String
         Dim majorCategory As MajorCategory
 
         ' If the user updates a minor category name
         If e.ColumnIndex = 1 Then
-            minorCategoryName = String.Empty
+            errorMessage = String.Empty
             row = dgvMinorCategories.Rows(e.RowIndex)
             majorCategory = CType(cmbMajorCategory.SelectedItem, MajorCategory)
 
@@ -192,15 +192,15 @@ Public Class ConceptEnterMinorCategories
                     ' Tag is typed as Object, so .Name is resolved at run time under Option Strict
                     ' Off.
                     row.Cells(1).Value = row.Cells(1).Tag.Name
-                    minorCategoryName = "* You cannot remove a minor category that already exists."
+                    errorMessage = "* You cannot remove a minor category that already exists."
                 Else
                     majorCategory.MinorCategories(e.RowIndex) = Nothing
                 End If
             End If
 
-            lblErrorMessage.Text = minorCategoryName
+            lblErrorMessage.Text = errorMessage
             ' An empty message hides the label.
-            lblErrorMessage.Visible = minorCategoryName.Length > 0
+            lblErrorMessage.Visible = errorMessage.Length > 0
         End If
 
     End Sub
