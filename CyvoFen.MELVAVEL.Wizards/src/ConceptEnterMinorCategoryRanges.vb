@@ -182,16 +182,16 @@ Public Class ConceptEnterMinorCategoryRanges
                 ' Every number in the range is tested against every row. The cost grows with the
                 ' range width times the total number of minors.
                 For x As Integer = _minorCategory.InventoryStart To _minorCategory.InventoryEnd
-                    For Each _table As DataRow In dt.Rows
+                    For Each _row As DataRow In dt.Rows
                         'See if the number in the category range is not in the major category
                         If x < _majorCategory.InventoryStart OrElse x > _majorCategory.InventoryEnd Then
                             sbError.AppendLine(String.Format("The '{0}' minor category has a item range that is not within the '{1}' major category [{2}-{3}] .", _minorCategory.Name, _majorCategory.Name, _majorCategory.InventoryStart, _majorCategory.InventoryEnd))
                             Return False
                         End If
                         'Are we not the current minor category
-                        If _minorCategory.Name <> _table("Name") Then
-                            If x >= _table("InventoryStart") AndAlso x <= _table("InventoryEnd") Then
-                                sbError.AppendLine(String.Format("The '{0}' category has a item range within the '{1}' category.", _minorCategory.Name, _table("Name").ToString))
+                        If _minorCategory.Name <> _row("Name") Then
+                            If x >= _row("InventoryStart") AndAlso x <= _row("InventoryEnd") Then
+                                sbError.AppendLine(String.Format("The '{0}' category has a item range within the '{1}' category.", _minorCategory.Name, _row("Name").ToString))
                                 Return False
                             End If
                         End If
