@@ -97,9 +97,9 @@ Partial Public Class ButtonModifierSelectModifierGroupButton
 
 #Region "Control Methods"
     Private Sub tvModifierGroups_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tvModifierGroups.MouseDown
-        Dim node As TreeViewHitTestInfo = Me.tvModifierGroups.HitTest(e.X, e.Y)
+        Dim hitInfo As TreeViewHitTestInfo = Me.tvModifierGroups.HitTest(e.X, e.Y)
 
-        With node
+        With hitInfo
             ' Only clicks on the state image toggle a node; clicks on the label or the expand
             ' glyph leave the checked state alone.
             If (.Node IsNot Nothing AndAlso .Location.ToString() = "StateImage") Then
