@@ -19,14 +19,14 @@ Public Class ConceptSelectModifyAction
         ' With no concept in the session, the title and toggle button keep their designer text and
         ' get no images.
         If Me.Frame.GetSession(Of Concept)("ConceptRef") IsNot Nothing Then
-            Dim sc As Concept = Me.Frame.GetSession(Of Concept)("ConceptRef")
-            Me.Title = String.Format("What do you want to do with '{0}'?", sc.Name)
+            Dim currentConcept As Concept = Me.Frame.GetSession(Of Concept)("ConceptRef")
+            Me.Title = String.Format("What do you want to do with '{0}'?", currentConcept.Name)
 
             Me.cmdChangeSettings.Image = Images.concept_settings_48x48
 
             ' The toggle offers the opposite of the current state, so a disabled concept shows
             ' "Turn it on".
-            If sc.Disabled Then
+            If currentConcept.Disabled Then
                 Me.cmdTurnConceptOnOff.Text = "Turn it on"
                 Me.cmdTurnConceptOnOff.Description = "Enable this restaurant concept."
                 Me.cmdTurnConceptOnOff.Image = Images.concept_shield_apply_48x48
@@ -35,7 +35,7 @@ Public Class ConceptSelectModifyAction
                 Me.cmdTurnConceptOnOff.Description = "Disable this restaurant concept."
                 Me.cmdTurnConceptOnOff.Image = Images.concept_shield_delete_48x48
             End If
-            sc = Nothing
+            currentConcept = Nothing
         End If
 
     End Sub
