@@ -187,19 +187,19 @@ Public Class ButtonSelectPrepSequence
         Return prepSequenceOverride
     End Function
     Private Sub LoadData() 'New Loading structure created on page load for add or modify
-        Dim p As New Cyvofen.MELVAVEL.DataObjects.PrepSequence
-        p.Name = "Use Default Prep Sequence"
+        Dim defaultPrepSequence As New Cyvofen.MELVAVEL.DataObjects.PrepSequence
+        defaultPrepSequence.Name = "Use Default Prep Sequence"
         ' Guid.Empty is the value for "use default". An override holding Guid.Empty shows this
         ' entry.
-        p.ID = Guid.Empty
+        defaultPrepSequence.ID = Guid.Empty
         With cboPrepSequence
             .Items.Clear()
-            .Items.Add(p)
+            .Items.Add(defaultPrepSequence)
             .Items.AddRange(Concept.PrepSequences.ToArray())
             .DisplayMember = "Name"
             .ValueMember = "Id"
         End With
-        p = Nothing
+        defaultPrepSequence = Nothing
 
         'Setup dgvPrepOverride with columns of sites and combo box of Prep Sequences
         dgvPrepOverride.Rows.Clear()
