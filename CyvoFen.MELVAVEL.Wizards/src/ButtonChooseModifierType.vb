@@ -254,7 +254,7 @@ Public Class ButtonChooseModifierType
         ApplyFilter(sender.Text)
     End Sub
     'Site group filter.
-    Private Sub cmbPriceTiers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSiteGroup.SelectedIndexChanged
+    Private Sub cmbSiteGroup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSiteGroup.SelectedIndexChanged
         If sender.SelectedItem IsNot Nothing Then
             If sender.SelectedIndex > 0 Then
                 ' The group filter passes the group ID, which matches against the comma-joined IDs

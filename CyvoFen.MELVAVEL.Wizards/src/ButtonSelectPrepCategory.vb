@@ -505,7 +505,7 @@ Public Class ButtonSelectPrepCategory
         ApplyFilter(sender.Text)
     End Sub
 
-    Private Sub cmbPriceTiers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSiteGroup.SelectedIndexChanged
+    Private Sub cmbSiteGroup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSiteGroup.SelectedIndexChanged
         If sender.SelectedItem IsNot Nothing Then
             If sender.SelectedIndex > 0 Then
                 ' The group filter matches the group ID against the comma-joined IDs in

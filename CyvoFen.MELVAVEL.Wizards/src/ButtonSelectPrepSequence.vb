@@ -260,7 +260,7 @@ Public Class ButtonSelectPrepSequence
     Private Sub txtSearchWords_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearchWords.TextChanged
         ApplyFilter(sender.Text)
     End Sub
-    Private Sub cmbPriceTiers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSiteGroup.SelectedIndexChanged
+    Private Sub cmbSiteGroup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSiteGroup.SelectedIndexChanged
         If sender.SelectedItem IsNot Nothing Then
             If sender.SelectedIndex > 0 Then
                 ' The group filter passes the group ID. It matches the hidden SiteGroupNumber
