@@ -231,8 +231,8 @@ Public Class ButtonSelectButton
     Private Sub cmdAddButton_Click(sender As Object, e As EventArgs) Handles cmdAddButton.Click
         ' Launch the create wizard for a new button.
         Dim ButtonName As String = String.Empty
-        Using screen As New AeroWizard
-            With screen
+        Using wizard As New AeroWizard
+            With wizard
                 .Title = "Add a button"
                 .HeaderImage = Resources.ButtonBlue.Button_Blue_48x48
                 ' The nested wizard gets its own session, so the concept is passed in explicitly.

@@ -93,8 +93,8 @@ Public Class CouponSelectProject
     End Sub
 
     Private Sub cmdProject_Click(sender As Object, e As System.EventArgs) Handles cmdProject.Click
-        Using fr As New AeroWizard
-            With fr
+        Using wizard As New AeroWizard
+            With wizard
                 .Title = "Project"
                 .HeaderImage = CyvoFen.MELVAVEL.Wizards.Resources.Project.Images.product_in_proccess_48
                 .Frame.SetSession("ConceptRef", Me.Concept)
