@@ -18,9 +18,7 @@ Public Class ButtonFunctionSelectAdvancedOptions
                         Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Button)("ButtonRef")
             ' If "ButtonRef" is not set, "ScreenButtonRef" must be, or reading its Name fails.
             If (B Is Nothing) Then
-                Dim SB As Cyvofen.MELVAVEL.DataObjects.ScreenButton = _
-                       Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.ScreenButton)("ScreenButtonRef")
-                Return SB.Name
+                Return Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.ScreenButton)("ScreenButtonRef").Name
             End If
             Return B.Name
         End Get
@@ -96,8 +94,7 @@ Public Class ButtonFunctionSelectAdvancedOptions
 
     Private Sub SetPropertiesFromResource()
         Me.Title = "Advanced button properties (optional)"
-        Dim tmpMode As WizardUtilities.WizardMode = WizardMode()
-        Select Case tmpMode
+        Select Case WizardMode
             Case WizardUtilities.WizardMode.WizardModify
                 Me.HeaderTitle = String.Format("Managing '{0}'", ButtonName)
             ' Any mode other than WizardModify is shown as adding.

@@ -84,10 +84,7 @@ Partial Public Class ConceptEnterName
         Title = "Name and describe the restaurant concept"
         lblErrorMessage.Visible = False
 
-        Dim wizardModeWizardSession As WizardUtilities.WizardMode
-        wizardModeWizardSession = Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode")
-
-        If wizardModeWizardSession = WizardUtilities.WizardMode.WizardModify Then
+        If Frame.GetSession(Of WizardUtilities.WizardMode)("WizardMode") = WizardUtilities.WizardMode.WizardModify Then
             HeaderTitle = String.Format("Managing '{0}'", Concept.Name)
         Else
             HeaderTitle = "Adding a new Concept"
