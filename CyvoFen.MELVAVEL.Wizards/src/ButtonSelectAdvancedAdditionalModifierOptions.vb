@@ -72,9 +72,9 @@ Partial Public Class ButtonSelectAdvancedAdditionalModifierOptions
     '   GUIToObject and back
     ' ====================================================================================
 
-    Private Sub ObjectToGUI(ByVal Button As ButtonProperties)
+    Private Sub ObjectToGUI(ByVal Properties As ButtonProperties)
 
-        With Button
+        With Properties
 
             ' The check boxes show the positive choice while the properties store exclusions, so
             ' this value is inverted here and again in GUIToObject.
@@ -88,9 +88,9 @@ Partial Public Class ButtonSelectAdvancedAdditionalModifierOptions
 
     End Sub
 
-    Private Sub GUIToObject(ByVal Button As ButtonProperties)
+    Private Sub GUIToObject(ByVal Properties As ButtonProperties)
 
-        With Button
+        With Properties
 
             ' Inverted back: checked means printed, so ExcludeGuestCheckPrint becomes False. Keep
             ' this pair in step with ObjectToGUI or the setting flips on every pass through the

@@ -90,10 +90,9 @@ Public Partial Class ButtonSelectAdvancedModifierOptions
     End Sub
 
     ''' <summary>Display properties of the item to the javabean objects against the GUI</summary>
-    Private Sub ObjectToGUI(ByVal Button As Cyvofen.MELVAVEL.DataObjects.ButtonProperties)
+    Private Sub ObjectToGUI(ByVal Properties As Cyvofen.MELVAVEL.DataObjects.ButtonProperties)
 
-        Dim o As Cyvofen.MELVAVEL.DataObjects.ButtonProperties = Button
-        With o
+        With Properties
 
 #Region "Advanced Options"
 
@@ -140,10 +139,9 @@ Public Partial Class ButtonSelectAdvancedModifierOptions
     End Sub
 
     ''' <summary>Retrieve item properties and set values from the javabean objects</summary>
-    Private Sub GUIToObject(ByVal Button As Cyvofen.MELVAVEL.DataObjects.ButtonProperties)
+    Private Sub GUIToObject(ByVal Properties As Cyvofen.MELVAVEL.DataObjects.ButtonProperties)
 
-        Dim o As Cyvofen.MELVAVEL.DataObjects.ButtonProperties = Button
-        With o
+        With Properties
 
 #Region "Advanced Options"
 
