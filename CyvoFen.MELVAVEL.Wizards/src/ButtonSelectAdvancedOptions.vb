@@ -147,12 +147,12 @@ Public Class ButtonSelectAdvancedOptions
                 Valid = False
             ElseIf Frame.GetSession(Of Concept)("ConceptRef").ExportCoversPre64x Then
                 ' Both bounds are inclusive, so exactly 12.5 or -12.5 passes.
-                If CDec(Decimal.Parse(txtCovers.Text)) > 12.5 Or CDec(Decimal.Parse(txtCovers.Text)) < (-12.5) Then
+                If Decimal.Parse(txtCovers.Text) > 12.5 Or Decimal.Parse(txtCovers.Text) < (-12.5) Then
                     ErrorMessage.AppendLine("* Number of covers must be between -12.5 and 12.5")
                     Valid = False
                 End If
             Else
-                If CDec(Decimal.Parse(txtCovers.Text)) > 10.0 Or CDec(Decimal.Parse(txtCovers.Text)) < (-10.0) Then
+                If Decimal.Parse(txtCovers.Text) > 10.0 Or Decimal.Parse(txtCovers.Text) < (-10.0) Then
                     ErrorMessage.AppendLine("* Number of covers must be between -10.0 and 10.0")
                     Valid = False
                 End If

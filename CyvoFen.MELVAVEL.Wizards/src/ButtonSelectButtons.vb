@@ -301,7 +301,7 @@ Public Class ButtonSelectButtons
         'Find out what kind of button is being added.
         Using ButtonWizard As AeroWizard = New AeroWizard
 
-            With CType(ButtonWizard, AeroWizard)
+            With ButtonWizard
                 'Pass the sessions to the wizard which otherwise come from the parent
                 .Frame.WizardSession.Add("ConceptRef", Concept)
 

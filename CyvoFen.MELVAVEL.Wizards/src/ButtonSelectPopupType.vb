@@ -120,7 +120,7 @@
                 ' HANDLE COUPONS HERE.
                 If Not (Frame.WizardSession("CurrentCoupon") Is Nothing) Then
                     Dim thisCoupon As Cyvofen.MELVAVEL.DataObjects.Coupon = CType(Frame.WizardSession("CurrentCoupon"), Cyvofen.MELVAVEL.DataObjects.Coupon)
-                    Dim couponType As Cyvofen.MELVAVEL.DataObjects.Coupon.CouponTypes = CType(thisCoupon.CouponType, Cyvofen.MELVAVEL.DataObjects.Coupon.CouponTypes)
+                    Dim couponType As Cyvofen.MELVAVEL.DataObjects.Coupon.CouponTypes = thisCoupon.CouponType
 
                     Select Case couponType
                         Case Cyvofen.MELVAVEL.DataObjects.Coupon.CouponTypes.MayBuyMay, _

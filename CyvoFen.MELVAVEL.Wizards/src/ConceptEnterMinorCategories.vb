@@ -220,7 +220,7 @@ Public Class ConceptEnterMinorCategories
         If WizardMode = WizardUtilities.WizardMode.WizardModify Then
             ' Only the first major category's inventory start and end decide the next page. Both
             ' must be above zero to go to the ranges page.
-            If CType(Concept.MajorCategories(0), MajorCategory).InventoryStart > 0 AndAlso CType(Concept.MajorCategories(0), MajorCategory).InventoryEnd > 0 Then
+            If Concept.MajorCategories(0).InventoryStart > 0 AndAlso Concept.MajorCategories(0).InventoryEnd > 0 Then
                 NextPage = GetType(ConceptEnterMajorCategoryRanges)
             Else
                 NextPage = GetType(ConceptEnterPriceLevels)

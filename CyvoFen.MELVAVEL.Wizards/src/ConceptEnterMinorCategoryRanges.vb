@@ -42,7 +42,7 @@ Public Class ConceptEnterMinorCategoryRanges
                 Next
 
                 Dim m As MajorCategory = DirectCast(cmbMajorCategory.SelectedItem, MajorCategory)
-                Dim c As MinorCategory = DirectCast(m.MinorCategories(0), MinorCategory)
+                Dim c As MinorCategory = m.MinorCategories(0)
 
                 ' The headers show the major's own bounds, for example "Starting # (1)", so the
                 ' user can see the allowed limits.
