@@ -69,7 +69,7 @@ Public Class ConceptEnterMajorCategoryNames
 
         ' Row intIndex - 1 holds category number intIndex; LoadData always builds exactly these 20
         ' rows.
-        For intIndex As Integer = 1 To 20
+        For intIndex As Integer = 1 To MajorCategory.MajorCategoryCount
 
             ' A cell that is Nothing or has zero length counts as a request to remove that number.
             If Not Me.dgvMajorCategories.Rows(intIndex - 1).Cells(1).Value Is Nothing AndAlso Not Me.dgvMajorCategories.Rows(intIndex - 1).Cells(1).Value.ToString.Length <= 0 Then
@@ -118,7 +118,7 @@ Public Class ConceptEnterMajorCategoryNames
         ' relies on when it reads the last item as the highest number.
         Me.Concept.MajorCategories.Clear(False)
 
-        For intIndex As Integer = 1 To 20
+        For intIndex As Integer = 1 To MajorCategory.MajorCategoryCount
 
             If htUpdatedMajorCategories.ContainsKey(intIndex) Then
                 Me.Concept.MajorCategories.Add(htUpdatedMajorCategories(intIndex))
@@ -155,7 +155,7 @@ Public Class ConceptEnterMajorCategoryNames
         ' edits already applied in CellEndEdit.
         Me.dgvMajorCategories.Rows.Clear()
 
-        For intIndex As Integer = 1 To 20
+        For intIndex As Integer = 1 To MajorCategory.MajorCategoryCount
 
             dgvMajorCategories.Rows.Add(intIndex, String.Empty)
 

@@ -111,7 +111,7 @@ Public Class ConceptEnterMinorCategories
 
                     ' Add blank rows for Minor Categories so the user has 10 available 
                     ' for input
-                    For i As Integer = 1 To 10
+                    For i As Integer = 1 To DataObjects.MinorCategory.MinorCategoryCount
                         ' The row index is always Number - 1, so row 0 shows #1 and row 9 shows
                         ' #10.
                         .Rows.Add(i, "")
@@ -124,7 +124,7 @@ Public Class ConceptEnterMinorCategories
                     ' slot Number - 1 and empty slots stay Nothing. Each Number must be 1 to 10,
                     ' and a repeated Number overwrites the earlier one. A list that already holds
                     ' ten or more entries is used as it is.
-                    If DirectCast(cmbMajorCategory.SelectedItem, Cyvofen.MELVAVEL.DataObjects.MajorCategory).MinorCategories.Count < 10 Then
+                    If DirectCast(cmbMajorCategory.SelectedItem, Cyvofen.MELVAVEL.DataObjects.MajorCategory).MinorCategories.Count < DataObjects.MinorCategory.MinorCategoryCount Then
                         minorCategories = New MinorCategory(9) {}
                         minorCategoriesCollection.AddRange(minorCategories)
                         For Each minorCategory In CType(cmbMajorCategory.SelectedItem, Cyvofen.MELVAVEL.DataObjects.MajorCategory).MinorCategories

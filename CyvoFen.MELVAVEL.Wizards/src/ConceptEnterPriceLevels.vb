@@ -64,7 +64,7 @@ Public Class ConceptEnterPriceLevels
             Dim intMaxRows As Integer = 0
             'Bug #1381- Set "AllowUserToAddRows" property to false if 10 price levels are added in datagridview.
             intMaxRows = dgvPriceLevels.Rows.Count - CInt(IIf(dgvPriceLevels.AllowUserToAddRows, 1, 0))
-            dgvPriceLevels.AllowUserToAddRows = intMaxRows < 10
+            dgvPriceLevels.AllowUserToAddRows = intMaxRows < PriceTier.PriceLevelCount
 
             Try
                 If Not Concept Is Nothing Then
@@ -140,7 +140,7 @@ Public Class ConceptEnterPriceLevels
 
     Private Sub dgvPriceLevels_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPriceLevels.UserDeletedRow
         ' Re-enables adding once a deletion brings the row count under 10.
-        dgvPriceLevels.AllowUserToAddRows = dgvPriceLevels.Rows.Count < 10
+        dgvPriceLevels.AllowUserToAddRows = dgvPriceLevels.Rows.Count < PriceTier.PriceLevelCount
     End Sub
 
     Private Sub linkWhatArePriceTiers_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkWhatArePriceLevels.LinkClicked
@@ -167,7 +167,7 @@ Public Class ConceptEnterPriceLevels
                 .Rows.Add(New Object() {level.PriceNumber, level.Name})
             Next
             'Bug #1381- Set "AllowUserToAddRows" property to false if 10 price levels are added in datagridview.
-            If .Rows.Count > 10 Then
+            If .Rows.Count > PriceTier.PriceLevelCount Then
                 .AllowUserToAddRows = False
             End If
         End With
@@ -223,7 +223,7 @@ Public Class ConceptEnterPriceLevels
             blnValid = False
             lblErrorMessage.Text &= "* At least one price level must be entered."
 
-        ElseIf Me.Concept.PriceLevels.Count > 10 Then
+        ElseIf Me.Concept.PriceLevels.Count > PriceTier.PriceLevelCount Then
             blnValid = False
             lblErrorMessage.Text &= "* No more than 10 price levels can be entered."
         Else

@@ -96,7 +96,7 @@ Public Class CouponChooseDiscountLevel
             ' The chosen level is added first, so the loop skips its key. For example, level 3
             ' gives key 3 = True and keys 1-2 and 4-15 = False. Level 0 sets all 15 keys to False.
             If Me.Coupon.DiscountLevelNumber > 0 Then Me.Coupon.Button.Item.DiscountOverrides.Add(Me.Coupon.DiscountLevelNumber, New Cyvofen.MELVAVEL.DataObjects.ItemDiscountOverride(Me.Coupon.DiscountLevelNumber, True))
-            For Counter As Integer = 1 To 15
+            For Counter As Integer = 1 To Cyvofen.MELVAVEL.DataObjects.DiscountTier.DiscountLevelCount
                 If Not Me.Coupon.Button.Item.DiscountOverrides.ContainsKey(Counter) Then Me.Coupon.Button.Item.DiscountOverrides.Add(Counter, New Cyvofen.MELVAVEL.DataObjects.ItemDiscountOverride(Counter, False))
             Next
             Me.Coupon.Button.Item.UseDiscountOverrides = True

@@ -94,7 +94,7 @@ Partial Public Class CouponSelectDiscountQualifiers
         Coupon.Qualifiers.Add(Qualifier)
 
         ' Always add the other discounts with Special=false
-        For DiscountNumber As Integer = 1 To 15
+        For DiscountNumber As Integer = 1 To Cyvofen.MELVAVEL.DataObjects.DiscountTier.DiscountLevelCount
             ' Fills any number from 1 to 15 not already set. For example, checked levels numbered
             ' 2 and 5 become True and the other 13 become False.
             If Not Coupon.Button.Item.DiscountOverrides.ContainsKey(DiscountNumber) Then
