@@ -63,9 +63,9 @@ Public Class DiscountTierEnterDiscounts
             .Columns.Add("DiscountTier15", GetType(Boolean))
             ' MinorId is the primary key, so Rows.Contains can look up a row by minor category ID
             ' and a minor appears in only one row.
-            Dim ap(0) As DataColumn
-            ap(0) = .Columns(1)
-            .PrimaryKey = ap
+            Dim keyColumns(0) As DataColumn
+            keyColumns(0) = .Columns(1)
+            .PrimaryKey = keyColumns
         End With
         Frame.WizardSession("MinorDiscounts.DataTable") = DiscountDataTable
         Me.Dock = DockStyle.Fill

@@ -24,19 +24,19 @@ Public Class DiscountTierSelectDiscountTier
         ' avoid duplicates.
         WizardUtilities.DisposeControls(flpDiscountTier)
         flpDiscountTier.Controls.Clear()
-        Dim db As DiscountTier
+        Dim tier As DiscountTier
         Dim conceptRef As Concept = Me.Frame.GetSession(Of Concept)("ConceptRef")
         conceptRef.LoadDiscountTiers(False)
 
         ' Each button's Tag holds its tier; a Nothing Tag marks the add-new button, and
         ' ClickHandler relies on that.
         If conceptRef.DiscountTiers.Count > 0 Then
-            For Each db In conceptRef.DiscountTiers
+            For Each tier In conceptRef.DiscountTiers
                 ' Disabled tiers are still listed, only with a warning icon.
-                If db.Disabled = False Then
-                    WizardUtilities.CreateCommandButton(db.Name, db.Description, db, Resources.Discounts.Images.discount_blue_rigt_48x48, AddressOf Me.ClickHandler, Me.flpDiscountTier)
+                If tier.Disabled = False Then
+                    WizardUtilities.CreateCommandButton(tier.Name, tier.Description, tier, Resources.Discounts.Images.discount_blue_rigt_48x48, AddressOf Me.ClickHandler, Me.flpDiscountTier)
                 Else
-                    WizardUtilities.CreateCommandButton(db.Name, db.Description, db, Resources.Discounts.Images.discount_shield_warn_48x48, AddressOf Me.ClickHandler, Me.flpDiscountTier)
+                    WizardUtilities.CreateCommandButton(tier.Name, tier.Description, tier, Resources.Discounts.Images.discount_shield_warn_48x48, AddressOf Me.ClickHandler, Me.flpDiscountTier)
                 End If
             Next
         Else
