@@ -79,11 +79,11 @@ Public Class GlobalItemEnterMultiple
     Private Sub GlobalItemEnterMultiple_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         If ValidateForm() Then
             'Get a table with the data from the grid
-            Dim DT As DataView = dgvGlobalItems.DataSource
+            Dim view As DataView = dgvGlobalItems.DataSource
             If Frame.WizardSession.ContainsKey("GlobalItems") Then
-                Frame.WizardSession.Item("GlobalItems") = DT.ToTable
+                Frame.WizardSession.Item("GlobalItems") = view.ToTable
             Else
-                Frame.WizardSession.Add("GlobalItems", DT.ToTable)
+                Frame.WizardSession.Add("GlobalItems", view.ToTable)
             End If
         End If
     End Sub
@@ -197,7 +197,7 @@ Public Class GlobalItemEnterMultiple
     Public Overrides Function ValidateForm() As Boolean
         Dim isValid As Boolean = True
         Dim errorMessages As New StringBuilder
-        Dim DeletedRows() As DataRow
+        Dim matchingRows() As DataRow
         ' Under Mono the grid shows its new row below all the view's rows (see RowEnter): the row being
         ' added is ended and the rows left blank are dropped first.
         If dgvGlobalItems.Rows.Count > CType(dgvGlobalItems.DataSource, DataView).Count Then EndAddedRows(Nothing, False)
@@ -234,8 +234,8 @@ Public Class GlobalItemEnterMultiple
                 ' Numbers are known to be non-null here, because the loop above would have cleared
                 ' isValid. More than one match means a duplicate. Only the first one found is
                 ' reported.
-                DeletedRows = DT.Select(String.Format("GlobalItemNumber = {0}", row("GlobalItemNumber")))
-                If DeletedRows.Length > 1 Then
+                matchingRows = DT.Select(String.Format("GlobalItemNumber = {0}", row("GlobalItemNumber")))
+                If matchingRows.Length > 1 Then
                     errorMessages.Append(String.Format("* The global item number {0} was entered more than once. Please enter a unique number." & vbCrLf, row("GlobalItemNumber")))
                     isValid = False
                     Exit For
