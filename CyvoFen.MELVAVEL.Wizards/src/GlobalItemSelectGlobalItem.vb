@@ -68,10 +68,8 @@ Public Class GlobalItemSelectGlobalItem
   End Sub
 
   Private Sub GlobalItemSelectGlobalItem_WizardPageEnter(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
-    Dim gi As New Cyvofen.MELVAVEL.DataObjects.GlobalItem
-
     ' Each entry replaces the session global item, so anything from an earlier visit is dropped.
-    GlobalItem = gi
+    GlobalItem = New Cyvofen.MELVAVEL.DataObjects.GlobalItem
 
     SetPropertiesFromResource()
   End Sub

@@ -118,10 +118,9 @@ Public Class ItemEnterPriceSinglePrice
             txtItemNumber.Focus()
         Else
 
-            Dim strAnyString As String = txtItemNumber.Text
             Dim iValue As Decimal = Decimal.Zero
             ' TryParse follows the current culture's decimal and group separators.
-            Dim IsNumeric As Boolean = Decimal.TryParse(strAnyString, iValue)
+            Dim IsNumeric As Boolean = Decimal.TryParse(txtItemNumber.Text, iValue)
 
             If IsNumeric = False Then
                 _error.AppendLine("* Price must be numeric.")

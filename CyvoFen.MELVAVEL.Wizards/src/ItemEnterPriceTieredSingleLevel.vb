@@ -185,8 +185,7 @@ Public Class ItemEnterPriceTieredSingleLevel
     ''' </summary>
     Private Sub CreateDataTable()
         If Me.dgvPrices.DataSource IsNot Nothing Then
-            Dim dt As DataTable = CType(Me.dgvPrices.DataSource, DataTable)
-            dt.Dispose()
+            CType(Me.dgvPrices.DataSource, DataTable).Dispose()
             Me.dgvPrices.DataSource = Nothing
         End If
         Dim tbl As New DataTable

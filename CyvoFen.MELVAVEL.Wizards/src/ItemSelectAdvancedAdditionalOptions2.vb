@@ -145,10 +145,9 @@ Imports TorreTo.Shell.Wizard
         Dim valid As Boolean = True
         Dim strMessage As New System.Text.StringBuilder
         If Me.txtSequenceNumber.Text.Length > 0 Then
-            Dim text As String = Me.txtSequenceNumber.Text
             Dim number As Integer = 0
 
-            If Not Integer.TryParse(text, number) Then
+            If Not Integer.TryParse(Me.txtSequenceNumber.Text, number) Then
                 strMessage.AppendLine("* Sequence number must be numeric.")
                 valid = False
             Else

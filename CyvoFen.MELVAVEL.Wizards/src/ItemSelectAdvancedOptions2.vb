@@ -280,11 +280,10 @@ Public Class ItemSelectAdvancedOptions2
     Private Sub GuiToItemProperties(ByVal Properties As Item)
         With Properties
             If Me.txtPrepMinutes.Text.Length > 0 Then
-                Dim input = Me.txtPrepMinutes.Text
                 Dim numericValue As Integer = 0
                 ' Text that is not numeric leaves PrepMinutes as it was. Only an empty box
                 ' sets it to 0.
-                If Integer.TryParse(input, numericValue) Then
+                If Integer.TryParse(Me.txtPrepMinutes.Text, numericValue) Then
                     .PrepMinutes = Me.txtPrepMinutes.Text
                 End If
             Else
@@ -322,9 +321,8 @@ Public Class ItemSelectAdvancedOptions2
         ' An empty box passes and is later stored as 0. Zero and negative values also pass
         ' here, while the grid cells reject them.
         If Me.txtPrepMinutes.Text.Length > 0 Then
-            Dim input = Me.txtPrepMinutes.Text
             Dim numericValue As Integer = 0
-            If Not Integer.TryParse(input, numericValue) Then
+            If Not Integer.TryParse(Me.txtPrepMinutes.Text, numericValue) Then
                 msg.AppendLine("* Prep Minutes number must be numeric.")
                 isValid = False
             End If
