@@ -262,15 +262,15 @@ Public Class ItemTagSelectItem
             ' The three lists are put into the session only the first time a tick changes, so the
             ' save page can read them under these keys.
             If Not Frame.WizardSession.ContainsKey(SessionVariables.ConceptItemTagItems) Then
-                Frame.WizardSession(SessionVariables.ConceptItemTagItems) = DirectCast(Concept.ItemTagItems, DataObjectList(Of ItemTagItem))
+                Frame.WizardSession(SessionVariables.ConceptItemTagItems) = Concept.ItemTagItems
             End If
 
             If Not Frame.WizardSession.ContainsKey(SessionVariables.ConceptDeleteItemTagItems) Then
-                Frame.WizardSession(SessionVariables.ConceptDeleteItemTagItems) = DirectCast(Concept.DeleteItemTagItems, DataObjectList(Of ItemTagItem))
+                Frame.WizardSession(SessionVariables.ConceptDeleteItemTagItems) = Concept.DeleteItemTagItems
             End If
 
             If Not Frame.WizardSession.ContainsKey(SessionVariables.ConceptDirtyItemTagItems) Then
-                Frame.WizardSession(SessionVariables.ConceptDirtyItemTagItems) = DirectCast(Concept.DirtyItemTagItems, DataObjectList(Of ItemTagItem))
+                Frame.WizardSession(SessionVariables.ConceptDirtyItemTagItems) = Concept.DirtyItemTagItems
             End If
 
             Dim itemId As Guid = DirectCast(dgvSearchResults.Rows(e.RowIndex).Cells(0).Value, Guid)  'Now that this is databound, index 0 is ID field
