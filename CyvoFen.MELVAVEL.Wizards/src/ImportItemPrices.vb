@@ -317,10 +317,10 @@ Public Class ImportItemPrices
         Dim pattern As String = String.Format(",(?=(?:[^{0}]*{0}[^{0}]*{0})*[^{0}]*$)", ControlChars.Quote)
 
         Try
-            Dim combos = (From x In File.ReadAllLines(CsvFileFolderPath).Skip(1)
+            Dim lines = (From x In File.ReadAllLines(CsvFileFolderPath).Skip(1)
                               ).ToArray
 
-            For Each text As String In combos
+            For Each text As String In lines
                 If bwTask.CancellationPending Then
                     ' Exit Try skips success = True, so a cancelled load reports failure.
                     Exit Try

@@ -81,8 +81,8 @@ Public Class ItemSelectAction
             'No Providing Sites
             If ( .Projects.Count = 0) Then
                 'Create new project wizard.
-                Using n As New TorreTo.Shell.Wizard.AeroWizard
-                    With n
+                Using wizard As New TorreTo.Shell.Wizard.AeroWizard
+                    With wizard
                         .Title = "Add a Project"
                         .HeaderImage = CyvoFen.MELVAVEL.Wizards.Resources.Project.Images.product_in_proccess_48
                         ' The project wizard has its own session, so the concept must be passed in

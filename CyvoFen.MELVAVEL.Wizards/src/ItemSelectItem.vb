@@ -694,16 +694,16 @@ Public Class ItemSelectItem
     ''' </summary>
     Private Overloads Sub PopulatePrices()
         ' Enumerating the underlying table walks every row, whatever the view's current RowFilter.
-        For Each RowView As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
-            Dim foundPrice() As DataRowView = Me.PriceView.FindRows(New Object() {RowView("ItemId").ToString, Me.CurrentPriceTierId.ToString})
+        For Each row As DataRow In CType(dgvSearchResults.DataSource, DataView).Table.Rows
+            Dim foundPrice() As DataRowView = Me.PriceView.FindRows(New Object() {row("ItemId").ToString, Me.CurrentPriceTierId.ToString})
             If foundPrice.Length > 0 Then
-                RowView("ItemPrice") = foundPrice(0)("ItemPrice")
+                row("ItemPrice") = foundPrice(0)("ItemPrice")
             Else
-                Dim foundPrice1() As DataRowView = Me.PriceView1.FindRows(New Object() {RowView("ItemId").ToString})
+                Dim foundPrice1() As DataRowView = Me.PriceView1.FindRows(New Object() {row("ItemId").ToString})
                 If foundPrice1.Length > 0 Then
-                    RowView("ItemPrice") = foundPrice1(0)("ItemPrice")
+                    row("ItemPrice") = foundPrice1(0)("ItemPrice")
                 Else
-                    RowView("ItemPrice") = 0.0
+                    row("ItemPrice") = 0.0
                 End If
             End If
         Next

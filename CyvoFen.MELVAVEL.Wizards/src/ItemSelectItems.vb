@@ -646,22 +646,22 @@ Public Class ItemSelectItems
 
     Private Sub PopulatePrices()
         Dim rowPrice() As DataRowView
-        Dim dgvRow As DataRow
+        Dim dr As DataRow
 
         ' Each row's price comes from the chosen tier, then from the first tier, then 0. For
         ' example, an item priced only in the first tier at 2.50 shows 2.50 under any other tier.
         ' PriceView must be sorted "ItemId, PriceTierId" so that FindRows can match the two keys
         ' in that order.
-        For Each dgvRow In DirectCast(dgvSearchResults.DataSource, DataView).Table.Rows
-            rowPrice = PriceView.FindRows(New Object() {dgvRow.Item("ItemId").ToString, CurrentPriceTierId.ToString}) 'string of correct aitem/price tier
+        For Each dr In DirectCast(dgvSearchResults.DataSource, DataView).Table.Rows
+            rowPrice = PriceView.FindRows(New Object() {dr.Item("ItemId").ToString, CurrentPriceTierId.ToString}) 'string of correct aitem/price tier
             If rowPrice.Length > 0 Then
-                dgvRow.Item("ItemPrice") = rowPrice(0).Item("ItemPrice")
+                dr.Item("ItemPrice") = rowPrice(0).Item("ItemPrice")
             Else
-                rowPrice = PriceView.FindRows(New Object() {dgvRow.Item("ItemId").ToString, FirstPriceTierId.ToString}) 'string of first price tier
+                rowPrice = PriceView.FindRows(New Object() {dr.Item("ItemId").ToString, FirstPriceTierId.ToString}) 'string of first price tier
                 If rowPrice.Length > 0 Then
-                    dgvRow.Item("ItemPrice") = rowPrice(0).Item("ItemPrice")
+                    dr.Item("ItemPrice") = rowPrice(0).Item("ItemPrice")
                 Else
-                    dgvRow.Item("ItemPrice") = 0.0
+                    dr.Item("ItemPrice") = 0.0
                 End If
             End If
         Next

@@ -205,7 +205,7 @@ Public Class ItemSelectMajorMinor
         Dim retVal As Boolean = True
         ' Messages are collected so that every failure is shown together in lblErrorMessage.
         Dim sb As New System.Text.StringBuilder()
-        Dim nbRows As Integer
+        Dim itemNumber As Integer
 
         If cmbMajorCategories.SelectedIndex = -1 Then
             sb.AppendLine("* You must select a major category")
@@ -232,7 +232,7 @@ Public Class ItemSelectMajorMinor
                     sb.AppendLine("* You must specify an item number")
                     Me.txtItemNumber.Focus()
                     retVal = False
-                ElseIf Integer.TryParse(Me.txtItemNumber.Text, nbRows) = False _
+                ElseIf Integer.TryParse(Me.txtItemNumber.Text, itemNumber) = False _
                 OrElse Integer.Parse(Me.txtItemNumber.Text) <= 0 Then
                     sb.AppendLine("* You must specify a valid numeric value greater than 0")
                     Me.txtItemNumber.Focus()
@@ -275,10 +275,10 @@ Public Class ItemSelectMajorMinor
                 Frame.WizardSession("InitialItemNumber") = iInitialNumber
 
                 Dim count As Integer = 0
-                If Integer.TryParse(txtItemNumber.Text, nbRows) Then
+                If Integer.TryParse(txtItemNumber.Text, itemNumber) Then
                     ' If the text does not parse, count stays 0, so no duplicate message is added
                     ' here.
-                    count = Item.IsNumberAvailable(nbRows)
+                    count = Item.IsNumberAvailable(itemNumber)
                 End If
 
                 If (count > 0) Then
