@@ -19,7 +19,7 @@ Public Class ItemSelectItem
     Private m_FirstPriceTierId As Guid = Guid.Empty
     Private m_FormLoading As Boolean = False
     Private m_PriceView As DataView
-    Private m_PriceView1 As DataView
+    Private m_ItemPriceView As DataView
     ''' <summary>
     ''' These images are created once per page and shared by every grid row.
     ''' </summary>
@@ -119,12 +119,12 @@ Public Class ItemSelectItem
         End Set
     End Property
 
-    Private Property PriceView1() As DataView
+    Private Property ItemPriceView() As DataView
         Get
-            Return m_PriceView1
+            Return m_ItemPriceView
         End Get
         Set(ByVal value As DataView)
-            m_PriceView1 = value
+            m_ItemPriceView = value
         End Set
     End Property
 
@@ -559,7 +559,7 @@ Public Class ItemSelectItem
         Me.PriceView = New DataView(dsSearchResults.Tables("Prices"), "", "ItemId, PriceTierId", DataViewRowState.CurrentRows)
         ' PriceView is sorted on ItemId and PriceTierId so FindRows can search on both keys. This
         ' second view is sorted on ItemId alone for the any-tier fallback.
-        Me.PriceView1 = New DataView(dsSearchResults.Tables("Prices"), "", "ItemId", DataViewRowState.CurrentRows)
+        Me.ItemPriceView = New DataView(dsSearchResults.Tables("Prices"), "", "ItemId", DataViewRowState.CurrentRows)
 
         'set section's as defined in the Wizard session and delegated to this page
         dgvSearchResults.DataSource = New DataView(dsSearchResults.Tables("Items"), "", "ItemOverrideNumber", DataViewRowState.CurrentRows)
@@ -699,9 +699,9 @@ Public Class ItemSelectItem
             If foundPrice.Length > 0 Then
                 row("ItemPrice") = foundPrice(0)("ItemPrice")
             Else
-                Dim foundPrice1() As DataRowView = Me.PriceView1.FindRows(New Object() {row("ItemId").ToString})
-                If foundPrice1.Length > 0 Then
-                    row("ItemPrice") = foundPrice1(0)("ItemPrice")
+                Dim foundItemPrice() As DataRowView = Me.ItemPriceView.FindRows(New Object() {row("ItemId").ToString})
+                If foundItemPrice.Length > 0 Then
+                    row("ItemPrice") = foundItemPrice(0)("ItemPrice")
                 Else
                     row("ItemPrice") = 0.0
                 End If
