@@ -200,11 +200,11 @@ Public Class ItemTagSelectItem
         Cursor = Cursors.WaitCursor
 
         If cmbItemTagType.SelectedItem IsNot Nothing Then
-            Dim c As Cyvofen.MELVAVEL.DataObjects.ItemTagType = DirectCast(cmbItemTagType.SelectedItem, Cyvofen.MELVAVEL.DataObjects.ItemTagType)
+            Dim itemTagType As Cyvofen.MELVAVEL.DataObjects.ItemTagType = DirectCast(cmbItemTagType.SelectedItem, Cyvofen.MELVAVEL.DataObjects.ItemTagType)
 
             cmbItemTag.Items.Clear()
 
-            cmbItemTag.Items.AddRange(c.ItemTags.ToArray())
+            cmbItemTag.Items.AddRange(itemTagType.ItemTags.ToArray())
             cmbItemTag.ValueMember = "ID"
             cmbItemTag.DisplayMember = "NumberName"
             ' Throws if the chosen type has no tags.

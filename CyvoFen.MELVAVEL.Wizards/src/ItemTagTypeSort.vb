@@ -15,7 +15,7 @@ Public Class ItemTagTypeSort
     ''' Starts as SortOrder.None, so the first confirmed sort is ascending and the clicks alternate
     ''' after that.
     ''' </summary>
-    Private sorderAD As SortOrder
+    Private m_SortOrder As SortOrder
 
 #Region "Property"
 
@@ -114,22 +114,22 @@ Public Class ItemTagTypeSort
     Private Sub LnkSort_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LnkSort.LinkClicked
 
 
-        Dim dw As DialogResult = MessageBox.Show("Are you sure you want to sort the display order alphabetically?", "Managing Item Tag Types", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        If dw = Windows.Forms.DialogResult.Yes Then
+        Dim result As DialogResult = MessageBox.Show("Are you sure you want to sort the display order alphabetically?", "Managing Item Tag Types", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        If result = Windows.Forms.DialogResult.Yes Then
             'Toggle the sort order each time the link is clicked.
 
-            If sorderAD = SortOrder.Ascending Then
+            If m_SortOrder = SortOrder.Ascending Then
                 ' The link text names the next sort, which is the opposite of the one just
                 ' applied.
-                sorderAD = SortOrder.Descending
+                m_SortOrder = SortOrder.Descending
                 LnkSort.Text = "Sort Ascending"
             Else
-                sorderAD = SortOrder.Ascending
+                m_SortOrder = SortOrder.Ascending
                 LnkSort.Text = "Sort Descending"
             End If
 
             'Set sort property
-            Me.lvItemTagTypes.Sorting = sorderAD
+            Me.lvItemTagTypes.Sorting = m_SortOrder
 
             'Call sort
             Me.lvItemTagTypes.Sort()
@@ -149,11 +149,11 @@ Public Class ItemTagTypeSort
         'Determine the index of the item at e.X e.Y, the location where the items are dropped
         Dim targetPoint As Point = Me.lvItemTagTypes.PointToClient(New Point(e.X, e.Y))
         ' Dropping on empty space below the last row hits no item, so the drop is ignored.
-        Dim targetIndex As ListViewItem = Me.lvItemTagTypes.GetItemAt(targetPoint.X, targetPoint.Y)
-        If targetIndex Is Nothing Then
+        Dim targetItem As ListViewItem = Me.lvItemTagTypes.GetItemAt(targetPoint.X, targetPoint.Y)
+        If targetItem Is Nothing Then
             Exit Sub
         End If
-        Dim targIndex As Integer = targetIndex.Index
+        Dim targIndex As Integer = targetItem.Index
         Dim arraySize As Integer = Me.lvItemTagTypes.SelectedItems.Count
 
         ' The selection is copied first because inserting and removing rows below changes
