@@ -16,7 +16,7 @@ Public Class LanguagesEnterBulkLanguageStringButton
     Protected Overrides Sub LoadData()
         Dim MyDataTable As New DataTable
         Dim strObj As String = String.Empty
-        Dim block As Button
+        Dim btn As Button
         Dim newstring As LanguageString
 
         If dgvSearchResults.DataSource IsNot Nothing Then
@@ -38,13 +38,13 @@ Public Class LanguagesEnterBulkLanguageStringButton
 
         Concept.LoadButtons(False)
 
-        For Each block In Concept.Buttons.GetActive
+        For Each btn In Concept.Buttons.GetActive
             ' The key is the button ID plus ".Name". The same key is used to seed and to read the
             ' string.
-            strObj = block.ID.ToString & ".Name"
+            strObj = btn.ID.ToString & ".Name"
             If WizardMode = WizardUtilities.WizardMode.WizardCopy Then
                 If Not Language.Strings.ContainsKey(strObj) Then
-                    newstring = New LanguageString(block.ID, Language.ID, "Name", block.Name)
+                    newstring = New LanguageString(btn.ID, Language.ID, "Name", btn.Name)
                     Language.Strings.Add(strObj, newstring)
                 End If
             End If
@@ -54,16 +54,16 @@ Public Class LanguagesEnterBulkLanguageStringButton
             If Language.Strings.ContainsKey(strObj) Then
                 ' A button may have no project. Its hidden ProjectId and visible Project columns
                 ' then hold empty strings, which fit because both columns are untyped strings.
-                If block.Project IsNot Nothing Then
-                    MyDataTable.Rows.Add(block.ID, block.Name, block.Description, block.Item.Name, block.Project.ID, block.Project.Name, block.Item.MajorCategoryID, block.Item.MinorCategoryID, Language.Strings(strObj).Text)
+                If btn.Project IsNot Nothing Then
+                    MyDataTable.Rows.Add(btn.ID, btn.Name, btn.Description, btn.Item.Name, btn.Project.ID, btn.Project.Name, btn.Item.MajorCategoryID, btn.Item.MinorCategoryID, Language.Strings(strObj).Text)
                 Else
-                    MyDataTable.Rows.Add(block.ID, block.Name, block.Description, block.Item.Name, String.Empty, String.Empty, block.Item.MajorCategoryID, block.Item.MinorCategoryID, Language.Strings(strObj).Text)
+                    MyDataTable.Rows.Add(btn.ID, btn.Name, btn.Description, btn.Item.Name, String.Empty, String.Empty, btn.Item.MajorCategoryID, btn.Item.MinorCategoryID, Language.Strings(strObj).Text)
                 End If
             Else
-                If block.Project IsNot Nothing Then
-                    MyDataTable.Rows.Add(block.ID, block.Name, block.Description, block.Item.Name, block.Project.ID, block.Project.Name, block.Item.MajorCategoryID, block.Item.MinorCategoryID)
+                If btn.Project IsNot Nothing Then
+                    MyDataTable.Rows.Add(btn.ID, btn.Name, btn.Description, btn.Item.Name, btn.Project.ID, btn.Project.Name, btn.Item.MajorCategoryID, btn.Item.MinorCategoryID)
                 Else
-                    MyDataTable.Rows.Add(block.ID, block.Name, block.Description, block.Item.Name, String.Empty, String.Empty, block.Item.MajorCategoryID, block.Item.MinorCategoryID)
+                    MyDataTable.Rows.Add(btn.ID, btn.Name, btn.Description, btn.Item.Name, String.Empty, String.Empty, btn.Item.MajorCategoryID, btn.Item.MinorCategoryID)
                 End If
             End If
         Next

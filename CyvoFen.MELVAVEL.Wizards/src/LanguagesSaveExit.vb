@@ -24,7 +24,7 @@ Public Class LanguagesSaveExit
         Me.Dock = DockStyle.Fill
     End Sub
 
-    Private Sub LanguagesSaveExit_WizardPageEnter(ByVal sender As Object, ByVal ex As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub LanguagesSaveExit_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         SetPropertiesFromResources()
     End Sub
 
