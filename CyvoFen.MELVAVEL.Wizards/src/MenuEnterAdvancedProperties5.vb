@@ -112,18 +112,18 @@ Public Class MenuEnterAdvancedProperties5
     ''' order, so concept colors numbered 1 and 2 become positions 1 and 2.
     ''' </summary>
     Private Function GetConceptColors() As List(Of KeyValuePair(Of Color, String))
-        Dim l As New List(Of KeyValuePair(Of Color, String))
-        Dim dr As Color = POSiButtonColors.ToArray()(0)
-        Dim sysDefault As KeyValuePair(Of Color, String) = POSiButtonColors.ToDictionary().Where(Function(c) c.Key.Equals(dr)).First
-        l.Add(sysDefault)
+        Dim colors As New List(Of KeyValuePair(Of Color, String))
+        Dim baseColor As Color = POSiButtonColors.ToArray()(0)
+        Dim sysDefault As KeyValuePair(Of Color, String) = POSiButtonColors.ToDictionary().Where(Function(c) c.Key.Equals(baseColor)).First
+        colors.Add(sysDefault)
         For Each clkp In Concept.Colors.ToArray.OrderBy(Function(x) x.ConceptColorNumber)
             ' POSColorNumber indexes POSiButtonColors directly, so a number past its end throws.
             Dim c As Color = POSiButtonColors.ToArray()(clkp.POSColorNumber)
             ' First throws if no dictionary entry matches the color.
             Dim kp As KeyValuePair(Of Color, String) = POSiButtonColors.ToDictionary().Where(Function(tk) tk.Key.Equals(c)).First
-            l.Add(kp)
+            colors.Add(kp)
         Next
-        Return l
+        Return colors
     End Function
 
     Public Overrides Function ValidateForm() As Boolean

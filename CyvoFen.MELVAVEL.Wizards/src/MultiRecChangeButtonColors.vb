@@ -74,19 +74,19 @@ Public Class MultiRecChangeButtonColors
 
         ' Entry 0 is always the first palette colour. The concept's colours follow in
         ' ConceptColorNumber order, so the list has one more entry than Concept.Colors.
-        Dim onSourceColor = POSiButtonColors.ToArray()(0)
-        Dim listTemp As New List(Of KeyValuePair(Of System.Drawing.Color, String))
-        Dim keyPair = POSiButtonColors.ToDictionary().Where(Function(c) c.Key.Equals(onSourceColor)).First()
-        listTemp.Add(keyPair)
+        Dim baseColor = POSiButtonColors.ToArray()(0)
+        Dim colors As New List(Of KeyValuePair(Of System.Drawing.Color, String))
+        Dim keyPair = POSiButtonColors.ToDictionary().Where(Function(c) c.Key.Equals(baseColor)).First()
+        colors.Add(keyPair)
 
         For Each color As ColorMap In Concept.Colors.ToArray().OrderBy(Function(x) x.ConceptColorNumber)
             ' POSColorNumber indexes the palette array, and First throws if no palette key equals
             ' the colour.
             Dim cyvoFenColor = POSiButtonColors.ToArray()(color.POSColorNumber)
             Dim cyvoFenPair = POSiButtonColors.ToDictionary().Where(Function(c) c.Key.Equals(cyvoFenColor)).First()
-            listTemp.Add(cyvoFenPair)
+            colors.Add(cyvoFenPair)
         Next
-        Return listTemp
+        Return colors
     End Function
 
 #Region "Next Page"
