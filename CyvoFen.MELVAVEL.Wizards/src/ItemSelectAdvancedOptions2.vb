@@ -220,19 +220,19 @@ Public Class ItemSelectAdvancedOptions2
 
         For Each Site As Site In Concept.Sites
             Dim prepMinutesOverride As ItemPrepTimeOverride = Item.PrepMinutesOverrides.Where(Function(x) (x.SiteId.Equals(Site.ID))).FirstOrDefault
-            Dim prepMinuteCounter As String
+            Dim prepMinutesText As String
 
             If prepMinutesOverride Is Nothing Then
                 ' A Nothing value leaves the cell blank, which the cell check accepts as "no
                 ' override".
-                prepMinuteCounter = Nothing
+                prepMinutesText = Nothing
             Else
-                prepMinuteCounter = CType(prepMinutesOverride.PrepMinutes, String)
+                prepMinutesText = CType(prepMinutesOverride.PrepMinutes, String)
             End If
 
             ' The value order must match the grid's column order. PrepTime has to be sixth to
             ' line up with the index checked in CellValidating.
-            dgvPrepTimeOverride.Rows.Add(Site.SiteNumber, Site.Name, Site.Description, GetSiteGroupIds(Site), GetSiteGroupNames(Site), prepMinuteCounter, Site.ID)
+            dgvPrepTimeOverride.Rows.Add(Site.SiteNumber, Site.Name, Site.Description, GetSiteGroupIds(Site), GetSiteGroupNames(Site), prepMinutesText, Site.ID)
 
         Next
 
