@@ -77,12 +77,12 @@ Public Class PriceTierSelectGroupNameChangeAction
     End Property
 #End Region
 
-    Private Sub PriceTierSelectGroupModifyAction_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub PriceTierSelectGroupNameChangeAction_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
     End Sub
 
 #Region " Wizard Page Events "
-    Private Sub PriceTierSelectGroupModifyAction_WizardPageEnter(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
+    Private Sub PriceTierSelectGroupNameChangeAction_WizardPageEnter(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
         SetPropertiesFromResources()
         Concept.LoadPriceTierGroups(False)
         ' Both flags are cleared on every entry, so a choice from an earlier visit does not carry
@@ -91,7 +91,7 @@ Public Class PriceTierSelectGroupNameChangeAction
         ChangeTierName = False
     End Sub
 
-    Private Sub PriceTierSelectGroupModifyAction_WizardPageLeave(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
+    Private Sub PriceTierSelectGroupNameChangeAction_WizardPageLeave(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
 
     End Sub
 #End Region

@@ -114,11 +114,11 @@ Public Class ScreenEnterName
     End Sub
 
     ' -------------------------------------------------------------------------
-    ' ScreenSelectScreen_WizardPageLeave
+    ' ScreenEnterName_WizardPageLeave
     ' Stores the entered name and description on the screen held in the
     ' wizard session
     ' -------------------------------------------------------------------------
-    Private Sub ScreenSelectScreen_WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub ScreenEnterName_WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageLeave
         ' only store the name is the form validates
         If ValidateForm() Then
             ' Written back only when validation passes; otherwise the screen keeps its previous

@@ -41,7 +41,7 @@ Public Class ShiftTierSelectModifyAction
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ShiftTierSelectAction_WizardPageEnter(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ShiftTierSelectModifyAction_WizardPageEnter(ByVal sender As System.Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
 
         ' Runs on every entry so the title and on/off button match the tier's current name and
         ' Disabled state.

@@ -4,7 +4,7 @@ Imports CyvoFen.MELVAVEL.Wizards.Deployment
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class SiteGroupSelectModifyAction
 
-  Private Sub SiteGroupSelectAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+  Private Sub SiteGroupSelectModifyAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
     Me.Dock = DockStyle.Fill
   End Sub
 
@@ -12,7 +12,7 @@ Public Class SiteGroupSelectModifyAction
   ''' Buttons are set on every page enter, not on Load, so they follow the group currently held in
   ''' the session under SiteGroupRef.
   ''' </summary>
-  Private Sub SiteGroupSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+  Private Sub SiteGroupSelectModifyAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
     Const [Turn_It_On_Label] As String = "Turn it on"
     Dim [Enabled] = True
 
