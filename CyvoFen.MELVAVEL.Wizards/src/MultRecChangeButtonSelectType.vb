@@ -21,7 +21,7 @@ Public Class MultRecChangeButtonSelectType
 
 #Region "Event Handlers"
 
-    Private Sub ButtonSelectType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultRecChangeButtonSelectType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dock = DockStyle.Fill
 
@@ -47,7 +47,7 @@ Public Class MultRecChangeButtonSelectType
     ''' Modifiers starts disabled in the designer and becomes clickable only here; Functions and
     ''' Function Modifiers stay disabled.
     ''' </summary>
-    Private Sub ButtonSelectType_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
+    Private Sub MultRecChangeButtonSelectType_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
         cmdSalesItems.Enabled = True
         cmdModifiers.Enabled = True
 

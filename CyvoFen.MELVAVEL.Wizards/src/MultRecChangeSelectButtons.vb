@@ -202,7 +202,7 @@ Public Class MultRecChangeSelectButtons
 
 #End Region
 
-    Private Sub ItemSelectItem_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles MyBase.WizardPageEnter
+    Private Sub MultRecChangeSelectButtons_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles MyBase.WizardPageEnter
 
     End Sub
 

@@ -93,12 +93,12 @@ Public Class MultiRecChangeButtonColor
 #End Region
 
 #Region " Event Handlers "
-    Private Sub ButtonItemButtonEnterDescription_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeButtonColor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dock = System.Windows.Forms.DockStyle.Fill
         MustValidateForm = True
     End Sub
 
-    Private Sub ButtonItemButtonEnterDescription_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeButtonColor_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Cursor.Current = Cursors.WaitCursor
 
         ' This also reloads txtBitmapNumber from Button, which overwrites text typed on an earlier
@@ -161,7 +161,7 @@ Public Class MultiRecChangeButtonColor
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub ButtonItemButtonEnterDescription_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
+    Private Sub MultiRecChangeButtonColor_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
         If ValidateForm() Then
             For Each row As DataGridViewRow In dgvButtonList.Rows
                 ' A row is only written back when its ItemId is a key of ButtonItemList, so the

@@ -61,7 +61,7 @@ Public Class MultiRecChangeButtonColors
     ''' The one chosen colour overwrites DefaultColor on every selected button, whatever each button
     ''' had before.
     ''' </summary>
-    Private Sub ButtonItemButtonEnterDescription_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub MultiRecChangeButtonColors_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         For Each btn In WizardController.Buttons.Values
             btn.Properties.DefaultColor = buttonConfig.CellColor
         Next

@@ -50,7 +50,7 @@ Public Class MultiRecChangeButtonPrepCategory
 #Region "Enter Page"
 
 
-    Private Sub MenuSelectAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeButtonPrepCategory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Dock = DockStyle.Fill
     End Sub
 

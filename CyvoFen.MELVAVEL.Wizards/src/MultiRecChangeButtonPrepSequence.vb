@@ -43,7 +43,7 @@ Public Class MultiRecChangeButtonPrepSequence
         End Set
     End Property
 
-    Private Sub MenuSelectAction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeButtonPrepSequence_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dock = DockStyle.Fill
     End Sub
 

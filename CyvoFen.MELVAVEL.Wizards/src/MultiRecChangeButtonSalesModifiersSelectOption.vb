@@ -21,10 +21,10 @@ Public Class MultiRecChangeButtonSalesModifiersSelectOption
 #End Region
 
 #Region "Wizard Page Processing Events"
-    Private Sub MenuSelectAction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MultiRecChangeButtonSalesModifiersSelectOption_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dock = DockStyle.Fill
     End Sub
-    Private Sub MenuSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeButtonSalesModifiersSelectOption_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageEnter
         ' Both commands are disabled in the designer and only become clickable once the page is
         ' entered.
         cmdRebuildModifiers.Enabled = True

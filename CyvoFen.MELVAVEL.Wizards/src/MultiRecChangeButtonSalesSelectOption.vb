@@ -10,7 +10,7 @@ Public Class MultiRecChangeButtonSalesSelectOption
         End Get
     End Property
 
-    Private Sub MenuSelectAction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MultiRecChangeButtonSalesSelectOption_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
     End Sub
 
@@ -18,7 +18,7 @@ Public Class MultiRecChangeButtonSalesSelectOption
     ''' Runs on every entry. Only routing and sequencing are enabled here, so taxability and prep
     ''' options keep the disabled state set in the designer.
     ''' </summary>
-    Private Sub MenuSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeButtonSalesSelectOption_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         cmdPrepRouting.Enabled = True
         cmdPrepSequencing.Enabled = True
         SetPropertiesFromResources()

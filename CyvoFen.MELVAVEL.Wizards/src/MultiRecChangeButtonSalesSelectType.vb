@@ -11,7 +11,7 @@ Public Class MultiRecChangeButtonSalesSelectType
         End Get
     End Property
 
-    Private Sub MenuSelectAction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MultiRecChangeButtonSalesSelectType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
     End Sub
 
@@ -19,7 +19,7 @@ Public Class MultiRecChangeButtonSalesSelectType
     ''' Color is enabled in the designer; the other four start disabled and are enabled on each page
     ''' entry.
     ''' </summary>
-    Private Sub MenuSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeButtonSalesSelectType_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         cmdTaxPrep.Enabled = True
         cmdModifiers.Enabled = True
         cmdOptions.Enabled = True

@@ -28,14 +28,14 @@ Public Class MultiRecChangeButtonSaveExit
         End Get
     End Property
 
-    Private Sub ButtonSaveExit_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeButtonSaveExit_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Resize page to fit
         Me.Dock = DockStyle.Fill
         LoadGrid()
     End Sub
 
     
-    Private Sub ButtonSaveExit_WizardPageEnter(sender As Object, e As PageEventArgs) Handles MyBase.WizardPageEnter
+    Private Sub MultiRecChangeButtonSaveExit_WizardPageEnter(sender As Object, e As PageEventArgs) Handles MyBase.WizardPageEnter
         ' Set the properties
         SetPropertiesFromResources()
     End Sub

@@ -11,7 +11,7 @@ Public Class MultiRecChangeItemSelectType
     End Get
   End Property
 
-  Private Sub MenuSelectAction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub MultiRecChangeItemSelectType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Me.Dock = DockStyle.Fill
   End Sub
 
@@ -19,7 +19,7 @@ Public Class MultiRecChangeItemSelectType
   ''' Only these three buttons are enabled. Name, description and color, and tax and prep stay
   ''' disabled as set in the designer.
   ''' </summary>
-  Private Sub MenuSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+  Private Sub MultiRecChangeItemSelectType_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
     'Enable the buttons
     Me.cmdPriceModel.Enabled = True
     Me.cmdOptions.Enabled = True

@@ -13,7 +13,7 @@ Public Class MultiRecChangeSelectAction
     End Property
 #End Region
 #Region "Events"
-    Private Sub MenuSelectAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MultiRecChangeSelectAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
 
         If Concept IsNot Nothing Then
@@ -38,7 +38,7 @@ Public Class MultiRecChangeSelectAction
     ''' <summary>
     ''' This runs on every entry because the help dialog belongs to the frame, not to this page.
     ''' </summary>
-    Private Sub MenuSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeSelectAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         SetPropertiesFromResources()
     End Sub
     Private Sub cmdButtons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdButtons.Click

@@ -75,7 +75,7 @@ Public Class MultiRecChangeSelectItems
 
     End Sub
 
-    Private Sub ItemSelectItem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeSelectItems_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The controller is created once per wizard session and shared by later pages. It must
         ' exist before GetNextPage is called below.
@@ -139,10 +139,10 @@ Public Class MultiRecChangeSelectItems
         _ItemDataTable.DefaultView.Sort = "Select DESC, ItemOverrideNumber ASC"
     End Sub
 
-    Private Sub ItemSelectItem_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
+    Private Sub MultiRecChangeSelectItems_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
     End Sub
 
-    Private Sub ItemSelectItem_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
+    Private Sub MultiRecChangeSelectItems_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
 
         ' Items is rebuilt from scratch on every leave. ItemId is the table's primary key, so no
         ' key is added twice.
