@@ -9,7 +9,7 @@ Public Class ButtonFunctionSelectModifierFunctionType
     ''' <summary>
     ''' The page fills the wizard frame's content area.
     ''' </summary>
-    Private Sub ButtonFunctionSelectFunctionType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ButtonFunctionSelectModifierFunctionType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
     End Sub
 
@@ -17,7 +17,7 @@ Public Class ButtonFunctionSelectModifierFunctionType
     ''' Runs on every visit, so the header and the print-order button state are recomputed each
     ''' time.
     ''' </summary>
-    Private Sub ButtonFunctionSelectFunctionType_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ButtonFunctionSelectModifierFunctionType_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Cursor.Current = Cursors.WaitCursor
         SetPropertiesFromResources()
         ' Print order can only be chosen when the concept has at least one prep sequence.

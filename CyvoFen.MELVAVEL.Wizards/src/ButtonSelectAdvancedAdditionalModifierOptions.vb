@@ -24,13 +24,13 @@ Partial Public Class ButtonSelectAdvancedAdditionalModifierOptions
 
     End Sub
 
-    Private Sub ButtonSelectAdvancedModifierOptions_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub ButtonSelectAdvancedAdditionalModifierOptions_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         Me.Dock = DockStyle.Fill
 
     End Sub
 
-    Private Sub ButtonSelectAdvancedModifierOptions_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ButtonSelectAdvancedAdditionalModifierOptions_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -60,7 +60,7 @@ Partial Public Class ButtonSelectAdvancedAdditionalModifierOptions
 
     End Sub
 
-    Private Sub ButtonSelectAdvancedModifierOptions_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub ButtonSelectAdvancedAdditionalModifierOptions_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
 
         ' Writes into the same session ButtonProperties that was loaded on enter, so the choices
         ' are kept only through that shared object.

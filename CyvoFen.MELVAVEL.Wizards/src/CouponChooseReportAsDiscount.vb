@@ -66,14 +66,14 @@ Public Class CouponChooseReportAsDiscount
     ''' Load sets the next page before the first enter, so 'ConceptRef' and 'CouponRef' must already
     ''' be in the session here.
     ''' </summary>
-    Private Sub CouponChooseCouponAccess_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CouponChooseReportAsDiscount_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dock = DockStyle.Fill
         SetNextPage()
 
     End Sub
 
-    Private Sub CouponChooseCouponAccess_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub CouponChooseReportAsDiscount_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
 
         'set the title and next page
         SetPropertiesFromResource()
@@ -94,7 +94,7 @@ Public Class CouponChooseReportAsDiscount
 
     End Sub
 
-    Private Sub CouponChooseCouponAccess_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub CouponChooseReportAsDiscount_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
 
         ' If neither option is checked, the stored flag is left unchanged.
         If optReportAsDiscount.Checked = True Then

@@ -6,7 +6,7 @@ Public Class CouponSelectScreenCouponModifyAction
     ''' Runs on every entry to the page. It replaces the designer's placeholder descriptions with
     ''' empty text and sets each button's image.
     ''' </summary>
-    Private Sub ButtonSelectScreenButtonManageAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub CouponSelectScreenCouponModifyAction_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
 
         Me.Title = "Select what you want to manage"
         Me.HeaderTitle = String.Empty

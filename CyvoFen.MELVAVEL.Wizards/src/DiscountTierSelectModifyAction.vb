@@ -15,7 +15,7 @@ Public Class DiscountTierSelectModifyAction
     End Property
 
 
-    Private Sub DiscountTierSelectAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DiscountTierSelectModifyAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
     End Sub
     Private Sub DiscountTierSelectModifyAction_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageEnter

@@ -22,7 +22,7 @@ Public Class ItemAdvancedSearchForm
 
     Public Event FilterChanged(ByVal NewFilter As String)
 
-    Private Sub ButtonAdvancedSearchForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ItemAdvancedSearchForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Concept Is Nothing Then
             Throw New System.NullReferenceException("Concept is nothing")
         End If

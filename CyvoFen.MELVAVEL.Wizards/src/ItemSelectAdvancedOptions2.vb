@@ -61,13 +61,13 @@ Public Class ItemSelectAdvancedOptions2
         End Set
     End Property
 
-    Private Sub ItemSelectAdvancedOptions_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub ItemSelectAdvancedOptions2_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dock = DockStyle.Fill
         MustValidateForm = True
 
     End Sub
 
-    Private Sub ItemSelectAdvancedOptions_WizardPageEnter(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ItemSelectAdvancedOptions2_WizardPageEnter(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         SetPropertiesFromResources()
         ItemPropertiesToGui(Me.Frame.GetSession(Of Item)("ItemRef"))
         lblErrorMessage.Text = ""
@@ -92,7 +92,7 @@ Public Class ItemSelectAdvancedOptions2
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub ItemSelectAdvancedOptions_WizardPageLeave(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub ItemSelectAdvancedOptions2_WizardPageLeave(sender As Object, e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         ' The item is updated from the text box before SaveData runs.
         GuiToItemProperties(Me.Frame.GetSession(Of Item)("ItemRef"))
         SaveData()

@@ -218,13 +218,13 @@ Public Class ItemSelectItems
 
 #Region "Event Handlers"
 
-    Private Sub ItemSelectItem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ItemSelectItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dock = DockStyle.Fill
         MustValidateForm = True
         SetNextPage()
     End Sub
 
-    Private Sub ItemSelectItem_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ItemSelectItems_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         'Rule 1: A button can only belong to one sub concept.  While we allow a coupon concept to have an item
         'mapped to both klose and swipe buttons, we can't allow that if the buttons are in different sub concepts.
 
@@ -278,7 +278,7 @@ Public Class ItemSelectItems
         FormLoading = False
     End Sub
 
-    Private Sub ItemSelectItem_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub ItemSelectItems_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
 
         Dim dgvrSelectedRow As DataGridViewRow
 

@@ -58,13 +58,13 @@ Public Class ModifierGroupButtonSelectPrepSequence
         End Get
     End Property
 
-    Private Sub ButtonSelectPrepSequence_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ModifierGroupButtonSelectPrepSequence_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Dock = DockStyle.Fill
         ' The next page is fixed when the page loads and does not depend on any selection.
         SetNextPage()
     End Sub
 
-    Private Sub ButtonSelectPrepSequence_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub ModifierGroupButtonSelectPrepSequence_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         SetPropertiesFromResources()
         ' Prep sequences must be loaded before LoadData, which fills the drop-down from
         ' Concept.PrepSequences.
@@ -78,7 +78,7 @@ Public Class ModifierGroupButtonSelectPrepSequence
         lblErrorMessage.Visible = False
     End Sub
 
-    Private Sub ButtonSelectPrepSequence_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub ModifierGroupButtonSelectPrepSequence_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
     End Sub
 
     Private Sub lnkHelpLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelpLink.LinkClicked

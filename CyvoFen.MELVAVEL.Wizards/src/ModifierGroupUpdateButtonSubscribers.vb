@@ -146,14 +146,14 @@ Imports Cyvofen.MELVAVEL.Wizards.Resources
 
 #Region "Form Event Handlers"
 
-    Private Sub ModifierGroupModifyButtonSubscribers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ModifierGroupUpdateButtonSubscribers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Dock = DockStyle.Fill
         ' NextPage is set here and again on each page enter, because the "TurnOff" entry can
         ' change between visits.
         SetNextPage()
     End Sub
 
-    Private Sub ModifierGroupModifyButtonSubscribers_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
+    Private Sub ModifierGroupUpdateButtonSubscribers_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageEnter
         SetPropertiesFromResource()
         lblErrorMessage.Visible = False
 
@@ -166,7 +166,7 @@ Imports Cyvofen.MELVAVEL.Wizards.Resources
         End If
     End Sub
 
-    Private Sub ModifierGroupModifyButtonSubscribers_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
+    Private Sub ModifierGroupUpdateButtonSubscribers_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles MyBase.WizardPageLeave
         Dim lModifierButton As ButtonModifierButton
 
         If m_UpdateFlag = True Then

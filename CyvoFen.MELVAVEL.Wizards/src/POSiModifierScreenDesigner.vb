@@ -185,7 +185,7 @@ Sub New()
         Invalidate()
     End Sub
 
-    Private Sub POSiScreenDesigner_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub POSiModifierScreenDesigner_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         If Not AllowDragDrop Then Exit Sub
 
         If e.Data.GetDataPresent(GetType(POSiButtonDesigner)) Then
@@ -215,7 +215,7 @@ Sub New()
 
     End Sub
 
-    Private Sub POSiScreenDesigner_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragOver
+    Private Sub POSiModifierScreenDesigner_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragOver
 
         If Not AllowDragDrop Then Exit Sub
 

@@ -25,7 +25,7 @@ Public Class ScreenTypeSelectScreenTierGroup
 
 #Region "Event Handlers"
 
-    Private Sub ScreenSelectScreenTierGroup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ScreenTypeSelectScreenTierGroup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'Set the dock style to fill
         Me.Dock = DockStyle.Fill

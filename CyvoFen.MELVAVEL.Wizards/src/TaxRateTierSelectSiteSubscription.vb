@@ -32,7 +32,7 @@ Public Class TaxRateTierSelectSiteSubscription
 
 #Region "Page Events"
 
-    Private Sub TaxRateTierSiteSubscription_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TaxRateTierSelectSiteSubscription_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Initialize the page and set the dock mode and set the form to require validation before
         'allowing Next to be clicked.
@@ -44,7 +44,7 @@ Public Class TaxRateTierSelectSiteSubscription
         SetNextPage()
     End Sub
 
-    Private Sub TaxRateTierSiteSubscription_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub TaxRateTierSelectSiteSubscription_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         lblErrorMessage.Visible = False
         SetPropertiesFromResource()
 

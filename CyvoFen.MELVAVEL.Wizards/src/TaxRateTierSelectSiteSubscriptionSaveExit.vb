@@ -29,12 +29,12 @@ Partial Public Class TaxRateTierSelectSiteSubscriptionSaveExit
         End Set
     End Property
 
-    Private Sub TaxRateTierSaveExit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TaxRateTierSelectSiteSubscriptionSaveExit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Dock = System.Windows.Forms.DockStyle.Fill
     End Sub
 
 
-    Private Sub TaxRateTierSaveExit_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub TaxRateTierSelectSiteSubscriptionSaveExit_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
         Me.SetPropertiesFromResources()
     End Sub
 
