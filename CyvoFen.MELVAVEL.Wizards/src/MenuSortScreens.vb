@@ -57,15 +57,15 @@ Public Class MenuSortScreens
     ''' row 2. The top row stays where it is.
     ''' </summary>
     Private Sub btnUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUp.Click
-        Dim bSelected As Integer
+        Dim selectedIndex As Integer
         Dim item As ListViewItem
 
         If lvScreens.SelectedItems.Count > 0 Then
-            bSelected = lvScreens.SelectedItems(0).Index
-            If bSelected <> 0 Then
-                item = lvScreens.Items.Item(bSelected)
-                lvScreens.Items.RemoveAt(bSelected)
-                lvScreens.Items.Insert(bSelected - 1, item)
+            selectedIndex = lvScreens.SelectedItems(0).Index
+            If selectedIndex <> 0 Then
+                item = lvScreens.Items.Item(selectedIndex)
+                lvScreens.Items.RemoveAt(selectedIndex)
+                lvScreens.Items.Insert(selectedIndex - 1, item)
             End If
 
             lvScreens.Focus()
@@ -74,17 +74,17 @@ Public Class MenuSortScreens
     End Sub
 
     Private Sub btnDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDown.Click
-        Dim bSelected As Integer
+        Dim selectedIndex As Integer
         Dim iLast As Integer = lvScreens.Items.Count - 1
         Dim item As ListViewItem
 
         If lvScreens.SelectedItems.Count > 0 Then
-            bSelected = lvScreens.SelectedItems(0).Index
+            selectedIndex = lvScreens.SelectedItems(0).Index
             ' The last row stays where it is.
-            If bSelected < iLast Then
-                item = lvScreens.Items.Item(bSelected)
-                lvScreens.Items.RemoveAt(bSelected)
-                lvScreens.Items.Insert(bSelected + 1, item)
+            If selectedIndex < iLast Then
+                item = lvScreens.Items.Item(selectedIndex)
+                lvScreens.Items.RemoveAt(selectedIndex)
+                lvScreens.Items.Insert(selectedIndex + 1, item)
             End If
 
             lvScreens.Focus()
