@@ -48,7 +48,7 @@ Public Class MenuSortScreens
         Menu.Screens.Clear(False)
 
         For Each item In lvScreens.Items
-            Menu.Screens.Add(CType(oScreens.Item(CType(item.Tag, Guid)), DataObjects.Screen))
+            Menu.Screens.Add(oScreens.Item(CType(item.Tag, Guid)))
         Next
     End Sub
 
