@@ -89,14 +89,14 @@ Public Class ModifierGroupButtonSelectPrepSequence
     Private Sub dgvPrepOverride_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPrepOverride.CellValueChanged
         If (Not m_IsLoading) Then
             ' Column 0 is the hidden ModGroupButtonID column, which holds the modifier's Guid.
-            Dim m_modifierGroupButtonID As Guid = CType(dgvPrepOverride.Item(0, e.RowIndex).Value, Guid)
-            Dim modGroupButton As ModifierGroupButton = (From btn In ModifierGroup.Modifiers Where btn.ID = m_modifierGroupButtonID
+            Dim modifierGroupButtonID As Guid = CType(dgvPrepOverride.Item(0, e.RowIndex).Value, Guid)
+            Dim modGroupButton As ModifierGroupButton = (From btn In ModifierGroup.Modifiers Where btn.ID = modifierGroupButtonID
                                                         Select btn).FirstOrDefault
-            Dim m_prepSequenceID As Guid = CType(dgvPrepOverride.Item(e.ColumnIndex, e.RowIndex).Value, Guid)
+            Dim prepSequenceID As Guid = CType(dgvPrepOverride.Item(e.ColumnIndex, e.RowIndex).Value, Guid)
             ' The override is set to the PrepSequence object from the drop-down list, matched by
             ' the Guid held in the cell.
             modGroupButton.PrepSequenceOverride = (From ps In cboPrepSequence.Items.Cast(Of PrepSequence)()
-                                          Where ps.ID = m_prepSequenceID
+                                          Where ps.ID = prepSequenceID
                                           Select ps).FirstOrDefault
         End If
     End Sub
