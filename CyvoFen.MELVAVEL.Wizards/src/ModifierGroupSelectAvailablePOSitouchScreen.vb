@@ -61,7 +61,7 @@ Public Class ModifierGroupSelectAvailablePOSitouchScreen
     End Sub
 
     Public Overrides Function ValidateForm() As Boolean
-        Dim flag As Boolean = False
+        Dim isValid As Boolean = False
         Dim message As New StringBuilder
 
         ' Zero means no screen number was chosen, so the choice is accepted without checking
@@ -92,9 +92,9 @@ Public Class ModifierGroupSelectAvailablePOSitouchScreen
         lblErrorText.Text = message.ToString()
 
         ' The choice is valid only when neither loop added a message.
-        flag = (message.ToString().Length = 0)
+        isValid = (message.ToString().Length = 0)
 
-        Return flag
+        Return isValid
 
     End Function
 
