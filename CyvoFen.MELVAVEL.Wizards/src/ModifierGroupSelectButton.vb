@@ -270,17 +270,17 @@ Public Class ModifierGroupSelectButton
             Next
 
             'Loop thru the removelist to mark as Deleted or remove
-            For Each foo In removeModifierList.Values
+            For Each modifierToRemove In removeModifierList.Values
                 ' OriginalButtonModifiers is recorded only once per wizard session, at the first
                 ' load. Buttons the group had then are removed with the True flag. Buttons added
                 ' during this session are only dropped from the collection.
-                If OriginalButtonModifiers.Contains(foo.ButtonId) Then
-                    ModifierGroup.Modifiers.Remove(foo, True)
+                If OriginalButtonModifiers.Contains(modifierToRemove.ButtonId) Then
+                    ModifierGroup.Modifiers.Remove(modifierToRemove, True)
                 Else
                     'If it wasn't already marked as deleted then just remove it from the collection
-                    ModifierGroup.Modifiers.Remove(foo)
+                    ModifierGroup.Modifiers.Remove(modifierToRemove)
                 End If
-                foo.ModifierGroupId = Guid.Empty
+                modifierToRemove.ModifierGroupId = Guid.Empty
             Next
 
             ' LoadData compares against this id before reusing the cached data set, so stays in
