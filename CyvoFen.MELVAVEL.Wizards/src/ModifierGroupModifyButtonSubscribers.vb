@@ -581,36 +581,36 @@ Public Class ModifierGroupModifyButtonSubscribers
     ''' </summary>
     Public Overrides Function ValidateForm() As Boolean
 
-        Dim flag As Boolean = True
+        Dim isValid As Boolean = True
 
         'Loop thru each concept node
         For Each nodeConceptChild As TreeNode In Me.tvModifierGroup.Nodes(Me.ModifierGroup.ID.ToString).Nodes
 
             'If any node is checked then form is invalid
             If nodeConceptChild.Checked Then
-                flag = False
+                isValid = False
                 Exit For
             End If
 
             For Each nodeButton As TreeNode In nodeConceptChild.Nodes
                 For Each nodeModifier As TreeNode In nodeButton.Nodes
                     If nodeModifier.Checked Then
-                        flag = False
+                        isValid = False
                     End If
                 Next
             Next
 
-            If Not flag Then
+            If Not isValid Then
                 Exit For
             End If
 
         Next
 
         'Display error message
-        Me.lblErrorMessage.Visible = Not flag
+        Me.lblErrorMessage.Visible = Not isValid
 
         'Return result
-        Return flag
+        Return isValid
 
     End Function
 
