@@ -255,10 +255,10 @@ Public Class MultiRecChangeButtonColor
         Dim oReturn As New Generic.List(Of KeyValuePair(Of System.Drawing.Color, String))
 
         ''make sure the first color in the list is in fact the default
-        Dim oColorTemp0 As System.Drawing.Color = POSiButtonColors.ToArray()(0)
+        Dim oDefaultColor As System.Drawing.Color = POSiButtonColors.ToArray()(0)
         Dim oBaseColor As KeyValuePair(Of System.Drawing.Color, String) = _
             (From color In POSiButtonColors.ToDictionary _
-            Where color.Key.Equals(oColorTemp0)).First
+            Where color.Key.Equals(oDefaultColor)).First
 
         oReturn.Add(oBaseColor)
 
@@ -266,12 +266,12 @@ Public Class MultiRecChangeButtonColor
         ' First throws when no colour matches. For example, colours numbered 1 and 2 that map to
         ' POS 3 and 5 give the list [POS 0, POS 3, POS 5].
         For Each oConceptColor As ColorMap In (From cm In Concept.Colors Order By cm.ConceptColorNumber)
-            Dim oColorTemp As System.Drawing.Color = _
+            Dim oPOSColor As System.Drawing.Color = _
                 POSiButtonColors.ToArray()(oConceptColor.POSColorNumber)
 
             Dim oColor As KeyValuePair(Of System.Drawing.Color, String) = _
                 (From color In POSiButtonColors.ToDictionary _
-                Where color.Key.Equals(oColorTemp)).First
+                Where color.Key.Equals(oPOSColor)).First
 
             oReturn.Add(oColor)
         Next
