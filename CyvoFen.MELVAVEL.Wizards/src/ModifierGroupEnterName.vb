@@ -85,8 +85,8 @@ Public Class ModifierGroupEnterName
     ''' <summary>
     ''' Compare the modifier group as found in the concept to the string in the form textbox
     ''' </summary>
-    Private Function ModifierGroupHasSameName(ByVal thisProject As ModifierGroup) As Boolean
-        Return thisProject.Compare(ModifierGroup.ID, txtName.Text)
+    Private Function ModifierGroupHasSameName(ByVal thisModifierGroup As ModifierGroup) As Boolean
+        Return thisModifierGroup.Compare(ModifierGroup.ID, txtName.Text)
     End Function
 
     Public Overrides Function ValidateForm() As Boolean
