@@ -109,7 +109,7 @@ Public Class MultRecChangeSelectButtons
     ''''' <summary>
     ''''' Initialize the page, fill the price tiers and start loading the buttons.
     ''''' </summary>
-    Private Sub ButtonSelectModifyButton_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MultRecChangeSelectButtons_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' The controller lives in the wizard session so that later pages share it. It is created
         ' only on the first load.
@@ -224,7 +224,7 @@ Public Class MultRecChangeSelectButtons
     ''''' <param name="sender"></param>
     ''''' <param name="e"></param>
     ''''' <remarks></remarks>
-    Private Sub ButtonSelectModifyButton_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub MultRecChangeSelectButtons_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
 
         ' The list is rebuilt from the ticks on every leave, so buttons unticked after going back
         ' are dropped. Keys are ButtonIds, which are unique in the table.

@@ -20,13 +20,13 @@ Partial Public Class MultiRecChangeButtonAdvanceOption2
         End Get
     End Property
 
-    Private Sub MultiRecChangeItemAdvanceOption2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeButtonAdvanceOption2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dock = DockStyle.Fill
         ' Also called on page enter, since the next page may depend on choices made after load.
         SetNextPage()
     End Sub
 
-    Private Sub MultiRecChangeItemAdvanceOption2_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeButtonAdvanceOption2_WizardPageEnter(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageEnter
 
         ' Set the page title and header title
         SetPropertiesFromResources()
@@ -61,7 +61,7 @@ Partial Public Class MultiRecChangeButtonAdvanceOption2
     ''' update flags, set in the CheckedChanged handlers, record which options the user chose to
     ''' change.
     ''' </summary>
-    Private Sub MultiRecChangeItemAdvanceOption2_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub MultiRecChangeButtonAdvanceOption2_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         ' Save values of the button back to our WizardController object
         ' based on values set in the GUI
         GuiToButtonProperties(WizardController.ButtonProperties)

@@ -14,13 +14,13 @@ Public Class MultiRecChangeButtonAdvanceOption3
 
 #End Region
 
-    Private Sub MultiRecChangeItemAdvanceOption2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MultiRecChangeButtonAdvanceOption3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dock = DockStyle.Fill
         SetNextPage()
 
     End Sub
 
-    Private Sub MultiRecChangeItemAdvanceOption2_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageEnter
+    Private Sub MultiRecChangeButtonAdvanceOption3_WizardPageEnter(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageEnter
         SetPropertiesFromResources()
 
         ' Every entry clears the enable boxes. Setting Checked raises CheckedChanged only when the
@@ -41,7 +41,7 @@ Public Class MultiRecChangeButtonAdvanceOption3
 
     End Sub
 
-    Private Sub MultiRecChangeItemAdvanceOption2_WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageLeave
+    Private Sub MultiRecChangeButtonAdvanceOption3_WizardPageLeave(ByVal sender As Object, ByVal e As PageEventArgs) Handles Me.WizardPageLeave
         ' All three values are written back whether or not their enable box is ticked. The Status
         ' update flags set below record which of them are meant to change.
         GuiToButtonProperties(WizardController.ButtonProperties)
