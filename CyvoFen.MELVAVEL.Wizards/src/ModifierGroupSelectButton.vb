@@ -572,8 +572,8 @@ Public Class ModifierGroupSelectButton
     ''' <remarks></remarks>
     Private Function ModifierGroupContainsButton(buttonId As Guid) As Boolean
         Dim found As Boolean = False
-        For Each input As ModifierGroupButton In ModifierGroup.Modifiers
-            If input.ButtonId = buttonId Then
+        For Each modifierGroupButton As ModifierGroupButton In ModifierGroup.Modifiers
+            If modifierGroupButton.ButtonId = buttonId Then
                 found = True
                 Exit For
             End If
