@@ -350,8 +350,7 @@ Public Class ModifierGroupSelectButton
         If e.RowIndex >= 0 Then
             ' A double-click on any cell of a row toggles that row's Select checkbox. The change
             ' then runs through CellValueChanged like a click does.
-            Dim boolValue As Boolean = CBool(Not Me.dgvSearchResults.Rows(e.RowIndex).Cells("Select").Value)
-            Me.dgvSearchResults.Rows(e.RowIndex).Cells("Select").Value = boolValue
+            Me.dgvSearchResults.Rows(e.RowIndex).Cells("Select").Value = CBool(Not Me.dgvSearchResults.Rows(e.RowIndex).Cells("Select").Value)
         End If
     End Sub
 
