@@ -177,11 +177,9 @@ Public Class WizardUtilities
 
     ''' <summary>
     ''' Disposes every control the container holds, such as the command buttons a page rebuilds on
-    ''' each entry. A disposed control leaves its container, so the list is walked from the end.
+    ''' each entry, through the deployment pages' ModuleExtender.DisposeControls.
     ''' </summary>
     Public Shared Sub DisposeControls(ByVal container As Control)
-        For i As Integer = container.Controls.Count - 1 To 0 Step -1
-            container.Controls(i).Dispose()
-        Next
+        Deployment.ModuleExtender.DisposeControls(container)
     End Sub
 End Class
