@@ -126,9 +126,7 @@ Public Class SiteManageWorkstations
                     ' The workstation chosen in the child wizard is read from the child's session
                     ' after OK and appended to this site.
                     SiteRef.Workstations.Add(.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Workstation)("WorkstationRef"))
-                    Dim CurrentSort As String = CType(dgvSearchResults.DataSource, DataView).Sort
-                    LoadData()
-                    CType(dgvSearchResults.DataSource, DataView).Sort = CurrentSort
+                    WizardUtilities.ReloadKeepingSort(dgvSearchResults, AddressOf LoadData)
                     ApplyFilter()
                 End If
             End With
@@ -169,9 +167,7 @@ Public Class SiteManageWorkstations
                         ' and reloads its associated objects before the grid is rebuilt.
                         SiteRef.Workstations.Item(.Frame.GetSession(Of Cyvofen.MELVAVEL.DataObjects.Workstation)("WorkstationRef").ID).LoadAssociatedObjects()
 
-                        Dim CurrentSort As String = CType(dgvSearchResults.DataSource, DataView).Sort
-                        LoadData()
-                        CType(dgvSearchResults.DataSource, DataView).Sort = CurrentSort
+                        WizardUtilities.ReloadKeepingSort(dgvSearchResults, AddressOf LoadData)
                         ApplyFilter()
                     End If
 

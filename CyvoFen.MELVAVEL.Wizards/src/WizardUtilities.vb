@@ -163,6 +163,16 @@ Public Class WizardUtilities
     End Sub
 
     ''' <summary>
+    ''' Runs reload, which binds the grid to a new DataView, and gives the new view the sort the
+    ''' old one had.
+    ''' </summary>
+    Public Shared Sub ReloadKeepingSort(ByVal grid As DataGridView, ByVal reload As Action)
+        Dim sort As String = DirectCast(grid.DataSource, DataView).Sort
+        reload()
+        DirectCast(grid.DataSource, DataView).Sort = sort
+    End Sub
+
+    ''' <summary>
     ''' The error line for the first blank or repeated name (case ignored), or "" if there is none.
     ''' </summary>
     Public Shared Function CheckNames(ByVal names As List(Of String), ByVal noun As String) As String

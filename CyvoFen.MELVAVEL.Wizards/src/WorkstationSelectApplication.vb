@@ -144,9 +144,7 @@ Partial Public Class WorkstationSelectApplication
                 If .ShowDialog(Me.ParentForm) = DialogResult.OK Then
                     strNewApplicationName = .Frame.GetSession(Of Application)("ApplicationRef").Name
                     With Me.WorkstationRef
-                        Dim strSort As String = CType(Me.dgvSearchResults.DataSource, DataView).Sort
-                        Me.LoadData()
-                        CType(Me.dgvSearchResults.DataSource, DataView).Sort = strSort
+                        WizardUtilities.ReloadKeepingSort(Me.dgvSearchResults, AddressOf Me.LoadData)
                         Me.ApplyFilter()
                     End With
                 End If
@@ -197,9 +195,7 @@ Partial Public Class WorkstationSelectApplication
                             End If
                             ' The grid is rebuilt from the reloaded concept, so ticks come again
                             ' from the workstation's current list.
-                            Dim strSort As String = CType(Me.dgvSearchResults.DataSource, DataView).Sort
-                            Me.LoadData()
-                            CType(Me.dgvSearchResults.DataSource, DataView).Sort = strSort
+                            WizardUtilities.ReloadKeepingSort(Me.dgvSearchResults, AddressOf Me.LoadData)
                             Me.ApplyFilter()
                         End With
                     End If
