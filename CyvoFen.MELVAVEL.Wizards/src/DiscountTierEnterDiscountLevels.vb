@@ -64,7 +64,7 @@ Public Class DiscountTierEnterDiscountLevels
         Next
 
         ' Adding is turned off here only when more than 15 levels are loaded.
-        If dgvDiscountType.Rows.Count > 15 Then
+        If dgvDiscountType.Rows.Count > DataObjects.DiscountTier.DiscountLevelCount Then
             dgvDiscountType.AllowUserToAddRows = False
         End If
     End Sub
@@ -111,7 +111,7 @@ Public Class DiscountTierEnterDiscountLevels
             ' Only level rows are counted; the new-row line is left out.
             intRowIndex = dgvDiscountType.Rows.Count - CInt(IIf(dgvDiscountType.AllowUserToAddRows, 1, 0))
 
-            If intRowIndex < 15 Then
+            If intRowIndex < DataObjects.DiscountTier.DiscountLevelCount Then
                 dgvDiscountType.AllowUserToAddRows = True
             Else
                 dgvDiscountType.AllowUserToAddRows = False
@@ -190,7 +190,7 @@ Public Class DiscountTierEnterDiscountLevels
     End Sub
 
     Private Sub dgvDiscountType_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvDiscountType.UserDeletedRow
-        If dgvDiscountType.Rows.Count < 15 Then
+        If dgvDiscountType.Rows.Count < DataObjects.DiscountTier.DiscountLevelCount Then
             dgvDiscountType.AllowUserToAddRows = True
         Else
             dgvDiscountType.AllowUserToAddRows = False
