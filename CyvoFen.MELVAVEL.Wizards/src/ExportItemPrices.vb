@@ -58,7 +58,7 @@ Public Class ExportItemPrices
                 Dim item As Item = CurrentConcept.Items.Find(Function(x) x.ID = id)
                 If item Is Nothing Then Continue For
                 Dim fields As New List(Of String) From {tier.ID.ToString, tier.Name, item.Number.ToString, item.Name}
-                For level As Integer = 1 To 10
+                For level As Integer = 1 To DataObjects.PriceTier.PriceLevelCount
                     fields.Add(If(itemPrice.Prices.ContainsKey(level), CDbl(itemPrice.Prices(level).Price).ToString, "0"))
                 Next
                 lines.Add(String.Join(",", fields.ConvertAll(Function(f) ControlChars.Quote & f.Replace(ControlChars.Quote, "") & ControlChars.Quote)))

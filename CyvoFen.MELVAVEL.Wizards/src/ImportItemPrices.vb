@@ -207,7 +207,7 @@ Public Class ImportItemPrices
 
                 For Each itemPrice As ItemPrices In itemPriceList
 
-                    For Pricelevel As Integer = 1 To 10
+                    For Pricelevel As Integer = 1 To DataObjects.PriceTier.PriceLevelCount
 
                         ' Levels the tier item does not define are skipped, so CSV values for
                         ' those levels are ignored.

@@ -34,7 +34,7 @@ Public Class ItemEnterDiscounts
 
       With Me.Item
          If (.DiscountOverrides.Count > 0) Then
-            For count As Integer = 1 To 15
+            For count As Integer = 1 To DataObjects.DiscountTier.DiscountLevelCount
                ' Assumes that once any override exists, keys 1 to 15 all exist; the leave handler
                ' always writes all fifteen. A number with no matching "ckDiscount" control throws
                ' here.
@@ -61,7 +61,7 @@ Public Class ItemEnterDiscounts
          ' keyed 1 to 15.
          .DiscountOverrides.Clear(True)
 
-         For count As Integer = 1 To 15
+         For count As Integer = 1 To DataObjects.DiscountTier.DiscountLevelCount
             .DiscountOverrides.Add(count, New ItemDiscountOverride(count, _
                CType(Me.flpDiscountFlags.Controls("ckDiscount" & count), CheckBox).Checked))
          Next
@@ -107,7 +107,7 @@ Public Class ItemEnterDiscounts
 
       Dim DiscountTier As DiscountTier = CType(Me.cmbDiscountTiers.SelectedItem, DiscountTier)
 
-      For count As Integer = 1 To 15
+      For count As Integer = 1 To DataObjects.DiscountTier.DiscountLevelCount
          Me.flpDiscountFlags.Controls("ckDiscount" & count).Visible = False
       Next
 

@@ -33,7 +33,7 @@ Public Class ItemEnterTaxes
         With Item
             ' An empty collection leaves the checkboxes in their designer state, all unchecked.
             If .TaxOverrides.Count > 0 Then
-                For i As Integer = 1 To 4
+                For i As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
                     ' Checkboxes are found by name inside flpTaxFlags, so renaming one or moving
                     ' it out of the panel makes this cast fail. Reading keys 1 to 4 relies on page
                     ' leave always adding all four.
@@ -48,7 +48,7 @@ Public Class ItemEnterTaxes
             'first clear out the collection
             .TaxOverrides.Clear(False)
             'Next populate the collection with the proper values
-            For i As Integer = 1 To 4
+            For i As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
                 ' Keys and tax numbers run 1 to 4 to match the ckTax names, so page entry can read
                 ' them back by the same number.
                 .TaxOverrides.Add(i, New Cyvofen.MELVAVEL.DataObjects.ItemTaxOverride(i, CType(flpTaxFlags.Controls("ckTax" & i), CheckBox).Checked))

@@ -52,7 +52,7 @@ Public Class ItemViewDiscountTiers
             lblNote.Visible = True
 
             'Hide the checkboxes
-            For i As Integer = 1 To 15
+            For i As Integer = 1 To DataObjects.DiscountTier.DiscountLevelCount
                 ' Names must match the designer's ckDiscount1 to ckDiscount15.
                 With CType(flpDiscountFlags.Controls.Item("ckDiscount" & i.ToString), CheckBox)
                     .Visible = False
@@ -74,7 +74,7 @@ Public Class ItemViewDiscountTiers
             Dim DiscountTier As Cyvofen.MELVAVEL.DataObjects.DiscountTier = CType(cmbDiscountTiers.SelectedItem, Cyvofen.MELVAVEL.DataObjects.DiscountTier)
 
             'Hide check box controls.
-            For i As Integer = 1 To 15
+            For i As Integer = 1 To DataObjects.DiscountTier.DiscountLevelCount
                 With CType(flpDiscountFlags.Controls.Item("ckDiscount" & i.ToString), CheckBox)
                     .Visible = False
                     ' Boxes stay disabled when shown again, which keeps the tier view read-only.

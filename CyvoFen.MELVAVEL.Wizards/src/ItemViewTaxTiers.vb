@@ -50,7 +50,7 @@ Public Class ItemViewTaxTiers
         If cmbTaxTiers.SelectedIndex >= 0 Then
             Dim selectedTier As TaxTier = cmbTaxTiers.SelectedItem
             Dim taxes As Dictionary(Of Integer, Boolean)
-            For ii As Integer = 1 To 4
+            For ii As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
                 ' Hide every tax box first so that levels from the previously selected tier do not
                 ' stay visible when the new tier has fewer levels.
                 With CType(Me.flpTaxFlags.Controls("ckTax" & ii.ToString), CheckBox)
@@ -95,7 +95,7 @@ Public Class ItemViewTaxTiers
         Me.cmbTaxTiers.Items.AddRange(Concept.TaxTiers.GetActive.ToArray)
 
         'hide and disable all taxes
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
             With CType(Me.flpTaxFlags.Controls("ckTax" & i.ToString), CheckBox)
                 .Visible = False
                 .Enabled = False

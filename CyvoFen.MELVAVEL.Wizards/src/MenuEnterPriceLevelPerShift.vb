@@ -25,7 +25,7 @@ Public Class MenuEnterPriceLevelPerShift
         Me.SetPropertiesFromResources()
         ' Entering this page turns shift overrides on; only the switch button turns them back off.
         Frame.GetSession(Of Menu)("MenuRef").UseShiftOverrides = True
-        For i As Integer = 1 To 8
+        For i As Integer = 1 To DataObjects.ShiftTier.ShiftLevelCount
             ' Looks combos up by name inside pnlShifts, so they must stay in that panel and keep
             ' the suffixes 1 to 8.
             With DirectCast(pnlShifts.Controls("cmbShiftMapToPrice" & i.ToString), ComboBox)
@@ -54,7 +54,7 @@ Public Class MenuEnterPriceLevelPerShift
         currentMenu.ShiftOverrides.Clear(True)
 
         Dim shift As MenuShiftOverride
-        For i As Integer = 1 To 8
+        For i As Integer = 1 To DataObjects.ShiftTier.ShiftLevelCount
             shift = New Cyvofen.MELVAVEL.DataObjects.MenuShiftOverride()
             shift.MenuID = currentMenu.ID
             ' An empty selection converts to 0.

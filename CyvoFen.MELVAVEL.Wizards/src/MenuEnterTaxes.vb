@@ -31,7 +31,7 @@ Public Class MenuEnterTaxes
         Dim m As Menu = Frame.GetSession(Of Menu)("MenuRef")
         ' An empty collection leaves the boxes as they were; otherwise keys 1 to 4 must all exist.
         If m.TaxOverrides.Count > 0 Then
-            For i As Integer = 1 To 4
+            For i As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
                 ' Boxes are found by name inside flpTaxFlags, so renaming or moving one breaks
                 ' this lookup.
                 CType(flpTaxFlags.Controls("ckTax" & i), CheckBox).Checked = m.TaxOverrides.Item(i).OverrideTax
@@ -45,7 +45,7 @@ Public Class MenuEnterTaxes
         ' All four overrides are rebuilt on every leave, unchecked ones included, so keys 1 to 4
         ' are always present afterwards.
         m.TaxOverrides.Clear(True)
-        For i As Integer = 1 To 4
+        For i As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
             m.TaxOverrides.Add(i, New MenuTaxOverride(i, CType(flpTaxFlags.Controls("ckTax" & i), CheckBox).Checked))
         Next i
         m = Nothing

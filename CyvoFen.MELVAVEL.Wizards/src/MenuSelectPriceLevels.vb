@@ -36,7 +36,7 @@ Imports TorreTo.Shell
 
             ' All eight labels are hidden first so shifts from the previously selected tier do not
             ' stay on screen.
-            For i As Integer = 1 To 8
+            For i As Integer = 1 To DataObjects.ShiftTier.ShiftLevelCount
                 lblShiftTier = Me.pnlShiftTiers.Controls("lblShiftTier" & i.ToString())
                 lblShiftTier.Visible = False
                 lblShiftTier.Enabled = False

@@ -36,7 +36,7 @@ Public Class MenuSelectTaxTier
             ' Hide and disable all four first, so a level absent from the new tier does not stay
             ' shown from the previous one. Shown boxes are never re-enabled, which keeps them
             ' read-only.
-            For taxNumber As Integer = 1 To 4
+            For taxNumber As Integer = 1 To DataObjects.TaxTier.TaxLevelCount
                 tax = pnlTaxTier.Controls("ckTax" & taxNumber.ToString())
                 tax.Visible = False
                 tax.Enabled = False
