@@ -35,6 +35,15 @@ Public Class UtilityTests
         Assert.Contains("MYSQL", ex.Message)
     End Sub
 
+    <Fact>
+    Public Sub XmlCreateXPathUnderAMissingParentAddsTheElementWithItsAttributeToTheRoot()
+        Using doc As New XML("", "<Menu><Items/></Menu>")
+            Assert.True(doc.CreateXPath("Item", "/Menu/Items", "Name", "Burger"))
+            Assert.True(doc.CreateXPath("Price", "/Menu/Prices", "Level", "1"))
+            Assert.Equal("<Menu><Items><Item Name=""Burger"" /></Items><Price Level=""1"" /></Menu>", doc.ToString())
+        End Using
+    End Sub
+
     Private Class MessageClient
         Inherits TorreTo.TorreTo.Web.Client.BaseTCP
         Public ReadOnly Messages As New BlockingCollection(Of String)

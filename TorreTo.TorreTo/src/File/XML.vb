@@ -221,16 +221,16 @@ Namespace File
             Else
                 xDoc = m_xDoc
             End If
+            Dim xNode As XmlNode = xDoc.CreateNode(XmlNodeType.Element, Section, "")
             If xDoc.SelectSingleNode(Parent) Is Nothing Then
-                xDoc.DocumentElement.AppendChild(xDoc.CreateNode(XmlNodeType.Element, Section, ""))
+                xDoc.DocumentElement.AppendChild(xNode)
             Else
-                xDoc.SelectSingleNode(Parent).AppendChild(xDoc.CreateNode(XmlNodeType.Element, Section, ""))
+                xDoc.SelectSingleNode(Parent).AppendChild(xNode)
             End If
             If DefaultAttribute <> "" Then
-                ' Requires Parent to match a node. The attribute is set on that node's last child,
-                ' which is the element appended above.
-                xDoc.SelectSingleNode(Parent).LastChild.Attributes.Append(xDoc.CreateAttribute(DefaultAttribute))
-                xDoc.SelectSingleNode(Parent).LastChild.Attributes(DefaultAttribute).Value = DefaultAttributeValue
+                ' The attribute is set on the element appended above, under Parent or the root.
+                xNode.Attributes.Append(xDoc.CreateAttribute(DefaultAttribute))
+                xNode.Attributes(DefaultAttribute).Value = DefaultAttributeValue
             End If
             If m_xDoc Is Nothing And m_FileName <> "" Then
                 If Not Encrypted Then
