@@ -12,12 +12,12 @@ Public Class Environment
     Private Structure MemoryStatus
         Dim dwLength As Integer
         Dim dwMemoryLoad As Integer
-        Dim dwTotalPhys As Integer
-        Dim dwAvailPhys As Integer
-        Dim dwTotalPageFile As Integer
-        Dim dwAvailPageFile As Integer
-        Dim dwTotalVirtual As Integer
-        Dim dwAvailVirtual As Integer
+        Dim dwTotalPhys As UIntPtr
+        Dim dwAvailPhys As UIntPtr
+        Dim dwTotalPageFile As UIntPtr
+        Dim dwAvailPageFile As UIntPtr
+        Dim dwTotalVirtual As UIntPtr
+        Dim dwAvailVirtual As UIntPtr
     End Structure
     Private Declare Sub GlobalMemoryStatus Lib "kernel32" (ByRef lpBuffer As MemoryStatus)
 
@@ -115,25 +115,25 @@ Public Class Environment
     ''' <summary>
     ''' GlobalMemoryStatus reports sizes in bytes.
     ''' </summary>
-    Public Shared ReadOnly Property PageFileSize() As Integer
+    Public Shared ReadOnly Property PageFileSize() As Long
         Get
             Dim mMem As MemoryStatus
             GlobalMemoryStatus(mMem)
-            Return mMem.dwTotalPageFile
+            Return CLng(mMem.dwTotalPageFile.ToUInt64())
         End Get
     End Property
-    Public Shared ReadOnly Property PhysicalMemory() As Integer
+    Public Shared ReadOnly Property PhysicalMemory() As Long
         Get
             Dim mMem As MemoryStatus
             GlobalMemoryStatus(mMem)
-            Return mMem.dwTotalPhys
+            Return CLng(mMem.dwTotalPhys.ToUInt64())
         End Get
     End Property
-    Public Shared ReadOnly Property AvailableMemory() As Integer
+    Public Shared ReadOnly Property AvailableMemory() As Long
         Get
             Dim mMem As MemoryStatus
             GlobalMemoryStatus(mMem)
-            Return mMem.dwAvailPhys
+            Return CLng(mMem.dwAvailPhys.ToUInt64())
         End Get
     End Property
     Public Shared ReadOnly Property VidCardModel() As String
@@ -156,7 +156,7 @@ Public Class Environment
     Public Shared ReadOnly Property VidCardVidMemory() As Integer
         Get
             Dim strRet As String = CStr(Registry.GetRegKey(Microsoft.Win32.RegistryHive.LocalMachine, "HARDWARE\DEVICEMAP\VIDEO", "\Device\Video0"))
-            Return CInt(BitConverter.ToInt32(CType(Registry.GetRegKey(Microsoft.Win32.RegistryHive.LocalMachine, strRet.Replace("\Registry\Machine\", ""), "HardwareInformation.MemorySize"), Byte()), 0) / 1024 / 1024)
+            Return CInt(BitConverter.ToUInt32(CType(Registry.GetRegKey(Microsoft.Win32.RegistryHive.LocalMachine, strRet.Replace("\Registry\Machine\", ""), "HardwareInformation.MemorySize"), Byte()), 0) / 1024 / 1024)
         End Get
     End Property
     Public Shared ReadOnly Property UserName() As String
