@@ -16,11 +16,13 @@ Public Class [Event]
         Security = 2
     End Enum
     Shared Function WriteEvent(ByVal NewEvent As EventItem, Optional ByVal AppName As String = "TorreTo.Net") As Boolean
-        Using elNewEvent As New EventLog(NewEvent.Type.ToString)
+        ' Only the system may write to the Security log, so Security events go to the Application log.
+        Dim strLog As String = If(NewEvent.Type = EventType.Security, EventType.Application, NewEvent.Type).ToString
+        Using elNewEvent As New EventLog(strLog)
         ' Creating a source needs administrative rights. Once created, the source is tied to
         ' the log named here.
         If EventLog.SourceExists(AppName) = False Then
-            EventLog.CreateEventSource(AppName, NewEvent.Type.ToString)
+            EventLog.CreateEventSource(AppName, strLog)
         Else
             elNewEvent.Log = EventLog.LogNameFromSourceName(AppName, ".")
         End If
