@@ -38,7 +38,7 @@ Public Class PosiMenuItems
         With xDoc
             Dim nodeInDataDbf As XmlNode = .AppendChild(.CreateElement("IndataDbf"))
             For Each item As PosiMenuItem In Me.MenuItems
-                nodeInDataDbf.AppendChild(.CreateElement("MenuItem"))
+                item.SaveToNode(nodeInDataDbf.AppendChild(.CreateElement("MenuItem")))
             Next
 
             .Normalize()

@@ -52,4 +52,17 @@ Partial Public Class DeploymentTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MenuItemsSaveKeepsTheItemsLoadReadsBack()
+        Dim file As String = IO.Path.Combine(TempFolder(), "menu.xml")
+        IO.File.WriteAllText(file, "<IndataDbf><MenuItem><ItemNumber>102</ItemNumber><Description>Fries</Description></MenuItem></IndataDbf>")
+        Dim items As New PosiMenuItems
+        items.Load(file)
+        items.MenuItems(0).Concept = New Concept()
+        items.Save(file)
+        items.Load(file)
+        Assert.Equal(102, items.MenuItems.Single().ItemNumber)
+        Assert.Equal("Fries", items.MenuItems(0).Description)
+    End Sub
+
 End Class
