@@ -117,4 +117,20 @@ Public Class ShellJobsTests
         RememberUserLogin.Reset()
         Assert.False(RememberUserLogin.Load())
     End Sub
+
+    <Fact>
+    Public Sub UpdateDialogMoreShowsTheNotesAndLessHidesThem()
+        Using dialog As New CyvoFen.Desktop.Deployment.ApplicationUpdateDialog()
+            dialog.UpdateNotes(New Uri("about:blank"))
+            dialog.Show()
+            Dim small As Drawing.Size = dialog.Size
+            Dim more As Button = CType(dialog.Controls("More_Button"), Button)
+            more.PerformClick()
+            Assert.True(dialog.Controls("wbUpdateNotes").Visible)
+            Assert.True(dialog.Height > small.Height, dialog.Size.ToString())
+            more.PerformClick()
+            Assert.Equal(small, dialog.Size)
+        End Using
+    End Sub
+
 End Class

@@ -4,6 +4,11 @@ Public Class ApplicationUpdateDialog
     Private m_SmallSize As Size
     Private m_LargeSize As Size
 
+    Private Sub ApplicationUpdateDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        m_SmallSize = Me.Size
+        m_LargeSize = New Size(Me.Width, Me.Height + Me.lblMoreLine.Height + Me.wbUpdateNotes.Height)
+    End Sub
+
     Public Sub UpdateNotes(ByVal Url As Uri)
         If Url IsNot Nothing Then
             wbUpdateNotes.Navigate(Url)
