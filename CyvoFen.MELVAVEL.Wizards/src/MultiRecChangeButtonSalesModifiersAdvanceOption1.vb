@@ -44,9 +44,9 @@ Public Class MultiRecChangeButtonSalesModifiersAdvanceOption1
         End If
         ButtonPropertiesToGui(controller.ButtonProperties)
         controller = Nothing
-        ' The checkboxes keep their state between visits, so the group and the Status flags,
-        ' which may have just been made anew, are set from them again.
-        enableExcludeFromServiceCharge2_CheckedChanged(Nothing, Nothing)
+        ' The checkbox keeps its state between visits, so the group and the Status flags,
+        ' which may have just been made anew, are set from it again.
+        enableModifyModifyMayChanges_CheckedChanged(Nothing, Nothing)
     End Sub
     Private Sub MultiRecChangeButtonSalesModifiersAdvanceOption1_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
         Dim ButtonProperties As Cyvofen.MELVAVEL.DataObjects.ButtonProperties = WizardController.ButtonProperties

@@ -412,6 +412,31 @@ Public Class MoreFamilyTests
     End Sub
 
     <Fact>
+    Public Sub MultipleRecordChangeSavesTheButtonsModifierPopUp()
+        Dim root = WizardDriver.Start("WizardsMultiPopUp")
+        Dim concept = WizardDriver.NewConcept(root, "Multi pop-up concept")
+        SaveTiers(concept)
+        Dim burger = SaveButton(concept, "Burger")
+
+        WizardDriver.Run(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardButtons", root),
+            Sub(w)
+                w.Click("cmdSalesItems")
+                Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                WizardDriver.WaitFor(Function() grid.Rows.Count = 1)
+                CType(grid.DataSource, DataView).Table.Rows(0)("Select") = True
+                w.Next()
+                w.Click("cmdModifiers")
+                w.Click("cmdUpdateModifierAdvancedOptions")
+                w.Find(Of CheckBox)("enableModifyModifyMayChanges").Checked = True
+                w.Find(Of RadioButton)("optModifyNone").Checked = True
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Buttons] b INNER JOIN [MELVAVEL.Buttons.Properties] p ON p.ButtonPropertyId = b.ButtonPropertyId WHERE b.ButtonId = @p0 AND p.ButtonHideAutoModifierPopUp = 1 AND p.ButtonHideMaySelectPopUp = 0", burger.ID))
+    End Sub
+
+    <Fact>
     Public Sub ScreenDesignerSavesTheAddedItemButton()
         Dim root = WizardDriver.Start("WizardsScreenDesigner")
         Dim concept = WizardDriver.NewConcept(root, "Designer concept")
