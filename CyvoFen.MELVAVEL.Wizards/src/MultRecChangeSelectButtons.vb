@@ -299,8 +299,10 @@ Public Class MultRecChangeSelectButtons
     ''''' <param name="e"></param>
     ''''' <remarks></remarks>
     Private Sub cmbPriceTiers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPriceTiers.SelectedIndexChanged
-        ' Tier changes made while the page fills the combo are ignored here.
-        If Not (FormLoading) Then
+        ' Tier changes made while the page fills the combo, or while the worker loads and prices
+        ' the rows for the tier set in Load, are ignored here; the combo goes back to that tier
+        ' when the load ends.
+        If Not (FormLoading) AndAlso Not bwTask.IsBusy Then
             If Me.cmbPriceTiers.SelectedItem IsNot Nothing Then
                 CurrentPriceTierId = CType(Me.cmbPriceTiers.SelectedItem, PriceTier).ID
             Else
