@@ -63,9 +63,11 @@ Public Class GlobalItemEnterMultiple
 
         'Set DataGrid's Datasource to the DataTable
         If WizardMode = WizardUtilities.WizardMode.WizardModify Then
-            ' Only Modify mode binds the grid at load time, and it binds to the concept's own
-            ' table, not to GlobalItemsTable.
+            ' Modify mode binds the grid to the concept's own table; Add mode binds it to the
+            ' empty GlobalItemsTable, for the new global items only.
             dgvGlobalItems.DataSource = Concept.GlobalItemsDataTable.DefaultView
+        ElseIf WizardMode = WizardUtilities.WizardMode.WizardAdd Then
+            dgvGlobalItems.DataSource = GlobalItemsTable.DefaultView
         End If
         IsLoading = False
     End Sub
@@ -176,7 +178,7 @@ Public Class GlobalItemEnterMultiple
     Private Sub FormatGrid()
         If dgvGlobalItems.Rows.Count = 0 Then
             ' Load is rerun when the grid is empty. This rebuilds GlobalItemsTable and rebinds the
-            ' grid in Modify mode.
+            ' grid.
             GlobalItemEnterMultiple_Load(New Object, New EventArgs)
         End If
         ' The bound table must have every column named below.

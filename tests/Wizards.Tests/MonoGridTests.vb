@@ -283,6 +283,18 @@ Public Class MonoGridTests
         Assert.Equal({1, 0}, {"Burger", "Fries"}.Select(Function(name) WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0", name)))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemsTypedInAddModeAreSaved()
+        WizardDriver.Run(GetType(GlobalItemEnterMultiple), New Hashtable From {{"ConceptRef", GlobalItemConcept("MonoGlobalItemAdd")}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
+            Sub(w)
+                TypeRows(w.Find(Of DataGridView)("dgvGlobalItems"), "Ribeye", "12oz ribeye steak", "301")
+                w.Next()
+                w.Click("cmdSave")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 301", "Ribeye"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         RunGlobalItemList(GlobalItemConcept(database), visits)
