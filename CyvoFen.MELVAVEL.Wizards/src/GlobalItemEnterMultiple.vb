@@ -200,11 +200,13 @@ Public Class GlobalItemEnterMultiple
         Dim isValid As Boolean = True
         Dim errorMessages As New StringBuilder
         Dim matchingRows() As DataRow
+        ' ToTable copies only the rows visible under the RowFilter, and the table taken on leave is
+        ' the one saved: a search filter is cleared first, as a number typed during a search clears
+        ' it, so that the rows it hides are validated and kept.
+        If CType(dgvGlobalItems.DataSource, DataView).RowFilter <> String.Empty Then EndAddedRows(Nothing, True)
         ' Under Mono the grid shows its new row below all the view's rows (see RowEnter): the row being
         ' added is ended and the rows left blank are dropped first.
         If dgvGlobalItems.Rows.Count > CType(dgvGlobalItems.DataSource, DataView).Count Then EndAddedRows(Nothing, False)
-        ' ToTable copies only the rows visible under the current RowFilter, so a search narrows
-        ' what gets validated.
         Dim DT As DataTable = CType(dgvGlobalItems.DataSource, DataView).ToTable
 
         'Check that at least one global item has been entered

@@ -284,6 +284,17 @@ Public Class MonoGridTests
     End Sub
 
     <Fact>
+    Public Sub GlobalItemRowHiddenByASearchIsSaved()
+        RunGlobalItemList("MonoGlobalItemHidden",
+            Sub(grid)
+                TypeRows(grid, "Ribeye", "12oz ribeye steak", "301", "Sirloin", "10oz sirloin", "302")
+                WizardDriver.Find(Of TextBox)(grid.Parent, "txtSearchWords").Text = "Rib"
+            End Sub)
+
+        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (301, 302)"))
+    End Sub
+
+    <Fact>
     Public Sub GlobalItemsTypedInAddModeAreSaved()
         WizardDriver.Run(GetType(GlobalItemEnterMultiple), New Hashtable From {{"ConceptRef", GlobalItemConcept("MonoGlobalItemAdd")}, {"WizardMode", WizardUtilities.WizardMode.WizardAdd}},
             Sub(w)
