@@ -248,11 +248,11 @@ Public Class LanguagesEnterBulkLanguageStringMenu
             End If
 
             ' Create the row
-            If CurrentMenu.LanguageStrings.ContainsKey(Me.Language.ID) Then
-                ' The language cell is prefilled from the menu's stored string for this language,
-                ' if one exists. Otherwise it starts empty, and an empty cell is not added on
-                ' leave.
-                dt.Rows.Add(CurrentMenu.ID, CurrentMenu.Name, CurrentMenu.Description, CurrentMenu.Project.Name, CurrentMenu.Project.ID, CurrentMenu.LanguageStrings.Item(Me.Language.ID).Item("Name"))
+            If Me.Language.Strings.ContainsKey(CurrentMenu.ID.ToString & ".Name") Then
+                ' The language cell is prefilled from the string this language holds for the menu,
+                ' the one the cell is written back to on leave, if one exists. Otherwise it starts
+                ' empty, and an empty cell is not added on leave.
+                dt.Rows.Add(CurrentMenu.ID, CurrentMenu.Name, CurrentMenu.Description, CurrentMenu.Project.Name, CurrentMenu.Project.ID, Me.Language.Strings.Item(CurrentMenu.ID.ToString & ".Name").Text)
             Else
                 dt.Rows.Add(CurrentMenu.ID, CurrentMenu.Name, CurrentMenu.Description, CurrentMenu.Project.Name, CurrentMenu.Project.ID, String.Empty)
             End If

@@ -83,10 +83,10 @@ Public Class LanguagesEnterBulkLanguageStringCoupon
             End If
 
             ' Create the row
-            If CurrentCoupon.LanguageStrings.ContainsKey(Me.Language.ID) Then
-                ' The cell is prefilled from the coupon's stored string for this language, or left
-                ' empty when there is none.
-                dt.Rows.Add(CurrentCoupon.ID, CurrentCoupon.Name, CurrentCoupon.Description, CurrentCoupon.Project.Name, CurrentCoupon.Project.ID, CurrentCoupon.LanguageStrings.Item(Me.Language.ID).Item("Name"))
+            If Me.Language.Strings.ContainsKey(CurrentCoupon.ID.ToString & ".Name") Then
+                ' The cell is prefilled from the string this language holds for the coupon, the one
+                ' the cell is written back to on leave, or left empty when there is none.
+                dt.Rows.Add(CurrentCoupon.ID, CurrentCoupon.Name, CurrentCoupon.Description, CurrentCoupon.Project.Name, CurrentCoupon.Project.ID, Me.Language.Strings.Item(CurrentCoupon.ID.ToString & ".Name").Text)
             Else
                 dt.Rows.Add(CurrentCoupon.ID, CurrentCoupon.Name, CurrentCoupon.Description, CurrentCoupon.Project.Name, CurrentCoupon.Project.ID, String.Empty)
             End If

@@ -47,10 +47,10 @@ Public Class LanguagesEnterBulkLanguageStringScreen
                 End If
             End If
 
-            ' The grid value comes from the screen's own strings for this language ID. A screen
-            ' with none shows an empty translation.
-            If screen.LanguageStrings.ContainsKey(Language.ID) Then
-                dt.Rows.Add(screen.ID, screen.Name, screen.Description, screen.Project.Name, screen.Project.ID, screen.LanguageStrings(Language.ID).Item("Name"))
+            ' The grid value comes from the string this language holds for the screen, the one the
+            ' cell is written back to on leave. A screen with none shows an empty translation.
+            If Language.Strings.ContainsKey(screen.ID.ToString & ".Name") Then
+                dt.Rows.Add(screen.ID, screen.Name, screen.Description, screen.Project.Name, screen.Project.ID, Language.Strings(screen.ID.ToString & ".Name").Text)
             Else
                 dt.Rows.Add(screen.ID, screen.Name, screen.Description, screen.Project.Name, screen.Project.ID, String.Empty)
             End If

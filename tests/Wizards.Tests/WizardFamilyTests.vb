@@ -342,6 +342,35 @@ Public Class WizardFamilyTests
     End Sub
 
     <Fact>
+    Public Sub LanguageMenuNameTypedIsSavedAfterBackAndNext()
+        Dim root = WizardDriver.Start("WizardsLanguageBack")
+        Dim concept = WizardDriver.NewConcept(root, "Language concept")
+        For Each named As Object In {concept.CreateProject("Spring menu"), concept.CreateLanguage("English"), concept.CreateLanguage("Spanish")}
+            named.Description = named.Name
+            named.Save(True)
+        Next
+        Dim menu = concept.CreateMenu("Lunch")
+        menu.Number = 1
+        menu.Project = concept.Projects(0)
+        menu.Save(True)
+
+        WizardDriver.Run(New LanguageWizardCommand("LaunchLanguagesWizard", root),
+            Sub(w)
+                w.Click("cmdManageLanguage")
+                w.Click(concept.Languages.Cast(Of DataObjects.Language)().First(Function(l) l.Name = "Spanish"))
+                w.Click("cmdChangeSettings")
+                w.Next()
+                w.Edit("dgvSearchResults", 0, w.Find(Of DataGridView)("dgvSearchResults").ColumnCount - 1, "Almuerzo")
+                w.Next()
+                w.Back()
+                w.Next()
+                w.Click("cmdSaveChangesYes")
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Languages.Strings] WHERE ObjectId = @p0 AND PropertyValue = @p1", menu.ID, "Almuerzo"))
+    End Sub
+
+    <Fact>
     Public Sub ScreenWizardSavesScreen()
         Dim root = WizardDriver.Start("WizardsScreen")
         Dim concept = WizardDriver.NewConcept(root, "Screen concept")
