@@ -29,7 +29,7 @@ Public Class PriceTierSelectCreateItem
                 .HeaderImage = Resources.PriceTiers.Images.sign_dollar_16
                 ' The nested wizard gets only the concept from this wizard's session.
                 .Frame.WizardSession.Add("ConceptRef", Concept)
-                .Frame.Go(GetType(PriceTierSelectCreateAction))
+                .Frame.Go(GetType(PriceTierSelectGroupAction))
                 ' Items are reloaded and the page moves on only after OK; any other result leaves
                 ' the user on this page.
                 If .ShowDialog(ParentForm) = DialogResult.OK Then

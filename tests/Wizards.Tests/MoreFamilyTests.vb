@@ -119,6 +119,35 @@ Public Class MoreFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Projects.Items] p INNER JOIN [MELVAVEL.Items] i ON i.ItemId = p.ObjectId WHERE i.ItemName = @p0", "Burger"))
     End Sub
 
+    ''' <summary>Yes on the item wizard's add-a-price-tier page opens the price tier wizard, which saves a group and tier, and the item wizard goes on.</summary>
+    <Fact>
+    Public Sub ItemWizardAddsAPriceTierThroughThePriceTierWizard()
+        Dim root = WizardDriver.Start("WizardsItemAddsTier")
+        Dim concept = WizardDriver.NewConcept(root, "Item tier concept")
+
+        WizardDriver.Run(GetType(PriceTierSelectCreateItem), New Hashtable From {{"ConceptRef", concept}},
+            Sub(w)
+                WizardDriver.Run(Sub() w.Click("cmdYes"),
+                    Sub(tiers)
+                        tiers.Click("cmdAddPriceTierGroup")
+                        tiers.Click("cmdCreateBlankPriceTierGroup")
+                        tiers.Type("txtPriceTierName", "Regions")
+                        tiers.Type("txtPriceTierDescription", "Regional prices")
+                        tiers.Next()
+                        tiers.Click("cmdAddPriceTier")
+                        tiers.Click("cmdCreateBlankPriceTier")
+                        tiers.Type("txtPriceTierName", "North")
+                        tiers.Type("txtPriceTierDescription", "Northern sites")
+                        tiers.Next()
+                        tiers.Next()
+                        tiers.Click("cmdSaveChangesYes")
+                    End Sub)
+                Assert.IsType(Of ItemSelectAction)(w.Page)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.PriceTiers] WHERE PriceTierName = @p0", "North"))
+    End Sub
+
     <Fact>
     Public Sub GlobalItemListSavesNewRowRefusingATakenNumber()
         Dim root = WizardDriver.Start("WizardsGlobalItem")
