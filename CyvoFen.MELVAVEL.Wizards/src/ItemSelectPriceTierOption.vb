@@ -54,11 +54,10 @@ Public Class ItemSelectPriceTierOption
     End Sub
 
     Private Sub cmdManagedLocally_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdManagedLocally.Click
-        ' PriceType is set before the prompt and is not reset on No, so the session item keeps
-        ' ManagedLocally whichever answer is given.
-        Item.PriceType = DataObjects.Item.PriceTypes.ManagedLocally
+        ' PriceType becomes ManagedLocally only on Yes; No leaves the session item as it was.
         Select Case MsgBox("You are about to change from price tiers to locally managed pricing, do you want to proceed?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "Manage an item")
             Case Windows.Forms.DialogResult.Yes
+                Item.PriceType = DataObjects.Item.PriceTypes.ManagedLocally
                 ' Multi-record changes skip the discount steps and go straight to saving.
                 If WizardMode = WizardUtilities.WizardMode.WizardMultiRecordChange Then
                     Frame.Go(GetType(ItemSaveExit))

@@ -119,6 +119,23 @@ Public Class MoreFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Projects.Items] p INNER JOIN [MELVAVEL.Items] i ON i.ItemId = p.ObjectId WHERE i.ItemName = @p0", "Burger"))
     End Sub
 
+    ''' <summary>Answering No to locally managed prices leaves the item's price type as it was.</summary>
+    <Fact>
+    Public Sub ItemKeepsItsPriceTypeWhenLocalPricesAreDeclined()
+        Dim root = WizardDriver.Start("WizardsDeclineLocalPrices")
+        Dim concept = WizardDriver.NewConcept(root, "Decline concept")
+        Dim item = WizardDriver.PricedItem(concept, "Burger", 100)
+
+        WizardDriver.Run(GetType(ItemSelectPriceTierOption), New Hashtable From {{"ConceptRef", concept}, {"ItemRef", item}, {"WizardMode", WizardUtilities.WizardMode.WizardModify}},
+            Sub(w) WizardDriver.Run(Of Form)(Sub() w.Click("cmdManagedLocally"),
+                Sub(box)
+                    Dim no = box.Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text.Replace("&", "") = "No")
+                    WizardDriver.MouseClick(no, no.ClientRectangle)
+                End Sub))
+
+        Assert.Equal(Item.PriceTypes.Tiered, item.PriceType)
+    End Sub
+
     ''' <summary>Yes on the item wizard's add-a-price-tier page opens the price tier wizard, which saves a group and tier, and the item wizard goes on.</summary>
     <Fact>
     Public Sub ItemWizardAddsAPriceTierThroughThePriceTierWizard()
