@@ -36,6 +36,27 @@ Partial Public Class MoreFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens.Layouts] WHERE ScreenId = @p0 AND ButtonId = @p1", lunch.ID, drinks.ID))
     End Sub
 
+    ''' <summary>The designer opened on a coupon screen offers coupon buttons and no function buttons.</summary>
+    <Fact>
+    Public Sub ScreenDesignerOffersCouponsOnACouponScreen()
+        Dim root = WizardDriver.Start("WizardsCouponScreen")
+        Dim concept = WizardDriver.NewConcept(root, "Coupon screen concept")
+        SaveTiers(concept)
+        Dim coupons = concept.CreateScreen("Coupons", 1)
+        coupons.ScreenType = Screen.ScreenTypes.Coupon
+        coupons.ScreenTierGroup = concept.ScreenTierGroups(0)
+        coupons.Project = concept.Projects(0)
+        coupons.Save(True)
+
+        WizardDriver.Run(Of Designers.ScreenDesigner)(
+            Sub() WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardDesign", root), Sub(w) w.DoubleClick("dgvSearchResults", 0)),
+            Sub(designer)
+                Dim item = Function(name As String) GetType(Designers.ScreenDesigner).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(designer)
+                Assert.True(item("cmdAddCouponButton").Enabled)
+                Assert.False(item("cmdAddFunctionButton").Enabled)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ManageScreenTiersListsAndRenamesTheGroupsTier()
         Dim root = WizardDriver.Start("WizardsManageScreenTiers")

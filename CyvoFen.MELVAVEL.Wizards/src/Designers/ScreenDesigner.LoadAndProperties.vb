@@ -292,14 +292,14 @@ Partial Public Class ScreenDesigner
                 rtiCouponProperties.Enabled = True
                 rtiButtonPropertiesAdvanced.Enabled = True
                 cmbPrepSequence.Enabled = True
-            Case Screen.ScreenTypes.Coupon
+            Case Screen.ScreenTypes.Function
                 cmdAddMenuItemButton.Enabled = False
                 cmdAddFunctionButton.Enabled = True
                 cmdAddCouponButton.Enabled = False
                 rtiCouponProperties.Enabled = False
                 rtiButtonPropertiesAdvanced.Enabled = False
                 cmbPrepSequence.Enabled = False
-            Case Screen.ScreenTypes.Function
+            Case Screen.ScreenTypes.Coupon
                 cmdAddMenuItemButton.Enabled = False
                 cmdAddFunctionButton.Enabled = False
                 cmdAddCouponButton.Enabled = True
