@@ -96,10 +96,10 @@ Public Class ScreenSelectModifyAction
         'Screen type image and button.
         '-----------------------------
         If Frame.WizardSession("ScreenType") = Screen.ScreenTypes.Menu Then
-            Me.cmdScreenType.Text = "Change to a menu screen"
+            Me.cmdScreenType.Text = "Change to a local screen"
             Me.cmdScreenType.Image = Resources.Screens.Images.Screen_Settings
         Else
-            Me.cmdScreenType.Text = "Change to a local screen"
+            Me.cmdScreenType.Text = "Change to a menu screen"
             Me.cmdScreenType.Image = Resources.Screens.Images.Screen_Settings
         End If
 

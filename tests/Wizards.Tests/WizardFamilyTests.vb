@@ -399,6 +399,25 @@ Public Class WizardFamilyTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Screens] WHERE ScreenName = @p0 AND ScreenTierGroupId = @p1", "Lunch", group.ID))
     End Sub
 
+    ''' <summary>Managing a menu screen, the type button offers the local screen that its click makes.</summary>
+    <Fact>
+    Public Sub ScreenTypeButtonOffersALocalScreenForAMenuScreen()
+        Dim root = WizardDriver.Start("WizardsScreenTypeButton")
+        Dim concept = WizardDriver.NewConcept(root, "Screen type concept")
+        MoreFamilyTests.SaveTiers(concept)
+        Dim lunch = concept.CreateScreen("Lunch", 1)
+        lunch.ScreenType = Cyvofen.MELVAVEL.DataObjects.Screen.ScreenTypes.Menu
+        lunch.ScreenTierGroup = concept.ScreenTierGroups(0)
+        lunch.Project = concept.Projects(0)
+        lunch.Save(True)
+
+        WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardModify", root),
+            Sub(w)
+                w.DoubleClick("dgvSearchResults", 0)
+                Assert.Equal("Change to a local screen", w.Find(Of Control)("cmdScreenType").Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ScreenTierGroupPickedStaysPickedAfterTheAddGroupWizardCloses()
         Dim root = WizardDriver.Start("WizardsScreenGroupPick")
