@@ -1039,9 +1039,9 @@ Public Class Item : Inherits DeployableObject
             parameters.Add(New SqlParameter("@ConceptID", Me.ConceptID))
 
             ' Integer bounds compared with Nothing mean "non-zero", so a bound of 0 counts as
-            ' unset. The minor range is used only when both of its bounds and both major
-            ' bounds are set.
-            If Me.MajorCategory.InventoryStart <> Nothing AndAlso Me.MajorCategory.InventoryEnd <> Nothing Then
+            ' unset. The minor range is used when both of its bounds are set, else the major
+            ' range.
+            If Me.MajorCategory.InventoryStart <> Nothing AndAlso Me.MajorCategory.InventoryEnd <> Nothing OrElse Me.MinorCategory.InventoryStart <> Nothing AndAlso Me.MinorCategory.InventoryEnd <> Nothing Then
 
                 'Try to get inventory range from Minor Category first.
 

@@ -112,6 +112,25 @@ Public Class DataTests
     End Sub
 
     ''' <summary>
+    ''' A new item whose minor category alone has a number range takes its number from that range.
+    ''' </summary>
+    <Fact>
+    Public Sub NewItemNumberFromMinorRangeWhenMajorHasNone()
+        Dim c As New Concept("Minor range")
+        Dim major As MajorCategory = c.MajorCategories.Add(c.CreateMajorCategory("Food", 1, 0, 0))
+        Dim minor As MinorCategory = major.MinorCategories.Add(major.CreateMinorCategory("Pizza", 1, 200, 299))
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+        Dim item As Item = c.CreateItem("Margherita")
+        item.Name = "Margherita"
+        item.MajorCategoryID = major.ID
+        item.MinorCategoryID = minor.ID
+        Assert.True(item.Save(True))
+        Assert.Equal(200, item.Number)
+        c.Delete(True)
+    End Sub
+
+    ''' <summary>
     ''' A site's prep time override stays when the item is saved again by a caller that never
     ''' read the overrides, and goes with the item when it is deleted.
     ''' </summary>
