@@ -1154,7 +1154,7 @@ Public Class Item : Inherits DeployableObject
 
         parameters.Add(New SqlParameter("@ConceptID", Me.ConceptID))
 
-        If Me.MajorCategory.InventoryStart <> Nothing AndAlso Me.MajorCategory.InventoryEnd <> Nothing Then
+        If Me.MajorCategory.InventoryStart <> Nothing AndAlso Me.MajorCategory.InventoryEnd <> Nothing OrElse Me.MinorCategory.InventoryStart <> Nothing AndAlso Me.MinorCategory.InventoryEnd <> Nothing Then
 
             'Try to get inventory range from Minor Category first.
 

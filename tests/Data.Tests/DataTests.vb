@@ -127,6 +127,7 @@ Public Class DataTests
         item.MinorCategoryID = minor.ID
         Assert.True(item.Save(True))
         Assert.Equal(200, item.Number)
+        Assert.Equal(1, item.IsNumberAvailable(200))
         c.Delete(True)
     End Sub
 
