@@ -242,7 +242,7 @@ Public Class ScreenButton
     End Function
 
     Public Overrides Function Save(Optional ByVal SaveAll As Boolean = True) As Boolean
-        Dim saved = False
+        Dim saved = True
 
         ' The properties record is saved before the placement so the placement's
         ' ButtonPropertiesId refers to a stored record. If that save fails, the placement is
