@@ -1343,8 +1343,9 @@ Public Property SetRegularTableCostCenterFromMenu() As Boolean
 #Region "MenuTaxes"
     Public Sub SaveMenuTaxes()
         ' m_MenuTaxes is only set by LoadMenuTaxes, by the MenuTaxes getter or by CopyMenuTaxes.
-        ' One of these must run before this method. Each entry, and each tax flag inside it, is
-        ' re-pointed to this menu's ID before saving.
+        ' With none of them run, or a copy that found no entries, there is nothing to save. Each
+        ' entry, and each tax flag inside it, is re-pointed to this menu's ID before saving.
+        If m_MenuTaxes Is Nothing Then Exit Sub
         For Each MenuTax As TaxTierMenu In m_MenuTaxes
             MenuTax.MenuID = Me.ID
             For Each TaxFlagNumber As Integer In MenuTax.Taxes.Keys
@@ -1358,10 +1359,11 @@ Public Property SetRegularTableCostCenterFromMenu() As Boolean
 #Region "Menu taxe codes"
 
     ''' <summary>
-    ''' m_MenuTaxCodes is only filled by CopyMenuTaxCodes, so that copy must have run first.
-    ''' Existing rows are not deleted here, and each call inserts every entry again.
+    ''' m_MenuTaxCodes is only filled by CopyMenuTaxCodes; without a matching entry there is
+    ''' nothing to save. Existing rows are not deleted here, and each call inserts every entry again.
     ''' </summary>
     Public Sub SaveMenuTaxCodes()
+        If m_MenuTaxCodes Is Nothing Then Exit Sub
         For Each MenuTaxCode As TaxTierMenuTaxCodes In m_MenuTaxCodes
             MenuTaxCode.MenuID = Me.ID
             InsertIntoMenuTaxCodes(MenuTaxCode)

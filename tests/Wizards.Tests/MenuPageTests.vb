@@ -58,4 +58,23 @@ Public Class MenuPageTests
                 Assert.IsType(Of MenuSortScreens)(w.Page)
             End Sub)
     End Sub
+    ''' <summary>Copying a menu that has no taxes or tax codes saves the copy and closes the wizard.</summary>
+    <Fact>
+    Public Sub MenuWizardCopiesAMenuWithoutTaxes()
+        Dim root = WizardDriver.Start("WizardsMenuCopy")
+        Dim concept = WizardDriver.NewConcept(root, "Menu copy")
+        Dim m As DataMenu = concept.CreateMenu("Dinner")
+        m.Number = 5
+        m.Save(True)
+        Dim copy As DataMenu = concept.CreateMenu(m)
+        copy.Name = "Supper"
+        copy.Number = 6
+        WizardDriver.Run(GetType(MenuSaveExit), New Hashtable From {{"MenuRef", copy}, {"ConceptRef", concept}, {"WizardMode", WizardUtilities.WizardMode.WizardCopy}},
+            Sub(w)
+                w.Click("cmdSaveMenu")
+                Assert.Equal(DialogResult.OK, w.Wizard.DialogResult)
+            End Sub)
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Menus] WHERE MenuName = @p0", "Supper"))
+    End Sub
+
 End Class
