@@ -62,8 +62,9 @@ Public Class ScreenWizardCommand
                     WorkItem.Services.Get(Of ConceptService).CurrentConcept = WorkItem.Services.Get(Of ConceptService).CurrentConcept
 
                     ' The designer also opens when a wizard page has set "LaunchDesigner" in
-                    ' the session, even for entry points that passed False.
-                    If LaunchDesigner Or .Frame.WizardSession("LaunchDesigner") = True Then
+                    ' the session, even for entry points that passed False, but only on a
+                    ' screen chosen in the wizard: Finish with none chosen opens nothing.
+                    If (LaunchDesigner Or .Frame.WizardSession("LaunchDesigner") = True) AndAlso .Frame.WizardSession("ScreenRef") IsNot Nothing Then
                         Using Designer As New Designers.ScreenDesigner
                             With Designer
                                 .Concept = WorkItem.Services.Get(Of ConceptService).CurrentConcept

@@ -24,6 +24,15 @@ Partial Public Class MoreFamilyTests
             Sub(designer) Assert.Equal("Burger", WizardDriver.Find(Of Control)(designer, "screenLayout").Controls(0).Text))
     End Sub
 
+    ''' <summary>Finish on the design wizard's screen list with no screen double-clicked closes the wizard and opens no designer.</summary>
+    <Fact>
+    Public Sub ScreenDesignWizardFinishedWithNoScreenChosenOpensNoDesigner()
+        Dim root = WizardDriver.Start("WizardsDesignNoScreen")
+        WizardDriver.NewConcept(root, "Design no screen")
+        WizardDriver.Run(New ScreenWizardCommand("LaunchScreenWizardDesign", root), Sub(w) w.Next())
+        Assert.Empty(System.Windows.Forms.Application.OpenForms.OfType(Of Designers.ScreenDesigner)())
+    End Sub
+
     <Fact>
     Public Sub ScreenDesignerPlacesAFunctionButton()
         Dim root = WizardDriver.Start("WizardsFunctionCell")
