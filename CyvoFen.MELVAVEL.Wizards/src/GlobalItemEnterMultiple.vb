@@ -203,10 +203,10 @@ Public Class GlobalItemEnterMultiple
         ' ToTable copies only the rows visible under the RowFilter, and the table taken on leave is
         ' the one saved: a search filter is cleared first, as a number typed during a search clears
         ' it, so that the rows it hides are validated and kept.
-        If CType(dgvGlobalItems.DataSource, DataView).RowFilter <> String.Empty Then EndAddedRows(Nothing, True)
         ' Under Mono the grid shows its new row below all the view's rows (see RowEnter): the row being
-        ' added is ended and the rows left blank are dropped first.
-        If dgvGlobalItems.Rows.Count > CType(dgvGlobalItems.DataSource, DataView).Count Then EndAddedRows(Nothing, False)
+        ' added is ended and the rows left blank are dropped first, in the same pass.
+        Dim filtered As Boolean = CType(dgvGlobalItems.DataSource, DataView).RowFilter <> String.Empty
+        If filtered OrElse dgvGlobalItems.Rows.Count > CType(dgvGlobalItems.DataSource, DataView).Count Then EndAddedRows(Nothing, filtered)
         Dim DT As DataTable = CType(dgvGlobalItems.DataSource, DataView).ToTable
 
         'Check that at least one global item has been entered
