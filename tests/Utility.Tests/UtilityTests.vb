@@ -105,4 +105,75 @@ Public Class UtilityTests
             End Try
         End Using
     End Sub
+
+    Private Class ServedClient
+        Inherits TorreTo.TorreTo.Web.Client.BaseTCP
+        Public Shared ReadOnly Messages As New BlockingCollection(Of String)
+        Public Overrides Sub Recieve(ByVal strCommand As String)
+            Messages.Add(strCommand)
+        End Sub
+    End Class
+
+    Private Class MessageServer
+        Inherits TorreTo.TorreTo.Web.Server.BaseTCP
+        Public Sub New(ByVal Port As Integer)
+            MyBase.New(Port, GetType(ServedClient))
+        End Sub
+    End Class
+
+    Private Class DatagramServer
+        Inherits TorreTo.TorreTo.Web.Server.BaseUDP
+        Public ReadOnly Messages As New BlockingCollection(Of String)
+        Public Sub New(ByVal Port As Integer)
+            MyBase.New(Port)
+        End Sub
+        Public Overrides Sub Recieve(ByVal remoteEP As IPEndPoint, ByVal m_buff As String)
+            Messages.Add(m_buff)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ServersListenReceiveAndEndListening()
+        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
+        Dim server As New MessageServer(port)
+        server.Listen()
+        Try
+            Using peer As New Sockets.TcpClient()
+                For tries As Integer = 1 To 50
+                    Try
+                        peer.Connect(IPAddress.Loopback, port)
+                        Exit For
+                    Catch ex As Sockets.SocketException
+                        Threading.Thread.Sleep(100)
+                    End Try
+                Next
+                Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes("Menu" & ChrW(0))
+                peer.GetStream().Write(bytes, 0, bytes.Length)
+                Dim message As String = Nothing
+                Assert.True(ServedClient.Messages.TryTake(message, 5000))
+                Assert.Equal("Menu", message)
+            End Using
+        Finally
+            server.EndListen()
+        End Try
+
+        Dim datagrams As New DatagramServer(port)
+        datagrams.Listen()
+        Try
+            Using peer As New Sockets.UdpClient()
+                Dim message As String = Nothing
+                Dim bytes As Byte() = System.Text.Encoding.Default.GetBytes("PRICES")
+                For tries As Integer = 1 To 50
+                    peer.Send(bytes, bytes.Length, New IPEndPoint(IPAddress.Loopback, port))
+                    If datagrams.Messages.TryTake(message, 100) Then Exit For
+                Next
+                Assert.Equal("PRICES" & ChrW(0), message)
+            End Using
+        Finally
+            datagrams.EndListen()
+        End Try
+    End Sub
 End Class

@@ -35,12 +35,12 @@ Namespace Web.Server
             End Set
         End Property
 
-        Private Sub Listen()
+        Public Sub Listen()
             Me.m_serverThread = New Thread(AddressOf Me.TCPListening)
             Me.m_serverThread.Start()
         End Sub
 
-        Private Sub EndListen()
+        Public Sub EndListen()
             Me.m_serverListener.Stop()
             Me.m_serverThread.Abort()
         End Sub
@@ -109,6 +109,9 @@ Namespace Web.Server
 
             Me.m_Clients.Add(CStr(t.Index), t)
             End SyncLock
+
+            ' Starts reading the accepted socket, so the client's Recieve gets its messages.
+            t.Initialize()
 
         End Sub
 

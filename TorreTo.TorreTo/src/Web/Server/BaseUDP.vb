@@ -43,7 +43,7 @@ Namespace Web.Server
             Do
                 Try
 
-                    Me.m_serverListener = New Socket(AddressFamily.Unspecified, SocketType.Dgram, ProtocolType.Udp)
+                    Me.m_serverListener = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
                     ' ReuseAddress lets Bind succeed again when the outer loop creates a fresh
                     ' socket on the same port.
                     Me.m_serverListener.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, 1)
