@@ -402,8 +402,9 @@ Public Class GlobalItemEnterMultiple
                                 dgvGlobalItems.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = Color.Red
                                 lblErrorMessage.Visible = True
                                 lblErrorMessage.Text = ErrorMessage
-                                ' This stays False until a later edit of a number cell passes, and
-                                ' ValidateForm fails while it is False.
+                                ' This stays False until a later edit of a number cell passes or a
+                                ' row is deleted, and ValidateForm fails while it is False. Once a row
+                                ' is deleted, ValidateForm's own checks of the rows left decide.
                                 m_MayProceedToNextPage = False
 
                             End If
@@ -508,6 +509,7 @@ Public Class GlobalItemEnterMultiple
             ' as it is right-clicked; that edit is cancelled first, or its text went into the row moving up.
             dgvGlobalItems.CancelEdit()
             If dgvGlobalItems.Rows(currentMouseOverRow).Cells(0).Value.ToString = "" Then
+                m_MayProceedToNextPage = True
                 LeaveDeletedRow(CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Row)
                 CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()
             Else
@@ -556,6 +558,7 @@ Public Class GlobalItemEnterMultiple
                     ' longer see the deleted item.
                     Concept.LoadGlobalItems()
                     Me.Cursor = Cursors.Default
+                    m_MayProceedToNextPage = True
                     LeaveDeletedRow(CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Row)
                     CType(dgvGlobalItems.Rows(currentMouseOverRow).DataBoundItem, DataRowView).Delete()
                     MsgBox("Item Deleted", MsgBoxStyle.Information, "Item Deleted")
@@ -666,6 +669,8 @@ Public Class GlobalItemEnterMultiple
         ' the button-link check. New rows have a DBNull id and may be deleted.
         If Not IsDBNull(e.Row.Cells("GlobalItemId").Value) Then
             e.Cancel = True
+        Else
+            m_MayProceedToNextPage = True
         End If
 
     End Sub

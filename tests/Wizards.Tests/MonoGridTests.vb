@@ -306,6 +306,26 @@ Public Class MonoGridTests
         Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 301", "Ribeye"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemRowWhoseNumberWasRefusedIsDeletedAndTheOthersAreSaved()
+        For Each delete As Action(Of DataGridView) In {Sub(grid) DeleteFromContextMenu(grid, 1),
+                Sub(grid)
+                    WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(-1, 1, False))
+                    WizardDriver.Key(grid, Keys.Delete)
+                End Sub}
+            RunGlobalItemList("MonoGlobalItemRefusedDeleted",
+                Sub(grid)
+                    TypeRows(grid, "Ribeye", "12oz ribeye steak", "301", "Sirloin", "10oz sirloin", "301")
+                    Dim search = WizardDriver.Find(Of TextBox)(grid.Parent, "txtSearchWords")
+                    search.Text = "301"
+                    search.Text = ""
+                    delete(grid)
+                End Sub)
+
+            Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemNumber = 301", "Ribeye"))
+        Next
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         RunGlobalItemList(GlobalItemConcept(database), visits)
