@@ -151,10 +151,12 @@ Public Class GlobalItemEnterMultiple
 
         Try
             Dim csvRow As DataRow
+            ' The rows go to the table that the grid shows, which Modify mode takes from the concept.
+            Dim table As DataTable = CType(dgvGlobalItems.DataSource, DataView).Table
             'Loop through each line of the file
             While dsrDelReader.ReadLine
                 'Create a new row
-                csvRow = GlobalItemsTable.NewRow
+                csvRow = table.NewRow
 
                 'Load values into the row for each comma seperated value on the line
                 csvRow.Item("GlobalItemName") = dsrDelReader.Columns(0)
@@ -166,7 +168,7 @@ Public Class GlobalItemEnterMultiple
                 csvRow.Item("GlobalItemAlternateNumber") = dsrDelReader.Columns(3)
 
                 'Add the current row to the table of global items
-                GlobalItemsTable.Rows.Add(csvRow)
+                table.Rows.Add(csvRow)
             End While
         Finally
             'Dispose of file reader object

@@ -326,6 +326,13 @@ Public Class MonoGridTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemsImportedFromACsvFileIntoTheManagedListAreSaved()
+        RunGlobalItemList(BurgerConcept("MonoGlobalItemCsv"), Sub(grid) ImportCsv(grid, "Ribeye,12oz ribeye steak,301,31", "Sirloin,10oz sirloin,302,32"))
+
+        Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (100, 301, 302)"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         RunGlobalItemList(GlobalItemConcept(database), visits)
@@ -335,6 +342,14 @@ Public Class MonoGridTests
     Private Shared Function GlobalItemConcept(ByVal database As String) As Concept
         Dim concept = WizardDriver.NewConcept(WizardDriver.Start(database), "Global concept")
         concept.InventoryBreakpoint = 1000
+        Return concept
+    End Function
+
+    ''' <summary>A new concept, as above, with the global item Burger stored under number 100.</summary>
+    Private Shared Function BurgerConcept(ByVal database As String) As Concept
+        Dim concept = GlobalItemConcept(database)
+        Dim burger As New GlobalItem With {.Name = "Burger", .Description = "Burger", .Number = 100}
+        burger.Save(True)
         Return concept
     End Function
 
@@ -359,6 +374,14 @@ Public Class MonoGridTests
             TypeInCell(grid, values(i), If(i Mod 3 = 2, Keys.Enter, Keys.Tab))
             If i Mod 3 = 2 Then WizardDriver.Key(grid, Keys.Home)
         Next
+    End Sub
+
+    ''' <summary>Imports a CSV file of the lines given into the grid's page, as its import link does with the file picked.</summary>
+    Private Shared Sub ImportCsv(ByVal grid As DataGridView, ByVal ParamArray lines() As String)
+        Dim file As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(file, lines)
+        grid.Parent.GetType().GetMethod("ProcessCsvFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid.Parent, New Object() {file})
+        IO.File.Delete(file)
     End Sub
 
     ''' <summary>Right-clicks a row and picks Delete on its context menu, with the keys in the menu's own message loop.</summary>
