@@ -151,6 +151,7 @@ Public Class GlobalItemEnterMultiple
 
         Try
             Dim csvRow As DataRow
+            Dim number As Integer
             ' The rows go to the table that the grid shows, which Modify mode takes from the concept.
             Dim table As DataTable = CType(dgvGlobalItems.DataSource, DataView).Table
             'Loop through each line of the file
@@ -161,11 +162,10 @@ Public Class GlobalItemEnterMultiple
                 'Load values into the row for each comma seperated value on the line
                 csvRow.Item("GlobalItemName") = dsrDelReader.Columns(0)
                 csvRow.Item("GlobalItemDescription") = dsrDelReader.Columns(1)
-                ' The number columns are typed Integer, so non-integer text throws here. Rows
-                ' added before the failing line stay in the table, and Finally still disposes the
-                ' reader.
-                csvRow.Item("GlobalItemNumber") = dsrDelReader.Columns(2)
-                csvRow.Item("GlobalItemAlternateNumber") = dsrDelReader.Columns(3)
+                ' The number columns are typed Integer: a field that is empty or not a whole number
+                ' leaves its cell empty, and Next then asks for a missing global number.
+                csvRow.Item("GlobalItemNumber") = If(Integer.TryParse(dsrDelReader.Columns(2), number), CObj(number), DBNull.Value)
+                csvRow.Item("GlobalItemAlternateNumber") = If(Integer.TryParse(dsrDelReader.Columns(3), number), CObj(number), DBNull.Value)
 
                 'Add the current row to the table of global items
                 table.Rows.Add(csvRow)

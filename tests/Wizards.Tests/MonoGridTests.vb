@@ -333,6 +333,13 @@ Public Class MonoGridTests
         Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (100, 301, 302)"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemsImportedFromACsvFileWithAnEmptyOrNonNumericAlternateNumberAreSavedWithoutOne()
+        RunGlobalItemList(BurgerConcept("MonoGlobalItemCsvBlank"), Sub(grid) ImportCsv(grid, "Ribeye,12oz ribeye steak,301,31", "Sirloin,10oz sirloin,302,", "Tbone,16oz t-bone,303,none"))
+
+        Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (301, 302, 303)"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         RunGlobalItemList(GlobalItemConcept(database), visits)
