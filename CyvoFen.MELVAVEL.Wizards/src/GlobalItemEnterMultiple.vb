@@ -441,6 +441,9 @@ Public Class GlobalItemEnterMultiple
                             End If
                         End If
 
+                    ElseIf currentCol.Name = "GlobalItemName" OrElse currentCol.Name = "GlobalItemDescription" OrElse currentCol.Name = "GlobalItemAlternateNumber" Then
+                        ' The save page stores a listed global item only where the row is marked.
+                        dgvGlobalItems.Rows(e.RowIndex).Cells("IsDirty").Value = True
                     End If
                 End If
             End If

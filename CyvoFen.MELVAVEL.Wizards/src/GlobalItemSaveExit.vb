@@ -146,7 +146,12 @@ Public Class GlobalItemSaveExit
                     'the number already exists in another row of the database then processing is skipped for this global group and the number is recorded
                     'into the m_ErrorMessage to be reported in the msgbox.
                     num = 0
-                    num = Concept.GlobalItems(CType(aRow.Item("GlobalItemId"), Guid)).VerifyAndSave(False)
+                    ' VerifyAndSave finds the item's own number taken, so an unchanged number is saved as is.
+                    If aRow.Item("GlobalItemNumber").ToString = aRow.Item("OriginalGlobalItemNumber").ToString Then
+                        Concept.GlobalItems(CType(aRow.Item("GlobalItemId"), Guid)).Save(False)
+                    Else
+                        num = Concept.GlobalItems(CType(aRow.Item("GlobalItemId"), Guid)).VerifyAndSave(False)
+                    End If
                     ' Linked items are updated only when the global item saved. On a number clash
                     ' they keep their old name, number and description.
                     If num > 0 Then

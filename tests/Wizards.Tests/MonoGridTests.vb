@@ -340,6 +340,18 @@ Public Class MonoGridTests
         Assert.Equal(3, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemNumber IN (301, 302, 303)"))
     End Sub
 
+    <Fact>
+    Public Sub GlobalItemNameAndDescriptionChangedOnAStoredItemAreSaved()
+        RunGlobalItemList(BurgerConcept("MonoGlobalItemRename"),
+            Sub(grid)
+                ClickCell(grid, 0, grid.Columns("GlobalItemName").Index)
+                TypeInCell(grid, "Cheeseburger", Keys.Tab)
+                TypeInCell(grid, "Burger with cheese", Keys.Enter)
+            End Sub)
+
+        Assert.Equal(1, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Globals.Items] WHERE GlobalItemName = @p0 AND GlobalItemDescription = @p1 AND GlobalItemNumber = 100", "Cheeseburger", "Burger with cheese"))
+    End Sub
+
     ''' <summary>Opens the global item list of a new concept from the item wizard once for each visit and runs the visit's steps on its grid; each visit but the last is cancelled, the last goes on and saves.</summary>
     Private Shared Sub RunGlobalItemList(ByVal database As String, ByVal ParamArray visits() As Action(Of DataGridView))
         RunGlobalItemList(GlobalItemConcept(database), visits)
