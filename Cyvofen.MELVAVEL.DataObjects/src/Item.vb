@@ -1801,8 +1801,10 @@ Public Class Item : Inherits DeployableObject
                 query = New StringBuilder()
 
                 ' Links whose ItemID is still empty are written against this item too. This is
-                ' how links made for a new item get saved.
+                ' how links made for a new item get saved; they then take this item's ID, so no
+                ' later item's save writes them again.
                 For Each tagItem As ItemTagItem In Me.Concept.ItemTagItems.Where(Function(x) x.ItemID = Me.ID Or x.ItemID = Guid.Empty)
+                    tagItem.ItemID = Me.ID
                     parameterCount += 1
                     parameters.Add(New SqlParameter(String.Format("@ItemTagId{0}", parameterCount), tagItem.ItemTagID))
 

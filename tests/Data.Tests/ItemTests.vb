@@ -1,0 +1,47 @@
+Imports System.Data.SqlClient
+
+Partial Public Class DataTests
+
+    ''' <summary>
+    ''' A new item, not yet saved, filed under a major and a minor category of a new saved concept.
+    ''' </summary>
+    Private Shared Function NewFiledItem(conceptName As String, itemName As String, number As Integer) As Item
+        Dim c As New Concept(conceptName)
+        Dim major As MajorCategory = c.MajorCategories.Add(c.CreateMajorCategory("Food", 1, 0, 0))
+        Dim minor As MinorCategory = major.MinorCategories.Add(major.CreateMinorCategory("Kitchen", 1, 0, 0))
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+        Dim item As Item = c.CreateItem(itemName)
+        item.Name = itemName
+        item.Number = number
+        item.MajorCategoryID = major.ID
+        item.MinorCategoryID = minor.ID
+        Return item
+    End Function
+
+    ''' <summary>
+    ''' Two copies of a tagged item, saved one after the other as the copy wizard's Save and add
+    ''' new does, each keep the source's tag.
+    ''' </summary>
+    <Fact>
+    Public Sub CopiesSavedInTurnEachKeepTheSourceTag()
+        Dim source As Item = NewFiledItem("Tag copies", "Garden salad", 40)
+        Dim c As Concept = source.Concept
+        Dim diet As ItemTagType = c.ItemTagTypes.Add(c.CreateItemTagType("Diet", 1))
+        Assert.True(diet.Save(True))
+        Dim vegan As ItemTag = diet.CreateItemTag("Vegan", 1)
+        Assert.True(vegan.Save(True))
+        Assert.True(source.Save(True))
+        c.ItemTagItems.Add(New ItemTagItem With {.ItemTagID = vegan.ID, .ItemID = source.ID})
+        source.SaveItemTagItems()
+
+        Dim first As Item = c.CreateItem(source)
+        Assert.True(first.Save(True))
+        Dim second As Item = c.CreateItem(source)
+        Assert.True(second.Save(True))
+        Assert.Equal(1, Count("MELVAVEL.ItemTag.Items", "ItemId", first.ID))
+        Assert.Equal(1, Count("MELVAVEL.ItemTag.Items", "ItemId", second.ID))
+        c.Delete(True)
+    End Sub
+
+End Class
