@@ -163,7 +163,7 @@ Public Class DeploymentProcessExport
 
     Private Sub bwComplete_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwComplete.RunWorkerCompleted
         If Not m_CancelAsync Then
-            If Concept.EnableDeploymentHistory Then
+            If Concept.EnableDeploymentHistory OrElse e.Error IsNot Nothing Then
                 If e.Error Is Nothing AndAlso e.Result IsNot Nothing Then
                     If Not bwHistory.IsBusy Then
                         If Not bwHistory.IsBusy Then
