@@ -52,14 +52,14 @@ Public Class Item : Inherits DeployableObject
     DescriptionAttribute("Global Item Name")> _
     Public Property GlobalItemName() As String
         Get
-            ' Reads the field, not the lazy GlobalItem property, so the global item must
-            ' already be loaded or assigned.
-            Return m_GlobalItem.Name
+            ' Reads through the lazy GlobalItem property, so a global item not yet loaded is
+            ' loaded first.
+            Return GlobalItem.Name
         End Get
         Set(ByVal Value As String)
             ' Sets the item's own Name as well, so both stay equal; Description is handled the
             ' same way below.
-            m_GlobalItem.Name = Value
+            GlobalItem.Name = Value
             Name = Value
         End Set
     End Property
@@ -69,10 +69,10 @@ Public Class Item : Inherits DeployableObject
             DescriptionAttribute("Item Description")> _
     Public Property GlobalItemDescription() As String
         Get
-            Return m_GlobalItem.Description
+            Return GlobalItem.Description
         End Get
         Set(ByVal Value As String)
-            m_GlobalItem.Description = Value
+            GlobalItem.Description = Value
             Description = Value
         End Set
     End Property

@@ -44,4 +44,23 @@ Partial Public Class DataTests
         c.Delete(True)
     End Sub
 
+    ''' <summary>
+    ''' An item read back by its ID gives its global item's name and description, loading the
+    ''' global item on the first read.
+    ''' </summary>
+    <Fact>
+    Public Sub GlobalItemNameReadOnAnItemReadBack()
+        Dim item As Item = NewFiledItem("Global names", "Cheeseburger", 8)
+        item.GlobalItemName = "Cheeseburger"
+        item.GlobalItemDescription = "Quarter pound"
+        item.SaveGlobalItem()
+        Assert.True(item.Save(True))
+
+        Dim again As New Item(item.ID)
+        Assert.True(again.Load())
+        Assert.Equal("Cheeseburger", again.GlobalItemName)
+        Assert.Equal("Quarter pound", again.GlobalItemDescription)
+        item.Concept.Delete(True)
+    End Sub
+
 End Class
