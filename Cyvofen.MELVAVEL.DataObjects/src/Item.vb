@@ -1271,6 +1271,11 @@ Public Class Item : Inherits DeployableObject
 
                     Next
 
+                Else
+
+                    ' A tier mapped to itself keeps its own prices.
+                    backupPrices.AddRange(Me.Prices.Where(Function(p) p.PriceTierID = oldPriceTier.ID))
+
                 End If
 
             End If

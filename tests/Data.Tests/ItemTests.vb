@@ -63,4 +63,27 @@ Partial Public Class DataTests
         item.Concept.Delete(True)
     End Sub
 
+    ''' <summary>
+    ''' A tier mapped to itself keeps its prices when the item's tiers are remapped, and another
+    ''' tier mapped to it takes the same prices.
+    ''' </summary>
+    <Fact>
+    Public Sub TierMappedToItselfKeepsItsPrices()
+        Dim c As New Concept("Tier mapping")
+        Dim group As PriceTierGroup = c.PriceTierGroups.Add(c.CreatePriceTierGroup("Prices"))
+        Dim regular As PriceTier = group.AppendPriceTier("Regular")
+        Dim late As PriceTier = group.AppendPriceTier("Late night")
+        Assert.True(c.Save(True))
+        Concept.LoadConcepts()
+        Dim item As Item = c.CreateItem("Fries")
+        item.PriceTierGroupId = group.ID
+        item.Prices.Add(New Price(1, 2.5D, regular.ID))
+        item.Prices.Add(New Price(1, 3D, late.ID))
+
+        item.SetPriceTierGroup(group, New Dictionary(Of PriceTier, PriceTier) From {{regular, regular}, {late, regular}})
+        Assert.Equal(2.5D, item.Prices.Single(Function(p) p.PriceTierID = regular.ID).Price)
+        Assert.Equal(2.5D, item.Prices.Single(Function(p) p.PriceTierID = late.ID).Price)
+        c.Delete(True)
+    End Sub
+
 End Class
