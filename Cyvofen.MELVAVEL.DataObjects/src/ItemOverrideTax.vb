@@ -242,12 +242,13 @@ Public Class ItemOverrideTax
         Parms.Add(New SqlParameter("@ModifiedBy", MyBase.CurrentUserID))
 
         Dim Builder As New StringBuilder()
-        ' The UPDATE changes only UseTaxRules and the Modified columns. An existing row keeps
-        ' its Override, CreatedDate and CreatedBy.
+        ' The UPDATE changes Override, UseTaxRules and the Modified columns. An existing row keeps
+        ' its CreatedDate and CreatedBy.
         Builder.AppendLine("UPDATE")
         Builder.AppendLine("[MELVAVEL.TaxTier.Item.Override.Tax]")
         Builder.AppendLine("SET")
-        Builder.AppendLine("[UseTaxRules]=@UseTaxRules")
+        Builder.AppendLine("[Override]=@Override")
+        Builder.AppendLine(",[UseTaxRules]=@UseTaxRules")
         Builder.AppendLine(",[ModifiedDate]=@ModifiedDate")
         Builder.AppendLine(",[ModifiedBy]=@ModifiedBy")
         Builder.AppendLine("WHERE")

@@ -86,4 +86,16 @@ Partial Public Class DataTests
         c.Delete(True)
     End Sub
 
+    ''' <summary>
+    ''' Saving a stored item tax override again stores its changed Override flag.
+    ''' </summary>
+    <Fact>
+    Public Sub ItemOverrideTaxSavedAgainKeepsOverride()
+        Dim tax As New ItemOverrideTax(Guid.NewGuid(), Guid.NewGuid(), 1, False, True)
+        Assert.True(tax.Save(True))
+        tax.Override = True
+        Assert.True(tax.Save(True))
+        Assert.True(CBool(Security.Connection.ExecuteScalar("SELECT [Override] FROM [MELVAVEL.TaxTier.Item.Override.Tax] WHERE ItemId = @Id", New SqlParameter("@Id", tax.ItemID))))
+    End Sub
+
 End Class
