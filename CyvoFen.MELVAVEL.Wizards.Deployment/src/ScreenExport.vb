@@ -452,7 +452,7 @@ Public Class ScreenExport
             'NOT WORKING FOR GROUP EXPORTS
             If Not finalScreenList.Contains(Concept.Screen(sb.Button.Properties.AlternateScreenId)) Then
               If Not screensToExport.Contains(Concept.Screen(sb.Button.Properties.AlternateScreenId)) Then
-                If Not addingScreens.Contains(sb.Button.Properties.AlternateScreenId) Then
+                If sb.Button.Properties.AlternateScreen IsNot Nothing AndAlso Not addingScreens.Contains(sb.Button.Properties.AlternateScreenId) Then
                   addingScreens.Add(sb.Button.Properties.AlternateScreenId)
                   needToAdd = True
                 End If
