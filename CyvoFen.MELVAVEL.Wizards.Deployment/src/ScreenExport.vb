@@ -1822,7 +1822,7 @@ Public Class ScreenExport
           CouponGroup = Nothing
           ' Category rows are not filtered by SiteId. A row is skipped when the cell already has
           ' a group with the same major, minor and type letter.
-          If Not IsDBNull(drCoupon("MajorCategory")) And drCoupon("MajorCategory") <> "" Then
+          If Not IsDBNull(drCoupon("MajorCategory")) AndAlso drCoupon("MajorCategory") <> "" Then
             Dim tmpMajorCategory As String = drCoupon("MajorCategory").ToString
             Dim tmpMinorCategory As String = drCoupon("MinorCategory").ToString
             ' The numeric type is turned into a letter: 1 gives "A" and 2 gives "B".

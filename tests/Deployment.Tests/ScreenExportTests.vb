@@ -27,6 +27,23 @@ Partial Public Class DeploymentTests
     End Function
 
     ''' <summary>
+    ''' A coupon button on Burgers whose coupon has the given qualifier (none if Nothing).
+    ''' </summary>
+    Private Shared Function NewCoupon(c As Concept, qualifier As CouponQualifier) As Coupon
+        Dim button As Button = NewButton(c, "Burger comp", Button.ButtonTypes.Coupon)
+        Assert.True(c.Save(True))
+        Dim coupon As Coupon = c.CreateCoupon(Coupon.CouponTypes.PercentOff)
+        coupon.Name = "Burger comp"
+        coupon.ButtonID = button.ID
+        coupon.Project = c.Projects(0)
+        If qualifier IsNot Nothing Then coupon.Qualifiers.Add(qualifier)
+        Assert.True(coupon.Save(True))
+        c.Screens.First().MasterScreenButtons.Add(New ScreenButton(button))
+        Assert.True(c.Save(True))
+        Return coupon
+    End Function
+
+    ''' <summary>
     ''' Burgers (on the menu) has a lower-price-level button to Drinks, which is on no menu and
     ''' has one that points to no screen: Drinks is exported, and no screen for the missing target.
     ''' </summary>
@@ -47,5 +64,23 @@ Partial Public Class DeploymentTests
         Dim exporter As ScreenExport = ExportScreens(c)
         Assert.Empty(exporter.Errors)
         Assert.Equal({"Modifiers", "Burgers", "Drinks"}, exporter.SiteExports(c.Sites(0).ID).NewScreens.Select(Function(s) s.Title))
+    End Sub
+
+    ''' <summary>
+    ''' The deployment's data set with a coupon row for screen cells whose major category is
+    ''' NULL: the group of cells is exported, and the screen with it.
+    ''' </summary>
+    <Fact>
+    Public Sub CouponRowWithNullMajorCategoryExportsItsCells()
+        Dim c As Concept = NewConcept("Coupon cells", "0113")
+        NewCoupon(c, Nothing)
+        Dim exporter As New ScreenExport With {.Concept = c, .SiteId = c.Sites(0).ID}
+        Dim coupons As DataTable = exporter.ResultSet.Tables(4)
+        coupons.Rows(0)("MajorCategory") = DBNull.Value
+        coupons.Rows(0)("Members") = "1"
+        exporter.Export(c.Sites(0), exporter.ResultSet, False)
+        Assert.Empty(exporter.Errors)
+        Dim group As POSitouch.Cell.CouponGroup = exporter.SiteExports(c.Sites(0).ID).NewScreens.Single(Function(s) s.Title = "Burgers").Cells.Single().CouponGroups.Single()
+        Assert.Equal("1", group.Members)
     End Sub
 End Class
