@@ -1200,6 +1200,9 @@ Public Class ScreenExport
           majorCategoryNumbers.Add(Site.Concept.MajorCategories.Item(mc.MajorCategoryID).Number)
           minorCategoryNumbers.Add(mc.Number)
         Next
+        For Each mj As MajorCategory In q.MajorCategories
+          majorCategoryNumbers.Add(mj.Number)
+        Next
 
         Dim dicScreens As New Generic.Dictionary(Of Integer, String)
         Dim i As Integer = 0
@@ -1226,7 +1229,7 @@ Public Class ScreenExport
         Next
 
         'Add major categories and minor categories for group type 1
-        If majorCategoryNumbers.Count > 0 AndAlso minorCategoryNumbers.Count > 0 Then
+        If majorCategoryNumbers.Count > 0 Then
           Cell.CouponGroups.Add(New Cell.CouponGroup(q.SequenceNumber))
           With Cell.CouponGroups(Cell.CouponGroups.Count - 1)
             .MajorCategory = FlagsToString(majorCategoryNumbers.ToArray)

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Screens built from the object model (ScreenExport.Export(site)) for site 0 of the concept,
-''' whose screens get a screen tier group and whose site a shift and a tax tier, as the
-''' program's pages give them.
+''' The screen export of site 0. ExportScreens builds it from the object model
+''' (ScreenExport.Export(site)), the screens given a screen tier group and the site a shift and a
+''' tax tier, as the program's pages give them.
 ''' </summary>
 Partial Public Class DeploymentTests
 
@@ -82,5 +82,20 @@ Partial Public Class DeploymentTests
         Assert.Empty(exporter.Errors)
         Dim group As POSitouch.Cell.CouponGroup = exporter.SiteExports(c.Sites(0).ID).NewScreens.Single(Function(s) s.Title = "Burgers").Cells.Single().CouponGroups.Single()
         Assert.Equal("1", group.Members)
+    End Sub
+
+    ''' <summary>
+    ''' A coupon whose one qualifier lists major category 1 only gets a category group for it.
+    ''' </summary>
+    <Fact>
+    Public Sub CouponQualifierOfMajorCategoriesOnlyExportsTheirGroup()
+        Dim c As Concept = NewConcept("Coupon majors", "0114")
+        Dim qualifier As New CouponQualifier(1)
+        qualifier.MajorCategories.Add(c.MajorCategories(0))
+        NewCoupon(c, qualifier)
+        Dim exporter As ScreenExport = ExportScreens(c)
+        Assert.Empty(exporter.Errors)
+        Dim group As POSitouch.Cell.CouponGroup = exporter.SiteExports(c.Sites(0).ID).NewScreens.Single(Function(s) s.Title = "Burgers").Cells.Single().CouponGroups.Single()
+        Assert.Equal("1", group.MajorCategory)
     End Sub
 End Class
