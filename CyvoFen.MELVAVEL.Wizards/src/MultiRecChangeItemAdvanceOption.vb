@@ -78,8 +78,9 @@ Public Class MultiRecChangeItemAdvanceOption
 
     Private Sub MultiRecChangeItemAdvanceOption_WizardPageLeave(ByVal sender As Object, ByVal e As TorreTo.Shell.Wizard.PageEventArgs) Handles Me.WizardPageLeave
 
-        ' All fields are written back whether or not their boxes are ticked. The Status flags
-        ' record which fields are marked for change.
+        ' All fields are written back whether or not their boxes are ticked, but covers and
+        ' points are read only when ticked, as ValidateForm checks them only then. The Status
+        ' flags record which fields are marked for change.
         Me.GuiToItemProperties(WizardController.Item)
 
     End Sub
@@ -200,7 +201,7 @@ Public Class MultiRecChangeItemAdvanceOption
 
             .FoodCostFromRecipe = Me.ckFoodCostFromRecipe.Checked
 
-            If Me.txtCovers.Text.Length > 0 Then
+            If Me.ckCovers.Checked AndAlso Me.txtCovers.Text.Length > 0 Then
                 ' Decimal.Parse throws on text that is not a number. The value is rounded to one
                 ' decimal place, as "##.#" would show it, e.g. "2.46" becomes 2.5.
                 .Covers = Decimal.Round(Decimal.Parse(Me.txtCovers.Text), 1, MidpointRounding.AwayFromZero)
@@ -208,7 +209,7 @@ Public Class MultiRecChangeItemAdvanceOption
                 .Covers = Nothing
             End If
 
-            If Me.txtPoints.Text.Length > 0 Then
+            If Me.ckPoints.Checked AndAlso Me.txtPoints.Text.Length > 0 Then
                 ' Rounds to two decimal places, e.g. "3.456" becomes 3.46.
                 .Points = Decimal.Round(Decimal.Parse(Me.txtPoints.Text), 2, MidpointRounding.AwayFromZero)
             Else

@@ -383,7 +383,36 @@ Public Class MoreFamilyTests
 
     <Fact>
     Public Sub MultipleRecordChangeSavesPrepMinutesOnEachItemRefusingText()
-        Dim root = WizardDriver.Start("WizardsMultiRecord")
+        Assert.Equal(2, PrepMinutesSavedAfter("WizardsMultiRecord",
+            Sub(w)
+                w.Find(Of CheckBox)("ckPrepMinutes").Checked = True
+                w.Type("txtPrepMinutes", "ten")
+                w.Next()
+                Assert.IsType(Of MultiRecChangeItemAdvanceOption)(w.Page)
+                w.Type("txtPrepMinutes", "10")
+                w.Next()
+            End Sub))
+    End Sub
+
+    ''' <summary>Text left in the covers and points boxes once they are unticked is not read on leaving the page.</summary>
+    <Fact>
+    Public Sub MultipleRecordChangeSavesPrepMinutesPastTextInUntickedCoversAndPoints()
+        Assert.Equal(2, PrepMinutesSavedAfter("WizardsMultiUnticked",
+            Sub(w)
+                For Each box In {"Covers", "Points"}
+                    w.Find(Of CheckBox)("ck" & box).Checked = True
+                    w.Type("txt" & box, "many")
+                    w.Find(Of CheckBox)("ck" & box).Checked = False
+                Next
+                w.Find(Of CheckBox)("ckPrepMinutes").Checked = True
+                w.Type("txtPrepMinutes", "10")
+                w.Next()
+            End Sub))
+    End Sub
+
+    ''' <summary>With the items Burger and Fries, opens the multiple record change list of items, ticks both, runs the steps on the advanced options page and saves; gives the count of items saved with 10 prep minutes.</summary>
+    Private Shared Function PrepMinutesSavedAfter(ByVal database As String, ByVal steps As Action(Of WizardDriver)) As Integer
+        Dim root = WizardDriver.Start(database)
         Dim concept = WizardDriver.NewConcept(root, "Multi record concept")
         SaveTiers(concept)
         SaveItem(concept, "Burger", 100)
@@ -398,17 +427,12 @@ Public Class MoreFamilyTests
                 Next
                 w.Next()
                 w.Click("cmdOptions")
-                w.Find(Of CheckBox)("ckPrepMinutes").Checked = True
-                w.Type("txtPrepMinutes", "ten")
-                w.Next()
-                Assert.IsType(Of MultiRecChangeItemAdvanceOption)(w.Page)
-                w.Type("txtPrepMinutes", "10")
-                w.Next()
+                steps(w)
                 w.Click("cmdSave")
             End Sub)
 
-        Assert.Equal(2, WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemPrepMinutes = 10"))
-    End Sub
+        Return WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemPrepMinutes = 10")
+    End Function
 
     <Fact>
     Public Sub MultipleRecordChangeListsThePricesOfTheShownTierOrElseOfTheFirstTier()
