@@ -586,7 +586,10 @@ Public Class MultRecChangeSelectButtons
 
         '' Update only visible rows. We don't want to affect invisible rows.
 
-        For Each dgvrItem As DataGridViewRow In dgvSearchResults.Rows
+        ' The rows are walked from the bottom: a row unticked here that the search does not
+        ' match leaves the view at once, which moves only the rows below it.
+        For i As Integer = dgvSearchResults.Rows.Count - 1 To 0 Step -1
+            Dim dgvrItem As DataGridViewRow = dgvSearchResults.Rows(i)
             If dgvrItem.Visible Then
                 dgvrItem.Cells(_CheckBoxColumnIndex).Value = e.Checked
             End If

@@ -346,7 +346,10 @@ Public Class MultiRecChangeSelectItems
         ' The sort drops Select while boxes are ticked. Under "Select DESC", each change would
         ' re-sort the view and move rows during this loop. The sort is restored afterwards.
         _ItemDataTable.DefaultView.Sort = "ItemOverrideNumber ASC"
-        For Each row As DataGridViewRow In dgvSearchResults.Rows
+        ' The rows are walked from the bottom: a row unticked here that the search does not
+        ' match leaves the view at once, which moves only the rows below it.
+        For i As Integer = dgvSearchResults.Rows.Count - 1 To 0 Step -1
+            Dim row As DataGridViewRow = dgvSearchResults.Rows(i)
             ' Only rows the grid currently shows are set, so a header tick affects just the
             ' filtered search results.
             If row.Visible Then

@@ -434,6 +434,45 @@ Public Class MoreFamilyTests
         Return WizardDriver.Count("SELECT COUNT(*) FROM [MELVAVEL.Items] WHERE ItemPrepMinutes = 10")
     End Function
 
+    ''' <summary>The select-all box, unticked while a search shows ticked rows that it does not match, unticks every row shown.</summary>
+    <Fact>
+    Public Sub MultipleRecordChangeHeaderBoxUnticksTheItemsAndButtonsShownPastTheSearch()
+        Assert.Equal({"0 item(s) have been selected.", "0 button(s) have been selected."}, AfterASearch("WizardsMultiHeaderBox", False,
+            Function(w, grid)
+                WizardDriver.MouseClickHeaderBox(grid, "Select")
+                Return w.Find(Of Label)(If(TypeOf w.Page Is MultiRecChangeSelectItems, "lblSelectedItemCount", "lblSelectedButtonCount")).Text
+            End Function))
+    End Sub
+
+    ''' <summary>With the items and buttons Burger, Fries and Salad, opens the multiple record change list of items, then of sales buttons; on each, ticks all rows by mouse (by the header box, or else by each row's box), searches for "Salad" and gives what the steps read.</summary>
+    Private Shared Function AfterASearch(ByVal database As String, ByVal byHeader As Boolean, ByVal steps As Func(Of WizardDriver, DataGridView, String)) As String()
+        Dim root = WizardDriver.Start(database)
+        Dim concept = WizardDriver.NewConcept(root, "Multi search concept")
+        SaveTiers(concept)
+        For Each name In {"Burger", "Fries", "Salad"}
+            SaveButton(concept, name)
+        Next
+        Return {"Items", "Buttons"}.Select(Function(list)
+                                               Dim read As String = Nothing
+                                               WizardDriver.Run(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizard" & list, root),
+                                                   Sub(w)
+                                                       If list = "Buttons" Then w.Click("cmdSalesItems")
+                                                       Dim grid = w.Find(Of DataGridView)("dgvSearchResults")
+                                                       WizardDriver.WaitFor(Function() grid.Rows.Count = 3)
+                                                       If byHeader Then
+                                                           WizardDriver.MouseClickHeaderBox(grid, "Select")
+                                                       Else
+                                                           For Each row In {0, 1, 2}
+                                                               WizardDriver.MouseClick(grid, grid.GetCellDisplayRectangle(grid.Columns("Select").Index, row, False))
+                                                           Next
+                                                       End If
+                                                       w.Type("txtSearchWords", "Salad")
+                                                       read = steps(w, grid)
+                                                   End Sub)
+                                               Return read
+                                           End Function).ToArray()
+    End Function
+
     <Fact>
     Public Sub MultipleRecordChangeListsThePricesOfTheShownTierOrElseOfTheFirstTier()
         Dim root = WizardDriver.Start("WizardsMultiPrices")
