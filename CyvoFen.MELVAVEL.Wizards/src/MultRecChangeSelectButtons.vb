@@ -594,6 +594,9 @@ Public Class MultRecChangeSelectButtons
                 dgvrItem.Cells(_CheckBoxColumnIndex).Value = e.Checked
             End If
         Next
+        ' A tick set on the current row stays in that row's open edit, which the sort and the
+        ' search filter do not see, so the edit is ended here.
+        dgvSearchResults.BindingContext(dgvSearchResults.DataSource).EndCurrentEdit()
 
         ' This brings back ticked-first ordering now that every visible row has its final value.
         _ButtonDataTable.DefaultView.Sort = "Select DESC, ButtonName ASC"

@@ -356,6 +356,9 @@ Public Class MultiRecChangeSelectItems
                 row.Cells(index).Value = e.Checked
             End If
         Next
+        ' A tick set on the current row stays in that row's open edit, which the sort and the
+        ' search filter do not see, so the edit is ended here.
+        dgvSearchResults.BindingContext(dgvSearchResults.DataSource).EndCurrentEdit()
         _ItemDataTable.DefaultView.Sort = "Select DESC, ItemOverrideNumber ASC"
         dgvSearchResults.RefreshEdit()
         displaySelectedItemCount()

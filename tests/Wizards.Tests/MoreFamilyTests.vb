@@ -444,6 +444,13 @@ Public Class MoreFamilyTests
             End Function))
     End Sub
 
+    ''' <summary>Items and buttons ticked by the select-all box stay listed under a search that they do not match.</summary>
+    <Fact>
+    Public Sub MultipleRecordChangeListsTheItemsAndButtonsTickedByTheHeaderBoxPastTheSearch()
+        Assert.Equal({"Burger Fries Salad", "Burger Fries Salad"}, AfterASearch("WizardsMultiTickedSearch", True,
+            Function(w, grid) String.Join(" ", grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(name) name))))
+    End Sub
+
     ''' <summary>With the items and buttons Burger, Fries and Salad, opens the multiple record change list of items, then of sales buttons; on each, ticks all rows by mouse (by the header box, or else by each row's box), searches for "Salad" and gives what the steps read.</summary>
     Private Shared Function AfterASearch(ByVal database As String, ByVal byHeader As Boolean, ByVal steps As Func(Of WizardDriver, DataGridView, String)) As String()
         Dim root = WizardDriver.Start(database)
