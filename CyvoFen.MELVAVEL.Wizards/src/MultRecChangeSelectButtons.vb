@@ -169,6 +169,11 @@ Public Class MultRecChangeSelectButtons
     Private Sub bwTask_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bwTask.RunWorkerCompleted
         Me.dgvSearchResults.Cursor = Cursors.Default
         Me.Cursor = Cursors.Default
+        ' A failed load is reported and the grid stays unbound, rather than listing what was read.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
         ' Binding must come before FormatGrid, which formats the columns the binding generates.
         SetGridDataSource()
         FormatGrid()

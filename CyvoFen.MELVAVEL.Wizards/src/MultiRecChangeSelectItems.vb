@@ -110,6 +110,11 @@ Public Class MultiRecChangeSelectItems
 
         dgvSearchResults.Cursor = Cursors.Default
         Me.Cursor = Cursors.Default
+        ' A failed load is reported and the grid stays unbound, rather than listing what was read.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
         SetGridDataSource()
         FormatGrid()
         ' While FormLoading is set, cmbPriceTiers_SelectedIndexChanged does nothing, so refilling

@@ -480,6 +480,44 @@ Public Class MoreFamilyTests
                                            End Function).ToArray()
     End Function
 
+    ''' <summary>A list that fails to load, here as its item or button is listed in a second project, is reported, not shown part-filled.</summary>
+    <Fact>
+    Public Sub MultipleRecordChangeReportsAnItemOrButtonListThatFailsToLoad()
+        Dim root = WizardDriver.Start("WizardsMultiLoadFails")
+        Dim concept = WizardDriver.NewConcept(root, "Multi load fails concept")
+        SaveTiers(concept)
+        Dim burger = SaveButton(concept, "Burger")
+        Dim autumn = concept.CreateProject("Autumn menu")
+        autumn.Description = autumn.Name
+        autumn.Save(True)
+        autumn.Items.Add(burger.Item)
+        autumn.SaveItems()
+        autumn.Buttons.Add(burger)
+        autumn.SaveButtons()
+
+        Assert.Equal("Select the item(s) you want to change", LoadFailureShown(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardItems", root), Nothing))
+        Assert.Equal("Select the button(s) you want to change", LoadFailureShown(New MultiRecordChangeWizardCommand("LaunchMultiRecordChangeWizardButtons", root), "cmdSalesItems"))
+    End Sub
+
+    ''' <summary>Opens a multiple record change list (after a click, if named) until its grid is bound or a message box shows; gives the box's caption, closing it by its OK, or Nothing.</summary>
+    Private Shared Function LoadFailureShown(ByVal command As MultiRecordChangeWizardCommand, ByVal click As String) As String
+        Dim caption As String = Nothing
+        WizardDriver.Run(command,
+            Sub(w)
+                Using box As New Timer With {.Interval = 50}
+                    AddHandler box.Tick, Sub()
+                                             Dim shown = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Last()
+                                             Dim ok = shown.Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text = "OK")
+                                             If ok IsNot Nothing Then box.Stop() : caption = shown.Text : WizardDriver.MouseClick(ok, ok.ClientRectangle)
+                                         End Sub
+                    box.Start()
+                    If click IsNot Nothing Then w.Click(click)
+                    WizardDriver.WaitFor(Function() caption IsNot Nothing OrElse w.Find(Of DataGridView)("dgvSearchResults").DataSource IsNot Nothing)
+                End Using
+            End Sub)
+        Return caption
+    End Function
+
     <Fact>
     Public Sub MultipleRecordChangeListsThePricesOfTheShownTierOrElseOfTheFirstTier()
         Dim root = WizardDriver.Start("WizardsMultiPrices")
